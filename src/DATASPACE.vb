@@ -1,0 +1,4 @@
+Public Structure DATASPACE
+    Public CODE As String
+    Public NAME As String
+End Structure

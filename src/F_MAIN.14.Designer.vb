@@ -1,0 +1,50 @@
+Partial Class F_MAIN
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents RPTNO_0322_BUYING_OUTBOUND_KNIT_ALL_MANUFACTURE_DETAIL As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0322_BUYING_OUTSOURCING_KNIT_ALL_MANUFACTURE_DETAIL As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE4_RPTNO_0322_DYE As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE4_RPTNO_0322_PRINT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE4_RPTNO_0322_PROCESS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE4_RPTNO_0322_INSPECT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE4_RPTNO_0322_COMPLETE As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE4_RPTNO_0322_BUSINESS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0322_BUYING_DEPT_BUSINESS_ALL_MANUFACTURE_DETAIL As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0322_BUYING_VENDOR_BUSINESS_ALL_MANUFACTURE_DETAIL As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0322_BUYING_BUYER_BUSINESS_ALL_MANUFACTURE_DETAIL As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0322_BUYING_OUTBOUND_BUSINESS_ALL_MANUFACTURE_DETAIL As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0322_BUYING_OUTSOURCING_BUSINESS_ALL_MANUFACTURE_DETAIL As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE3_RPTNO_0323 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE4_RPTNO_0323_KNIT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0323_BUYING_VENDOR_KNIT_ALL_OUTPUT_DETAIL As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0323_BUYING_BUYER_KNIT_ALL_OUTPUT_DETAIL As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0323_BUYING_OUTBOUND_KNIT_ALL_OUTPUT_DETAIL As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0323_BUYING_OUTSOURCING_KNIT_ALL_OUTPUT_DETAIL As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE4_RPTNO_0323_DYE As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE4_RPTNO_0323_PRINT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE4_RPTNO_0323_PROCESS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE4_RPTNO_0323_INSPECT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE4_RPTNO_0323_COMPLETE As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE4_RPTNO_0323_BUSINESS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE3_RPTNO_0324 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE4_RPTNO_0324_KNIT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0324_BUYING_VENDOR_KNIT_ALL_MIOUT_DETAIL As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0324_BUYING_BUYER_KNIT_ALL_MIOUT_DETAIL As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0324_BUYING_OUTBOUND_KNIT_ALL_MIOUT_DETAIL As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0324_BUYING_OUTSOURCING_KNIT_ALL_MIOUT_DETAIL As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE4_RPTNO_0324_DYE As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE4_RPTNO_0324_PRINT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE4_RPTNO_0324_PROCESS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE4_RPTNO_0324_INSPECT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE4_RPTNO_0324_COMPLETE As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE4_RPTNO_0324_BUSINESS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE3_RPTNO_0325 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE4_RPTNO_0325_KNIT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE4_RPTNO_0325_DYE As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE4_RPTNO_0325_PRINT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE4_RPTNO_0325_PROCESS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE4_RPTNO_0325_INSPECT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE4_RPTNO_0325_COMPLETE As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE4_RPTNO_0325_BUSINESS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE3_RPTNO_0327 As System.Windows.Forms.ToolStripMenuItem
+End Class

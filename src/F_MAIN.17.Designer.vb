@@ -1,0 +1,56 @@
+Partial Class F_MAIN
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents RPTNO_0408_SALES_OUTBOUND_DYE_ALL_NEED_STATUS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0408_SALES_DEPT_DYE_BATCHING_NEED_STATUS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0408_SALES_BUYER_DYE_BATCHING_NEED_STATUS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0408_SALES_OUTBOUND_DYE_BATCHING_NEED_STATUS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0408_SALES_DEPT_DYE_PROD_NEED_STATUS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0408_SALES_BUYER_DYE_PROD_NEED_STATUS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0408_SALES_OUTBOUND_DYE_PROD_NEED_STATUS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE4_RPTNO_0408_PRINT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0408_SALES_DEPT_PRINT_ALL_NEED_STATUS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0408_SALES_BUYER_PRINT_ALL_NEED_STATUS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0408_SALES_OUTBOUND_PRINT_ALL_NEED_STATUS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0408_SALES_DEPT_PRINT_PROD_NEED_STATUS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0408_SALES_BUYER_PRINT_PROD_NEED_STATUS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0408_SALES_OUTBOUND_PRINT_PROD_NEED_STATUS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0408_SALES_DEPT_PRINT_READY_NEED_STATUS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0408_SALES_BUYER_PRINT_READY_NEED_STATUS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0408_SALES_OUTBOUND_PRINT_READY_NEED_STATUS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE4_RPTNO_0408_PROCESS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE4_RPTNO_0408_INSPECT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE4_RPTNO_0408_COMPLETE As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE4_RPTNO_0408_BUSINESS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE3_RPTNO_0415 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE4_RPTNO_0415_KNIT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE4_RPTNO_0415_DYE As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0415_SALES_DEPT_DYE_ALL_STORAGEINPUT_STATUS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE4_RPTNO_0415_PRINT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE4_RPTNO_0415_PROCESS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE4_RPTNO_0415_INSPECT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE4_RPTNO_0415_COMPLETE As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE4_RPTNO_0415_BUSINESS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE3_RPTNO_0416 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE3_RPTNO_0417 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE4_RPTNO_0417_KNIT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE4_RPTNO_0417_DYE As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE4_RPTNO_0417_PRINT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE4_RPTNO_0417_PROCESS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE4_RPTNO_0417_INSPECT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0417_SALES_OUTBOUND_INSPECT_CHECK_MANUFACTURE_STATUS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE4_RPTNO_0417_COMPLETE As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0417_SALES_DEPT_COMPLETE_ALL_MANUFACTURE_STATUS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0417_SALES_BUYER_COMPLETE_ALL_MANUFACTURE_STATUS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0417_SALES_OUTBOUND_COMPLETE_ALL_MANUFACTURE_STATUS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0417_SALES_DEPT_COMPLETE_COMPLETION_MANUFACTURE_STATUS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0417_SALES_BUYER_COMPLETE_COMPLETION_MANUFACTURE_STATUS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0417_SALES_OUTBOUND_COMPLETE_COMPLETION_MANUFACTURE_STATUS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE4_RPTNO_0417_BUSINESS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0417_SALES_DEPT_BUSINESS_ALL_MANUFACTURE_STATUS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0417_SALES_BUYER_BUSINESS_ALL_MANUFACTURE_STATUS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0417_SALES_OUTBOUND_BUSINESS_ALL_MANUFACTURE_STATUS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE3_RPTNO_0418 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE4_RPTNO_0418_KNIT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0418_SALES_BUYER_KNIT_ALL_OUTPUT_STATUS As System.Windows.Forms.ToolStripMenuItem
+End Class

@@ -1,0 +1,50 @@
+Partial Class F_MAIN
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents RPTNO_0423_SALES_BUYER_KNIT_QCRELEASE_PAYMENT_STATUS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0423_SALES_OUTBOUND_KNIT_QCRELEASE_PAYMENT_STATUS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE4_RPTNO_0423_DYE As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0423_SALES_DEPT_DYE_ALL_PAYMENT_STATUS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0423_SALES_BUYER_DYE_ALL_PAYMENT_STATUS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0423_SALES_OUTBOUND_DYE_ALL_PAYMENT_STATUS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0423_SALES_DEPT_DYE_BATCHING_PAYMENT_STATUS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0423_SALES_BUYER_DYE_BATCHING_PAYMENT_STATUS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0423_SALES_OUTBOUND_DYE_BATCHING_PAYMENT_STATUS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0423_SALES_DEPT_DYE_PROD_PAYMENT_STATUS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0423_SALES_BUYER_DYE_PROD_PAYMENT_STATUS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0423_SALES_OUTBOUND_DYE_PROD_PAYMENT_STATUS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE4_RPTNO_0423_PRINT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0423_SALES_DEPT_PRINT_ALL_PAYMENT_STATUS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0423_SALES_BUYER_PRINT_ALL_PAYMENT_STATUS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0423_SALES_OUTBOUND_PRINT_ALL_PAYMENT_STATUS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0423_SALES_DEPT_PRINT_PROD_PAYMENT_STATUS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0423_SALES_BUYER_PRINT_PROD_PAYMENT_STATUS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0423_SALES_OUTBOUND_PRINT_PROD_PAYMENT_STATUS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0423_SALES_DEPT_PRINT_READY_PAYMENT_STATUS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0423_SALES_BUYER_PRINT_READY_PAYMENT_STATUS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0423_SALES_OUTBOUND_PRINT_READY_PAYMENT_STATUS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE4_RPTNO_0423_PROCESS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0423_SALES_DEPT_PROCESS_ALL_PAYMENT_STATUS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0423_SALES_BUYER_PROCESS_ALL_PAYMENT_STATUS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0423_SALES_OUTBOUND_PROCESS_ALL_PAYMENT_STATUS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0423_SALES_DEPT_PROCESS_PROD_PAYMENT_STATUS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0423_SALES_BUYER_PROCESS_PROD_PAYMENT_STATUS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0423_SALES_OUTBOUND_PROCESS_PROD_PAYMENT_STATUS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE4_RPTNO_0423_INSPECT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0423_SALES_DEPT_INSPECT_ALL_PAYMENT_STATUS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0423_SALES_BUYER_INSPECT_ALL_PAYMENT_STATUS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0423_SALES_OUTBOUND_INSPECT_ALL_PAYMENT_STATUS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0423_SALES_DEPT_INSPECT_CHECK_PAYMENT_STATUS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0423_SALES_BUYER_INSPECT_CHECK_PAYMENT_STATUS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0423_SALES_OUTBOUND_INSPECT_CHECK_PAYMENT_STATUS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE4_RPTNO_0423_COMPLETE As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0423_SALES_DEPT_COMPLETE_ALL_PAYMENT_STATUS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0423_SALES_BUYER_COMPLETE_ALL_PAYMENT_STATUS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0423_SALES_OUTBOUND_COMPLETE_ALL_PAYMENT_STATUS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0423_SALES_DEPT_COMPLETE_COMPLETION_PAYMENT_STATUS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0423_SALES_BUYER_COMPLETE_COMPLETION_PAYMENT_STATUS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0423_SALES_OUTBOUND_COMPLETE_COMPLETION_PAYMENT_STATUS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE4_RPTNO_0423_BUSINESS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0423_SALES_DEPT_BUSINESS_ALL_PAYMENT_STATUS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0423_SALES_BUYER_BUSINESS_ALL_PAYMENT_STATUS As System.Windows.Forms.ToolStripMenuItem
+End Class

@@ -1,0 +1,55 @@
+Partial Class F_MAIN
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents NODE5_RPTNO_0391_COMPLETE_DEPT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0391_COMPLETE_BUYER As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0391_COMPLETE_VENDOR As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0391_COMPLETE_SALESOUTBOUND As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE4_RPTNO_0391_BUSINESS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0391_BUSINESS_DEPT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0391_BUSINESS_BUYER As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0391_BUSINESS_VENDOR As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0391_BUSINESS_SALESOUTBOUND As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE4_RPTNO_0398_KNIT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0398_KNIT_BUYER As ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0398_KNIT_VENDOR As ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0398_KNIT_SALESOUTBOUND As ToolStripMenuItem
+    Friend WithEvents NODE4_RPTNO_0398_DYE As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0398_DYE_DEPT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0398_DYE_BUYER As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0398_DYE_VENDOR As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0398_DYE_SALESOUTBOUND As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE4_RPTNO_0398_PRINT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0398_PRINT_DEPT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0398_PRINT_BUYER As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0398_PRINT_VENDOR As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0398_PRINT_SALESOUTBOUND As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE4_RPTNO_0398_PROCESS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0398_PROCESS_DEPT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0398_PROCESS_BUYER As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0398_PROCESS_VENDOR As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0398_PROCESS_SALESOUTBOUND As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE4_RPTNO_0398_INSPECT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0398_INSPECT_DEPT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0398_INSPECT_BUYER As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0398_INSPECT_VENDOR As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0398_INSPECT_SALESOUTBOUND As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE4_RPTNO_0398_COMPLETE As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0398_COMPLETE_DEPT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0398_COMPLETE_BUYER As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0398_COMPLETE_VENDOR As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0398_COMPLETE_SALESOUTBOUND As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE4_RPTNO_0398_BUSINESS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0398_BUSINESS_DEPT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0398_BUSINESS_BUYER As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0398_BUSINESS_VENDOR As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0398_BUSINESS_SALESOUTBOUND As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE4_RPTNO_0400_KNIT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0400_KNIT_BUYER As ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0400_KNIT_VENDOR As ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0400_KNIT_SALESOUTBOUND As ToolStripMenuItem
+    Friend WithEvents NODE4_RPTNO_0400_DYE As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0400_DYE_DEPT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0400_DYE_BUYER As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0400_DYE_VENDOR As System.Windows.Forms.ToolStripMenuItem
+End Class

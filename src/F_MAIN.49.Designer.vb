@@ -1,0 +1,56 @@
+Partial Class F_MAIN
+    Inherits System.Windows.Forms.Form
+
+	Friend WithEvents NODE5_RPTNO_0401_COMPLETE_SALESOUTBOUND As System.Windows.Forms.ToolStripMenuItem
+	Friend WithEvents NODE4_RPTNO_0401_BUSINESS As System.Windows.Forms.ToolStripMenuItem
+	Friend WithEvents NODE5_RPTNO_0401_BUSINESS_DEPT As System.Windows.Forms.ToolStripMenuItem
+	Friend WithEvents NODE5_RPTNO_0401_BUSINESS_BUYER As System.Windows.Forms.ToolStripMenuItem
+	Friend WithEvents NODE5_RPTNO_0401_BUSINESS_VENDOR As System.Windows.Forms.ToolStripMenuItem
+	Friend WithEvents NODE5_RPTNO_0401_BUSINESS_SALESOUTBOUND As System.Windows.Forms.ToolStripMenuItem
+	Friend WithEvents NODE4_RPTNO_0403_KNIT As System.Windows.Forms.ToolStripMenuItem
+	Friend WithEvents NODE5_RPTNO_0403_KNIT_BUYER As System.Windows.Forms.ToolStripMenuItem
+	Friend WithEvents NODE5_RPTNO_0403_KNIT_VENDOR As System.Windows.Forms.ToolStripMenuItem
+	Friend WithEvents NODE5_RPTNO_0403_KNIT_SALESOUTBOUND As System.Windows.Forms.ToolStripMenuItem
+	Friend WithEvents NODE4_RPTNO_0403_DYE As System.Windows.Forms.ToolStripMenuItem
+	Friend WithEvents NODE5_RPTNO_0403_DYE_DEPT As System.Windows.Forms.ToolStripMenuItem
+	Friend WithEvents NODE5_RPTNO_0403_DYE_BUYER As System.Windows.Forms.ToolStripMenuItem
+	Friend WithEvents NODE5_RPTNO_0403_DYE_VENDOR As System.Windows.Forms.ToolStripMenuItem
+	Friend WithEvents NODE5_RPTNO_0403_DYE_SALESOUTBOUND As System.Windows.Forms.ToolStripMenuItem
+	Friend WithEvents NODE4_RPTNO_0403_PRINT As System.Windows.Forms.ToolStripMenuItem
+	Friend WithEvents NODE5_RPTNO_0403_PRINT_DEPT As System.Windows.Forms.ToolStripMenuItem
+	Friend WithEvents NODE5_RPTNO_0403_PRINT_BUYER As System.Windows.Forms.ToolStripMenuItem
+	Friend WithEvents NODE5_RPTNO_0403_PRINT_VENDOR As System.Windows.Forms.ToolStripMenuItem
+	Friend WithEvents NODE5_RPTNO_0403_PRINT_SALESOUTBOUND As System.Windows.Forms.ToolStripMenuItem
+	Friend WithEvents NODE4_RPTNO_0403_PROCESS As System.Windows.Forms.ToolStripMenuItem
+	Friend WithEvents NODE5_RPTNO_0403_PROCESS_DEPT As System.Windows.Forms.ToolStripMenuItem
+	Friend WithEvents NODE5_RPTNO_0403_PROCESS_BUYER As System.Windows.Forms.ToolStripMenuItem
+	Friend WithEvents NODE5_RPTNO_0403_PROCESS_VENDOR As System.Windows.Forms.ToolStripMenuItem
+	Friend WithEvents NODE5_RPTNO_0403_PROCESS_SALESOUTBOUND As System.Windows.Forms.ToolStripMenuItem
+	Friend WithEvents NODE4_RPTNO_0403_INSPECT As System.Windows.Forms.ToolStripMenuItem
+	Friend WithEvents NODE5_RPTNO_0403_INSPECT_DEPT As System.Windows.Forms.ToolStripMenuItem
+	Friend WithEvents NODE5_RPTNO_0403_INSPECT_BUYER As System.Windows.Forms.ToolStripMenuItem
+	Friend WithEvents NODE5_RPTNO_0403_INSPECT_VENDOR As System.Windows.Forms.ToolStripMenuItem
+	Friend WithEvents NODE5_RPTNO_0403_INSPECT_SALESOUTBOUND As System.Windows.Forms.ToolStripMenuItem
+	Friend WithEvents NODE4_RPTNO_0403_COMPLETE As System.Windows.Forms.ToolStripMenuItem
+	Friend WithEvents NODE5_RPTNO_0403_COMPLETE_DEPT As System.Windows.Forms.ToolStripMenuItem
+	Friend WithEvents NODE5_RPTNO_0403_COMPLETE_BUYER As System.Windows.Forms.ToolStripMenuItem
+	Friend WithEvents NODE5_RPTNO_0403_COMPLETE_VENDOR As System.Windows.Forms.ToolStripMenuItem
+	Friend WithEvents NODE5_RPTNO_0403_COMPLETE_SALESOUTBOUND As System.Windows.Forms.ToolStripMenuItem
+	Friend WithEvents NODE4_RPTNO_0403_BUSINESS As System.Windows.Forms.ToolStripMenuItem
+	Friend WithEvents NODE5_RPTNO_0403_BUSINESS_DEPT As System.Windows.Forms.ToolStripMenuItem
+	Friend WithEvents NODE5_RPTNO_0403_BUSINESS_BUYER As System.Windows.Forms.ToolStripMenuItem
+	Friend WithEvents NODE5_RPTNO_0403_BUSINESS_VENDOR As System.Windows.Forms.ToolStripMenuItem
+	Friend WithEvents NODE5_RPTNO_0403_BUSINESS_SALESOUTBOUND As System.Windows.Forms.ToolStripMenuItem
+	Friend WithEvents NODE4_RPTNO_0404_KNIT As System.Windows.Forms.ToolStripMenuItem
+	Friend WithEvents NODE5_RPTNO_0404_KNIT_BUYER As System.Windows.Forms.ToolStripMenuItem
+	Friend WithEvents NODE5_RPTNO_0404_KNIT_VENDOR As System.Windows.Forms.ToolStripMenuItem
+	Friend WithEvents NODE5_RPTNO_0404_KNIT_SALESOUTBOUND As System.Windows.Forms.ToolStripMenuItem
+	Friend WithEvents NODE4_RPTNO_0404_DYE As System.Windows.Forms.ToolStripMenuItem
+	Friend WithEvents NODE5_RPTNO_0404_DYE_DEPT As System.Windows.Forms.ToolStripMenuItem
+	Friend WithEvents NODE5_RPTNO_0404_DYE_BUYER As System.Windows.Forms.ToolStripMenuItem
+	Friend WithEvents NODE5_RPTNO_0404_DYE_VENDOR As System.Windows.Forms.ToolStripMenuItem
+	Friend WithEvents NODE5_RPTNO_0404_DYE_SALESOUTBOUND As System.Windows.Forms.ToolStripMenuItem
+	Friend WithEvents NODE4_RPTNO_0404_PRINT As System.Windows.Forms.ToolStripMenuItem
+	Friend WithEvents NODE5_RPTNO_0404_PRINT_DEPT As System.Windows.Forms.ToolStripMenuItem
+	Friend WithEvents NODE5_RPTNO_0404_PRINT_BUYER As System.Windows.Forms.ToolStripMenuItem
+End Class

@@ -1,0 +1,59 @@
+Partial Class F_MAIN
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents NODE5_RPTNO_0404_PRINT_VENDOR As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0404_PRINT_SALESOUTBOUND As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE4_RPTNO_0404_PROCESS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0404_PROCESS_DEPT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0404_PROCESS_BUYER As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0404_PROCESS_VENDOR As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0404_PROCESS_SALESOUTBOUND As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE4_RPTNO_0404_INSPECT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0404_INSPECT_DEPT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0404_INSPECT_BUYER As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0404_INSPECT_VENDOR As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0404_INSPECT_SALESOUTBOUND As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE4_RPTNO_0404_COMPLETE As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0404_COMPLETE_DEPT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0404_COMPLETE_BUYER As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0404_COMPLETE_VENDOR As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0404_COMPLETE_SALESOUTBOUND As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE4_RPTNO_0404_BUSINESS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0404_BUSINESS_DEPT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0404_BUSINESS_BUYER As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0404_BUSINESS_VENDOR As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0404_BUSINESS_SALESOUTBOUND As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE4_RPTNO_0406_KNIT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0406_KNIT_BUYER As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0406_KNIT_VENDOR As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0406_KNIT_SALESOUTBOUND As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE4_RPTNO_0406_DYE As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0406_DYE_DEPT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0406_DYE_BUYER As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0406_DYE_VENDOR As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0406_DYE_SALESOUTBOUND As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE4_RPTNO_0406_PRINT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0406_PRINT_DEPT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0406_PRINT_BUYER As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0406_PRINT_VENDOR As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0406_PRINT_SALESOUTBOUND As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE4_RPTNO_0406_PROCESS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0406_PROCESS_DEPT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0406_PROCESS_BUYER As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0406_PROCESS_VENDOR As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0406_PROCESS_SALESOUTBOUND As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE4_RPTNO_0406_INSPECT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0406_INSPECT_DEPT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0406_INSPECT_BUYER As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0406_INSPECT_VENDOR As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0406_INSPECT_SALESOUTBOUND As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE4_RPTNO_0406_COMPLETE As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0406_COMPLETE_DEPT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0406_COMPLETE_BUYER As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0406_COMPLETE_VENDOR As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0406_COMPLETE_SALESOUTBOUND As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE4_RPTNO_0406_BUSINESS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0406_BUSINESS_DEPT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0406_BUSINESS_BUYER As System.Windows.Forms.ToolStripMenuItem
+
+End Class

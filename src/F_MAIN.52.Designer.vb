@@ -1,0 +1,53 @@
+Partial Class F_MAIN
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents RPTNO_0117_POTCD As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE3_RPTNO_0127 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE3_RPTNO_0128 As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0023_POTCD As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0017_POTCD As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0018_POTCD As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0019_POTCD As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0020_POTCD As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0021_POTCD As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0022_POTCD As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0031_POTCD As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0032_POTCD As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0034_POTCD As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0035_POTCD As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0036_POTCD As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0037_POTCD As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0038_POTCD As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0449_SALES_DEPT_KNIT_ALL_ORDER_DETAIL As ToolStripMenuItem
+    Friend WithEvents RPTNO_0449_SALES_DEPT_KNIT_YARN_ORDER_DETAIL As ToolStripMenuItem
+    Friend WithEvents RPTNO_0449_SALES_DEPT_KNIT_WEAVING_ORDER_DETAIL As ToolStripMenuItem
+    Friend WithEvents RPTNO_0449_SALES_DEPT_KNIT_QCRELEASE_ORDER_DETAIL As ToolStripMenuItem
+    Friend WithEvents RPTNO_0450_SALES_DEPT_KNIT_ALL_NEED_DETAIL As ToolStripMenuItem
+    Friend WithEvents RPTNO_0450_SALES_DEPT_KNIT_YARN_NEED_DETAIL As ToolStripMenuItem
+    Friend WithEvents RPTNO_0450_SALES_DEPT_KNIT_WEAVING_NEED_DETAIL As ToolStripMenuItem
+    Friend WithEvents RPTNO_0450_SALES_DEPT_KNIT_QCRELEASE_NEED_DETAIL As ToolStripMenuItem
+    Friend WithEvents RPTNO_0298_SALES_DEPT_KNIT_ALL_STORAGEINPUT_DETAIL As ToolStripMenuItem
+    Friend WithEvents RPTNO_0298_SALES_DEPT_KNIT_YARN_STORAGEINPUT_DETAIL As ToolStripMenuItem
+    Friend WithEvents RPTNO_0298_SALES_DEPT_KNIT_WEAVING_STORAGEINPUT_DETAIL As ToolStripMenuItem
+    Friend WithEvents RPTNO_0298_SALES_DEPT_KNIT_QCRELEASE_STORAGEINPUT_DETAIL As ToolStripMenuItem
+    Friend WithEvents RPTNO_0300_SALES_DEPT_KNIT_ALL_MANUFACTURE_DETAIL As ToolStripMenuItem
+    Friend WithEvents RPTNO_0300_SALES_DEPT_KNIT_YARN_MANUFACTURE_DETAIL As ToolStripMenuItem
+    Friend WithEvents RPTNO_0300_SALES_DEPT_KNIT_WEAVING_MANUFACTURE_DETAIL As ToolStripMenuItem
+    Friend WithEvents RPTNO_0300_SALES_DEPT_KNIT_QCRELEASE_MANUFACTURE_DETAIL As ToolStripMenuItem
+    Friend WithEvents RPTNO_0301_SALES_DEPT_KNIT_ALL_OUTPUT_DETAIL As ToolStripMenuItem
+    Friend WithEvents RPTNO_0301_SALES_DEPT_KNIT_YARN_OUTPUT_DETAIL As ToolStripMenuItem
+    Friend WithEvents RPTNO_0301_SALES_DEPT_KNIT_WEAVING_OUTPUT_DETAIL As ToolStripMenuItem
+    Friend WithEvents RPTNO_0301_SALES_DEPT_KNIT_QCRELEASE_OUTPUT_DETAIL As ToolStripMenuItem
+    Friend WithEvents RPTNO_0302_SALES_DEPT_KNIT_ALL_MIOUT_DETAIL As ToolStripMenuItem
+    Friend WithEvents RPTNO_0302_SALES_DEPT_KNIT_YARN_MIOUT_DETAIL As ToolStripMenuItem
+    Friend WithEvents RPTNO_0302_SALES_DEPT_KNIT_WEAVING_MIOUT_DETAIL As ToolStripMenuItem
+    Friend WithEvents RPTNO_0302_SALES_DEPT_KNIT_QCRELEASE_MIOUT_DETAIL As ToolStripMenuItem
+    Friend WithEvents RPTNO_0303_SALES_DEPT_KNIT_ALL_STOCK_DETAIL As ToolStripMenuItem
+    Friend WithEvents RPTNO_0303_SALES_DEPT_KNIT_YARN_STOCK_DETAIL As ToolStripMenuItem
+    Friend WithEvents RPTNO_0303_SALES_DEPT_KNIT_WEAVING_STOCK_DETAIL As ToolStripMenuItem
+    Friend WithEvents RPTNO_0303_SALES_DEPT_KNIT_QCRELEASE_STOCK_DETAIL As ToolStripMenuItem
+    Friend WithEvents RPTNO_0304_SALES_DEPT_KNIT_ALL_ACCOUNT_DETAIL As ToolStripMenuItem
+    Friend WithEvents RPTNO_0304_SALES_DEPT_KNIT_YARN_ACCOUNT_DETAIL As ToolStripMenuItem
+    Friend WithEvents RPTNO_0304_SALES_DEPT_KNIT_WEAVING_ACCOUNT_DETAIL As ToolStripMenuItem
+    Friend WithEvents RPTNO_0304_SALES_DEPT_KNIT_QCRELEASE_ACCOUNT_DETAIL As ToolStripMenuItem
+End Class

@@ -1,0 +1,52 @@
+Partial Class F_MAIN
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents RPTNO_0305_SALES_DEPT_KNIT_ALL_MIACC_DETAIL As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0305_SALES_DEPT_KNIT_YARN_MIACC_DETAIL As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0305_SALES_DEPT_KNIT_WEAVING_MIACC_DETAIL As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0305_SALES_DEPT_KNIT_QCRELEASE_MIACC_DETAIL As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0306_SALES_DEPT_KNIT_ALL_PAYMENT_DETAIL As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0306_SALES_DEPT_KNIT_YARN_PAYMENT_DETAIL As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0306_SALES_DEPT_KNIT_WEAVING_PAYMENT_DETAIL As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0306_SALES_DEPT_KNIT_QCRELEASE_PAYMENT_DETAIL As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0307_SALES_DEPT_KNIT_ALL_MIPAY_DETAIL As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0307_SALES_DEPT_KNIT_YARN_MIPAY_DETAIL As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0307_SALES_DEPT_KNIT_WEAVING_MIPAY_DETAIL As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0307_SALES_DEPT_KNIT_QCRELEASE_MIPAY_DETAIL As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0458_SALES_DEPT_KNIT_ALL_SYNTHESIS_DETAIL As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0458_SALES_DEPT_KNIT_YARN_SYNTHESIS_DETAIL As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0458_SALES_DEPT_KNIT_WEAVING_SYNTHESIS_DETAIL As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0458_SALES_DEPT_KNIT_QCRELEASE_SYNTHESIS_DETAIL As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0459_SALES_DEPT_KNIT_ALL_MISYN_DETAIL As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0459_SALES_DEPT_KNIT_YARN_MISYN_DETAIL As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0459_SALES_DEPT_KNIT_WEAVING_MISYN_DETAIL As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0459_SALES_DEPT_KNIT_QCRELEASE_MISYN_DETAIL As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0460_BUYING_DEPT_KNIT_ALL_ORDER_DETAIL As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0313_BUYING_DEPT_KNIT_ALL_NEED_DETAIL As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0320_BUYING_DEPT_KNIT_ALL_STORAGEINPUT_DETAIL As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0322_BUYING_DEPT_KNIT_ALL_MANUFACTURE_DETAIL As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0323_BUYING_DEPT_KNIT_ALL_OUTPUT_DETAIL As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0324_BUYING_DEPT_KNIT_ALL_MIOUT_DETAIL As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0325_BUYING_DEPT_KNIT_ALL_ACCOUNT_DETAIL As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0327_BUYING_DEPT_KNIT_ALL_MIACC_DETAIL As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0328_BUYING_DEPT_KNIT_ALL_PAYMENT_DETAIL As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0329_BUYING_DEPT_KNIT_ALL_MIPAY_DETAIL As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0330_BUYING_DEPT_KNIT_ALL_SYNTHESIS_DETAIL As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0331_BUYING_DEPT_KNIT_ALL_MISYN_DETAIL As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0390_KNIT_DEPT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0391_KNIT_DEPT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0398_KNIT_DEPT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0400_KNIT_DEPT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0401_KNIT_DEPT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0403_KNIT_DEPT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0404_KNIT_DEPT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents NODE5_RPTNO_0406_KNIT_DEPT As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0407_SALES_DEPT_KNIT_ALL_ORDER_STATUS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0407_SALES_DEPT_KNIT_YARN_ORDER_STATUS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0407_SALES_DEPT_KNIT_WEAVING_ORDER_STATUS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0407_SALES_DEPT_KNIT_QCRELEASE_ORDER_STATUS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0408_SALES_DEPT_KNIT_ALL_NEED_STATUS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0408_SALES_DEPT_KNIT_YARN_NEED_STATUS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0408_SALES_DEPT_KNIT_WEAVING_NEED_STATUS As System.Windows.Forms.ToolStripMenuItem
+    Friend WithEvents RPTNO_0408_SALES_DEPT_KNIT_QCRELEASE_NEED_STATUS As System.Windows.Forms.ToolStripMenuItem
+End Class

@@ -1,0 +1,204 @@
+<Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
+Partial Class H_PRCCD
+    Inherits Calvenex.B_HELP2
+
+    'Form은 Dispose를 재정의하여 구성 요소 목록을 정리합니다.
+    <System.Diagnostics.DebuggerNonUserCode()> _
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
+
+    'Windows Form 디자이너에 필요합니다.
+    Private components As System.ComponentModel.IContainer
+
+    '참고: 다음 프로시저는 Windows Form 디자이너에 필요합니다.
+    '수정하려면 Windows Form 디자이너를 사용하십시오. 
+    '코드 편집기를 사용하여 수정하지 마십시오.
+    <System.Diagnostics.DebuggerStepThrough()> _
+    Private Sub InitializeComponent()
+        Dim InputMap2 As FarPoint.Win.Spread.InputMap
+        Dim TextCellType3 As FarPoint.Win.Spread.CellType.TextCellType = New FarPoint.Win.Spread.CellType.TextCellType
+        Dim TextCellType1 As FarPoint.Win.Spread.CellType.TextCellType = New FarPoint.Win.Spread.CellType.TextCellType
+        Me.vS1 = New Calvenex.SpreadP1
+        Me.vS1_Sheet1 = New FarPoint.Win.Spread.SheetView
+        InputMap2 = New FarPoint.Win.Spread.InputMap
+        Me.pnlTop.SuspendLayout()
+        Me.pnlMiddle.SuspendLayout()
+        Me.pnlBottom.SuspendLayout()
+        Me.pnlBL.SuspendLayout()
+        CType(Me.splMain, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.splMain.Panel1.SuspendLayout()
+        Me.splMain.SuspendLayout()
+        CType(Me.vS1, System.ComponentModel.ISupportInitialize).BeginInit()
+        CType(Me.vS1_Sheet1, System.ComponentModel.ISupportInitialize).BeginInit()
+        Me.SuspendLayout()
+        '
+        'pnlTop
+        '
+        Me.pnlTop.Size = New System.Drawing.Size(1102, 34)
+        '
+        'pnlSearch
+        '
+        Me.pnlSearch.BorderStyle = System.Windows.Forms.BorderStyle.None
+        Me.pnlSearch.Size = New System.Drawing.Size(525, 10)
+        Me.pnlSearch.TabIndex = 1
+        '
+        'objSearch
+        '
+        Me.objSearch.Location = New System.Drawing.Point(5, 4)
+        Me.objSearch.PanelStyle = System.Windows.Forms.TableLayoutPanelCellBorderStyle.Single
+        Me.objSearch.Size = New System.Drawing.Size(932, 25)
+        Me.objSearch.TextAlign = System.Windows.Forms.HorizontalAlignment.Left
+        Me.objSearch.TextScrollBars = System.Windows.Forms.ScrollBars.None
+        Me.objSearch.TextStyle = System.Windows.Forms.BorderStyle.Fixed3D
+        '
+        'btnSearch
+        '
+        Me.btnSearch.Location = New System.Drawing.Point(941, 3)
+        '
+        'pnlMiddle
+        '
+        Me.pnlMiddle.Location = New System.Drawing.Point(2, 36)
+        Me.pnlMiddle.Size = New System.Drawing.Size(1096, 324)
+        '
+        'pnlBottom
+        '
+        Me.pnlBottom.Location = New System.Drawing.Point(2, 363)
+        Me.pnlBottom.Size = New System.Drawing.Size(1042, 36)
+        '
+        'pnlBL
+        '
+        Me.pnlBL.Location = New System.Drawing.Point(870, 3)
+        Me.pnlBL.Size = New System.Drawing.Size(169, 30)
+        '
+        'btnBR1
+        '
+        Me.btnBR1.Location = New System.Drawing.Point(10, -1)
+        '
+        'btnBR2
+        '
+        Me.btnBR2.Location = New System.Drawing.Point(91, -1)
+        '
+        'btnBL1
+        '
+        Me.btnBL1.Visible = False
+        '
+        'splMain
+        '
+        Me.splMain.Dock = System.Windows.Forms.DockStyle.None
+        '
+        'splMain.Panel1
+        '
+        Me.splMain.Panel1.Controls.Add(Me.vS1)
+        Me.splMain.Size = New System.Drawing.Size(1091, 322)
+        Me.splMain.SplitterDistance = 1037
+        '
+        'vS1
+        '
+        Me.vS1.AccessibleDescription = "vS1, Sheet1, Row 0, Column 0, "
+        Me.vS1.AllowUserFormulas = True
+        Me.vS1.BackColor = System.Drawing.SystemColors.Control
+        Me.vS1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.vS1.HorizontalScrollBarPolicy = FarPoint.Win.Spread.ScrollBarPolicy.Always
+        Me.vS1.Location = New System.Drawing.Point(-1, 3)
+        Me.vS1.Name = "vS1"
+        Me.vS1.SelectionBlockOptions = FarPoint.Win.Spread.SelectionBlockOptions.Rows
+        Me.vS1.Sheets.AddRange(New FarPoint.Win.Spread.SheetView() {Me.vS1_Sheet1})
+        Me.vS1.Size = New System.Drawing.Size(1035, 319)
+        Me.vS1.TabIndex = 0
+        Me.vS1.TabStripPolicy = FarPoint.Win.Spread.TabStripPolicy.Always
+        InputMap2.Put(New FarPoint.Win.Spread.Keystroke(System.Windows.Forms.Keys.Enter, System.Windows.Forms.Keys.None), FarPoint.Win.Spread.SpreadActions.MoveToNextColumn)
+        InputMap2.Put(New FarPoint.Win.Spread.Keystroke(System.Windows.Forms.Keys.Left, System.Windows.Forms.Keys.None), FarPoint.Win.Spread.SpreadActions.MoveToPreviousColumn)
+        InputMap2.Put(New FarPoint.Win.Spread.Keystroke(System.Windows.Forms.Keys.Right, System.Windows.Forms.Keys.None), FarPoint.Win.Spread.SpreadActions.MoveToNextColumn)
+        Me.vS1.SetInputMap(FarPoint.Win.Spread.InputMapMode.WhenAncestorOfFocused, FarPoint.Win.Spread.OperationMode.Normal, InputMap2)
+        '
+        'vS1_Sheet1
+        '
+        Me.vS1_Sheet1.Reset()
+        Me.vS1_Sheet1.SheetName = "Sheet1"
+        ' Formulas and custom names must be loaded with R1C1 reference style
+        Me.vS1_Sheet1.ReferenceStyle = FarPoint.Win.Spread.Model.ReferenceStyle.R1C1
+        Me.vS1_Sheet1.ColumnCount = 2
+        Me.vS1_Sheet1.RowCount = 20
+        Me.vS1_Sheet1.ActiveSkin = New FarPoint.Win.Spread.SheetSkin("Calvenex_Blue_001", System.Drawing.SystemColors.Control, System.Drawing.Color.Empty, System.Drawing.Color.Empty, System.Drawing.Color.LightGray, CType((FarPoint.Win.Spread.GridLines.Horizontal Or FarPoint.Win.Spread.GridLines.Vertical), FarPoint.Win.Spread.GridLines), System.Drawing.Color.DarkBlue, System.Drawing.Color.Empty, System.Drawing.Color.White, System.Drawing.Color.Empty, System.Drawing.Color.LemonChiffon, System.Drawing.Color.Empty, System.Drawing.Color.Empty, System.Drawing.Color.Empty, True, False, True, False, False, True, False, True, "HeaderDefault", "HeaderDefault", "HeaderDefault", "DataAreaDefault", "HeaderDefault")
+        Me.vS1_Sheet1.ColumnFooter.Columns.Default.Resizable = True
+        Me.vS1_Sheet1.ColumnFooter.Columns.Default.VisualStyles = FarPoint.Win.VisualStyles.Off
+        Me.vS1_Sheet1.ColumnFooter.DefaultStyle.NoteIndicatorColor = System.Drawing.Color.Red
+        Me.vS1_Sheet1.ColumnFooter.DefaultStyle.Parent = "HeaderDefault"
+        Me.vS1_Sheet1.ColumnFooter.Rows.Default.VisualStyles = FarPoint.Win.VisualStyles.Off
+        Me.vS1_Sheet1.ColumnFooterSheetCornerStyle.NoteIndicatorColor = System.Drawing.Color.Red
+        Me.vS1_Sheet1.ColumnFooterSheetCornerStyle.Parent = "HeaderDefault"
+        Me.vS1_Sheet1.ColumnHeader.Cells.Get(0, 0).Value = "코드"
+        Me.vS1_Sheet1.ColumnHeader.Cells.Get(0, 1).Value = "명칭"
+        Me.vS1_Sheet1.ColumnHeader.Columns.Default.Resizable = True
+        Me.vS1_Sheet1.ColumnHeader.Columns.Default.VisualStyles = FarPoint.Win.VisualStyles.Auto
+        Me.vS1_Sheet1.ColumnHeader.DefaultStyle.BackColor = System.Drawing.Color.DarkBlue
+        Me.vS1_Sheet1.ColumnHeader.DefaultStyle.ForeColor = System.Drawing.Color.White
+        Me.vS1_Sheet1.ColumnHeader.DefaultStyle.Locked = False
+        Me.vS1_Sheet1.ColumnHeader.DefaultStyle.NoteIndicatorColor = System.Drawing.Color.Red
+        Me.vS1_Sheet1.ColumnHeader.DefaultStyle.Parent = "HeaderDefault"
+        Me.vS1_Sheet1.ColumnHeader.DefaultStyle.VisualStyles = FarPoint.Win.VisualStyles.Auto
+        Me.vS1_Sheet1.ColumnHeader.HorizontalGridLine = New FarPoint.Win.Spread.GridLine(FarPoint.Win.Spread.GridLineType.Lowered)
+        Me.vS1_Sheet1.ColumnHeader.Rows.Default.VisualStyles = FarPoint.Win.VisualStyles.Auto
+        Me.vS1_Sheet1.ColumnHeader.VerticalGridLine = New FarPoint.Win.Spread.GridLine(FarPoint.Win.Spread.GridLineType.Lowered)
+        Me.vS1_Sheet1.Columns.Default.Resizable = True
+        Me.vS1_Sheet1.Columns.Get(0).CellType = TextCellType3
+        Me.vS1_Sheet1.Columns.Get(0).HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.Left
+        Me.vS1_Sheet1.Columns.Get(0).Label = "코드"
+        Me.vS1_Sheet1.Columns.Get(0).VerticalAlignment = FarPoint.Win.Spread.CellVerticalAlignment.Center
+        TextCellType1.MaxLength = 4000
+        Me.vS1_Sheet1.Columns.Get(1).CellType = TextCellType1
+        Me.vS1_Sheet1.Columns.Get(1).HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.Left
+        Me.vS1_Sheet1.Columns.Get(1).Label = "명칭"
+        Me.vS1_Sheet1.Columns.Get(1).VerticalAlignment = FarPoint.Win.Spread.CellVerticalAlignment.Center
+        Me.vS1_Sheet1.Columns.Get(1).Width = 906.0!
+        Me.vS1_Sheet1.FilterBar.DefaultStyle.NoteIndicatorColor = System.Drawing.Color.Red
+        Me.vS1_Sheet1.FilterBar.DefaultStyle.Parent = "FilterBarDefaultEnhanced"
+        Me.vS1_Sheet1.FilterBarHeaderStyle.NoteIndicatorColor = System.Drawing.Color.Red
+        Me.vS1_Sheet1.FilterBarHeaderStyle.Parent = "RowHeaderDefaultEnhanced"
+        Me.vS1_Sheet1.GrayAreaBackColor = System.Drawing.Color.White
+        Me.vS1_Sheet1.RowHeader.Columns.Default.Resizable = False
+        Me.vS1_Sheet1.RowHeader.Columns.Default.VisualStyles = FarPoint.Win.VisualStyles.Auto
+        Me.vS1_Sheet1.RowHeader.Columns.Get(0).Width = 37.0!
+        Me.vS1_Sheet1.RowHeader.DefaultStyle.BackColor = System.Drawing.Color.DarkBlue
+        Me.vS1_Sheet1.RowHeader.DefaultStyle.ForeColor = System.Drawing.Color.White
+        Me.vS1_Sheet1.RowHeader.DefaultStyle.Locked = False
+        Me.vS1_Sheet1.RowHeader.DefaultStyle.NoteIndicatorColor = System.Drawing.Color.Red
+        Me.vS1_Sheet1.RowHeader.DefaultStyle.Parent = "HeaderDefault"
+        Me.vS1_Sheet1.RowHeader.DefaultStyle.VisualStyles = FarPoint.Win.VisualStyles.Auto
+        Me.vS1_Sheet1.RowHeader.Rows.Default.Resizable = False
+        Me.vS1_Sheet1.RowHeader.Rows.Default.VisualStyles = FarPoint.Win.VisualStyles.Auto
+        Me.vS1_Sheet1.Rows.Default.Resizable = False
+        Me.vS1_Sheet1.SelectionStyle = FarPoint.Win.Spread.SelectionStyles.SelectionColors
+        Me.vS1_Sheet1.SheetCornerStyle.BackColor = System.Drawing.Color.DarkBlue
+        Me.vS1_Sheet1.SheetCornerStyle.ForeColor = System.Drawing.Color.White
+        Me.vS1_Sheet1.SheetCornerStyle.Locked = False
+        Me.vS1_Sheet1.SheetCornerStyle.NoteIndicatorColor = System.Drawing.Color.Red
+        Me.vS1_Sheet1.SheetCornerStyle.Parent = "HeaderDefault"
+        Me.vS1_Sheet1.SheetCornerStyle.VisualStyles = FarPoint.Win.VisualStyles.Auto
+        Me.vS1_Sheet1.SheetCornerVerticalGridLine = New FarPoint.Win.Spread.GridLine(FarPoint.Win.Spread.GridLineType.Lowered)
+        '
+        'H_PRCCD
+        '
+        Me.AutoScaleDimensions = New System.Drawing.SizeF(96.0!, 96.0!)
+        Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
+        Me.ClientSize = New System.Drawing.Size(1045, 402)
+        Me.Name = "H_PRCCD"
+        Me.pnlTop.ResumeLayout(False)
+        Me.pnlMiddle.ResumeLayout(False)
+        Me.pnlBottom.ResumeLayout(False)
+        Me.pnlBL.ResumeLayout(False)
+        Me.splMain.Panel1.ResumeLayout(False)
+        CType(Me.splMain, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.splMain.ResumeLayout(False)
+        CType(Me.vS1, System.ComponentModel.ISupportInitialize).EndInit()
+        CType(Me.vS1_Sheet1, System.ComponentModel.ISupportInitialize).EndInit()
+        Me.ResumeLayout(False)
+
+    End Sub
+    Protected WithEvents vS1 As Calvenex.SpreadP1
+    Protected WithEvents vS1_Sheet1 As FarPoint.Win.Spread.SheetView
+End Class
