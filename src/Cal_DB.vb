@@ -135,8 +135,8 @@ Public Class Cal_DB
             ' -5 and the start is 25 Feb 2024.
             wn = -1 * (Int(Weekday(Format(Int(tmpScal), "####/##/##"), vbSunday)) - 1)
             wn_DB = -1 * (Int(Weekday(Format(Int(tmpScal_DB), "####/##/##"), vbSunday)) - 1)
-            tmpScal = DateAdd(DateInterval.Day, wn, Format(Int(tmpScal), "####/##/##"))
-            tmpScal_DB = DateAdd(DateInterval.Day, wn_DB, Format(Int(tmpScal_DB), "####/##/##"))
+            tmpScal = DateAdd(DateInterval.Day, wn, CDate(Format(Int(tmpScal), "####/##/##")))
+            tmpScal_DB = DateAdd(DateInterval.Day, wn_DB, CDate(Format(Int(tmpScal_DB), "####/##/##")))
 
             ' Assigning the Date from DateAdd to a String uses the current culture's date format.
             ' Stripping "-" and "/" only yields yyyymmdd when that format is year, month, day with
@@ -149,16 +149,16 @@ Public Class Cal_DB
             '마지막 구하기(Ending)
 
             '한달후
-            tmpECal = DateAdd(DateInterval.Month, 1, Format(Int(Mid(Cal, 1, 6) & "01"), "####/##/##"))
-            tmpECal_DB = DateAdd(DateInterval.Month, 1, Format(Int(Mid(Cal_DB, 1, 6) & "01"), "####/##/##"))
+            tmpECal = DateAdd(DateInterval.Month, 1, CDate(Format(Int(Mid(Cal, 1, 6) & "01"), "####/##/##")))
+            tmpECal_DB = DateAdd(DateInterval.Month, 1, CDate(Format(Int(Mid(Cal_DB, 1, 6) & "01"), "####/##/##")))
             'Cal의 년월을 과거로 조합해라
             tmpECal = Replace(Replace(tmpECal, "-", ""), "/", "")
 
             tmpECal_DB = Replace(Replace(tmpECal_DB, "-", ""), "/", "")
 
             'Ending day
-            tmpECal = DateAdd(DateInterval.Day, -1, Format(Int(tmpECal), "####/##/##"))
-            tmpECal_DB = DateAdd(DateInterval.Day, -1, Format(Int(tmpECal_DB), "####/##/##"))
+            tmpECal = DateAdd(DateInterval.Day, -1, CDate(Format(Int(tmpECal), "####/##/##")))
+            tmpECal_DB = DateAdd(DateInterval.Day, -1, CDate(Format(Int(tmpECal_DB), "####/##/##")))
 
             tmpECal = Replace(Replace(tmpECal, "-", ""), "/", "")
             tmpECal_DB = Replace(Replace(tmpECal_DB, "-", ""), "/", "")
@@ -170,8 +170,8 @@ Public Class Cal_DB
 
 
             '날자더하기
-            tmpECal = DateAdd(DateInterval.Day, wn, Format(Int(tmpECal), "####/##/##"))
-            tmpECal_DB = DateAdd(DateInterval.Day, wn_DB, Format(Int(tmpECal_DB), "####/##/##"))
+            tmpECal = DateAdd(DateInterval.Day, wn, CDate(Format(Int(tmpECal), "####/##/##")))
+            tmpECal_DB = DateAdd(DateInterval.Day, wn_DB, CDate(Format(Int(tmpECal_DB), "####/##/##")))
 
 
             tmpECal = Replace(Replace(tmpECal, "-", ""), "/", "")
@@ -183,8 +183,8 @@ Public Class Cal_DB
             ic = -1
             kc = -1
             '시작날자에서...
-            tmpScal = DateAdd(DateInterval.Day, -1, Format(Int(tmpScal), "####/##/##"))
-            tmpScal_DB = DateAdd(DateInterval.Day, -1, Format(Int(tmpScal_DB), "####/##/##"))
+            tmpScal = DateAdd(DateInterval.Day, -1, CDate(Format(Int(tmpScal), "####/##/##")))
+            tmpScal_DB = DateAdd(DateInterval.Day, -1, CDate(Format(Int(tmpScal_DB), "####/##/##")))
 
             tmpScal = Replace(Replace(tmpScal, "-", ""), "/", "")
             tmpScal_DB = Replace(Replace(tmpScal_DB, "-", ""), "/", "")
@@ -194,8 +194,8 @@ Public Class Cal_DB
             ' Days after the month's end fill the rest and are drawn gray.
             For i = 1 To 42
                 '하루를 더하고
-                tmpScal = DateAdd(DateInterval.Day, 1, Format(Int(tmpScal), "####/##/##"))
-                tmpScal_DB = DateAdd(DateInterval.Day, 1, Format(Int(tmpScal_DB), "####/##/##"))
+                tmpScal = DateAdd(DateInterval.Day, 1, CDate(Format(Int(tmpScal), "####/##/##")))
+                tmpScal_DB = DateAdd(DateInterval.Day, 1, CDate(Format(Int(tmpScal_DB), "####/##/##")))
 
                 tmpScal = Replace(Replace(tmpScal, "-", ""), "/", "")
                 tmpScal_DB = Replace(Replace(tmpScal_DB, "-", ""), "/", "")
@@ -320,7 +320,7 @@ Public Class Cal_DB
 
 
         ' DateAdd by month clamps to the last valid day. 20240331 minus one month gives 20240229.
-        wCal = DateAdd(DateInterval.Month, -1, Format(Int(wCal), "####/##/##"))
+        wCal = DateAdd(DateInterval.Month, -1, CDate(Format(Int(wCal), "####/##/##")))
         wCal = Replace(Replace(wCal, "/", ""), "-", "")
 
         objYear1.cboText.Text = Mid(wCal, 1, 4)              '년도
@@ -342,7 +342,7 @@ Public Class Cal_DB
         wCal_DB = CStr(getCell(vS2, wc_DB, wr_DB))
 
 
-        wCal_DB = DateAdd(DateInterval.Month, -1, Format(Int(wCal_DB), "####/##/##"))
+        wCal_DB = DateAdd(DateInterval.Month, -1, CDate(Format(Int(wCal_DB), "####/##/##")))
         wCal_DB = Replace(Replace(wCal_DB, "/", ""), "-", "")
 
         objYear2.cboText.Text = Mid(wCal_DB, 1, 4)              '년도
@@ -363,7 +363,7 @@ Public Class Cal_DB
         wCal = CStr(getCell(vS1, wc, wr))
 
 
-        wCal = DateAdd(DateInterval.Month, 1, Format(Int(wCal), "####/##/##"))
+        wCal = DateAdd(DateInterval.Month, 1, CDate(Format(Int(wCal), "####/##/##")))
         wCal = Replace(Replace(wCal, "/", ""), "-", "")
 
         objYear1.cboText.Text = Mid(wCal, 1, 4)              '년도
@@ -383,7 +383,7 @@ Public Class Cal_DB
         wCal_DB = CStr(getCell(vS2, wc_DB, wr_DB))
 
 
-        wCal_DB = DateAdd(DateInterval.Month, 1, Format(Int(wCal_DB), "####/##/##"))
+        wCal_DB = DateAdd(DateInterval.Month, 1, CDate(Format(Int(wCal_DB), "####/##/##")))
         wCal_DB = Replace(Replace(wCal_DB, "/", ""), "-", "")
 
         objYear2.cboText.Text = Mid(wCal_DB, 1, 4)              '년도
@@ -526,10 +526,10 @@ Public Class Cal_DB
 
                 If IsDate(Format(Int(wDAT), "####/##/##")) = False Then
 
-                    wDAT = DateAdd(DateInterval.Month, 1, Format(Int(wDAT), "####/##/##"))
+                    wDAT = DateAdd(DateInterval.Month, 1, CDate(Format(Int(wDAT), "####/##/##")))
                     wDAT = Replace(Replace(wDAT, "/", ""), "-", "")
 
-                    wDAT = DateAdd(DateInterval.Day, -1, Format(Int(wDAT), "####/##/##"))
+                    wDAT = DateAdd(DateInterval.Day, -1, CDate(Format(Int(wDAT), "####/##/##")))
                     wDAT = Replace(Replace(wDAT, "/", ""), "-", "")
                 End If
 
@@ -557,10 +557,10 @@ Public Class Cal_DB
 
                 If IsDate(Format(Int(wDAT_DB), "####/##/##")) = False Then
 
-                    wDAT_DB = DateAdd(DateInterval.Month, 1, Format(Int(wDAT_DB), "####/##/##"))
+                    wDAT_DB = DateAdd(DateInterval.Month, 1, CDate(Format(Int(wDAT_DB), "####/##/##")))
                     wDAT_DB = Replace(Replace(wDAT_DB, "/", ""), "-", "")
 
-                    wDAT_DB = DateAdd(DateInterval.Day, -1, Format(Int(wDAT_DB), "####/##/##"))
+                    wDAT_DB = DateAdd(DateInterval.Day, -1, CDate(Format(Int(wDAT_DB), "####/##/##")))
                     wDAT_DB = Replace(Replace(wDAT_DB, "/", ""), "-", "")
                 End If
 
@@ -588,10 +588,10 @@ Public Class Cal_DB
 
                 If IsDate(Format(Int(wDAT), "####/##/##")) = False Then
 
-                    wDAT = DateAdd(DateInterval.Month, 1, Format(Int(wDAT), "####/##/##"))
+                    wDAT = DateAdd(DateInterval.Month, 1, CDate(Format(Int(wDAT), "####/##/##")))
                     wDAT = Replace(Replace(wDAT, "/", ""), "-", "")
 
-                    wDAT = DateAdd(DateInterval.Day, -1, Format(Int(wDAT), "####/##/##"))
+                    wDAT = DateAdd(DateInterval.Day, -1, CDate(Format(Int(wDAT), "####/##/##")))
                     wDAT = Replace(Replace(wDAT, "/", ""), "-", "")
                 End If
 
@@ -621,10 +621,10 @@ Public Class Cal_DB
 
                 If IsDate(Format(Int(wDAT_DB), "####/##/##")) = False Then
 
-                    wDAT_DB = DateAdd(DateInterval.Month, 1, Format(Int(wDAT_DB), "####/##/##"))
+                    wDAT_DB = DateAdd(DateInterval.Month, 1, CDate(Format(Int(wDAT_DB), "####/##/##")))
                     wDAT_DB = Replace(Replace(wDAT_DB, "/", ""), "-", "")
 
-                    wDAT_DB = DateAdd(DateInterval.Day, -1, Format(Int(wDAT_DB), "####/##/##"))
+                    wDAT_DB = DateAdd(DateInterval.Day, -1, CDate(Format(Int(wDAT_DB), "####/##/##")))
                     wDAT_DB = Replace(Replace(wDAT_DB, "/", ""), "-", "")
                 End If
 

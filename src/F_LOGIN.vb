@@ -97,6 +97,7 @@ Public Class F_LOGIN
                     End If
 
             End Select
+            If My.Settings.SQLServer <> "" Then M_L_VAR.Pub.SER = My.Settings.SQLServer
 
             '언어변경 
             If System.IO.Directory.Exists(Application.StartupPath & "\en-US\") = False Then

@@ -314,7 +314,7 @@ Module M_L_CODE
         OBJ_BUSEO = r
     End Function
 
-    Function OBJ_SANO(ByRef AC As TextSelect, ByVal KeyCode As System.Windows.Forms.Keys, Optional ByVal GCHK As String = "", Optional ByVal CCODE As String = "") As Boolean
+    Function OBJ_SANO(ByRef AC As TextSelect, Optional ByVal KeyCode As System.Windows.Forms.Keys = System.Windows.Forms.Keys.F1, Optional ByVal GCHK As String = "", Optional ByVal CCODE As String = "") As Boolean
         Dim r As Boolean
         Dim p As New C_Pipe(1)
         Dim objFORM As New H_SANO(p, GCHK, CCODE)

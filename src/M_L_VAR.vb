@@ -68,6 +68,7 @@ Module M_L_VAR
     Public IMSI_FILENO_KEY() As Temp_Area
 
     Public cPRGTAG As String                    ' 화면명 저장
+    Public cDEL_CNT As Integer                  ' 긴 제목(40자 이상)의 7자당 1 (P_RPT_PRODOUT_STOCK4)
 
     ''' <summary>
     ''' Evaluated once, when the module is first touched. A later language switch does not change

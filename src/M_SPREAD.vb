@@ -109,9 +109,10 @@ Module M_SPREAD
         End If
     End Sub
 
-    Public Sub SPR_CLEAR(ByRef spr As SpreadP1, ByVal row As Integer, ByVal rowCount As Integer, Optional ByVal MaxRow As Integer = -1)
+    Public Sub SPR_CLEAR(ByRef spr As SpreadP1, Optional ByVal row As Integer = 0, Optional ByVal rowCount As Integer = -1, Optional ByVal MaxRow As Integer = -1)
 
         If MaxRow > -1 Then spr.ActiveSheet.RowCount = MaxRow
+        If rowCount < 0 Then rowCount = spr.ActiveSheet.RowCount - row     ' rowCount omitted: every row from row on
         If rowCount > 0 Then
             If spr.ActiveSheet.RowCount >= (row + rowCount) Then
                 spr.ActiveSheet.ClearRange(row, 0, rowCount, spr.ActiveSheet.ColumnCount, True)

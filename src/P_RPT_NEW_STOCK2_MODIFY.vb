@@ -68,24 +68,14 @@ Partial Public Class P_RPT_NEW_STOCK2_MODIFY
     ''' In VB.NET one As clause types every name in the list, so all three fields are Object, not
     ''' only the last.
     ''' </summary>
-    Dim pROW As Object
-    Dim KNIT_LAST_I As Object
     Dim dsT As DataTable
-    Dim xGNAME As String
-    Dim xGNAME2 As String
-    Dim xBUYER_NAME As String
-    Dim FLAG01 As String
-    Dim xSEL As String
     Dim xREPORT_SEL As String
     Dim xREPORT_GUBUN As String
     Dim xREPORT_SHEET, xREPORT_NAME2 As String
     Dim mREPORT_TITLE As String
-    Dim mPRCCD, GJCODE, PRCCD2 As String
+    Dim mPRCCD, PRCCD2 As String
     Dim COLUMN_COLOR As Integer
 
-    Dim PONO As String
 
-    Dim HTITLE As String
-    Dim NUMBER As Integer
 
 End Class

@@ -701,7 +701,7 @@ Public Class P_RPT_ORDER_MORE_OR_LESS
         With vS1.Sheets(vS1.ActiveSheetIndex).Cells(Hrow, HCol)
             .HorizontalAlignment = CellHorizontalAlignment.Center
             .VerticalAlignment = CellVerticalAlignment.Bottom
-            .Font = New Font("굴림", Report_HEADER_FONT_SIZE(Len(getData(vS1, HCol, Hrow))), FontStyle.Bold + FontStyle.Underline)
+            .Font = New Font("굴림", Report_HEADER_FONT_SIZE(Len(getData(vS1, HCol, Hrow))), FontStyle.Bold Or FontStyle.Underline)
         End With
 
     End Sub

@@ -884,7 +884,7 @@ Public Class P_RPT_ORDER_PROGRESS_OR_NOT
         End If
     End Sub
 
-    Private Sub OBJbtn_txtTextKeyDown(sender As Object, e As KeyEventArgs) Handles objGCODE.txtTextKeyDown, objPERSON.txtTextKeyDown, objSTYLE.txtTextKeyDown, objBUYER.txtTextKeyDown
+    Private Sub OBJbtn_txtTextKeyDown(sender As Object, e As KeyEventArgs)
 
     End Sub
 

@@ -6,7 +6,6 @@ Imports System.IO
 Imports Microsoft
 Imports System.Windows
 Imports System.Windows.Forms
-Imports System.String
 ''' <summary>
 ''' Report form: opens the F_RPT_PROGRESS_PLAN template, fills its data rows from the progress-plan
 ''' procedure and prints it with the settings stored for this report.
@@ -953,7 +952,7 @@ Public Class P_RPT_ORDER_PROGRESS_PLAN
                 Dim ZOOM = D_REPORT.ZOOM
 
 
-                .Centering = D_REPORT.Centerings
+                .Centering = D_REPORT.CENTERING
 
                 .Margin.Left = 19
 
@@ -1029,8 +1028,7 @@ Public Class P_RPT_ORDER_PROGRESS_PLAN
 
     End Sub
 
-    Private Sub OBJbtn_txtTextKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles objGCODE.txtTextKeyDown, _
-                                                                            objPERSON.txtTextKeyDown, objSTYLE.txtTextKeyDown, objBUYER.txtTextKeyDown
+    Private Sub OBJbtn_txtTextKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
 
     End Sub
     ''' <summary>

@@ -348,12 +348,8 @@ SEARCH_END:
     End Sub
     Private Sub OBJbtn_txtTextKeyDown(ByVal sender As Object, ByVal e As System.EventArgs) _
     Handles objGCODE.txtTextKeyDown, _
-            objGCODE.txtTextKeyDown, _
-            objPERSON.txtTextKeyDown, _
             objPERSON.txtTextKeyDown, _
             objSTYLE.txtTextKeyDown, _
-             objSTYLE.txtTextKeyDown, _
-             objBUYER.txtTextKeyDown, _
              objBUYER.txtTextKeyDown
 
         '***************************************************************************

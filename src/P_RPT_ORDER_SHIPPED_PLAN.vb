@@ -981,8 +981,7 @@ Public Class P_RPT_ORDER_SHIPPED_PLAN
         End Try
     End Sub
 
-    Private Sub OBJbtn_txtTextKeyDown(sender As Object, e As KeyEventArgs) Handles objBUYER.txtTextKeyDown, objPERSON.txtTextKeyDown, _
-    objSTYLE.txtTextKeyDown, objGCODE.txtTextKeyDown
+    Private Sub OBJbtn_txtTextKeyDown(sender As Object, e As KeyEventArgs)
     End Sub
 
     Private Sub OBJWEEK_CHK_CheckedChanged(sender As Object, e As EventArgs) Handles OBJWEEK_CHK.CheckedChanged

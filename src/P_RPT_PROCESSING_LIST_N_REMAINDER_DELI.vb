@@ -1154,7 +1154,7 @@ Public Class P_RPT_PROCESSING_LIST_N_REMAINDER_DELI
         End If
     End Sub
 
-    Private Sub OBJbtn_txtTextKeyDown(sender As Object, e As KeyEventArgs) Handles objGCODE.txtTextKeyDown, objPERSON.txtTextKeyDown, objSTYLE.txtTextKeyDown, objBUYER.txtTextKeyDown
+    Private Sub OBJbtn_txtTextKeyDown(sender As Object, e As KeyEventArgs)
 
     End Sub
     ''' <summary>

@@ -185,16 +185,14 @@ Partial Public Class P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_1
             vS1.ActiveSheet.Cells(pROW, 3, pROW, vS1.ActiveSheet.ColumnCount - 1).CellType = M_CTR.TextCellType1
             vS1.ActiveSheet.Cells(pROW, 1, pROW, 2).CellType = gText
 
-            With M_L_VAR
                 ' Arguments are positional and must match the procedure's parameter order.
                 ' objDATE.SDATE is passed for both date parameters.
-                .DS01 = M_G_DB.PrcDS("[USP_RPT_PROCESSING_LIST_N_REMAINDER_DELI_1_VER8]", .TMS_cn3, _
+                M_L_VAR.DS01 = M_G_DB.PrcDS("[USP_RPT_PROCESSING_LIST_N_REMAINDER_DELI_1_VER8]", M_L_VAR.TMS_cn3, _
                         xSUB_GUBUN, M_G_CONV.DATE2STR(objDATE.SDATE), M_G_CONV.DATE2STR(objDATE.SDATE), L_DELI_STDATE, L_DELI_EDDATE, _
                         i_1YN, i_2YN, i_3YN, OBJSHIP_WCHK.SelectIndex, OBJWCHK.SelectIndex, PO_Type, objBUYER.Code, objGCODE.Code, objPOTCD.Code, objTEAM.Code, L_PERSON_DIVISION, _
                         objFILENO.Code, "", "", "", "", "", objAREA.Code, Replace(objCO.cboText.SelectedValue, "---", ""), "", PRCCD, "", LPERSONCHK, L_AREA, i_origin, OBJ_OH.SelectedValue, _
                         OBJSALESDIVISION.Code)
 
-            End With
 
 
             '자료 없으면 라인추가 SIZE조정후 CRYSTA로

@@ -4,8 +4,6 @@ Imports FarPoint.Win.Spread.CellType
 
 Partial Public Class P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_1
     Inherits B_PFP1
-    Dim pROW As Object
-    Dim xSUB_GUBUN As Object
 
     ''' <summary>
     ''' Builds the report header in column 0, rows 0 to 14. It must run against the sheet that will
@@ -404,16 +402,7 @@ Partial Public Class P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_1
         End If
     End Sub
 
-    Private Sub OBJbtn_txtTextKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles objAREA.txtTextKeyDown, _
-                                                                                                                    objPOTCD.txtTextKeyDown, _
-                                                                                                                    objTEAM.txtTextKeyDown, _
-                                                                                                                    objPERSON.txtTextKeyDown, _
-                                                                                                                    objBUYER.txtTextKeyDown, _
-                                                                                                                    objGCODE.txtTextKeyDown, _
-                                                                                                                    objFILENO.txtTextKeyDown, _
-                                                                                                                    objSTNO.txtTextKeyDown, _
-                                                                                                                    OBJPROD_PERSON.txtTextKeyDown, _
-                                                                                                                    OBJSALESDIVISION.txtTextKeyDown
+    Private Sub OBJbtn_txtTextKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs)
 
     End Sub
 

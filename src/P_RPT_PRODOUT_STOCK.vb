@@ -804,9 +804,9 @@ Public Class P_RPT_PRODOUT_STOCK
         vS1.Sheets(vS1.ActiveSheetIndex).Cells(0, 0, 4, 0).HorizontalAlignment = CellHorizontalAlignment.Left
         ''--------------------------------------------------------------
         If objOccur.SelectIndex <> 1 Then
-            ' objOccur index 2 gives msOCCUR2, index 1 gives nothing, and any other index gives
-            ' msOCCUR3.
-            Title_OC = If(objOccur.SelectIndex = 2, msOCCUR2, msOCCUR3)
+            ' objOccur index 2 gives cOCCUR2, index 1 gives nothing, and any other index gives
+            ' cOCCUR3.
+            Title_OC = If(objOccur.SelectIndex = 2, cOCCUR2, cOCCUR3)
         Else
             Title_OC = vbNullString
         End If

@@ -929,7 +929,7 @@ Public Class P_RPT_PRODOUT_STOCK2 : Inherits B_PFP1
    End Sub
 #End Region
 
-   Private Sub OBJbtn_txtTextKeyDown(sender As Object, e As KeyEventArgs) Handles objPERSON.txtTextKeyDown
+   Private Sub OBJbtn_txtTextKeyDown(sender As Object, e As KeyEventArgs)
 
    End Sub
 End Class

@@ -131,7 +131,7 @@ Public Class P_RPT_PRODOUT_STOCK4
         End If
     End Sub
 #Region " 조회조건 텍스트 박스에서 키가 눌러질때 "
-    Private Sub OBJbtn_txtTextKeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles objGCODE.txtTextKeyDown, objPERSON.txtTextKeyDown, objSTYLE.txtTextKeyDown
+    Private Sub OBJbtn_txtTextKeyDown(ByVal sender As System.Object, ByVal e As System.Windows.Forms.KeyEventArgs)
     End Sub
 #End Region
 #End Region

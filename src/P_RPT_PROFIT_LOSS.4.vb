@@ -3,7 +3,6 @@ Option Explicit On
 Imports System
 Imports System.Data
 Imports System.Windows.Forms
-Imports System.Data.SqlDbType
 
 Imports Calvenex.P_RPT_CTRL
 Imports FarPoint.Win

@@ -63,14 +63,9 @@ Partial Public Class P_RPT_REALSTOCK_NEW
     ''' One As clause types all three names, so each is an Object and arithmetic on them is resolved
     ''' at run time.
     ''' </summary>
-    Dim rHEIGHT As Object
-    Dim PONO As String
-    Dim SPNAME As String
-    Dim CPNAME As String
     ''' <summary>
     ''' Both arrays are String arrays, and each is Nothing until sized.
     ''' </summary>
-    Dim mCOL_TEXT2() As String
 
     <System.Diagnostics.DebuggerNonUserCode()>
     Protected Overrides Sub Dispose(ByVal disposing As Boolean)

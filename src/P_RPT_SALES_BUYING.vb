@@ -20,18 +20,14 @@ Partial Public Class P_RPT_SALES_BUYING
 
     Dim Dsu01 As Integer
 
-    Dim PAGE_MAX_ROW As Object
     ''' <summary>
     ''' Each As applies only to its own name: NUMCOL is Integer, rHEIGHT is Object.
     ''' </summary>
-    Dim NUMCOL As Integer, rHEIGHT As Object
 
     Dim dsT As DataTable
     ''' <summary>
     ''' The bounds are unset, so this stays Nothing until ReDim; indexing before that throws.
     ''' </summary>
-    Dim COL() As Integer
-    Dim mCOL_TEXT() As String
 
     Dim mPRCCD As String
 

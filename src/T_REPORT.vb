@@ -12,6 +12,7 @@ Module T_REPORT
         Public ORIENTATION As Double
         Public CENTERING As Double
         Public SELECTION As Double
+        Public ZOOM As Double
     End Structure
 
     Public D_REPORT As T_REPORT_AREA

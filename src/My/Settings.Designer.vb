@@ -52,6 +52,15 @@ Namespace My
                 Return CType(Me("Setting"),String)
             End Get
         End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("")>  _
+        Public ReadOnly Property SQLServer() As String
+            Get
+                Return CType(Me("SQLServer"),String)
+            End Get
+        End Property
     End Class
 End Namespace
 

@@ -1,0 +1,19 @@
+#!/usr/bin/env bash
+# The README's test command: builds everything, runs the tests with Mono under Xvfb,
+# and ends with the line "N passed, N failed".
+set -u
+cd "$(dirname "$0")/.."
+dotnet build Calvenex.sln -nologo -v q -clp:ErrorsOnly || { echo "0 passed, 1 failed"; exit 1; }
+out=tests/Calvenex.Tests/bin/Debug
+runner=$(ls ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe)
+log=$(mktemp)
+MONO_IOMAP=all xvfb-run -a mono "$runner" "$out/Calvenex.Tests.dll" -noshadow -parallel none "$@" 2>&1 | tee "$log"
+total=$(grep -o 'Total: [0-9]*' "$log" | tail -1 | grep -o '[0-9]*')
+failed=$(grep -o 'Failed: [0-9]*' "$log" | tail -1 | grep -o '[0-9]*')
+errors=$(grep -o 'Errors: [0-9]*' "$log" | tail -1 | grep -o '[0-9]*')
+rm -f "$log"
+if [ -z "$total" ]; then echo "0 passed, 1 failed"; exit 1; fi
+failed=$(( ${failed:-0} + ${errors:-0} ))
+passed=$(( total - failed ))
+echo "$passed passed, $failed failed"
+[ "$failed" -eq 0 ] && [ "$total" -gt 0 ]
