@@ -119,7 +119,12 @@ Module M_CTR
     Public Sub SendTab(ByVal KeyCode As Keys)
         If KeyCode <> Keys.Enter Then Exit Sub
 
-        Dim frm As Form = Form.ActiveForm
+        ' The window that holds the focus; an MDI parent only when none of its children does.
+        Dim frm As Form = Nothing
+        For Each f As Form In Application.OpenForms
+            If f.ContainsFocus AndAlso (frm Is Nothing OrElse frm.IsMdiContainer) Then frm = f
+        Next
+        If frm Is Nothing Then frm = Form.ActiveForm
         If frm Is Nothing Then Exit Sub
         If frm.IsMdiContainer AndAlso frm.ActiveMdiChild IsNot Nothing Then frm = frm.ActiveMdiChild
 

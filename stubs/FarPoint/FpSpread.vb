@@ -1,6 +1,7 @@
 ' Stand-in for FarPoint Spread for Windows Forms: the FpSpread control (sheets, the active sheet,
 ' events, input maps, settings), written from the program's own calls.
-' Seams for the other parts: painting is in FpSpread.Paint.vb; templates (Open), printing
+' Seams for the other parts: painting is in FpSpread.Paint.vb, mouse, keys and editing in
+' FpSpread.Input.vb; templates (Open), printing
 ' (PrintSheet) and Excel (SaveExcel) are partial methods implemented in their own files.
 Imports FarPoint.Win.Spread.Model
 
@@ -17,6 +18,7 @@ Namespace FarPoint.Win.Spread
         Public Sub New()
             m_Sheets = New SheetViewCollection(Me)
             SetStyle(ControlStyles.AllPaintingInWmPaint Or ControlStyles.OptimizedDoubleBuffer Or ControlStyles.ResizeRedraw Or ControlStyles.UserPaint Or ControlStyles.Selectable, True)
+            InitView()
         End Sub
 
 #Region "Events"
@@ -61,7 +63,9 @@ Namespace FarPoint.Win.Spread
             End Get
             Set(ByVal value As Integer)
                 If value < 0 OrElse value >= m_Sheets.Count OrElse value = m_ActiveSheetIndex Then Return
+                EndEdit(True)
                 m_ActiveSheetIndex = value
+                ViewportTopRow = 0 : ViewportLeftColumn = 0
                 Invalidate()
                 OnActiveSheetChanged(EventArgs.Empty)
             End Set
@@ -79,6 +83,7 @@ Namespace FarPoint.Win.Spread
 
         ''' <summary>Keeps the active index inside the collection after sheets are added or removed.</summary>
         Friend Sub SheetsChanged()
+            EndEdit(False)
             If m_ActiveSheetIndex >= m_Sheets.Count Then m_ActiveSheetIndex = Math.Max(m_Sheets.Count - 1, 0)
             Invalidate()
         End Sub

@@ -9,7 +9,8 @@
 '          rowheight="20" colwidth="60"       default row height and column width
 '          headerrows="1"                      rows of the column header (multi-row headers)
 '          colheader="true" rowheader="true"  whether the column header / row header show
-'          frozenrows="0" frozencols="0">      rows at the top and columns at the left that don't scroll
+'          frozenrows="0" frozencols="0"       rows at the top and columns at the left that don't scroll
+'          STYLE>                              the sheet's default style
 '     <column index="0" width="80" label="Item" visible="true" STYLE/>
 '                                              label = the caption in the column header's last row
 '     <row index="3" height="25" visible="true" STYLE/>
@@ -32,7 +33,7 @@
 '   </sheet>
 ' </spread>
 '
-' STYLE (on column, row, header and cell):
+' STYLE (on sheet, column, row, header and cell):
 '   font="굴림,9,bold"          family, size in points, then any of bold italic underline strikeout
 '   fore="#000000" back="#FFFFFF"
 '   align="general|left|center|right"  valign="top|center|bottom"
@@ -40,6 +41,7 @@
 '   borderleft / bordertop / borderright / borderbottom="#000000,1"   one side only
 '   type="text|number|general|checkbox"   cell type; number takes decimals="0" separator="true"
 '   wrap="true"                word wrap; locked="true"
+'   A cell takes each setting it lacks from its row, then its column, then the sheet.
 Imports System.Xml.Linq
 Imports FarPoint.Win.Spread.CellType
 Imports FarPoint.Win.Spread.DrawingSpace
@@ -50,7 +52,10 @@ Namespace FarPoint.Win.Spread
 
         ''' <summary>Replaces the sheets with those of the template; a missing or broken file throws.</summary>
         Private Sub OpenTemplate(ByVal fileName As String, ByRef done As Boolean)
-            Dim doc = XDocument.Load(fileName)
+            Dim doc As XDocument
+            Using fs = IO.File.OpenRead(fileName)
+                doc = XDocument.Load(fs)
+            End Using
             Dim sheets As New List(Of SheetView)
             For Each xs In doc.Root.Elements("sheet")
                 sheets.Add(ReadSheet(xs, sheets.Count))
@@ -75,6 +80,7 @@ Namespace FarPoint.Win.Spread
             sv.RowHeader.Visible = AttBool(xs, "rowheader", True)
             sv.FrozenRowCount = AttInt(xs, "frozenrows", 0)
             sv.FrozenColumnCount = AttInt(xs, "frozencols", 0)
+            ReadStyle(xs, sv.DefaultStyle)
 
             For Each x In xs.Elements()
                 Select Case x.Name.LocalName

@@ -7,7 +7,7 @@ Imports System.Threading
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 Public Module Harness
-    Public Const Port As Integer = 14581   ' app.config points the program's SQLServer setting here
+    Public Const Port As Integer = 14581
     Public ReadOnly Root As String = FindRoot()
     Private ReadOnly Work As String = Path.Combine(Path.GetTempPath(), "calvenex-tests-" & Process.GetCurrentProcess().Id)
     Private server As Process
@@ -35,6 +35,9 @@ Public Module Harness
         File.Copy(template, db)
         If File.Exists(template & "-wal") Then File.Copy(template & "-wal", db & "-wal")
         StartServer(db, False)
+        Calvenex.My.MySettings.Default("SQLServer") = "127.0.0.1," & Port   ' the program's setting points F_LOGIN here
+        Calvenex.M_L_VAR.cn.Close()     ' the program's session of the test before
+        Calvenex.M_L_VAR.cn2.Close()
         SqlConnection.ClearAllPools()
         Messages.Clear()
         Answers.Clear()
@@ -46,20 +49,14 @@ Public Module Harness
         If init Then args &= " --init """ & Path.Combine(Root, "db") & """"
         Dim psi As New ProcessStartInfo("dotnet", args) With {.UseShellExecute = False, .RedirectStandardOutput = True, .RedirectStandardError = True}
         server = Process.Start(psi)
-        AddHandler server.OutputDataReceived, Sub(s, e) Return
+        Dim listening As New ManualResetEvent(False)
+        AddHandler server.OutputDataReceived, Sub(s, e) If e.Data IsNot Nothing AndAlso e.Data.Contains("listening") Then listening.Set()
         AddHandler server.ErrorDataReceived, Sub(s, e) If e.Data IsNot Nothing Then Console.Error.WriteLine("[sql] " & e.Data)
         server.BeginOutputReadLine()
         server.BeginErrorReadLine()
         Dim until = Now.AddSeconds(120)
-        Do
-            Try
-                Using c As New Net.Sockets.TcpClient("127.0.0.1", Port)
-                    Exit Do
-                End Using
-            Catch ex As Net.Sockets.SocketException
-                If Now > until OrElse server.HasExited Then Throw New Exception("SQL Server stand-in did not start")
-                Thread.Sleep(200)
-            End Try
+        Do Until listening.WaitOne(200)
+            If Now > until OrElse server.HasExited Then Throw New Exception("SQL Server stand-in did not start")
         Loop
     End Sub
 
@@ -133,6 +130,7 @@ Public Module Harness
                 seen.Add(f)
                 Dim text = CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f))
                 Messages.Add(f.Text & "|" & text)
+                Console.Error.WriteLine("[message] " & f.Text & "|" & text)
                 Dim buttons = CType(f.GetType().GetField("msgbox_buttons", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f), MessageBoxButtons)
                 Dim answer = If(Answers.Count > 0, Answers.Dequeue(), If(buttons = MessageBoxButtons.YesNo OrElse buttons = MessageBoxButtons.YesNoCancel, DialogResult.Yes, DialogResult.OK))
                 f.DialogResult = answer
@@ -142,7 +140,7 @@ Public Module Harness
             If hd IsNot Nothing Then
                 seen.Add(f)
                 handlers.Remove(hd)
-                hd.Item2(f)
+                uiHost.BeginInvoke(CType(Sub() hd.Item2.Invoke(f), MethodInvoker))   ' lets the timer answer what the action opens
             End If
         Next
     End Sub
@@ -152,18 +150,28 @@ Public Module Harness
         handlers.Add(Tuple.Create(Of Type, Action(Of Form))(GetType(T), Sub(f) action(CType(f, T))))
     End Sub
 
-    ''' <summary>Runs the action on the UI thread and waits; modal dialogs it opens are answered by WhenShown.</summary>
+    ''' <summary>Runs the action on the UI thread and waits; modal dialogs it opens are answered by WhenShown.
+    ''' After 90 seconds the windows it left open are closed and the test fails.</summary>
     Public Sub OnUi(action As Action)
         EnsureUi()
         uiReady.WaitOne()
         Dim err As Exception = Nothing
-        uiHost.Invoke(CType(Sub()
-                                Try
-                                    action()
-                                Catch ex As Exception
-                                    err = ex
-                                End Try
-                            End Sub, MethodInvoker))
+        Dim ar = uiHost.BeginInvoke(CType(Sub()
+                                              Try
+                                                  action()
+                                              Catch ex As Exception
+                                                  err = ex
+                                              End Try
+                                          End Sub, MethodInvoker))
+        If Not ar.AsyncWaitHandle.WaitOne(TimeSpan.FromSeconds(90)) Then
+            uiHost.BeginInvoke(CType(Sub()
+                                         For Each f In Application.OpenForms.Cast(Of Form)().Reverse().ToArray()
+                                             If f IsNot uiHost Then f.DialogResult = DialogResult.Cancel : f.Close()
+                                         Next
+                                     End Sub, MethodInvoker))
+            ar.AsyncWaitHandle.WaitOne(TimeSpan.FromSeconds(30))
+            Throw New TimeoutException("the UI did not finish; messages: " & String.Join(" / ", Messages))
+        End If
         If err IsNot Nothing Then Throw New Exception("on the UI thread: " & err.ToString(), err)
     End Sub
 

@@ -18,7 +18,10 @@ Public Class LoginTests
         Return OnUi(Function()
                         M_L_VAR.Pub = Nothing
                         Dim m As New F_MAIN
-                        m.Show()
+                        Try
+                            m.Show()
+                        Catch ex As ObjectDisposedException     ' no login: F_MAIN left through APP_EXIT(True)
+                        End Try
                         Return m
                     End Function)
     End Function
@@ -46,20 +49,13 @@ Public Class LoginTests
     <Fact>
     Public Sub WrongPasswordStaysOnTheLogin()
         Dim stayed As Boolean
-        Dim exited As Boolean
-        Dim onExit As EventHandler = Sub() exited = True
-        AddHandler Application.ApplicationExit, onExit
-        Try
-            StartMain("admin", "wrong", Sub(f)
-                                            stayed = f.Visible
-                                            f.btnExit.PerformClick()
-                                        End Sub)
-        Finally
-            RemoveHandler Application.ApplicationExit, onExit
-        End Try
+        Dim main = StartMain("admin", "wrong", Sub(f)
+                                                   stayed = f.Visible
+                                                   f.btnExit.PerformClick()
+                                               End Sub)
         Assert.True(stayed)
         Assert.Contains("LOGIN ERROR|[ID]와 [비밀번호]가 일치하지 않습니다.", Messages)
-        Assert.True(exited)     ' F_MAIN leaves through APP_EXIT(True) when no login succeeded
+        Assert.True(OnUi(Function() main.IsDisposed))     ' no login: F_MAIN leaves through APP_EXIT(True)
     End Sub
 
     <Fact>
@@ -101,18 +97,11 @@ Public Class LoginTests
     <Fact>
     Public Sub ExitAsksThenQuits()
         Dim main = StartMain("admin", "admin")
-        Dim exited As Boolean
-        Dim onExit As EventHandler = Sub() exited = True
-        AddHandler Application.ApplicationExit, onExit
-        Try
-            Answers.Enqueue(DialogResult.Cancel)
-            OnUi(Sub() main.mitFileExit.PerformClick())
-            Assert.False(exited)
-            OnUi(Sub() main.mitFileExit.PerformClick())
-            Assert.True(exited)
-            Assert.Equal(2, Messages.Count(Function(m) m.StartsWith("프로그램 종료|")))
-        Finally
-            RemoveHandler Application.ApplicationExit, onExit
-        End Try
+        Answers.Enqueue(DialogResult.Cancel)
+        OnUi(Sub() main.mitFileExit.PerformClick())
+        Assert.True(OnUi(Function() main.Visible))
+        OnUi(Sub() main.mitFileExit.PerformClick())
+        Assert.True(OnUi(Function() main.IsDisposed OrElse Not main.Visible))   ' Application.Exit closed it
+        Assert.Equal(2, Messages.Where(Function(m) m.StartsWith("프로그램 종료|")).Count())
     End Sub
 End Class
