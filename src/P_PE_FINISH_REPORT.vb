@@ -66,7 +66,7 @@ Public Class P_PE_FINISH_REPORT
                 ' The template must contain a shape named rectangle1, and sign.png must exist in
                 ' the startup folder. This runs outside any Try, so a missing file throws out of
                 ' Load.
-                DirectCast(Me.vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage = New FarPoint.Win.Picture(System.Drawing.Image.FromFile(Application.StartupPath & "\sign.png"))
+                DirectCast(Me.vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage = New FarPoint.Win.Picture(System.Drawing.Image.FromFile(Application.StartupPath & "/sign.png"))
                 DirectCast(Me.vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage.Style = FarPoint.Win.RenderStyle.Tile
             End If
         End If
@@ -170,7 +170,7 @@ Public Class P_PE_FINISH_REPORT
     Private Sub vS1_ActiveSheetChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles vS1.ActiveSheetChanged
         Call HEADER_SETTING("", 1, H_FLAG)
         ' The signature image is set again on the sheet that just became active.
-        DirectCast(Me.vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage = New FarPoint.Win.Picture(System.Drawing.Image.FromFile(Application.StartupPath & "\sign.png"))
+        DirectCast(Me.vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage = New FarPoint.Win.Picture(System.Drawing.Image.FromFile(Application.StartupPath & "/sign.png"))
         DirectCast(Me.vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage.Style = FarPoint.Win.RenderStyle.Tile
     End Sub
 

@@ -64,7 +64,7 @@ Public Class P_RPT_BUY_YARN_STOCK_INFORMATION
         If Not IsNothing(Me.vS1.ActiveSheet.GetShape("rectangle1")) Then
             CType(Me.vS1.ActiveSheet.GetShape("rectangle1"),  _
                   FarPoint.Win.ElementWindowless).BackgroundImage = _
-                  New FarPoint.Win.Picture(System.Drawing.Image.FromFile(Application.StartupPath & "\SIGN.PNG"))
+                  New FarPoint.Win.Picture(System.Drawing.Image.FromFile(Application.StartupPath & "/SIGN.PNG"))
             ' Put picture scaled in the background
             CType(Me.vS1.ActiveSheet.GetShape("rectangle1"),  _
                   FarPoint.Win.ElementWindowless).BackgroundImage.Style =  _
@@ -119,7 +119,7 @@ Public Class P_RPT_BUY_YARN_STOCK_INFORMATION
         ''그림sheet안에 사인
         CType(Me.vS1.ActiveSheet.GetShape("rectangle1"),  _
               FarPoint.Win.ElementWindowless).BackgroundImage = _
-              New FarPoint.Win.Picture(System.Drawing.Image.FromFile(Application.StartupPath & "\SIGN.PNG"))
+              New FarPoint.Win.Picture(System.Drawing.Image.FromFile(Application.StartupPath & "/SIGN.PNG"))
         ' Put picture scaled in the background
         CType(Me.vS1.ActiveSheet.GetShape("rectangle1"),  _
               FarPoint.Win.ElementWindowless).BackgroundImage.Style =  _
@@ -289,7 +289,7 @@ Public Class P_RPT_BUY_YARN_STOCK_INFORMATION
 
         ''그림sheet안에 사인
         CType(Me.vS1.ActiveSheet.GetShape("rectangle1"),  _
-              FarPoint.Win.Spread.DrawingSpace.PSObject).Picture = System.Drawing.Image.FromFile(Application.StartupPath & "\SIGN.PNG")
+              FarPoint.Win.Spread.DrawingSpace.PSObject).Picture = System.Drawing.Image.FromFile(Application.StartupPath & "/SIGN.PNG")
 
         Me.objSCHK.cboText.SelectedIndex = 0
 

@@ -148,10 +148,10 @@ Public Class P_RPT_ORDER_PROGRESS_PLAN
             ' otherwise; Image.FromFile throws if the file is missing.
             If Not IsNothing(vS1.ActiveSheet.GetShape("rectangle1")) Then
                 If Pub.NAT = "3" Then
-                    vS1.ActiveSheet.GetShape("rectangle1").Picture = System.Drawing.Image.FromFile("" & Application.StartupPath & "\SIGN_VIET.PNG")
+                    vS1.ActiveSheet.GetShape("rectangle1").Picture = System.Drawing.Image.FromFile("" & Application.StartupPath & "/SIGN_VIET.PNG")
                     vS1.ActiveSheet.GetShape("rectangle1").Top = SignBoxTopMargin
                 Else
-                    vS1.ActiveSheet.GetShape("rectangle1").Picture = System.Drawing.Image.FromFile("" & Application.StartupPath & "\SIGN.PNG")
+                    vS1.ActiveSheet.GetShape("rectangle1").Picture = System.Drawing.Image.FromFile("" & Application.StartupPath & "/SIGN.PNG")
                     vS1.ActiveSheet.GetShape("rectangle1").Top = SignBoxTopMargin
                 End If
             End If
@@ -983,7 +983,7 @@ Public Class P_RPT_ORDER_PROGRESS_PLAN
 
         mCOL_TEXT = {"작지오더량", "실제 생산량", "작지 생산량", "잔량"}
 
-        vS1.ActiveSheet.GetShape("rectangle1").Picture = System.Drawing.Image.FromFile("" & Application.StartupPath & "\SIGN.PNG")
+        vS1.ActiveSheet.GetShape("rectangle1").Picture = System.Drawing.Image.FromFile("" & Application.StartupPath & "/SIGN.PNG")
         vS1.ActiveSheet.GetShape("rectangle1").Top = SignBoxTopMargin
 
         Dim CCNT As Integer = 0

@@ -146,7 +146,7 @@ Public Class P_RPT_ORDER_REMAINDER_DELI
             ' Its Top is set to SignBoxTopMargin in both branches.
             If Not IsNothing(vS1.ActiveSheet.GetShape("rectangle1")) Then
                 If Pub.NAT = "3" Then
-                    CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Picture = System.Drawing.Image.FromFile(Application.StartupPath & "\" & "SIGN_VIET.PNG")
+                    CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Picture = System.Drawing.Image.FromFile(Application.StartupPath & "/" & "SIGN_VIET.PNG")
                     CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Top = SignBoxTopMargin
                 Else
                     CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Top = SignBoxTopMargin
@@ -210,7 +210,7 @@ Public Class P_RPT_ORDER_REMAINDER_DELI
                 setData(vS1, intCount, pROW - 2, WORDCONV_LAN(getData(vS1, intCount, pROW - 2)))
             Next
 
-            CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Picture = System.Drawing.Image.FromFile(Application.StartupPath & "\" & "SIGN.PNG")
+            CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Picture = System.Drawing.Image.FromFile(Application.StartupPath & "/" & "SIGN.PNG")
             CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Top = SignBoxTopMargin
 
         End If
@@ -287,14 +287,14 @@ Public Class P_RPT_ORDER_REMAINDER_DELI
 
             If Not IsNothing(vS1.ActiveSheet.GetShape("rectangle1")) Then
                 If Pub.NAT = "3" Then
-                    CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Picture = System.Drawing.Image.FromFile(Application.StartupPath & "\" & "SIGN_VIET.PNG")
+                    CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Picture = System.Drawing.Image.FromFile(Application.StartupPath & "/" & "SIGN_VIET.PNG")
                     CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Top = SignBoxTopMargin
                 Else
                     CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Top = SignBoxTopMargin
                 End If
             End If
 
-            CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Picture = System.Drawing.Image.FromFile(Application.StartupPath & "\" & "SIGN.PNG")
+            CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Picture = System.Drawing.Image.FromFile(Application.StartupPath & "/" & "SIGN.PNG")
             CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Top = SignBoxTopMargin
         End If
 

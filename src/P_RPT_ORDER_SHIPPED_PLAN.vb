@@ -87,7 +87,7 @@ Public Class P_RPT_ORDER_SHIPPED_PLAN
                 objSweek.SelectedIndex = 100
                 vS1.TabStripInsertTab = False
                 If IsNothing(vS1.ActiveSheet.GetShape("rectangle1")) = False Then
-                    CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Picture = System.Drawing.Image.FromFile(Application.StartupPath & "\SIGN.PNG")
+                    CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Picture = System.Drawing.Image.FromFile(Application.StartupPath & "/SIGN.PNG")
                 End If
             End If
 
@@ -241,7 +241,7 @@ Public Class P_RPT_ORDER_SHIPPED_PLAN
         Call CTR_CLEAR(pnlTop)
         Call CTR_CLEAR(grpCond)
         Call LEFT_HEADER_SET()
-        CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Picture = System.Drawing.Image.FromFile(Application.StartupPath & "\SIGN.PNG")
+        CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Picture = System.Drawing.Image.FromFile(Application.StartupPath & "/SIGN.PNG")
         OBJPSEL.IndexValue(0) = True
         OBJPSEL.IndexValue(1) = False
 

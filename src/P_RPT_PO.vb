@@ -831,7 +831,7 @@ Public Class P_RPT_PO
         ' The picture is read from SIGN.PNG beside the executable and stretched over the
         ' rectangle1 shape.
         If Not IsNothing(Me.vS1.ActiveSheet.GetShape("rectangle1")) Then
-            CType(Me.vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage = New FarPoint.Win.Picture(System.Drawing.Image.FromFile(Application.StartupPath & "\SIGN.PNG"))
+            CType(Me.vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage = New FarPoint.Win.Picture(System.Drawing.Image.FromFile(Application.StartupPath & "/SIGN.PNG"))
             CType(Me.vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage.Style = FarPoint.Win.RenderStyle.Stretch
         End If
 

@@ -231,7 +231,7 @@ Partial Public Class P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_1
                     If Pub.NAT = "3" Then
                         ' Image.FromFile throws if the picture file is missing from the startup
                         ' folder.
-                        CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Picture = Image.FromFile(Application.StartupPath & "\SIGN_VIET.PNG")
+                        CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Picture = Image.FromFile(Application.StartupPath & "/SIGN_VIET.PNG")
                         CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Top = SignBoxTopMargin
                     Else
                         CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Top = SignBoxTopMargin
@@ -358,7 +358,7 @@ Partial Public Class P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_1
             objORIGIN.Item(0) = False
             objORIGIN.Item(1) = True
 
-            CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Picture = Image.FromFile(Application.StartupPath & "\SIGN.PNG")
+            CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Picture = Image.FromFile(Application.StartupPath & "/SIGN.PNG")
             CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Top = SignBoxTopMargin
 
             '기본 납기기준 납기로 설정

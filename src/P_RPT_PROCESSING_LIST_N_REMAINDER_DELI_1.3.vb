@@ -176,7 +176,7 @@ Partial Public Class P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_1
         If IsNothing(vS1.ActiveSheet.GetShape("rectangle1")) = False Then
             If Pub.NAT = "3" Then
                 ' Image.FromFile throws when the file is not in the startup folder.
-                CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Picture = System.Drawing.Image.FromFile(Application.StartupPath & "\SIGN_VIET.PNG")
+                CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Picture = System.Drawing.Image.FromFile(Application.StartupPath & "/SIGN_VIET.PNG")
                 CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Top = SignBoxTopMargin
             Else
                 CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Top = SignBoxTopMargin
@@ -185,7 +185,7 @@ Partial Public Class P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_1
         ' Runs after the block above, so whenever the shape exists its picture ends as SIGN.PNG
         ' and its top as 25.
         If IsNothing(vS1.ActiveSheet.GetShape("rectangle1")) = False Then
-            CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Picture = System.Drawing.Image.FromFile(Application.StartupPath & "\SIGN.PNG")
+            CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Picture = System.Drawing.Image.FromFile(Application.StartupPath & "/SIGN.PNG")
             CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Top = 25
         End If
     End Sub

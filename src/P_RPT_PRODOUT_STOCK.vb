@@ -91,7 +91,7 @@ Public Class P_RPT_PRODOUT_STOCK
         objAPPCD_CHK.Data = "전체;" & My.rs.Sel.rsS_APPCDCHK2
         CType(objAPPCD_CHK.cboText, System.Windows.Forms.ComboBox).SelectedIndex = 0
         ''----------------------------------------------------------------------------------------------------------------------------------------------------
-        CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage = New FarPoint.Win.Picture(Image.FromFile(System.Windows.Forms.Application.StartupPath & "\SIGN.PNG"))
+        CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage = New FarPoint.Win.Picture(Image.FromFile(System.Windows.Forms.Application.StartupPath & "/SIGN.PNG"))
         CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage.Style = FarPoint.Win.RenderStyle.Stretch
         '----------------------------------------------------------------------------------------------------------------------------------------------------
     End Sub
@@ -246,7 +246,7 @@ Public Class P_RPT_PRODOUT_STOCK
         ''----------------------------------------------------------------------------------------------------------------------------------------------------        
     End Sub
     Private Sub vS1_ActiveSheetChanged(sender As Object, e As System.EventArgs) Handles vS1.ActiveSheetChanged
-        CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage = New FarPoint.Win.Picture(Image.FromFile(System.Windows.Forms.Application.StartupPath & "\SIGN.PNG"))
+        CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage = New FarPoint.Win.Picture(Image.FromFile(System.Windows.Forms.Application.StartupPath & "/SIGN.PNG"))
         CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage.Style = FarPoint.Win.RenderStyle.Stretch
         ' Size 276 x 63 at (851, 26) must match XML_SET, since each sheet has its own rectangle1.
         CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Width = 276
@@ -1027,7 +1027,7 @@ Public Class P_RPT_PRODOUT_STOCK
             ' Keeps users from adding sheets through the tab strip.
             vS1.TabStripInsertTab = False
             If IsNothing(vS1.ActiveSheet.GetShape("rectangle1")) = False Then
-                CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage = New FarPoint.Win.Picture(Image.FromFile(System.Windows.Forms.Application.StartupPath & "\SIGN.PNG"))
+                CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage = New FarPoint.Win.Picture(Image.FromFile(System.Windows.Forms.Application.StartupPath & "/SIGN.PNG"))
                 CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage.Style = FarPoint.Win.RenderStyle.Stretch
             End If
             vS1.Sheets(vS1.ActiveSheetIndex).Cells(0, 0, 10, 0).Font = New System.Drawing.Font("굴림", 4.5)

@@ -59,7 +59,7 @@ Public Class P_RPT_PRODOUT_STOCK2 : Inherits B_PFP1
       objWCHK.Data = My.rs.Sel.rsS_RPTWCHK
       objWCHK.SelectIndex = 3
       ' Image.FromFile throws when SIGN.PNG is missing from the startup folder.
-      CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage = New FarPoint.Win.Picture(System.Drawing.Image.FromFile((Application.StartupPath + "\SIGN.PNG")))
+      CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage = New FarPoint.Win.Picture(System.Drawing.Image.FromFile((Application.StartupPath + "/SIGN.PNG")))
       CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage.Style = FarPoint.Win.RenderStyle.Stretch
       ' This fills OBJDELI_COMBO. The search and the left header both split its "~"-joined value.
       SEARCH_DELI("ALL")
@@ -153,7 +153,7 @@ Public Class P_RPT_PRODOUT_STOCK2 : Inherits B_PFP1
    ''' whenever the sheet changes.
    ''' </summary>
    Private Sub vS1_ActiveSheetChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles vS1.ActiveSheetChanged
-      CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage = New FarPoint.Win.Picture(System.Drawing.Image.FromFile((Application.StartupPath + "\SIGN.PNG")))
+      CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage = New FarPoint.Win.Picture(System.Drawing.Image.FromFile((Application.StartupPath + "/SIGN.PNG")))
       CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage.Style = FarPoint.Win.RenderStyle.Stretch
       CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Width = 276
       CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Height = 63
@@ -724,7 +724,7 @@ Public Class P_RPT_PRODOUT_STOCK2 : Inherits B_PFP1
          vS1.ActiveSheet.ClearRange(pROW + 1, 0, vS1.ActiveSheet.RowCount, vS1.ActiveSheet.ColumnCount, False)
          vS1.TabStripInsertTab = False
          If Not IsNothing(vS1.ActiveSheet.GetShape("rectangle1")) Then
-            CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage = New FarPoint.Win.Picture(System.Drawing.Image.FromFile((Application.StartupPath + "\SIGN.PNG")))
+            CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage = New FarPoint.Win.Picture(System.Drawing.Image.FromFile((Application.StartupPath + "/SIGN.PNG")))
             CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage.Style = FarPoint.Win.RenderStyle.Stretch
          End If
          vS1.Sheets(vS1.ActiveSheetIndex).Cells(0, 0, 10, 0).Font = New Font("굴림", 4.5)

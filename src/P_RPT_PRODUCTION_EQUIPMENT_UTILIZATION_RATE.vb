@@ -623,7 +623,7 @@ Public Class P_RPT_PRODUCTION_EQUIPMENT_UTILIZATION_RATE
 
         If Not IsNothing(vS1.ActiveSheet.GetShape("rectangle1")) Then
             ' Sign image from the startup folder; the shape is then sized 276 by 63 at (851, 26).
-            CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage = New FarPoint.Win.Picture(Image.FromFile(Application.StartupPath & "\SIGN.PNG"))
+            CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage = New FarPoint.Win.Picture(Image.FromFile(Application.StartupPath & "/SIGN.PNG"))
             CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage.Style = 1
         End If
 

@@ -44,7 +44,7 @@ Partial Public Class P_RPT_PROFIT_LOSS
             vS1.TabStripInsertTab = False
             If Not IsNothing(vS1.ActiveSheet.GetShape("rectangle1")) Then
                 ' If SIGN.PNG is missing, Image.FromFile throws.
-                CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage = New FarPoint.Win.Picture(System.Drawing.Image.FromFile(Application.StartupPath & "\SIGN.PNG"))
+                CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage = New FarPoint.Win.Picture(System.Drawing.Image.FromFile(Application.StartupPath & "/SIGN.PNG"))
                 CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage.Style = FarPoint.Win.RenderStyle.Original
             End If
             vS1.Sheets(vS1.ActiveSheetIndex).Cells(0, 0, 10, 0).Font = New Font("굴림", 4.5)

@@ -567,7 +567,7 @@ Public Class P_RPT_PROFIT_LOSS_PROD
         If IsNothing(vS1.ActiveSheet.GetShape("rectangle1")) = False Then
             ' The signature image is read from SIGN.PNG next to the executable and stretched over
             ' rectangle1, which is then fixed at 276 x 63 at (851, 26).
-            CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage = New FarPoint.Win.Picture(Image.FromFile(Application.StartupPath & "\SIGN.PNG"))
+            CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage = New FarPoint.Win.Picture(Image.FromFile(Application.StartupPath & "/SIGN.PNG"))
             CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage.Style = FarPoint.Win.RenderStyle.Stretch
         End If
 

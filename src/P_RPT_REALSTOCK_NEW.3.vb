@@ -60,7 +60,7 @@ Partial Public Class P_RPT_REALSTOCK_NEW
       ' ReDim with upper bound 6 gives seven elements, 0 to 6.
       ReDim H_FLAG(6)
       ' sign.png must sit in the startup folder. Image.FromFile throws if it is absent.
-      DirectCast(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage = New FarPoint.Win.Picture(System.Drawing.Image.FromFile(Application.StartupPath & "\sign.png"))
+      DirectCast(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage = New FarPoint.Win.Picture(System.Drawing.Image.FromFile(Application.StartupPath & "/sign.png"))
       DirectCast(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage.Style = FarPoint.Win.RenderStyle.Stretch
 
       ' The blank code in the UNION stands for all and sorts ahead of every real kcode. UNION also

@@ -121,7 +121,7 @@ Public Class P_RPT_REALSTOCK_NEW_COVER
             ' missing.
             If IsNothing(vS1.ActiveSheet.GetShape("rectangle1")) = False Then
 
-                CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage = New FarPoint.Win.Picture(Image.FromFile(System.Windows.Forms.Application.StartupPath & "\SIGN.PNG"))
+                CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage = New FarPoint.Win.Picture(Image.FromFile(System.Windows.Forms.Application.StartupPath & "/SIGN.PNG"))
                 CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage.Style = FarPoint.Win.RenderStyle.Normal
                 CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Top = SignBoxTopMargin
 
@@ -317,10 +317,10 @@ Public Class P_RPT_REALSTOCK_NEW_COVER
         ' Keeps the title text and only restyles its cell.
         HEADER_SETTING("", 1, H_FLAG)
         If IsNothing(vS1.ActiveSheet.GetShape("rectangle1")) = False Then
-            CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage = New FarPoint.Win.Picture(Image.FromFile(System.Windows.Forms.Application.StartupPath & "\SIGN.PNG"))
+            CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage = New FarPoint.Win.Picture(Image.FromFile(System.Windows.Forms.Application.StartupPath & "/SIGN.PNG"))
             CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage.Style = FarPoint.Win.RenderStyle.Normal
             CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Top = SignBoxTopMargin
-            CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage = New FarPoint.Win.Picture(Image.FromFile(System.Windows.Forms.Application.StartupPath & "\SIGN.png"))
+            CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage = New FarPoint.Win.Picture(Image.FromFile(System.Windows.Forms.Application.StartupPath & "/SIGN.png"))
             CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage.Style = FarPoint.Win.RenderStyle.Normal
         End If
 
@@ -1173,10 +1173,10 @@ Public Class P_RPT_REALSTOCK_NEW_COVER
 
             HEADER_SETTING()
             If IsNothing(vS1.ActiveSheet.GetShape("rectangle1")) = False Then
-                CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage = New FarPoint.Win.Picture(Image.FromFile(System.Windows.Forms.Application.StartupPath & "\SIGN.PNG"))
+                CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage = New FarPoint.Win.Picture(Image.FromFile(System.Windows.Forms.Application.StartupPath & "/SIGN.PNG"))
                 CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage.Style = FarPoint.Win.RenderStyle.Normal
                 CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Top = SignBoxTopMargin
-                CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage = New FarPoint.Win.Picture(Image.FromFile(System.Windows.Forms.Application.StartupPath & "\SIGN.png"))
+                CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage = New FarPoint.Win.Picture(Image.FromFile(System.Windows.Forms.Application.StartupPath & "/SIGN.png"))
                 CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage.Style = FarPoint.Win.RenderStyle.Normal
             End If
         End If

@@ -202,7 +202,7 @@ Partial Public Class P_RPT_SALES_BUYING
         If Not IsNothing(vS1.ActiveSheet.GetShape("rectangle1")) = True Then
             CType(vS1.ActiveSheet.GetShape("rectangle1"),
                   FarPoint.Win.ElementWindowless).BackgroundImage =
-                New FarPoint.Win.Picture(System.Drawing.Image.FromFile(Application.StartupPath & "\SIGN.PNG"))
+                New FarPoint.Win.Picture(System.Drawing.Image.FromFile(Application.StartupPath & "/SIGN.PNG"))
             CType(vS1.ActiveSheet.GetShape("rectangle1"),
                   FarPoint.Win.ElementWindowless).BackgroundImage.Style =
                 FarPoint.Win.RenderStyle.Stretch

@@ -1819,7 +1819,7 @@ Public Class P_RPT_SALES_BUYING_INVOICE
         vS1.TabStripInsertTab = False
         If IsNothing(vS1.ActiveSheet.GetShape("rectangle1")) = False Then
             ' SIGN.PNG must exist in the startup folder, or loading the image throws.
-            CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage = New FarPoint.Win.Picture(Image.FromFile(Application.StartupPath + "\SIGN.PNG"))
+            CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage = New FarPoint.Win.Picture(Image.FromFile(Application.StartupPath + "/SIGN.PNG"))
             CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage.Style = FarPoint.Win.RenderStyle.Tile
         End If
 

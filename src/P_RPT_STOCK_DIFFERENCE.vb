@@ -641,7 +641,7 @@ Public Class P_RPT_STOCK_DIFFERENCE
             vS1.ActiveSheet.SetRowHeight(0, 12)
             vS1.TabStripInsertTab = False
             If Not IsNothing(vS1.ActiveSheet.GetShape("rectangle1")) Then
-                vS1.ActiveSheet.GetShape("rectangle1").BackgroundImage = New FarPoint.Win.Picture(Image.FromFile(Application.StartupPath + "\SIGN.PNG"))
+                vS1.ActiveSheet.GetShape("rectangle1").BackgroundImage = New FarPoint.Win.Picture(Image.FromFile(Application.StartupPath + "/SIGN.PNG"))
                 vS1.ActiveSheet.GetShape("rectangle1").BackgroundImage.Style = FarPoint.Win.RenderStyle.Stretch
             End If
         End If

@@ -147,10 +147,10 @@ Public Class P_RPT_TNA_NEW
             ' if the file is absent.
             If Not IsNothing(vS1.ActiveSheet.GetShape("rectangle1")) Then
                 If Pub.NAT = "3" Then '베트남 조회
-                    CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Picture = Image.FromFile(Application.StartupPath & "\SIGN_VIET.PNG")
+                    CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Picture = Image.FromFile(Application.StartupPath & "/SIGN_VIET.PNG")
                     CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Top = SignBoxTopMargin
                 Else
-                    CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Picture = Image.FromFile(Application.StartupPath & "\SIGN.PNG")
+                    CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Picture = Image.FromFile(Application.StartupPath & "/SIGN.PNG")
                     CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Top = SignBoxTopMargin
                 End If
             End If
@@ -348,10 +348,10 @@ Public Class P_RPT_TNA_NEW
         '//////////////////////////////////////////////////////////////////////////////
         If Not IsNothing(vS1.ActiveSheet.GetShape("rectangle1")) Then
             If Pub.NAT = "3" Then '베트남 조회
-                CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Picture = Image.FromFile(Application.StartupPath & "\SIGN_VIET.PNG")
+                CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Picture = Image.FromFile(Application.StartupPath & "/SIGN_VIET.PNG")
                 CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Top = SignBoxTopMargin
             Else
-                CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Picture = Image.FromFile(Application.StartupPath & "\SIGN.PNG")
+                CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Picture = Image.FromFile(Application.StartupPath & "/SIGN.PNG")
                 CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Top = SignBoxTopMargin
             End If
         End If
@@ -1244,10 +1244,10 @@ Public Class P_RPT_TNA_NEW
 
             If Not IsNothing(vS1.ActiveSheet.GetShape("rectangle1")) Then
                 If Pub.NAT = "3" Then '베트남 조회
-                    CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Picture = Image.FromFile(Application.StartupPath & "\SIGN_VIET.PNG")
+                    CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Picture = Image.FromFile(Application.StartupPath & "/SIGN_VIET.PNG")
                     CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Top = SignBoxTopMargin
                 Else
-                    CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Picture = Image.FromFile(Application.StartupPath & "\SIGN.PNG")
+                    CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Picture = Image.FromFile(Application.StartupPath & "/SIGN.PNG")
                     CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Top = SignBoxTopMargin
                 End If
             End If
@@ -1444,7 +1444,7 @@ Public Class P_RPT_TNA_NEW
                 RSShape.Name = String.Format("rectangle1_copy_{0}", i)
                 RSShape.Width = vShape.Width
                 RSShape.Height = vShape.Height
-                RSShape.BackgroundImage = New FarPoint.Win.Picture(Image.FromFile(Application.StartupPath & "\SIGN.PNG"))
+                RSShape.BackgroundImage = New FarPoint.Win.Picture(Image.FromFile(Application.StartupPath & "/SIGN.PNG"))
                 RSShape.BackgroundImage.Style = FarPoint.Win.RenderStyle.Stretch
                 RSShape.ShapeOutlineColor = Color.Transparent
                 vS1.ActiveSheet.AddShape(RSShape)
