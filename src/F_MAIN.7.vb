@@ -60,66 +60,66 @@ Partial Public Class F_MAIN
         If sender.Equals(RPTNO_0022_PRCCD) = True Then
             frmActive = New P_RPT_PROCESSING_LIST_N_REMAINDER_DELI : Call M_L_CTRL.FRM_SHOW(Me, frmActive, "생산 작지정보 주체크", True)
         End If
-        ' 0023 through 0030 all open P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_1. Within each pair
+        ' 0023 through 0030 all open P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2. Within each pair
         ' the odd number is the whole check (전체체크) and the even number the weekly one (주체크).
         ' POTCD, BUYER and VENDER select by company, by buyer and by vendor. 0023/0024 are
         ' process, 0025/0026 delivery, 0027/0028 loss and 0029/0030 unit price. The ElseIf chains
         ' only group related items, since every item matches a single branch anyway.
         If sender.Equals(RPTNO_0023_POTCD) = True Then
-            frmActive = New P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_1 : Call M_L_CTRL.FRM_SHOW(Me, frmActive, "영업 업체별 공정정보 전체체크", True)
+            frmActive = New P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2 : Call M_L_CTRL.FRM_SHOW(Me, frmActive, "영업 업체별 공정정보 전체체크", True)
         ElseIf sender.Equals(RPTNO_0023_BUYER) = True Then
-            frmActive = New P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_1 : Call M_L_CTRL.FRM_SHOW(Me, frmActive, "영업 바이어별 공정정보 전체체크", True)
+            frmActive = New P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2 : Call M_L_CTRL.FRM_SHOW(Me, frmActive, "영업 바이어별 공정정보 전체체크", True)
         ElseIf sender.Equals(RPTNO_0023_VENDER) = True Then
-            frmActive = New P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_1 : Call M_L_CTRL.FRM_SHOW(Me, frmActive, "영업 벤더별 공정정보 전체체크", True)
+            frmActive = New P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2 : Call M_L_CTRL.FRM_SHOW(Me, frmActive, "영업 벤더별 공정정보 전체체크", True)
 
         ElseIf sender.Equals(RPTNO_0024_POTCD) = True Then
-            frmActive = New P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_1 : Call M_L_CTRL.FRM_SHOW(Me, frmActive, "영업 업체별 공정정보 주체크", True)
+            frmActive = New P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2 : Call M_L_CTRL.FRM_SHOW(Me, frmActive, "영업 업체별 공정정보 주체크", True)
         ElseIf sender.Equals(RPTNO_0024_BUYER) = True Then
-            frmActive = New P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_1 : Call M_L_CTRL.FRM_SHOW(Me, frmActive, "영업 바이어별 공정정보 주체크", True)
+            frmActive = New P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2 : Call M_L_CTRL.FRM_SHOW(Me, frmActive, "영업 바이어별 공정정보 주체크", True)
         ElseIf sender.Equals(RPTNO_0024_VENDER) = True Then
-            frmActive = New P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_1 : Call M_L_CTRL.FRM_SHOW(Me, frmActive, "영업 벤더별 공정정보 주체크", True)
+            frmActive = New P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2 : Call M_L_CTRL.FRM_SHOW(Me, frmActive, "영업 벤더별 공정정보 주체크", True)
         End If
         If sender.Equals(RPTNO_0025_POTCD) = True Then
-            frmActive = New P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_1 : Call M_L_CTRL.FRM_SHOW(Me, frmActive, "영업 업체별 납기정보 전체체크", True)
+            frmActive = New P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2 : Call M_L_CTRL.FRM_SHOW(Me, frmActive, "영업 업체별 납기정보 전체체크", True)
         ElseIf sender.Equals(RPTNO_0025_BUYER) = True Then
-            frmActive = New P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_1 : Call M_L_CTRL.FRM_SHOW(Me, frmActive, "영업 바이어별 납기정보 전체체크", True)
+            frmActive = New P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2 : Call M_L_CTRL.FRM_SHOW(Me, frmActive, "영업 바이어별 납기정보 전체체크", True)
         ElseIf sender.Equals(RPTNO_0025_VENDER) = True Then
-            frmActive = New P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_1 : Call M_L_CTRL.FRM_SHOW(Me, frmActive, "영업 벤더별 납기정보 전체체크", True)
+            frmActive = New P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2 : Call M_L_CTRL.FRM_SHOW(Me, frmActive, "영업 벤더별 납기정보 전체체크", True)
 
         ElseIf sender.Equals(RPTNO_0026_POTCD) = True Then
-            frmActive = New P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_1 : Call M_L_CTRL.FRM_SHOW(Me, frmActive, "영업 업체별 납기정보 주체크", True)
+            frmActive = New P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2 : Call M_L_CTRL.FRM_SHOW(Me, frmActive, "영업 업체별 납기정보 주체크", True)
         ElseIf sender.Equals(RPTNO_0026_BUYER) = True Then
-            frmActive = New P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_1 : Call M_L_CTRL.FRM_SHOW(Me, frmActive, "영업 바이어별 납기정보 주체크", True)
+            frmActive = New P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2 : Call M_L_CTRL.FRM_SHOW(Me, frmActive, "영업 바이어별 납기정보 주체크", True)
         ElseIf sender.Equals(RPTNO_0026_VENDER) = True Then
-            frmActive = New P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_1 : Call M_L_CTRL.FRM_SHOW(Me, frmActive, "영업 벤더별 납기정보 주체크", True)
+            frmActive = New P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2 : Call M_L_CTRL.FRM_SHOW(Me, frmActive, "영업 벤더별 납기정보 주체크", True)
         End If
         If sender.Equals(RPTNO_0027_POTCD) = True Then
-            frmActive = New P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_1 : Call M_L_CTRL.FRM_SHOW(Me, frmActive, "영업 업체별 로스정보 전체체크", True)
+            frmActive = New P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2 : Call M_L_CTRL.FRM_SHOW(Me, frmActive, "영업 업체별 로스정보 전체체크", True)
         ElseIf sender.Equals(RPTNO_0027_BUYER) = True Then
-            frmActive = New P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_1 : Call M_L_CTRL.FRM_SHOW(Me, frmActive, "영업 바이어별 로스정보 전체체크", True)
+            frmActive = New P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2 : Call M_L_CTRL.FRM_SHOW(Me, frmActive, "영업 바이어별 로스정보 전체체크", True)
         ElseIf sender.Equals(RPTNO_0027_VENDER) = True Then
-            frmActive = New P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_1 : Call M_L_CTRL.FRM_SHOW(Me, frmActive, "영업 벤더별 로스정보 전체체크", True)
+            frmActive = New P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2 : Call M_L_CTRL.FRM_SHOW(Me, frmActive, "영업 벤더별 로스정보 전체체크", True)
 
         ElseIf sender.Equals(RPTNO_0028_POTCD) = True Then
-            frmActive = New P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_1 : Call M_L_CTRL.FRM_SHOW(Me, frmActive, "영업 업체별 로스정보 주체크", True)
+            frmActive = New P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2 : Call M_L_CTRL.FRM_SHOW(Me, frmActive, "영업 업체별 로스정보 주체크", True)
         ElseIf sender.Equals(RPTNO_0028_BUYER) = True Then
-            frmActive = New P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_1 : Call M_L_CTRL.FRM_SHOW(Me, frmActive, "영업 바이어별 로스정보 주체크", True)
+            frmActive = New P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2 : Call M_L_CTRL.FRM_SHOW(Me, frmActive, "영업 바이어별 로스정보 주체크", True)
         ElseIf sender.Equals(RPTNO_0028_VENDER) = True Then
-            frmActive = New P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_1 : Call M_L_CTRL.FRM_SHOW(Me, frmActive, "영업 벤더별 로스정보 주체크", True)
+            frmActive = New P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2 : Call M_L_CTRL.FRM_SHOW(Me, frmActive, "영업 벤더별 로스정보 주체크", True)
         End If
         If sender.Equals(RPTNO_0029_POTCD) = True Then
-            frmActive = New P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_1 : Call M_L_CTRL.FRM_SHOW(Me, frmActive, "영업 업체별 단가정보 전체체크", True)
+            frmActive = New P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2 : Call M_L_CTRL.FRM_SHOW(Me, frmActive, "영업 업체별 단가정보 전체체크", True)
         ElseIf sender.Equals(RPTNO_0029_BUYER) = True Then
-            frmActive = New P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_1 : Call M_L_CTRL.FRM_SHOW(Me, frmActive, "영업 바이어별 단가정보 전체체크", True)
+            frmActive = New P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2 : Call M_L_CTRL.FRM_SHOW(Me, frmActive, "영업 바이어별 단가정보 전체체크", True)
         ElseIf sender.Equals(RPTNO_0029_VENDER) = True Then
-            frmActive = New P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_1 : Call M_L_CTRL.FRM_SHOW(Me, frmActive, "영업 벤더별 단가정보 전체체크", True)
+            frmActive = New P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2 : Call M_L_CTRL.FRM_SHOW(Me, frmActive, "영업 벤더별 단가정보 전체체크", True)
 
         ElseIf sender.Equals(RPTNO_0030_POTCD) = True Then
-            frmActive = New P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_1 : Call M_L_CTRL.FRM_SHOW(Me, frmActive, "영업 업체별 단가정보 주체크", True)
+            frmActive = New P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2 : Call M_L_CTRL.FRM_SHOW(Me, frmActive, "영업 업체별 단가정보 주체크", True)
         ElseIf sender.Equals(RPTNO_0030_BUYER) = True Then
-            frmActive = New P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_1 : Call M_L_CTRL.FRM_SHOW(Me, frmActive, "영업 바이어별 단가정보 주체크", True)
+            frmActive = New P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2 : Call M_L_CTRL.FRM_SHOW(Me, frmActive, "영업 바이어별 단가정보 주체크", True)
         ElseIf sender.Equals(RPTNO_0030_VENDER) = True Then
-            frmActive = New P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_1 : Call M_L_CTRL.FRM_SHOW(Me, frmActive, "영업 벤더별 단가정보 주체크", True)
+            frmActive = New P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2 : Call M_L_CTRL.FRM_SHOW(Me, frmActive, "영업 벤더별 단가정보 주체크", True)
         End If
         If sender.Equals(RPTNO_0031_PRCCD) = True Then
             ' 0031 and 0032 share P_RPT_ORDER_REMAINDER_DELI with 0033. Their titles mark the

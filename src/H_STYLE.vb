@@ -18,6 +18,8 @@ Partial Public Class H_STYLE
 
         Me.OPEN = OPENCHK
 
+        ' OBJ_STYLE2 sends the typed style ahead of the flag, joined by "^": Load then lists that style's POs.
+        If InStr(FLAG01, "^") > 0 Then STNO_TMP = Split(FLAG01, "^") : FLAG01 = STNO_TMP(1)
         FLAG01_TMP = FLAG01
     End Sub
 

@@ -1037,7 +1037,7 @@ Module M_L_CODE
                         Dim DR As SqlClient.SqlDataReader = cmd.ExecuteReader()
                         If DR.HasRows Then
                             DR.Read()
-                            MOVE_CUSTOMER(DR)
+                            MOVE_FABRIC(DR)
                             DR.Close()
                             AC.Data = Trim(D_FABRIC.FNAME)
                             AC.Code = Trim(D_FABRIC.FCODE)

@@ -32,8 +32,8 @@ Module M_L_CTRL
             Child.Text = Title
             m_FormTitle(Child) = Title
             AddHandler Child.FormClosed, AddressOf FRM_CLOSED
+            Child.Show()     ' Load before Activated: Mono activates a child maximized before Show ahead of its Load
             If Maximize Then Child.WindowState = FormWindowState.Maximized
-            Child.Show()
             Child.Activate()
         Catch ex As Exception
             MsgLogBox(ex)
@@ -208,7 +208,6 @@ Module M_L_CTRL
             frm.btnBL1.Text = "삭제(&D)"
             frm.btnBL1.Visible = True
         Else
-            frm.btnBL1.Text = ""
             frm.btnBL1.Visible = False
         End If
     End Sub

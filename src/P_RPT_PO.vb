@@ -338,6 +338,8 @@ Public Class P_RPT_PO
                             If DR01(xC + xSELECT) > 0 AndAlso GUBUN1.SelectIndex = 3 AndAlso InStr(M_SPREAD.getData(Me.vS1, xC, Me.pROW - 3), "차이") >= 1 Or InStr(M_SPREAD.getData(Me.vS1, xC - 1, Me.pROW - 3), "차이") >= 1 Or InStr(M_SPREAD.getData(Me.vS1, xC - 2, Me.pROW - 3), "차이") >= 1 Then
                                 Call M_SPREAD.setData(Me.vS1, xC, xR, "+" + DR01(xC + xSELECT))
                                 Me.vS1.Sheets(Me.vS1.ActiveSheetIndex).Cells(xR, xC, xR, xC).ForeColor = System.Drawing.Color.Blue
+                            ElseIf DR01(xC + xSELECT) > 0 Then
+                                Call M_SPREAD.setData(Me.vS1, xC, xR, DR01(xC + xSELECT))
                             ElseIf DR01(xC + xSELECT) = 0 AndAlso DR01("SEL") = 1 Then
                                 Call M_SPREAD.setData(Me.vS1, xC, xR, DR01(xC + xSELECT))
                                 Me.vS1.Sheets(Me.vS1.ActiveSheetIndex).Cells(xR, xC, xR, xC).ForeColor = System.Drawing.Color.Black

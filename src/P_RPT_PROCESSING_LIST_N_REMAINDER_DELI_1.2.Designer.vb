@@ -1,4 +1,4 @@
-Partial Class P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_1
+Partial Class P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2
     Inherits Calvenex.B_PFP1
 
     Friend WithEvents vS2 As Calvenex.SpreadP1

@@ -1,6 +1,6 @@
 Imports System.IO
 
-Partial Public Class P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_1
+Partial Public Class P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2
     Inherits B_PFP1
 
 
@@ -26,12 +26,12 @@ Partial Public Class P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_1
             pROW = 14
 
             '영업 공정정보는 F_RPT_PROCESSING_LIST.xml 사용
-        ElseIf InStr(Me.Text, "영업") = 1 And InStr(Me.Text, "공정정보") >= 1 Then
+        ElseIf InStr(Me.Text, "영업") = 1 And InStr(Me.Text, "납기정보") = 0 Then
             xREPORT_NAME = "F_RPT_PROCESSING_LIST"
             xSUB_GUBUN = "PRC"
 
             '영업 납기정보는 F_RPT_PROCESSING_LIST.xml 사용
-        ElseIf InStr(Me.Text, "영업") = 1 And InStr(Me.Text, "납기정보") >= 1 Then
+        ElseIf InStr(Me.Text, "영업") = 1 Then
             xREPORT_NAME = "F_RPT_PROCESSING_LIST"
             xSUB_GUBUN = "PRC_COVER"
 

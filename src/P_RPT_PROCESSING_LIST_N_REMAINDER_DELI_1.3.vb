@@ -6,7 +6,7 @@ Imports FarPoint.Win.Spread
 Imports CrystalDecisions.CrystalReports.Engine
 
 
-Partial Public Class P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_1
+Partial Public Class P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2
     Inherits Calvenex.B_PFP1
 
     Private Sub btnSearch_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSearch.Click

@@ -16,7 +16,7 @@ Imports System.Net.Sockets
 
 #End Region
 
-Partial Public Class P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_1
+Partial Public Class P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2
     Inherits B_PFP1
 
     '=====================================================================================================
@@ -187,7 +187,7 @@ Partial Public Class P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_1
 
                 ' Arguments are positional and must match the procedure's parameter order.
                 ' objDATE.SDATE is passed for both date parameters.
-                M_L_VAR.DS01 = M_G_DB.PrcDS("[USP_RPT_PROCESSING_LIST_N_REMAINDER_DELI_1_VER8]", M_L_VAR.TMS_cn3, _
+                M_L_VAR.DS01 = M_G_DB.PrcDS("[USP_RPT_PROCESSING_LIST_N_REMAINDER_DELI_1_VER8]", M_L_VAR.cn, _
                         xSUB_GUBUN, M_G_CONV.DATE2STR(objDATE.SDATE), M_G_CONV.DATE2STR(objDATE.SDATE), L_DELI_STDATE, L_DELI_EDDATE, _
                         i_1YN, i_2YN, i_3YN, OBJSHIP_WCHK.SelectIndex, OBJWCHK.SelectIndex, PO_Type, objBUYER.Code, objGCODE.Code, objPOTCD.Code, objTEAM.Code, L_PERSON_DIVISION, _
                         objFILENO.Code, "", "", "", "", "", objAREA.Code, Replace(objCO.cboText.SelectedValue, "---", ""), "", PRCCD, "", LPERSONCHK, L_AREA, i_origin, OBJ_OH.SelectedValue, _

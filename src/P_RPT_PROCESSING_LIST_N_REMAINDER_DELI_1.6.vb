@@ -1,4 +1,4 @@
-Partial Public Class P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_1
+Partial Public Class P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2
     Inherits B_PFP1
 
     ''' <summary>

@@ -2,7 +2,7 @@ Imports FarPoint.Win.Spread
 Imports FarPoint.Win.Spread.Model
 Imports FarPoint.Win.Spread.CellType
 
-Partial Public Class P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_1
+Partial Public Class P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2
     Inherits B_PFP1
 
     ''' <summary>

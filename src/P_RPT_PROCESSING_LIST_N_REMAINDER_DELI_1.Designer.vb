@@ -1,4 +1,4 @@
-Partial Class P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_1
+Partial Class P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2
     Inherits Calvenex.B_PFP1
 
     '참고: 다음 프로시저는 Windows Form 디자이너에 필요합니다.

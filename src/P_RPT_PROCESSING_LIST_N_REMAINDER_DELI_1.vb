@@ -4,7 +4,7 @@ Imports FarPoint.Win.Spread.CellType
 Imports CrystalDecisions.CrystalReports.Engine
 
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Public Class P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_1
+Partial Public Class P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2
     Inherits Calvenex.B_PFP1
 
     Public Sub New()

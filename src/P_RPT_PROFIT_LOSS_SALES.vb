@@ -598,24 +598,24 @@ Public Class P_RPT_PROFIT_LOSS_SALES
             ' Order-type reports always use sheet 2.
             vS1.ActiveSheetIndex = 2
             If vS1.ActiveSheetIndex = 0 Or vS1.ActiveSheetIndex = 1 Then
-                xImage_url = "\SIGN_JW.PNG"
+                xImage_url = "/SIGN_JW.PNG"
             Else
-                xImage_url = "\SIGN.PNG"
+                xImage_url = "/SIGN.PNG"
             End If
         Else
             If GUBUN1.SelectIndex = 1 Then
                 If vS1.ActiveSheetIndex = 0 Then
-                    xImage_url = "\SIGN_JW.PNG"
+                    xImage_url = "/SIGN_JW.PNG"
                 ElseIf vS1.ActiveSheetIndex = 1 Then
                     If objAREAchk2.SelectIndex = 1 Then
-                        xImage_url = "\SIGN_KR.PNG"
+                        xImage_url = "/SIGN_KR.PNG"
                     ElseIf objAREAchk2.SelectIndex = 2 Then
-                        xImage_url = "\SIGN_GT.PNG"
+                        xImage_url = "/SIGN_GT.PNG"
                     ElseIf objAREAchk2.SelectIndex = 3 Then
-                        xImage_url = "\SIGN.PNG"
+                        xImage_url = "/SIGN.PNG"
                     End If
                 ElseIf vS1.ActiveSheetIndex = 2 Then
-                    xImage_url = "\SIGN.PNG"
+                    xImage_url = "/SIGN.PNG"
                 End If
             End If
         End If

@@ -94,7 +94,7 @@ Public Class P_RPT_STOCK_DIFFERENCE
         ' Image.FromFile throws when the file is missing, and the exception reaches the Load
         ' handler.
         Dim s As FarPoint.Win.ElementWindowless = vS1.ActiveSheet.GetShape("rectangle1")
-        Dim psf As String = Application.StartupPath & "\SIGN.png"
+        Dim psf As String = Application.StartupPath & "/SIGN.png"
         Dim p As FarPoint.Win.Picture = New FarPoint.Win.Picture(System.Drawing.Image.FromFile(psf))
         s.BackgroundImage = p
         s.BackgroundImage.Style = FarPoint.Win.RenderStyle.Stretch

@@ -725,7 +725,7 @@ Public Class P_RPT_TARGET_SULBI
 
 			CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage =
 				New FarPoint.Win.Picture(System.Drawing.Image.
-				FromFile(Application.StartupPath + "\SIGN.PNG"))
+				FromFile(Application.StartupPath + "/SIGN.PNG"))
 
 			CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage.Style =
 				FarPoint.Win.RenderStyle.Stretch

@@ -198,6 +198,11 @@ Module T_COMPETENCE
             Dim cmdSQL As New SqlClient.SqlCommand(strSQL, cn)
             cmdSQL.Parameters.AddWithValue("@GRPCD", Convert.ToString(GRPCD))
             cmdSQL.Parameters.AddWithValue("@SANO", Convert.ToString(SANO))
+            ' The login reads the menu group from TCFUSER.GRPCD: it is kept there too.
+            Dim cmdUSER As New SqlClient.SqlCommand(" UPDATE TCFUSER SET GRPCD = @GRPCD WHERE emp_code = @SANO ", cn)
+            cmdUSER.Parameters.AddWithValue("@GRPCD", Convert.ToString(GRPCD))
+            cmdUSER.Parameters.AddWithValue("@SANO", Convert.ToString(SANO))
+            cmdUSER.ExecuteNonQuery()
             Return cmdSQL.ExecuteNonQuery()
         Catch ex As Exception
             MsgBox(ex.Message, , "UPDATE_COMPETENCE")

@@ -7,8 +7,10 @@ dotnet build Calvenex.sln -nologo -v q -clp:ErrorsOnly || { echo "0 passed, 1 fa
 out=tests/Calvenex.Tests/bin/Debug
 # the runner sits next to the program, so that Application.StartupPath is the program's folder
 cp ~/.nuget/packages/xunit.runner.console/2.9.3/tools/net48/xunit.* "$out/"
+# one application domain (Mono can crash unloading a second one): the runner takes the tests' config
+cp "$out/Calvenex.Tests.dll.config" "$out/xunit.console.exe.config"
 log=$(mktemp)
-(cd "$out" && MONO_IOMAP=all xvfb-run -a mono xunit.console.exe Calvenex.Tests.dll -noshadow -parallel none "$@") 2>&1 | tee "$log"
+(cd "$out" && LANG=ko_KR.UTF-8 MONO_IOMAP=all xvfb-run -a mono xunit.console.exe Calvenex.Tests.dll -noshadow -noappdomain -parallel none "$@") 2>&1 | tee "$log"
 total=$(grep -o 'Total: [0-9]*' "$log" | tail -1 | grep -o '[0-9]*')
 failed=$(grep -o 'Failed: [0-9]*' "$log" | tail -1 | grep -o '[0-9]*')
 errors=$(grep -o 'Errors: [0-9]*' "$log" | tail -1 | grep -o '[0-9]*')

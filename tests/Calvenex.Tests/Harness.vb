@@ -7,11 +7,18 @@ Imports System.Threading
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 Public Module Harness
-    Public Const Port As Integer = 14581
+    Public ReadOnly Port As Integer = FreePort()
     Public ReadOnly Root As String = FindRoot()
     Private ReadOnly Work As String = Path.Combine(Path.GetTempPath(), "calvenex-tests-" & Process.GetCurrentProcess().Id)
     Private server As Process
     Private template As String
+
+    Private Function FreePort() As Integer
+        Dim l As New Net.Sockets.TcpListener(Net.IPAddress.Loopback, 0)
+        l.Start()
+        FreePort = CType(l.LocalEndpoint, Net.IPEndPoint).Port
+        l.Stop()
+    End Function
 
     Private Function FindRoot() As String
         Dim d = New DirectoryInfo(AppDomain.CurrentDomain.BaseDirectory)
@@ -30,6 +37,7 @@ Public Module Harness
             StartServer(template, True)
             StopServer()
             AddHandler AppDomain.CurrentDomain.DomainUnload, Sub() StopServer()
+            AddHandler AppDomain.CurrentDomain.ProcessExit, Sub() StopServer()
         End If
         Dim db = Path.Combine(Work, Guid.NewGuid().ToString("N") & ".db")
         File.Copy(template, db)
