@@ -99,6 +99,8 @@ Public Module Harness
     End Function
 
     ' ---- the UI thread ----
+    ''' <summary>The program formats and reads its dates as on the Korean Windows it was written for (yyyy-MM-dd).</summary>
+    Private ReadOnly Korean As New Globalization.CultureInfo("ko-KR")
     Private uiHost As Form
     Private ReadOnly uiReady As New ManualResetEvent(False)
     Private ReadOnly handlers As New List(Of Tuple(Of Type, Action(Of Form)))
@@ -166,6 +168,7 @@ Public Module Harness
         Dim err As Exception = Nothing
         Dim ar = uiHost.BeginInvoke(CType(Sub()
                                               Try
+                                                  Thread.CurrentThread.CurrentCulture = Korean
                                                   action()
                                               Catch ex As Exception
                                                   err = ex

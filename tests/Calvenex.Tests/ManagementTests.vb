@@ -1,28 +1,12 @@
 ' J13 to J17: the stock closings, PO intake (P_PO_IN with I_PO_IN), rights (P_COMPETENCE) and menus (P_PGLIST),
 ' each opened from its F_MAIN menu item.
-Imports System.Globalization
-Imports System.Threading
 Imports Calvenex
 Imports FarPoint.Win.Spread
 
 Public Class ManagementTests
-    Implements IDisposable
-
-    Private ReadOnly culture As CultureInfo
 
     Public Sub New()
         FreshDatabase()
-        ' the program's date texts (CStr, ToShortDateString) read as on its Korean machines: yyyy-MM-dd;
-        ' the culture flows from this thread into what OnUi runs
-        culture = Thread.CurrentThread.CurrentCulture
-        Dim ko = CType(New CultureInfo("ko-KR").Clone(), CultureInfo)
-        ko.DateTimeFormat.ShortDatePattern = "yyyy-MM-dd"
-        ko.DateTimeFormat.DateSeparator = "-"
-        Thread.CurrentThread.CurrentCulture = ko
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Thread.CurrentThread.CurrentCulture = culture
     End Sub
 
     Private Shared Function Child(Of T As Form)(main As F_MAIN) As T

@@ -7,20 +7,14 @@ Public Class ProfitLossTests
     Private Shared ReadOnly ThisMonth As String = Now.ToString("yyyy-MM")   ' still modifiable
     Private Const OldMonth As String = "2024-03"                             ' past the modifiable period
 
-    Private ReadOnly culture As Globalization.CultureInfo
-
     Public Sub New()
         FreshDatabase()
-        culture = Harness.OnUi(Function() Threading.Thread.CurrentThread.CurrentCulture)
     End Sub
 
     Private ReadOnly dialogs As New List(Of Form)
 
     Public Sub Dispose() Implements IDisposable.Dispose
-        Harness.OnUi(Sub()
-                         Threading.Thread.CurrentThread.CurrentCulture = culture
-                         dialogs.ForEach(Sub(f) f.Dispose())     ' the program closes its dialogs without disposing them
-                     End Sub)
+        OnUi(Sub() dialogs.ForEach(Sub(f) f.Dispose()))     ' the program closes its dialogs without disposing them
     End Sub
 
     ''' <summary>WhenShown, keeping the dialog to dispose it at the end.</summary>
@@ -30,20 +24,6 @@ Public Class ProfitLossTests
                             action(f)
                         End Sub)
     End Sub
-
-    ''' <summary>Harness.OnUi under Korean Windows' culture, whose dates the program's texts are (yyyy-MM-dd).</summary>
-    Private Shared Sub OnUi(action As Action)
-        Harness.OnUi(Sub()
-                         Threading.Thread.CurrentThread.CurrentCulture = New Globalization.CultureInfo("ko-KR")
-                         action()
-                     End Sub)
-    End Sub
-
-    Private Shared Function OnUi(Of T)(f As Func(Of T)) As T
-        Dim r As T
-        OnUi(Sub() r = f())
-        Return r
-    End Function
 
     Private Shared Sub SeedProfitLoss(month As String, psel As String, sales As Double, buy As Double, stock As Double, indirect As Double, support As Double)
         Sql("INSERT INTO T_PROFIT_LOSS (GUBUN, JDATE, PSEL, SALES_AMT, BUY_AMT, STOCK_INDECREASE_AMT, INDIRECT_SALARY_AMT, SUPPORT_ETC_AMT) VALUES ('1', @p0, @p1, @p2, @p3, @p4, @p5, @p6)",

@@ -3,25 +3,14 @@
 Imports Calvenex
 
 Public Class SalesReportTests
-    Implements IDisposable
 
     Private ReadOnly Today As String = Now.ToString("yyyyMMdd")
-    Private ReadOnly culture As Globalization.CultureInfo = Threading.Thread.CurrentThread.CurrentCulture
 
     Public Sub New()
         FreshDatabase()
-        ' the program's date texts (CStr, ToShortDateString) read as on its Korean machines: yyyy-MM-dd
-        Dim ko = CType(New Globalization.CultureInfo("ko-KR").Clone(), Globalization.CultureInfo)
-        ko.DateTimeFormat.ShortDatePattern = "yyyy-MM-dd"
-        ko.DateTimeFormat.DateSeparator = "-"
-        Threading.Thread.CurrentThread.CurrentCulture = ko     ' the UI thread's actions run in the test's context, culture included
         Sql("INSERT INTO T_CUSTOMER (SJCODE, GCODE, GNAME) VALUES ('000000', 'C1', N'가나상사'), ('000000', 'C2', N'다라무역')")
         Sql("INSERT INTO T_BUYER (SJCODE, BUYER, BNAME) VALUES ('000000', 'B1', N'바이어1')")
         Sql("INSERT INTO T_ORDER (FILENO, PONO, STNO, GCODE, BUYER) VALUES ('F1', 'P1', 'S1', 'C1', 'B1'), ('F2', 'P2', 'S2', 'C2', 'B1')")
-    End Sub
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        Threading.Thread.CurrentThread.CurrentCulture = culture
     End Sub
 
     Private Sub Move(sb As String, kind As String, fileno As String, gcode As String, prccd As String, qty As Double, amt As Double, Optional jdate As String = Nothing)

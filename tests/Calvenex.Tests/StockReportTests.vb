@@ -11,9 +11,6 @@ Public Class StockReportTests
     ''' <summary>Clicks the menu item and returns the report window it opened.</summary>
     Private Shared Function Open(Of T As Form)(main As F_MAIN, item As Func(Of F_MAIN, ToolStripMenuItem)) As T
         Return OnUi(Function()
-                        ' the program's dates go through ToShortDateString: it runs on Korean Windows (yyyy-MM-dd)
-                        Globalization.CultureInfo.DefaultThreadCurrentCulture = New Globalization.CultureInfo("ko-KR")
-                        Threading.Thread.CurrentThread.CurrentCulture = Globalization.CultureInfo.DefaultThreadCurrentCulture
                         item(main).PerformClick()
                         Return main.MdiChildren.OfType(Of T)().Last()
                     End Function)
