@@ -257,4 +257,30 @@ Public Class StockReportTests
             OnUi(Sub() main.Dispose())
         End Try
     End Sub
+    <Fact>
+    Public Sub PoIntakeReportConvertsToExcel()
+        Dim today = Now.ToString("yyyyMMdd")
+        Sql("INSERT INTO MK_BUYER (BUY_CODE, BUY_NAME) VALUES ('B1', N'바이어1')")
+        Sql("INSERT INTO T_PO_IN (IDATE, SEQ, PSEL, BUYER, STNO, FCODE) VALUES (@p0, '001', '1', 'B1', 'ST-1', 'F1')", today)
+        Sql("INSERT INTO T_PO_IN_F (IDATE, SEQ, PRCCD, YD, KG, AMT) VALUES (@p0, '001', 'K', 100, 40, 500)", today)
+        Dim main = LoginTests.StartMain("admin", "admin")
+        Try
+            Dim f = Open(Of P_RPT_PO)(main, Function(m) m.NODE5_RPTNO_0001_KNIT_BUYER)
+            OnUi(Sub() f.btnSearch.PerformClick())
+            OnUi(Sub() f.tsbSub1.PerformButtonClick())      ' 변환: modExcel.ExportExcel, no Excel here
+            Dim saved = Messages.Single(Function(m) m.StartsWith("Excel 변환|설치된 Excel이 없습니다."))
+            Dim file = saved.Substring(saved.IndexOf("저장 위치 : ") + 8)
+            Using s = IO.File.OpenRead(file)
+                Dim sheet = New NPOI.HSSF.UserModel.HSSFWorkbook(s).GetSheetAt(0)
+                Dim texts = Enumerable.Range(0, sheet.LastRowNum + 1).Select(Function(r) sheet.GetRow(r)).Where(Function(r) r IsNot Nothing) _
+                    .SelectMany(Function(r) r.Cells.Select(Function(c) c.ToString())).ToList()
+                Assert.Contains("바이어1", texts)
+                Assert.Contains("ST-1", texts)
+                Assert.Contains("합 계", texts)
+            End Using
+            IO.File.Delete(file)
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
 End Class
