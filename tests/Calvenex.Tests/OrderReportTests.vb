@@ -1,0 +1,214 @@
+' J20 to J27: the order and delivery reports (추가레포트 › 2.납기관리), from F_MAIN's menu items.
+Imports Calvenex
+
+Public Class OrderReportTests
+
+    Public Sub New()
+        FreshDatabase()
+    End Sub
+
+    Private Shared Function Login() As F_MAIN
+        Return LoginTests.StartMain("admin", "admin")
+    End Function
+
+    ''' <summary>Two orders of one company (one fully shipped), one of another company.</summary>
+    Private Shared Sub PutOrders()
+        Dim today = Now.ToString("yyyyMMdd")
+        Sql("INSERT INTO T_CUSTOMER (SJCODE, GCODE, GNAME) VALUES ('000000', 'G1', N'가나'), ('000000', 'G2', N'다라')")
+        Sql("INSERT INTO T_ORDER (FILENO, PONO, STNO, GCODE, JDATE, NDATE) VALUES ('F1', 'P1', 'S1', 'G1', @p0, @p0), ('F2', 'P2', 'S2', 'G1', @p0, @p0), ('F3', 'P3', 'S3', 'G2', @p0, @p0)", today)
+        Sql("INSERT INTO T_ORDER_INOUT (JDATE, SB, KIND, FILENO, SEQ, QTY, AMT) VALUES (@p0, '1', 'ORDER', 'F1', '1', 100, 1000), (@p0, '1', 'OUT', 'F1', '2', 100, 1000), " &
+            "(@p0, '1', 'ORDER', 'F2', '1', 50, 500), (@p0, '1', 'PROD', 'F2', '2', 20, 0), (@p0, '1', 'ORDER', 'F3', '1', 7, 70)", today)
+    End Sub
+
+    ''' <summary>Clicks the menu item and returns the report window it opened.</summary>
+    Private Shared Function Open(Of T As Form)(main As F_MAIN, item As ToolStripMenuItem) As T
+        Return OnUi(Function()
+                        item.PerformClick()
+                        Return main.MdiChildren.OfType(Of T)().Last()
+                    End Function)
+    End Function
+
+    Private Shared Function Cell(s As FarPoint.Win.Spread.FpSpread, r As Integer, c As Integer) As String
+        Return OnUi(Function() s.ActiveSheet.Cells(r, c).Text)
+    End Function
+
+    Private Shared Function MenuItem(main As F_MAIN, name As String) As ToolStripMenuItem
+        Return CType(GetType(F_MAIN).GetProperty(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).GetValue(main), ToolStripMenuItem)
+    End Function
+
+    <Fact>
+    Public Sub ProgressOrNotListsOrdersWithTotals()
+        PutOrders()
+        Dim main = Login()
+        Try
+            Dim f = Open(Of P_RPT_ORDER_PROGRESS_OR_NOT)(main, main.RPTNO_0037_PRCCD)
+            OnUi(Sub() f.btnSearch.PerformClick())
+            Assert.Empty(Messages)
+            Dim p = 19
+            Assert.Equal("F1", Cell(f.vS1, p, 1).Trim())
+            Assert.Equal("F2", Cell(f.vS1, p + 1, 1).Trim())
+            Assert.Equal("계", Cell(f.vS1, p + 2, 3))             ' SEL 333: the company's total line
+            Assert.Equal("150", Cell(f.vS1, p + 2, 7))
+            Assert.Equal("F3", Cell(f.vS1, p + 3, 1).Trim())
+            Assert.Equal("전체합계", Cell(f.vS1, p + 5, 0).Trim())        ' SEL 999: the grand total
+            Assert.Equal("157", Cell(f.vS1, p + 5, 7))
+            Assert.Equal(Drawing.Color.Gray, OnUi(Function() f.vS1.ActiveSheet.Cells(p, 11).ForeColor))   ' F1 fully shipped
+            Dim preview As String = Nothing
+            WhenShown(Of PrintPreviewDialog)(Sub(d)
+                                                 preview = d.Text
+                                                 d.Close()
+                                             End Sub)
+            OnUi(Sub() f.tsbMain5.PerformButtonClick())         ' 인쇄 previews with T_REPORT's settings of the template
+            Assert.NotNull(preview)
+            Assert.Equal(FarPoint.Win.Spread.PrintOrientation.Landscape, OnUi(Function() f.vS1.ActiveSheet.PrintInfo.Orientation))
+            Assert.Empty(Messages)
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub MoreOrLessListsOrdersWithTotals()
+        PutOrders()
+        Dim main = Login()
+        Try
+            Dim f = Open(Of P_RPT_ORDER_MORE_OR_LESS)(main, main.RPTNO_0017_PRCCD)     ' 예비오더. 작지오더: TNA3
+            OnUi(Sub() f.btnSearch.PerformClick())
+            Assert.Empty(Messages)
+            Dim p = 18
+            Assert.Equal("F1", Cell(f.vS1, p, 1).Trim())
+            Assert.Equal("F3", Cell(f.vS1, p + 3, 1).Trim())
+            Assert.Equal("전체합계", Cell(f.vS1, p + 5, 0).Trim())      ' SEL 999
+            Assert.Equal("157", Cell(f.vS1, p + 5, 7).Trim())
+            Assert.Equal("+50", Cell(f.vS1, p + 1, 12))                ' a positive 잔량 is signed
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub MoreOrLessReserveOrdersGiveTheNoDataMessage()
+        PutOrders()
+        Dim main = Login()
+        Try
+            Dim f = Open(Of P_RPT_ORDER_MORE_OR_LESS)(main, main.RPTNO_0018_PRCCD)     ' 예비오더 과부족: nothing to list
+            OnUi(Sub() f.btnSearch.PerformClick())
+            Assert.Equal({"Calvenex|[조건]을 만족하는 [자료]가 없습니다."}, Messages)
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ProgressPlanListsOrdersWithTotals()
+        PutOrders()
+        Dim main = Login()
+        Try
+            Dim f = Open(Of P_RPT_ORDER_PROGRESS_PLAN)(main, main.RPTNO_0034_PRCCD)
+            OnUi(Sub() f.btnSearch.PerformClick())
+            Assert.Empty(Messages)
+            Dim p = 19
+            Assert.Equal("F2", Cell(f.vS1, p + 1, 1).Trim())
+            Assert.Equal("계", Cell(f.vS1, p + 2, 3))              ' SEL 333
+            Assert.Equal("50", Cell(f.vS1, p + 2, 12))
+            Assert.Equal("전체합계", Cell(f.vS1, p + 5, 0).Trim())  ' SEL 999
+            Assert.Equal("57", Cell(f.vS1, p + 5, 12))
+            Assert.Equal("", Cell(f.vS1, p + 5, 7).Trim())          ' total lines blank columns 4 to 7
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+
+    <Theory>
+    <InlineData("RPTNO_0031_PRCCD", True)>
+    <InlineData("RPTNO_0032_PRCCD", True)>
+    <InlineData("RPTNO_0033_PRCCD", False)>
+    Public Sub RemainderByDeliveryListsOrders(item As String, grayShipped As Boolean)
+        PutOrders()
+        Dim main = Login()
+        Try
+            Dim f = Open(Of P_RPT_ORDER_REMAINDER_DELI)(main, MenuItem(main, item))
+            OnUi(Sub() f.btnSearch.PerformClick())
+            Assert.Empty(Messages)
+            Dim p = 18
+            Assert.Equal("F1", Cell(f.vS1, p, 2).Trim())
+            Assert.Equal("+50", Cell(f.vS1, p + 1, 13))       ' a positive 잔량 is signed
+            Assert.Equal(If(grayShipped, Drawing.Color.Gray, Drawing.Color.Black), OnUi(Function() f.vS1.ActiveSheet.Cells(p, 8).ForeColor))   ' F1 fully shipped; the detail view (세부) keeps it black
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ProductionOrderInfoListsOrders()
+        PutOrders()
+        Dim main = Login()
+        Try
+            Dim f = Open(Of P_RPT_PROCESSING_LIST_N_REMAINDER_DELI)(main, main.RPTNO_0021_PRCCD)
+            OnUi(Sub() f.btnSearch.PerformClick())
+            Assert.Empty(Messages)
+            Dim p = 18
+            Assert.Equal("F1", Cell(f.vS1, p, 3))
+            Assert.Equal("2", Cell(f.vS1, p + 1, 2))           ' second order of the company's delivery week
+            Assert.Equal("+50", Cell(f.vS1, p + 1, 14))        ' a 미 column shows a positive value signed
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ShippedPlanListsOrdersWithTheWeekOfTheirDelivery()
+        PutOrders()
+        Dim main = Login()
+        Try
+            Dim f = Open(Of P_RPT_ORDER_SHIPPED_PLAN)(main, main.RPTNO_0020_PRCCD)
+            OnUi(Sub() f.btnSearch.PerformClick())
+            Assert.Empty(Messages)
+            Dim p = 19
+            Assert.Equal("F1", Cell(f.vS1, p, 1))
+            Assert.Equal("F2", Cell(f.vS1, p + 1, 1))
+            Assert.EndsWith(" 주", Cell(f.vS1, p - 3, 19))           ' the first week's header from the procedure
+            Assert.Equal("50", Cell(f.vS1, p + 1, 19))              ' F2: 50 still to ship in its delivery week
+            Assert.Equal("100", Cell(f.vS1, p, 20))                 ' F1: 100 shipped
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ProgressPlanDetailListsOrdersUnderTheProcedureHeader()
+        PutOrders()
+        Dim main = Login()
+        Try
+            Dim f = Open(Of P_RPT_TNA_NEW)(main, main.RPTNO_0036_PRCCD)
+            OnUi(Sub() f.btnSearch.PerformClick())
+            Assert.Empty(Messages)
+            Dim p = 18
+            Assert.Equal("F1", Cell(f.vS1, p, 2))
+            Assert.Equal("+50", Cell(f.vS1, p + 1, 13))                 ' a 미 column shows a positive value signed
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+
+    ''' <summary>0023 to 0030 open DELI_2 (the form that stood as DELI_1); the title picks the mode, and 검색 runs on the session's connection.</summary>
+    <Theory>
+    <InlineData("RPTNO_0023_POTCD", "PRC")>
+    <InlineData("RPTNO_0026_BUYER", "PRC_COVER")>
+    <InlineData("RPTNO_0027_VENDER", "PRC")>
+    <InlineData("RPTNO_0030_BUYER", "PRC")>
+    Public Sub ProcessingListTitlePicksTheMode(item As String, mode As String)
+        PutOrders()
+        Dim main = Login()
+        Try
+            Dim f = Open(Of P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2)(main, MenuItem(main, item))
+            Assert.Equal(mode, OnUi(Function() CStr(GetType(P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2).GetField("xSUB_GUBUN", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f))))
+            Assert.Empty(Messages)
+            OnUi(Sub() f.btnSearch.PerformClick())
+            Assert.Empty(Messages)
+            Assert.Equal("합 계", Cell(f.vS1, 19, 1))    ' searched on the session's connection (the code's TMS_cn3 was never opened)
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+End Class
