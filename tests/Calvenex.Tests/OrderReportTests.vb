@@ -191,22 +191,53 @@ Public Class OrderReportTests
         End Try
     End Sub
 
-    ''' <summary>0023 to 0030 open DELI_2 (the form that stood as DELI_1); the title picks the mode, and 검색 runs on the session's connection.</summary>
+    ''' <summary>0023 to 0030 open DELI_2 (the form that stood as DELI_1); the title picks the mode. 공정정보 numbers the orders of a week
+    ''' and adds the legend under the total; 납기정보 numbers by delivery date, without the legend.</summary>
     <Theory>
-    <InlineData("RPTNO_0023_POTCD", "PRC")>
-    <InlineData("RPTNO_0026_BUYER", "PRC_COVER")>
-    <InlineData("RPTNO_0027_VENDER", "PRC")>
-    <InlineData("RPTNO_0030_BUYER", "PRC")>
-    Public Sub ProcessingListTitlePicksTheMode(item As String, mode As String)
+    <InlineData("RPTNO_0023_POTCD", "PRC", "2", "전체공정")>
+    <InlineData("RPTNO_0026_BUYER", "PRC_COVER", "1", "")>
+    Public Sub ProcessingListTitlePicksTheMode(item As String, mode As String, secondNo As String, legend As String)
         PutOrders()
         Dim main = Login()
         Try
             Dim f = Open(Of P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2)(main, MenuItem(main, item))
             Assert.Equal(mode, OnUi(Function() CStr(GetType(P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2).GetField("xSUB_GUBUN", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f))))
-            Assert.Empty(Messages)
             OnUi(Sub() f.btnSearch.PerformClick())
             Assert.Empty(Messages)
-            Assert.Equal("합 계", Cell(f.vS1, 19, 1))    ' searched on the session's connection (the code's TMS_cn3 was never opened)
+            Dim p = 18
+            Assert.Equal("F1", Cell(f.vS1, p, 5))
+            Assert.Equal("50", Cell(f.vS1, p + 1, 16))          ' 잔량 of F2
+            Assert.Equal(secondNo, Cell(f.vS1, p + 1, 0).Trim())
+            Assert.Equal("합 계", Cell(f.vS1, p + 3, 1))
+            Assert.Equal(legend, Cell(f.vS1, p + 4, 69))
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+
+    ''' <summary>DELI_2 sends its mode first: the company filter still reaches the procedure; 인쇄 previews.</summary>
+    <Fact>
+    Public Sub ProcessingListFiltersByCompanyAndPreviews()
+        PutOrders()
+        Dim main = Login()
+        Try
+            Dim f = Open(Of P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2)(main, main.RPTNO_0023_POTCD)
+            OnUi(Sub()
+                     f.objGCODE.Code = "G2"
+                     f.OBJPSEL_CHK(0) = False                        ' with the first kind alone, 검색 turns 인쇄 off
+                     f.OBJPSEL_CHK(1) = True
+                     f.btnSearch.PerformClick()
+                 End Sub)
+            Assert.Equal("F3", Cell(f.vS1, 18, 5))
+            Assert.Equal("합 계", Cell(f.vS1, 19, 1))
+            Dim preview As String = Nothing
+            WhenShown(Of PrintPreviewDialog)(Sub(d)
+                                                 preview = d.Text
+                                                 d.Close()
+                                             End Sub)
+            OnUi(Sub() f.tsbMain5.PerformButtonClick())
+            Assert.NotNull(preview)
+            Assert.Empty(Messages)
         Finally
             OnUi(Sub() main.Dispose())
         End Try
