@@ -1,5 +1,5 @@
 <Global.Microsoft.VisualBasic.CompilerServices.DesignerGenerated()> _
-Partial Class H_DYESMACHINE
+Partial Class H_CODE_NAME
     Inherits Calvenex.B_HELP2
 
     'Form은 Dispose를 재정의하여 구성 요소 목록을 정리합니다.
@@ -89,7 +89,7 @@ Partial Class H_DYESMACHINE
         Me.vS1_Sheet1.ColumnCount = 2
         Me.vS1_Sheet1.RowCount = 20
         Me.vS1_Sheet1.ColumnHeader.Cells.Get(0, 0).Value = "코드"
-        Me.vS1_Sheet1.ColumnHeader.Cells.Get(0, 1).Value = "호기명"
+        Me.vS1_Sheet1.ColumnHeader.Cells.Get(0, 1).Value = "명칭"
         Me.vS1_Sheet1.ColumnHeader.DefaultStyle.BackColor = System.Drawing.Color.DarkBlue
         Me.vS1_Sheet1.ColumnHeader.DefaultStyle.ForeColor = System.Drawing.Color.White
         Me.vS1_Sheet1.Columns.Get(0).CellType = TextCellType1
@@ -98,19 +98,19 @@ Partial Class H_DYESMACHINE
         Me.vS1_Sheet1.Columns.Get(0).Width = 110.0!
         Me.vS1_Sheet1.Columns.Get(1).CellType = TextCellType2
         Me.vS1_Sheet1.Columns.Get(1).HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.Left
-        Me.vS1_Sheet1.Columns.Get(1).Label = "호기명"
+        Me.vS1_Sheet1.Columns.Get(1).Label = "명칭"
         Me.vS1_Sheet1.Columns.Get(1).Width = 340.0!
         Me.vS1_Sheet1.RowHeader.Columns.Get(0).Width = 37.0!
         Me.vS1_Sheet1.RowHeader.DefaultStyle.BackColor = System.Drawing.Color.DarkBlue
         Me.vS1_Sheet1.RowHeader.DefaultStyle.ForeColor = System.Drawing.Color.White
         Me.vS1_Sheet1.SelectionStyle = FarPoint.Win.Spread.SelectionStyles.SelectionColors
         '
-        'H_DYESMACHINE
+        'H_CODE_NAME
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(96.0!, 96.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
         Me.ClientSize = New System.Drawing.Size(524, 468)
-        Me.Name = "H_DYESMACHINE"
+        Me.Name = "H_CODE_NAME"
         Me.pnlTop.ResumeLayout(False)
         Me.pnlMiddle.ResumeLayout(False)
         Me.pnlBottom.ResumeLayout(False)
