@@ -57,12 +57,12 @@ Public Class StockReportTests
                      f.btnSearch.PerformClick()
                  End Sub)
             Assert.Empty(Messages)
-            Assert.Equal("바이어1", Cell(f.vS1, 18, 1))
-            Assert.Equal("ST-1", Cell(f.vS1, 18, 4))
+            Assert.Equal("합 계", Cell(f.vS1, 18, 1))           ' the total first, then each buyer's 계 over its rows
             Assert.Equal("100", Cell(f.vS1, 18, 7))
             Assert.Equal("바이어1 계", Cell(f.vS1, 19, 1))      ' the sample row is left out: main work only
             Assert.Equal("500", Cell(f.vS1, 19, 9))
-            Assert.Equal("합 계", Cell(f.vS1, 20, 1))
+            Assert.Equal("바이어1", Cell(f.vS1, 20, 1))
+            Assert.Equal("ST-1", Cell(f.vS1, 20, 4))
             Assert.Equal("100", Cell(f.vS1, 20, 7))
             Assert.Contains("바이어별 작지접수 관리", Cell(f.vS1, 9, 1))
             Assert.Equal(21, OnUi(Function() f.vS1.ActiveSheet.RowCount))
@@ -73,8 +73,8 @@ Public Class StockReportTests
                      d.btnSearch.PerformClick()
                  End Sub)
             Assert.Empty(Messages)
-            Assert.Equal("벤더1", Cell(d.vS1, 19, 1))
-            Assert.Equal("+100", Cell(d.vS1, 19, 7))         ' positive differences are signed
+            Assert.Equal("벤더1", Cell(d.vS1, 21, 1))
+            Assert.Equal("+100", Cell(d.vS1, 21, 7))         ' receipt 100 - no order: positive differences are signed
             Assert.Contains("벤더별 작지접수.작지오더 차이 관리", Cell(d.vS1, 9, 1))
         Finally
             OnUi(Sub() main.Dispose())
