@@ -430,7 +430,7 @@ Public Class P_RPT_ORDER_SHIPPED_PLAN
                         If RST = SROW And DR(RST4) <> "" Then
                         End If
 
-                        If RST = SROW And getData(vS1, RST, pROW - 2) = "" And getData(vS1, RST, pROW - 3) = "" And DR(RST4) <> "" Then
+                        If getData(vS1, RST, pROW - 2) = "" And getData(vS1, RST, pROW - 3) = "" And DR(RST4) <> "" Then
                             Call setData(vS1, RST, pROW - 3, Mid(DR(RST4), 5, 2) + " 주", "", False)
                             ' The range field has the form yyyyMMdd~yyyyMMdd. Characters 5-6 and
                             ' 7-8 are the first month and day, 14-15 and 16-17 the second, so it

@@ -1,0 +1,122 @@
+' Issue 27 items 1 to 3: J18 (P_RPT_PO: receipts, orders, their difference), the person filters of J18 and J19,
+' and J21 (P_RPT_ORDER_SHIPPED_PLAN: five weeks, the customers numbered), opened through F_MAIN's menu.
+Imports Calvenex
+
+Public Class PoAndPlanReportTests
+
+    Public Sub New()
+        FreshDatabase()
+    End Sub
+
+    Private Shared Function Open(Of T As Form)(main As F_MAIN, item As Func(Of F_MAIN, ToolStripMenuItem)) As T
+        Return OnUi(Function()
+                        item(main).PerformClick()
+                        Return main.MdiChildren.OfType(Of T)().Last()
+                    End Function)
+    End Function
+
+    Private Shared Function Cell(s As FarPoint.Win.Spread.FpSpread, r As Integer, c As Integer) As String
+        Return OnUi(Function() s.ActiveSheet.Cells(r, c).Text.Trim())
+    End Function
+
+    ''' <summary>This month's receipts: ST-1 (바이어1, 김영업) 100 + 10 YD, ST-3 (바이어1, 박영업) 7 YD, ST-2 (바이어2, 박영업) 30 YD;
+    ''' one order F-1 of ST-1 for 80 YD.</summary>
+    Private Shared Sub ReceiptsAndAnOrder()
+        Dim today = Now.ToString("yyyyMMdd")
+        Sql("INSERT INTO MK_BUYER (BUY_CODE, BUY_NAME) VALUES ('B1', N'바이어1'), ('B2', N'바이어2')")
+        Sql("INSERT INTO TCFUSER (emp_code, password, emp_kname, team_code, use_ox) VALUES ('e1', 'x', N'김영업', '01', '0'), ('e2', 'x', N'박영업', '01', '0')")
+        Sql("INSERT INTO T_PO_IN (IDATE, SEQ, PSEL, BUYER, PERSON, STNO, FCODE) VALUES (@p0, '001', '1', 'B1', 'e1', 'ST-1', 'FA'), (@p0, '002', '1', 'B2', 'e2', 'ST-2', 'FB'), (@p0, '003', '1', 'B1', 'e2', 'ST-3', 'FC')", today)
+        Sql("INSERT INTO T_PO_IN_F (IDATE, SEQ, PRCCD, YD, KG, AMT) VALUES (@p0, '001', 'K', 100, 40, 500), (@p0, '001', 'D', 10, 4, 50), (@p0, '002', 'K', 30, 12, 300), (@p0, '003', 'K', 7, 3, 70)", today)
+        Sql("INSERT INTO T_ORDER (FILENO, PONO, STNO, BUYER, PERSON, PSEL, JDATE, NDATE) VALUES ('F-1', 'PO-1', 'ST-1', 'B1', 'e1', '1', @p0, @p0)", today)
+        Sql("INSERT INTO T_ORDER_INOUT (JDATE, SB, KIND, FILENO, SEQ, QTY, AMT) VALUES (@p0, '1', 'ORDER', 'F-1', '1', 80, 800)", today)
+    End Sub
+
+    <Fact>
+    Public Sub PoOrdersAndTheirDifferenceFromTheReceipts()
+        ReceiptsAndAnOrder()
+        Dim main = LoginTests.StartMain("admin", "admin")
+        Try
+            Dim o = Open(Of P_RPT_PO)(main, Function(m) m.NODE5_RPTNO_0002_KNIT_BUYER)
+            OnUi(Sub() o.btnSearch.PerformClick())
+            Assert.Empty(Messages)
+            Assert.Equal("합 계", Cell(o.vS1, 18, 1))
+            Assert.Equal("80", Cell(o.vS1, 18, 7))                ' 작지오더: the order's 80, not the receipt's 110
+            Assert.Equal({"1", "바이어1 계", "80"}, {Cell(o.vS1, 19, 0), Cell(o.vS1, 19, 1), Cell(o.vS1, 19, 7)})
+            Assert.Equal({"1", "F-1", "ST-1", "80", "800"}, {Cell(o.vS1, 20, 0), Cell(o.vS1, 20, 3), Cell(o.vS1, 20, 4), Cell(o.vS1, 20, 7), Cell(o.vS1, 20, 9)})
+            Assert.Equal(21, OnUi(Function() o.vS1.ActiveSheet.RowCount))
+            Dim d = Open(Of P_RPT_PO)(main, Function(m) m.NODE5_RPTNO_0003_KNIT_BUYER)
+            OnUi(Sub() d.btnSearch.PerformClick())
+            Assert.Empty(Messages)
+            Assert.Equal("+67", Cell(d.vS1, 19, 7))               ' 합 계: receipts 110 + 7 + 30 - order 80
+            Assert.Equal({"1", "바이어1 계", "+37"}, {Cell(d.vS1, 20, 0), Cell(d.vS1, 20, 1), Cell(d.vS1, 20, 7)})      ' 117 - 80
+            Assert.Equal({"1", "ST-1", "+30", "-250"}, {Cell(d.vS1, 21, 0), Cell(d.vS1, 21, 4), Cell(d.vS1, 21, 7), Cell(d.vS1, 21, 9)})   ' 110 - 80, 550 - 800
+            Assert.Equal({"1", "ST-3", "+7"}, {Cell(d.vS1, 22, 0), Cell(d.vS1, 22, 4), Cell(d.vS1, 22, 7)})
+            Assert.Equal({"2", "바이어2 계", "+30"}, {Cell(d.vS1, 23, 0), Cell(d.vS1, 23, 1), Cell(d.vS1, 23, 7)})     ' the second buyer numbered 2
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub PersonFilterNarrowsPoReceiptsAndJakjiLoss()
+        ReceiptsAndAnOrder()
+        Dim today = Now.ToString("yyyyMMdd")
+        Sql("INSERT INTO T_CUSTOMER (SJCODE, GCODE, GNAME) VALUES ('000000', 'G1', N'가나')")
+        Sql("INSERT INTO T_ORDER (FILENO, PONO, STNO, GCODE, PERSON, PSEL, JDATE, NDATE) VALUES ('F1', 'P1', 'S1', 'G1', 'e1', '1', @p0, @p0), ('F2', 'P2', 'S2', 'G1', 'e2', '1', @p0, @p0)", today)
+        Sql("INSERT INTO T_ORDER_INOUT (JDATE, SB, KIND, FILENO, SEQ, PRCCD, QTY) VALUES (@p0, '1', 'ORDER', 'F1', '1', 'K', 100), (@p0, '1', 'NEED', 'F1', '2', 'K', 110), " &
+            "(@p0, '1', 'ORDER', 'F2', '1', 'K', 50), (@p0, '1', 'NEED', 'F2', '2', 'K', 55), (@p0, '1', 'PROD', 'F2', '3', 'K', 20)", today)
+        Dim main = LoginTests.StartMain("admin", "admin")
+        Try
+            Dim r = Open(Of P_RPT_PO)(main, Function(m) m.NODE5_RPTNO_0001_KNIT_BUYER)
+            OnUi(Sub()
+                     r.objPERSON.Data = "박영업"
+                     r.btnSearch.PerformClick()
+                 End Sub)
+            Assert.Empty(Messages)
+            Assert.Equal("37", Cell(r.vS1, 18, 7))                ' 박영업's receipts ST-3 7 + ST-2 30; 김영업's ST-1 is left out
+            Assert.Equal({"바이어1 계", "ST-3", "바이어2 계", "ST-2"}, {Cell(r.vS1, 19, 1), Cell(r.vS1, 20, 4), Cell(r.vS1, 21, 1), Cell(r.vS1, 22, 4)})
+            Assert.Equal(23, OnUi(Function() r.vS1.ActiveSheet.RowCount))
+            Dim l = Open(Of P_RPT_PRODOUT_STOCK4)(main, Function(m) m.RPTNO_0007)
+            OnUi(Sub()
+                     l.objPERSON.Data = "박영업"
+                     l.btnSearch.PerformClick()
+                 End Sub)
+            Assert.Empty(Messages)
+            Assert.Equal({"F2", "5", "+20", "-15"}, {Cell(l.vS1, 18, 2), Cell(l.vS1, 18, 8), Cell(l.vS1, 18, 11), Cell(l.vS1, 18, 12)})   ' 55 - 50, 20 - 0, 5 - 20
+            Assert.Equal("가나 계", Cell(l.vS1, 19, 1))
+            Assert.Equal({"합 계", "50"}, {Cell(l.vS1, 20, 1), Cell(l.vS1, 20, 6)})                     ' F1 of 김영업 is left out
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ShippedPlanLabelsFiveWeeksAndNumbersTheCustomers()
+        Sql("INSERT INTO T_CUSTOMER (SJCODE, GCODE, GNAME) VALUES ('000000', 'G1', N'가나'), ('000000', 'G2', N'다라')")
+        Sql("INSERT INTO T_ORDER (FILENO, PONO, STNO, GCODE, JDATE, NDATE) VALUES ('F1', 'P1', 'S1', 'G1', '20261201', '20261215'), ('F2', 'P2', 'S2', 'G1', '20261201', '20261215'), " &
+            "('F3', 'P3', 'S3', 'G2', '20261201', '20261222'), ('F4', 'P4', 'S4', 'G1', '20261201', '20270105')")
+        Sql("INSERT INTO T_ORDER_INOUT (JDATE, SB, KIND, FILENO, SEQ, QTY) VALUES ('20261201', '1', 'ORDER', 'F1', '1', 100), ('20261214', '1', 'OUT', 'F1', '2', 100), " &
+            "('20261201', '1', 'ORDER', 'F2', '1', 50), ('20261201', '1', 'ORDER', 'F3', '1', 7), ('20261201', '1', 'ORDER', 'F4', '1', 30)")
+        Dim main = LoginTests.StartMain("admin", "admin")
+        Try
+            Dim f = Open(Of P_RPT_ORDER_SHIPPED_PLAN)(main, Function(m) m.RPTNO_0020_PRCCD)
+            OnUi(Sub()
+                     f.objDATE.SDATE = New Date(2026, 12, 15)
+                     f.btnSearch.PerformClick()
+                 End Sub)
+            Assert.Empty(Messages)
+            ' the weeks from Sunday 12/13, numbered by their Saturday (12/27 to 01/02 is the first week of 2027)
+            Assert.Equal({"51 주", "52 주", "01 주", "02 주", "03 주"}, {Cell(f.vS1, 16, 19), Cell(f.vS1, 16, 21), Cell(f.vS1, 16, 23), Cell(f.vS1, 16, 25), Cell(f.vS1, 16, 27)})
+            Assert.Equal({"12/13 ~ 12/19", "01/03 ~ 01/09"}, {Cell(f.vS1, 17, 19), Cell(f.vS1, 17, 25)})
+            Assert.Equal({"1", "F1", "0", "100"}, {Cell(f.vS1, 19, 0), Cell(f.vS1, 19, 1), Cell(f.vS1, 19, 19), Cell(f.vS1, 19, 20)})   ' due 12/15: 100 shipped, 0 left
+            Assert.Equal({"1", "F2", "50"}, {Cell(f.vS1, 20, 0), Cell(f.vS1, 20, 1), Cell(f.vS1, 20, 19)})
+            Assert.Equal({"1", "F4", "0", "30"}, {Cell(f.vS1, 21, 0), Cell(f.vS1, 21, 1), Cell(f.vS1, 21, 19), Cell(f.vS1, 21, 25)})      ' due 01/05: week 02
+            ' 가나's total row, HEAD_1 blank: 100 + 50 + 30 ordered, 180 - 100 = 80 left
+            Assert.Equal({"", "가나 계", "180", "100", "80", "50", "30"}, {Cell(f.vS1, 22, 0), Cell(f.vS1, 22, 1), Cell(f.vS1, 22, 9), Cell(f.vS1, 22, 11), Cell(f.vS1, 22, 13), Cell(f.vS1, 22, 19), Cell(f.vS1, 22, 25)})
+            Assert.Equal({"2", "F3", "7"}, {Cell(f.vS1, 23, 0), Cell(f.vS1, 23, 1), Cell(f.vS1, 23, 21)})                                 ' due 12/22: week 52
+            Assert.Equal("다라 계", Cell(f.vS1, 24, 1))
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+End Class
