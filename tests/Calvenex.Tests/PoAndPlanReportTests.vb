@@ -9,14 +9,12 @@ Public Class PoAndPlanReportTests
     End Sub
 
     Private Shared Function Open(Of T As Form)(main As F_MAIN, item As Func(Of F_MAIN, ToolStripMenuItem)) As T
-        Return OnUi(Function()
-                        item(main).PerformClick()
-                        Return main.MdiChildren.OfType(Of T)().Last()
-                    End Function)
+        Return StockReportTests.Open(Of T)(main, item)
     End Function
 
+    ''' <summary>The cell's text without the space the windows add to tell page blocks apart.</summary>
     Private Shared Function Cell(s As FarPoint.Win.Spread.FpSpread, r As Integer, c As Integer) As String
-        Return OnUi(Function() s.ActiveSheet.Cells(r, c).Text.Trim())
+        Return StockReportTests.Cell(s, r, c).Trim()
     End Function
 
     ''' <summary>This month's receipts: ST-1 (바이어1, 김영업) 100 + 10 YD, ST-3 (바이어1, 박영업) 7 YD, ST-2 (바이어2, 박영업) 30 YD;
@@ -68,20 +66,17 @@ Public Class PoAndPlanReportTests
         Dim main = LoginTests.StartMain("admin", "admin")
         Try
             Dim r = Open(Of P_RPT_PO)(main, Function(m) m.NODE5_RPTNO_0001_KNIT_BUYER)
+            Dim l = Open(Of P_RPT_PRODOUT_STOCK4)(main, Function(m) m.RPTNO_0007)
             OnUi(Sub()
                      r.objPERSON.Data = "박영업"
                      r.btnSearch.PerformClick()
+                     l.objPERSON.Data = "박영업"
+                     l.btnSearch.PerformClick()
                  End Sub)
             Assert.Empty(Messages)
             Assert.Equal("37", Cell(r.vS1, 18, 7))                ' 박영업's receipts ST-3 7 + ST-2 30; 김영업's ST-1 is left out
             Assert.Equal({"바이어1 계", "ST-3", "바이어2 계", "ST-2"}, {Cell(r.vS1, 19, 1), Cell(r.vS1, 20, 4), Cell(r.vS1, 21, 1), Cell(r.vS1, 22, 4)})
             Assert.Equal(23, OnUi(Function() r.vS1.ActiveSheet.RowCount))
-            Dim l = Open(Of P_RPT_PRODOUT_STOCK4)(main, Function(m) m.RPTNO_0007)
-            OnUi(Sub()
-                     l.objPERSON.Data = "박영업"
-                     l.btnSearch.PerformClick()
-                 End Sub)
-            Assert.Empty(Messages)
             Assert.Equal({"F2", "5", "+20", "-15"}, {Cell(l.vS1, 18, 2), Cell(l.vS1, 18, 8), Cell(l.vS1, 18, 11), Cell(l.vS1, 18, 12)})   ' 55 - 50, 20 - 0, 5 - 20
             Assert.Equal("가나 계", Cell(l.vS1, 19, 1))
             Assert.Equal({"합 계", "50"}, {Cell(l.vS1, 20, 1), Cell(l.vS1, 20, 6)})                     ' F1 of 김영업 is left out
