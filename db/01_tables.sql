@@ -580,7 +580,7 @@ CREATE TABLE CALDANOR7181 (
 )
 GO
 
--- accounts (profit and loss items)
+-- accounts (profit and loss items); K4471_GUBUN: the kind of account the profit and loss reports split by, 1 영업/생산, 2 관리
 CREATE TABLE CALDANOR4471 (
     K4471_SEL NVARCHAR(50) NOT NULL,
     K4471_CODE NVARCHAR(50) NOT NULL,
@@ -601,6 +601,7 @@ CREATE TABLE CALDANOR4471 (
     K4471_LINK5 NVARCHAR(100) DEFAULT '',
     K4471_TNAME NVARCHAR(100) DEFAULT '',
     K4471_TBNO NVARCHAR(100) DEFAULT '',
+    K4471_GUBUN NVARCHAR(50) DEFAULT '1',
     PRIMARY KEY (K4471_SEL, K4471_CODE)
 )
 GO
