@@ -217,8 +217,8 @@ Public Class PerformanceReportTests
             Dim orders = Open(Of P_RPT_TARGET_SULBI)(main, Function(m) m.RPTNO_0264)
             search(orders)
             Assert.Empty(Messages)
-            ' capacity against target, and target against orders
-            Assert.Equal({"|||설비|||||목표|||||||", "1|월계|편직|1|100|8,000|+7,900|8000.0%|100|9,000|+8,900|9000.0%|0|+1,000|+1,000|+1000.0%"}, Rows(target.vS1, 16, 20, 0, 15).Where(Function(r, i) i = 0 OrElse i = 4))
+            ' capacity against target quantity, and target against orders
+            Assert.Equal({"|||설비|||||목표|||||||", "1|월계|편직|1|100|90|-10|90.0%|100|90|-10|90.0%|0|0|0|0.0%"}, Rows(target.vS1, 16, 20, 0, 15).Where(Function(r, i) i = 0 OrElse i = 4))
             Assert.Equal({"|||목표|||||수주|||||||", "1|월계|편직|1|8,000|0|-8,000|0.0%|9,000|5,000|-4,000|55.6%|+1,000|+5,000|+4,000|+55.6%"}, Rows(orders.vS1, 16, 20, 0, 15).Where(Function(r, i) i = 0 OrElse i = 4))
             Assert.Contains("영업 목표대비 오더수주 현황", Rows(orders.vS1, 8, 8, 5, 5)(0))
             Assert.NotNull(Print(orders.tsbMain5))
