@@ -3,30 +3,10 @@
 Imports Calvenex
 
 Public Class PerformanceModeTests
+    ' Open, Rows and Choose: PerformanceReportTests' helpers
 
     Public Sub New()
         FreshDatabase()
-    End Sub
-
-    ''' <summary>Clicks the menu item and returns the window it opened.</summary>
-    Private Shared Function Open(Of T As Form)(main As F_MAIN, item As Func(Of F_MAIN, ToolStripMenuItem)) As T
-        Return OnUi(Function()
-                        item(main).PerformClick()
-                        Return main.MdiChildren.OfType(Of T)().Last()
-                    End Function)
-    End Function
-
-    ''' <summary>Rows r1..r2 of the active sheet, columns c1..c2 trimmed and joined by "|".</summary>
-    Private Shared Function Rows(vS As FarPoint.Win.Spread.FpSpread, r1 As Integer, r2 As Integer, c1 As Integer, c2 As Integer) As String()
-        Return OnUi(Function() Enumerable.Range(r1, r2 - r1 + 1).Select(Function(r) String.Join("|", Enumerable.Range(c1, c2 - c1 + 1).Select(Function(c) vS.ActiveSheet.Cells(r, c).Text.Trim()))).ToArray())
-    End Function
-
-    ''' <summary>Clicks the index-th choice (from 1) of a RadioSelect with the mouse, as a user does.</summary>
-    Private Shared Sub Choose(rs As RadioSelect, index As Integer)
-        OnUi(Sub()
-                 Dim rb = rs.Controls(0).Controls.OfType(Of RadioButton)().ElementAt(index - 1)
-                 GetType(RadioButton).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(rb, {New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0)})
-             End Sub)
     End Sub
 
     <Fact>
@@ -45,25 +25,25 @@ Public Class PerformanceModeTests
         Next
         Dim main = LoginTests.StartMain("admin", "admin")
         Try
-            Dim search = Sub(f As P_RPT_PRODOUT_STOCK2) OnUi(Sub()
-                                                                 f.objDATE.SDATE = saturday
-                                                                 f.btnSearch.PerformClick()
-                                                             End Sub)
-            Dim all = Open(Of P_RPT_PRODOUT_STOCK2)(main, Function(m) m.RPTNO_0137)
-            search(all)
-            Dim yearly = Open(Of P_RPT_PRODOUT_STOCK2)(main, Function(m) m.RPTNO_0146)
-            search(yearly)
-            Dim week = Open(Of P_RPT_PRODOUT_STOCK2)(main, Function(m) m.RPTNO_0138)
+            Dim all = PerformanceReportTests.Open(Of P_RPT_PRODOUT_STOCK2)(main, Function(m) m.RPTNO_0137)
+            Dim yearly = PerformanceReportTests.Open(Of P_RPT_PRODOUT_STOCK2)(main, Function(m) m.RPTNO_0146)
+            For Each f In {all, yearly}
+                OnUi(Sub()
+                         f.objDATE.SDATE = saturday
+                         f.btnSearch.PerformClick()
+                     End Sub)
+            Next
+            Dim week = PerformanceReportTests.Open(Of P_RPT_PRODOUT_STOCK2)(main, Function(m) m.RPTNO_0138)
             OnUi(Sub()
                      week.OBJDELI_COMBO.cboText.SelectedValue = sunday.ToString("yyyyMMdd") & "~" & saturday.ToString("yyyyMMdd")
                      week.btnSearch.PerformClick()
                  End Sub)
             Assert.Empty(Messages)
             ' 작지출고 | 생산 | 실제출고 | 차이 | 재고 of F-1
-            Assert.Equal("160||130|+30|-130", Rows(all.vS1, 18, 18, 6, 10)(0))     ' need 110 + 50, out 100 + 30: up to the date
-            Assert.Equal("160||100|+60|-100", Rows(yearly.vS1, 18, 18, 6, 10)(0))    ' need 110 + 50, out 100: last year up to the date
-            Assert.Equal("110||100|+10|-100", Rows(week.vS1, 18, 18, 6, 10)(0))    ' the week's need 110 and out 100
-            Assert.Contains("차이 주체크", Rows(week.vS1, 9, 9, 1, 1)(0))
+            Assert.Equal("160||130|+30|-130", PerformanceReportTests.Rows(all.vS1, 18, 18, 6, 10)(0))     ' need 110 + 50, out 100 + 30: up to the date
+            Assert.Equal("160||100|+60|-100", PerformanceReportTests.Rows(yearly.vS1, 18, 18, 6, 10)(0))    ' need 110 + 50, out 100: last year up to the date
+            Assert.Equal("110||100|+10|-100", PerformanceReportTests.Rows(week.vS1, 18, 18, 6, 10)(0))    ' the week's need 110 and out 100
+            Assert.Contains("차이 주체크", PerformanceReportTests.Rows(week.vS1, 9, 9, 1, 1)(0))
         Finally
             OnUi(Sub() main.Dispose())
         End Try
@@ -77,20 +57,20 @@ Public Class PerformanceModeTests
         Sql("INSERT INTO T_PROFIT_LOSS (GUBUN, JDATE, PSEL, SALES_ORDER_AMT, SALES_AMT, BUY_AMT) VALUES ('01', @p0, '1', 1000, 1000, 400), ('09', @p0, '1', 20, 20, 70)", month)
         Dim main = LoginTests.StartMain("admin", "admin")
         Try
-            Dim sales = Open(Of P_RPT_PROFIT_LOSS_SALES)(main, Function(m) m.NODE3_RPTNO_0256)
-            Choose(sales.GUBUN2, 3)       ' 관리
+            Dim sales = PerformanceReportTests.Open(Of P_RPT_PROFIT_LOSS_SALES)(main, Function(m) m.NODE3_RPTNO_0256)
+            PerformanceReportTests.Choose(sales.GUBUN2, 3)       ' 관리
             OnUi(Sub() sales.btnSearch.PerformClick())
-            Dim buy = Open(Of P_RPT_PROFIT_LOSS_M)(main, Function(m) m.NODE3_RPTNO_0257)
-            Choose(buy.objBUYchk, 2)      ' 영업/생산
+            Dim buy = PerformanceReportTests.Open(Of P_RPT_PROFIT_LOSS_M)(main, Function(m) m.NODE3_RPTNO_0257)
+            PerformanceReportTests.Choose(buy.objBUYchk, 2)      ' 영업/생산
             OnUi(Sub() buy.btnSearch.PerformClick())
-            Dim pl = Open(Of P_RPT_PROFIT_LOSS_M)(main, Function(m) m.NODE4_RPTNO_0249_NEW)
-            Choose(pl.objBUYchk, 3)       ' 관리
+            Dim pl = PerformanceReportTests.Open(Of P_RPT_PROFIT_LOSS_M)(main, Function(m) m.NODE4_RPTNO_0249_NEW)
+            PerformanceReportTests.Choose(pl.objBUYchk, 3)       ' 관리
             OnUi(Sub() pl.btnSearch.PerformClick())
             Assert.Empty(Messages)
-            Assert.Equal({"본작업|관리부||||20", "본작업 계||소 계|||20", "합계|||||20"}, Rows(sales.vS1, 18, 20, 0, 5))
-            Assert.Equal({"편직부|" & mm & "|본작업|400", "편직부 계|||400", "합계|||400"}, Rows(buy.vS1, 18, 20, 1, 4))
+            Assert.Equal({"본작업|관리부||||20", "본작업 계||소 계|||20", "합계|||||20"}, PerformanceReportTests.Rows(sales.vS1, 18, 20, 0, 5))
+            Assert.Equal({"편직부|" & mm & "|본작업|400", "편직부 계|||400", "합계|||400"}, PerformanceReportTests.Rows(buy.vS1, 18, 20, 1, 4))
             ' 관리부: sales 20 - buying 70 = -50
-            Assert.Equal({"관리부|" & mm & "|본작업|20|70||-50", "관리부 계|||20|70|0|-50", "합계|||20|70|0|-50"}, Rows(pl.vS1, 18, 20, 1, 7))
+            Assert.Equal({"관리부|" & mm & "|본작업|20|70||-50", "관리부 계|||20|70|0|-50", "합계|||20|70|0|-50"}, PerformanceReportTests.Rows(pl.vS1, 18, 20, 1, 7))
         Finally
             OnUi(Sub() main.Dispose())
         End Try
@@ -102,20 +82,20 @@ Public Class PerformanceModeTests
         Sql("INSERT INTO T_ORDER_INOUT (JDATE, SB, KIND, FILENO, SEQ, PRCCD, QTY, AMT) VALUES ('20240305', '1', 'ORDER', 'F0', '1', '001', 40, 4000), ('20250310', '1', 'ORDER', 'F1', '1', '001', 50, 5000)")
         Dim main = LoginTests.StartMain("admin", "admin")
         Try
-            Dim search = Sub(f As P_RPT_TARGET_SULBI) OnUi(Sub()
-                                                               f.OBJYEAR.cboText.Text = "2025"
-                                                               f.OBJMONTH.cboText.Text = "03"
-                                                               f.btnSearch.PerformClick()
-                                                           End Sub)
-            Dim orders = Open(Of P_RPT_TARGET_SULBI)(main, Function(m) m.RPTNO_0263)
-            search(orders)
-            Dim lastYear = Open(Of P_RPT_TARGET_SULBI)(main, Function(m) m.RPTNO_0265)
-            search(lastYear)
+            Dim orders = PerformanceReportTests.Open(Of P_RPT_TARGET_SULBI)(main, Function(m) m.RPTNO_0263)
+            Dim lastYear = PerformanceReportTests.Open(Of P_RPT_TARGET_SULBI)(main, Function(m) m.RPTNO_0265)
+            For Each f In {orders, lastYear}
+                OnUi(Sub()
+                         f.OBJYEAR.cboText.Text = "2025"
+                         f.OBJMONTH.cboText.Text = "03"
+                         f.btnSearch.PerformClick()
+                     End Sub)
+            Next
             Assert.Empty(Messages)
             ' capacity 100 against order quantities 40 (2024-03) and 50 (2025-03), though the hidden 금액/수량 sends 금액
-            Assert.Equal("1|월계|편직|1|100|40|-60|40.0%|100|50|-50|50.0%|0|+10|+10|+10.0%", Rows(orders.vS1, 20, 20, 0, 15)(0))
+            Assert.Equal("1|월계|편직|1|100|40|-60|40.0%|100|50|-50|50.0%|0|+10|+10|+10.0%", PerformanceReportTests.Rows(orders.vS1, 20, 20, 0, 15)(0))
             ' 2025: last year's orders 4,000 against this year's 5,000 = 125.0%; 2024: none in 2023 against 4,000
-            Assert.Equal("1|월계|편직|1|0|4,000|+4,000|0.0%|4,000|5,000|+1,000|125.0%|+4,000|+1,000|-3,000|+125.0%", Rows(lastYear.vS1, 20, 20, 0, 15)(0))
+            Assert.Equal("1|월계|편직|1|0|4,000|+4,000|0.0%|4,000|5,000|+1,000|125.0%|+4,000|+1,000|-3,000|+125.0%", PerformanceReportTests.Rows(lastYear.vS1, 20, 20, 0, 15)(0))
         Finally
             OnUi(Sub() main.Dispose())
         End Try

@@ -11,7 +11,7 @@ Public Class PerformanceReportTests
     Private Const NoData As String = "[조건]을 만족하는 [자료]가 없습니다."
 
     ''' <summary>Clicks the menu item and returns the window it opened.</summary>
-    Private Shared Function Open(Of T As Form)(main As F_MAIN, item As Func(Of F_MAIN, ToolStripMenuItem)) As T
+    Friend Shared Function Open(Of T As Form)(main As F_MAIN, item As Func(Of F_MAIN, ToolStripMenuItem)) As T
         Return OnUi(Function()
                         item(main).PerformClick()
                         Return main.MdiChildren.OfType(Of T)().Last()
@@ -19,7 +19,7 @@ Public Class PerformanceReportTests
     End Function
 
     ''' <summary>Rows r1..r2 of the active sheet, columns c1..c2 trimmed and joined by "|".</summary>
-    Private Shared Function Rows(vS As FarPoint.Win.Spread.FpSpread, r1 As Integer, r2 As Integer, c1 As Integer, c2 As Integer) As String()
+    Friend Shared Function Rows(vS As FarPoint.Win.Spread.FpSpread, r1 As Integer, r2 As Integer, c1 As Integer, c2 As Integer) As String()
         Return OnUi(Function() Enumerable.Range(r1, r2 - r1 + 1).Select(Function(r) String.Join("|", Enumerable.Range(c1, c2 - c1 + 1).Select(Function(c) vS.ActiveSheet.Cells(r, c).Text.Trim()))).ToArray())
     End Function
 
@@ -35,7 +35,7 @@ Public Class PerformanceReportTests
     End Function
 
     ''' <summary>Clicks the index-th choice (from 1) of a RadioSelect with the mouse, as a user does.</summary>
-    Private Shared Sub Choose(rs As RadioSelect, index As Integer)
+    Friend Shared Sub Choose(rs As RadioSelect, index As Integer)
         OnUi(Sub()
                  Dim rb = rs.Controls(0).Controls.OfType(Of RadioButton)().ElementAt(index - 1)
                  GetType(RadioButton).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(rb, {New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0)})
