@@ -106,6 +106,10 @@ Partial Public Class F_MAIN
         If cn2.State = ConnectionState.Open Then
             cn2.Close()
         End If
+        ' Open job windows close first: the load makes the form a plain window again.
+        For Each frm As Form In Me.MdiChildren
+            frm.Close()
+        Next
         F_MAIN_Load(sender, e)
 
     End Sub

@@ -95,6 +95,31 @@ Public Class LoginTests
     End Sub
 
     <Fact>
+    Public Sub LogoutWithAJobWindowOpenLogsInAgain()
+        Dim main = StartMain("admin", "admin")
+        Try
+            OnUi(Sub() main.PROFIT_LOSS_MANAGE.PerformClick())
+            Assert.Equal(1, OnUi(Function() main.MdiChildren.OfType(Of P_PROFIT_LOSS)().Count()))
+            WhenShown(Of F_LOGIN)(Sub(f)
+                                      f.txtLOGID.Text = "admin"
+                                      f.txtPASWD.Text = "admin"
+                                      f.btnLogin.PerformClick()
+                                  End Sub)
+            OnUi(Sub() main.BTN_LOGOUT.PerformClick())
+            OnUi(Sub()
+                     Assert.False(main.IsDisposed)
+                     Assert.Empty(main.MdiChildren)                     ' the job window closed with the logout
+                     Assert.True(main.IsMdiContainer)
+                     Assert.Equal(ConnectionState.Open, M_L_VAR.cn.State)
+                     main.PROFIT_LOSS_MANAGE.PerformClick()             ' and opens again after the second login
+                     Assert.Equal(1, main.MdiChildren.OfType(Of P_PROFIT_LOSS)().Count())
+                 End Sub)
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ExitAsksThenQuits()
         Dim main = StartMain("admin", "admin")
         Answers.Enqueue(DialogResult.Cancel)
