@@ -123,15 +123,22 @@ Public Class I_PO_IN
         If sender.Equals(objBUYER.btnTitle) Then M_L_CODE.OBJ_BUYER(objBUYER, "KNITTING")
     End Sub
 
+    ' Index 0 is the empty row added in KEY_COUNT_DEPT/PART, selected as the list is bound.
     Private Sub objDEPT_cboTextSelectedIndexChanged(sender As Object, e As EventArgs) Handles objDEPT.cboTextSelectedIndexChanged
-        objPART.cboText.DataSource = Nothing
-        objTEAM.cboText.DataSource = Nothing
-        If objDEPT.cboText.SelectedIndex >= 0 Then KEY_COUNT_PART()
+        If objDEPT.cboText.SelectedIndex = 0 Then
+            objPART.cboText.DataSource = Nothing
+            objTEAM.cboText.DataSource = Nothing
+        Else
+            KEY_COUNT_PART()
+        End If
     End Sub
 
     Private Sub objPART_cboTextSelectedIndexChanged(sender As Object, e As EventArgs) Handles objPART.cboTextSelectedIndexChanged
-        objTEAM.cboText.DataSource = Nothing
-        If objPART.cboText.SelectedIndex >= 0 Then KEY_COUNT_TEAM()
+        If objPART.cboText.SelectedIndex = 0 Then
+            objTEAM.cboText.DataSource = Nothing
+        Else
+            KEY_COUNT_TEAM()
+        End If
     End Sub
 
     ''' <summary>
@@ -201,14 +208,14 @@ Public Class I_PO_IN
             objBUYER.Data = D.BUYER : objBUYER.Code = D.BUYER
 
             ' Customers and basic codes are shown by name where the code is found.
-            objGCODE_SALES.Code = D.GCODE_SALES
             objGCODE_SALES.Data = IIf(T_CUSTOMER.SEARCH_CUSTOMER(M_L_VAR.Pub.SAJ, D.GCODE_SALES), Trim(T_CUSTOMER.D_CUSTOMER.GNAME), D.GCODE_SALES)
-            objGCODE.Code = D.GCODE
+            objGCODE_SALES.Code = D.GCODE_SALES
             objGCODE.Data = IIf(T_CUSTOMER.SEARCH_CUSTOMER(M_L_VAR.Pub.SAJ, D.GCODE), Trim(T_CUSTOMER.D_CUSTOMER.GNAME), D.GCODE)
-            objSALESDIVISION.Code = D.SALESDIVISION
+            objGCODE.Code = D.GCODE
             objSALESDIVISION.Data = IIf(T_BASIC.SEARCH_BASIC(M_L_VAR.Pub.SAJ, M_L_VAR.cSALESDIVISION, D.SALESDIVISION), Trim(T_BASIC.D_BASIC.KNAME), D.SALESDIVISION)
-            objJSEL.Code = D.JSEL
+            objSALESDIVISION.Code = D.SALESDIVISION
             objJSEL.Data = IIf(T_BASIC.SEARCH_BASIC(M_L_VAR.Pub.SAJ, "022", D.JSEL), Trim(T_BASIC.D_BASIC.KNAME), D.JSEL)
+            objJSEL.Code = D.JSEL
 
             ' Division, part and team lists load in turn as each value is selected.
             KEY_COUNT_DEPT()
@@ -274,7 +281,7 @@ Public Class I_PO_IN
 
     ''' <summary>
     ''' Fills L_PO_IN from the header and A_PO_IN_F from the grid rows that hold a quantity or
-    ''' amount. With SelectIndex 1 the process is empty, so the order keeps one line.
+    ''' amount, each line with its process code.
     ''' </summary>
     Protected Overrides Function DATA_MOVE() As Boolean
         Try
@@ -297,13 +304,13 @@ Public Class I_PO_IN
             ' A fabric picked by code keeps the code; a built fabric name is kept as the name.
             L_PO_IN.FCODE = CStr(M_SPREAD.getCell(vS1, colVS1.FCODE, 0))
             If L_PO_IN.FCODE = "" Then L_PO_IN.FCODE = CStr(M_SPREAD.getData(vS1, colVS1.FCODE, 0))
-            L_PO_IN.GJCD = IIf(wSelectIndex = 1, "", CStr(M_SPREAD.getCell(vS1, colVS1.PRCCD, 0)))
+            L_PO_IN.GJCD = CStr(M_SPREAD.getCell(vS1, colVS1.PRCCD, 0))
 
             A_PO_IN_F = Nothing
             For i = 0 To vS1.ActiveSheet.RowCount - 1
                 If IsNumeric(M_SPREAD.getData(vS1, colVS1.YD, i)) Or IsNumeric(M_SPREAD.getData(vS1, colVS1.KG, i)) Or IsNumeric(M_SPREAD.getData(vS1, colVS1.AMT, i)) Then
                     ReDim Preserve A_PO_IN_F(j)
-                    A_PO_IN_F(j).PRCCD = IIf(wSelectIndex = 1, "", CStr(M_SPREAD.getCell(vS1, colVS1.PRCCD, i)))
+                    A_PO_IN_F(j).PRCCD = CStr(M_SPREAD.getCell(vS1, colVS1.PRCCD, i))
                     If IsNumeric(M_SPREAD.getData(vS1, colVS1.YD, i)) Then A_PO_IN_F(j).YD = CDbl(M_SPREAD.getData(vS1, colVS1.YD, i))
                     If IsNumeric(M_SPREAD.getData(vS1, colVS1.KG, i)) Then A_PO_IN_F(j).KG = CDbl(M_SPREAD.getData(vS1, colVS1.KG, i))
                     If IsNumeric(M_SPREAD.getData(vS1, colVS1.AMT, i)) Then A_PO_IN_F(j).AMT = CDbl(M_SPREAD.getData(vS1, colVS1.AMT, i))
@@ -320,22 +327,24 @@ Public Class I_PO_IN
 
     ''' <summary>
     ''' Writes the lines of the order: the old lines are removed and the grid's lines inserted.
+    ''' False when a line is not inserted.
     ''' </summary>
-    Private Sub SAVE_LINES()
+    Private Function SAVE_LINES() As Boolean
         Dim i As Integer
         Dim F As T_PO_IN_F.T_PO_IN_F_AREA
         Dim Cmd As New SqlCommand("DELETE FROM T_PO_IN_F WHERE IDATE = @IDATE AND SEQ = @SEQ ", M_L_VAR.cn)
         Cmd.Parameters.AddWithValue("@IDATE", L_PO_IN.IDATE)
         Cmd.Parameters.AddWithValue("@SEQ", L_PO_IN.SEQ)
         Cmd.ExecuteNonQuery()
-        If IsNothing(A_PO_IN_F) Then Exit Sub
+        If IsNothing(A_PO_IN_F) Then Return True
         For i = 0 To UBound(A_PO_IN_F)
             F = A_PO_IN_F(i)
             F.IDATE = L_PO_IN.IDATE
             F.SEQ = L_PO_IN.SEQ
-            T_PO_IN_F.INSERT_PO_IN_F(F)
+            If T_PO_IN_F.INSERT_PO_IN_F(F) < 0 Then Return False
         Next
-    End Sub
+        Return True
+    End Function
 
     ''' <summary>
     ''' A new order takes the next SEQ of its date and the DEGREE of its style, company and date.
@@ -348,7 +357,7 @@ Public Class I_PO_IN
             If L_PO_IN.SEQ Is Nothing Then Return False
             L_PO_IN.DEGREE = CStr(T_PO_IN.KEY_COUNT_PO_IN_DEGREE(L_PO_IN.SJCODE, L_PO_IN.STNO, L_PO_IN.GCODE_SALES, L_PO_IN.FCODE, L_PO_IN.IDATE))
             If T_PO_IN.INSERT_PO_IN(L_PO_IN) < 0 Then Return False
-            Call SAVE_LINES()
+            If SAVE_LINES() = False Then Return False
             MsgBoxEx("등록되었습니다.", , Nothing, Nothing, Nothing, "", "", "")
             Return True
         Catch ex As Exception
@@ -363,7 +372,7 @@ Public Class I_PO_IN
             If DATA_MOVE() = False Then Return False
             L_PO_IN.DEGREE = objDEGREE.Data
             If T_PO_IN.UPDATE_PO_IN(L_PO_IN) < 0 Then Return False
-            Call SAVE_LINES()
+            If SAVE_LINES() = False Then Return False
             Return True
         Catch ex As Exception
             MsgLogBox(ex)
@@ -394,9 +403,12 @@ Public Class I_PO_IN
         Try
             Dim Ds As DataSet = M_G_DB.PrcDS("[SP_HLPTSL154A_SEARCH_1_NEW]", M_L_VAR.cn, objGCODE_SALES.Code, "", "", "", "", "")
             If Ds.Tables(0).Rows.Count > 0 Then
+                Ds.Tables(0).Rows.Add("", "")
+                Ds.Tables(0).DefaultView.Sort = "DEPT_CODE ASC"
                 objDEPT.cboText.DataSource = Ds.Tables(0)
                 objDEPT.cboText.DisplayMember = "DEPT_NAME"
                 objDEPT.cboText.ValueMember = "DEPT_CODE"
+                objDEPT.cboText.SelectedIndex = 0
             End If
         Catch ex As Exception
             Call MsgLogBox(ex)
@@ -407,9 +419,12 @@ Public Class I_PO_IN
         Try
             Dim Ds As DataSet = M_G_DB.PrcDS("[SP_HLPTSL155A_SEARCH_1_NEW]", M_L_VAR.cn, objGCODE_SALES.Code, objDEPT.cboText.SelectedValue, "", "", "", "", "")
             If Ds.Tables(0).Rows.Count > 0 Then
+                Ds.Tables(0).Rows.Add("", "")
+                Ds.Tables(0).DefaultView.Sort = "PART_CODE ASC"
                 objPART.cboText.DataSource = Ds.Tables(0)
                 objPART.cboText.DisplayMember = "PART_NAME"
                 objPART.cboText.ValueMember = "PART_CODE"
+                objPART.cboText.SelectedIndex = 0
             End If
         Catch ex As Exception
             Call MsgLogBox(ex)
@@ -420,9 +435,12 @@ Public Class I_PO_IN
         Try
             Dim Ds As DataSet = M_G_DB.PrcDS("[SP_HLPTSL157A_SEARCH_1_NEW]", M_L_VAR.cn, objGCODE_SALES.Code, objDEPT.cboText.SelectedValue, objPART.cboText.SelectedValue, "", "", "", "", "")
             If Ds.Tables(0).Rows.Count > 0 Then
+                Ds.Tables(0).Rows.Add("", "")
+                Ds.Tables(0).DefaultView.Sort = "TEAM_CODE ASC"
                 objTEAM.cboText.DataSource = Ds.Tables(0)
                 objTEAM.cboText.DisplayMember = "TEAM_NAME"
                 objTEAM.cboText.ValueMember = "TEAM_CODE"
+                objTEAM.cboText.SelectedIndex = 0
             End If
         Catch ex As Exception
             Call MsgLogBox(ex)

@@ -134,6 +134,52 @@ Public Class ManagementTests
     End Sub
 
     <Fact>
+    Public Sub PoIntakeChangeKeepsBothProcessLinesTheCustomerAndTheDepartment()
+        Sql("INSERT INTO CALDANOR7101 (K7101_GCODE, K7101_GNAME, K7101_SNAME, K7101_XCHK) VALUES ('1001', N'가나섬유', N'가나섬유', '1')")
+        Sql("INSERT INTO DEPT_SUB_VIEW (CUST_CODE, DEPT_CODE, DEPT_NAME, PART_CODE, PART_NAME, TEAM_CODE, TEAM_NAME) VALUES " &
+            "('1001', 'D1', N'편직사업부', 'P1', N'편직1부', 'T1', N'편직1팀'), ('1001', 'D1', N'편직사업부', 'P2', N'편직2부', 'T2', N'편직2팀')")
+        Sql("INSERT INTO T_PO_IN (IDATE, SEQ, FCODE, GJCD, PSEL, AREA, POTCD, TEAM, STNO, GCODE_SALES, DEGREE, SJCODE) VALUES " &
+            "('20261201', '001', N'싱글져지', 'K01', '1', 'D1', 'P1', 'T1', 'ST-100', '1001', '1', '000000')")
+        Sql("INSERT INTO T_PO_IN_F (IDATE, SEQ, PRCCD, YD, KG, AMT) VALUES ('20261201', '001', 'K01', 100, 40, 1000), ('20261201', '001', 'K02', 100, 38, 500)")
+        Dim main = LoginTests.StartMain("admin", "admin")
+        Try
+            OnUi(Sub() main.M_PO_MANAGEMENT.PerformClick())
+            Dim f = Child(Of P_PO_IN)(main)
+            OnUi(Sub()
+                     f.objDATE.SDATE = New Date(2026, 12, 1)
+                     f.objDATE.EDATE = New Date(2026, 12, 31)
+                     f.btnSearch.PerformClick()
+                 End Sub)
+            ' 변경: the order opens with its department, part and team; the first line becomes 130/50/1600,
+            ' the order a sample, and the part and team 편직2부/편직2팀
+            Dim shown As String = Nothing
+            WhenShown(Of I_PO_IN)(Sub(d)
+                                      shown = d.objGCODE_SALES.Data & "/" & d.objDEPT.cboText.Text & "/" & d.objPART.cboText.Text & "/" & d.objTEAM.cboText.Text
+                                      d.objPSEL.SelectIndex = 2
+                                      d.objPART.cboText.SelectedValue = "P2"
+                                      d.objTEAM.cboText.SelectedValue = "T2"
+                                      M_SPREAD.setData(d.vS1, 2, 0, 130, "", False)
+                                      M_SPREAD.setData(d.vS1, 3, 0, 50, "", False)
+                                      M_SPREAD.setData(d.vS1, 4, 0, 1600, "", False)
+                                      d.btnBR1.PerformClick()
+                                  End Sub)
+            OnUi(Sub()
+                     f.vS1.ActiveSheet.SetActiveCell(1, 0)
+                     f.tsbMain3.PerformButtonClick()
+                 End Sub)
+            Assert.Equal("가나섬유/편직사업부/편직1부/편직1팀", shown)
+            Dim h = Sql("SELECT PSEL, GCODE_SALES, AREA, POTCD, TEAM FROM T_PO_IN WHERE IDATE = '20261201' AND SEQ = '001'").Rows(0)
+            Assert.Equal({"2", "1001", "D1", "P2", "T2"}, h.ItemArray.Select(Function(v) CStr(v)).ToArray())
+            Dim t = Sql("SELECT PRCCD, YD, KG, AMT FROM T_PO_IN_F WHERE IDATE = '20261201' AND SEQ = '001' ORDER BY PRCCD")
+            Assert.Equal({"K01 130 50 1600", "K02 100 38 500"},
+                         t.Rows.Cast(Of DataRow).Select(Function(r) String.Join(" ", r.ItemArray.Select(Function(v) CStr(v)))).ToArray())
+            Assert.Empty(Messages)
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub RightsListAndMenuGroupPickedShowAtTheNextLogin()
         Sql("INSERT INTO TCFUSER (emp_code, password, emp_kname, team_code, GRPCD, use_ox, Grade, TEAM) VALUES ('u1', 'pw', N'홍길동', '01', '000', '0', '1', '01')")
         Sql("INSERT INTO T_COMPETENCE (SANO, ID, PW, GRPCD_MENU) VALUES ('u1', 'u1', 'pw', '000')")
