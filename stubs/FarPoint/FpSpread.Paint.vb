@@ -194,7 +194,7 @@ Namespace FarPoint.Win.Spread
 
 #Region "Layout"
         Private Function ShowTabs() As Boolean
-            Return TabStripPolicy = TabStripPolicy.Always OrElse (TabStripPolicy = TabStripPolicy.AsNeeded AndAlso m_Sheets.Count > 1)
+            Return TabStripPolicy = TabStripPolicy.Always OrElse (TabStripPolicy = TabStripPolicy.AsNeeded AndAlso m_Sheets.Where(Function(sv) sv.Visible).Count() > 1)
         End Function
 
         ''' <summary>Works out where headers, cells, scroll bars and tabs go, and keeps the viewport inside the sheet.</summary>
@@ -655,7 +655,7 @@ Namespace FarPoint.Win.Spread
             g.Restore(state)
         End Sub
 
-        ''' <summary>The sheet tabs along the bottom; the active one is white.</summary>
+        ''' <summary>The sheet tabs along the bottom; the active one is white. A hidden sheet has no tab (an empty one, so that a tab's index stays its sheet's).</summary>
         Private Sub PaintTabs(ByVal g As Graphics)
             m_TabRects.Clear()
             If m_TabRect.IsEmpty Then Return
@@ -664,6 +664,7 @@ Namespace FarPoint.Win.Spread
             g.SetClip(m_TabRect, CombineMode.Intersect)
             Dim x = m_TabRect.X + 2
             For i = 0 To m_Sheets.Count - 1
+                If Not m_Sheets(i).Visible Then m_TabRects.Add(Rectangle.Empty) : Continue For
                 Dim name = If(m_Sheets(i).SheetName, "")
                 Dim w = CInt(g.MeasureString(name, Font).Width) + 16
                 Dim rc = New Rectangle(x, m_TabRect.Y, w, m_TabRect.Height - 1)
