@@ -18,6 +18,18 @@ Public Class ManagementTests
         GetType(FpSpread).GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(spread, {args})
     End Sub
 
+    ''' <summary>Opens 작지접수 관리 from its menu item and searches the receipts of the dates.</summary>
+    Private Shared Function SearchPoIntake(main As F_MAIN, sdate As Date, edate As Date) As P_PO_IN
+        OnUi(Sub() main.M_PO_MANAGEMENT.PerformClick())
+        Dim f = Child(Of P_PO_IN)(main)
+        OnUi(Sub()
+                 f.objDATE.SDATE = sdate
+                 f.objDATE.EDATE = edate
+                 f.btnSearch.PerformClick()
+             End Sub)
+        Return f
+    End Function
+
     Private Shared Function Descendants(c As Control) As IEnumerable(Of Control)
         Return c.Controls.Cast(Of Control)().SelectMany(Function(x) {x}.Concat(Descendants(x)))
     End Function
@@ -80,12 +92,8 @@ Public Class ManagementTests
         Sql("INSERT INTO T_PO_IN_F (IDATE, SEQ, PRCCD, YD, KG, AMT) VALUES ('20240305', '001', '', 100, 10, 1000), ('20240306', '001', '', 50.5, 5, 500)")
         Dim main = LoginTests.StartMain("admin", "admin")
         Try
-            OnUi(Sub() main.M_PO_MANAGEMENT.PerformClick())
-            Dim f = Child(Of P_PO_IN)(main)
+            Dim f = SearchPoIntake(main, New Date(2024, 3, 1), New Date(2024, 3, 31))
             OnUi(Sub()
-                     f.objDATE.SDATE = New Date(2024, 3, 1)
-                     f.objDATE.EDATE = New Date(2024, 3, 31)
-                     f.btnSearch.PerformClick()
                      Dim s = f.vS1.ActiveSheet
                      Assert.Equal(3, s.RowCount)                         ' the totals row, then the two receipts of March
                      Assert.Equal("ST-1", s.Cells(1, 8).Text)
@@ -143,13 +151,7 @@ Public Class ManagementTests
         Sql("INSERT INTO T_PO_IN_F (IDATE, SEQ, PRCCD, YD, KG, AMT) VALUES ('20261201', '001', 'K01', 100, 40, 1000), ('20261201', '001', 'K02', 100, 38, 500)")
         Dim main = LoginTests.StartMain("admin", "admin")
         Try
-            OnUi(Sub() main.M_PO_MANAGEMENT.PerformClick())
-            Dim f = Child(Of P_PO_IN)(main)
-            OnUi(Sub()
-                     f.objDATE.SDATE = New Date(2026, 12, 1)
-                     f.objDATE.EDATE = New Date(2026, 12, 31)
-                     f.btnSearch.PerformClick()
-                 End Sub)
+            Dim f = SearchPoIntake(main, New Date(2026, 12, 1), New Date(2026, 12, 31))
             ' 변경: the order opens with its department, part and team; the first line becomes 130/50/1600,
             ' the order a sample, and the part and team 편직2부/편직2팀
             Dim shown As String = Nothing
