@@ -18,6 +18,18 @@ Public Class ManagementTests
         GetType(FpSpread).GetMethod(name, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(spread, {args})
     End Sub
 
+    ''' <summary>Opens 작지접수 관리 from its menu item and searches the receipts of the dates.</summary>
+    Private Shared Function SearchPoIntake(main As F_MAIN, sdate As Date, edate As Date) As P_PO_IN
+        OnUi(Sub() main.M_PO_MANAGEMENT.PerformClick())
+        Dim f = Child(Of P_PO_IN)(main)
+        OnUi(Sub()
+                 f.objDATE.SDATE = sdate
+                 f.objDATE.EDATE = edate
+                 f.btnSearch.PerformClick()
+             End Sub)
+        Return f
+    End Function
+
     Private Shared Function Descendants(c As Control) As IEnumerable(Of Control)
         Return c.Controls.Cast(Of Control)().SelectMany(Function(x) {x}.Concat(Descendants(x)))
     End Function
@@ -80,12 +92,8 @@ Public Class ManagementTests
         Sql("INSERT INTO T_PO_IN_F (IDATE, SEQ, PRCCD, YD, KG, AMT) VALUES ('20240305', '001', '', 100, 10, 1000), ('20240306', '001', '', 50.5, 5, 500)")
         Dim main = LoginTests.StartMain("admin", "admin")
         Try
-            OnUi(Sub() main.M_PO_MANAGEMENT.PerformClick())
-            Dim f = Child(Of P_PO_IN)(main)
+            Dim f = SearchPoIntake(main, New Date(2024, 3, 1), New Date(2024, 3, 31))
             OnUi(Sub()
-                     f.objDATE.SDATE = New Date(2024, 3, 1)
-                     f.objDATE.EDATE = New Date(2024, 3, 31)
-                     f.btnSearch.PerformClick()
                      Dim s = f.vS1.ActiveSheet
                      Assert.Equal(3, s.RowCount)                         ' the totals row, then the two receipts of March
                      Assert.Equal("ST-1", s.Cells(1, 8).Text)
@@ -128,6 +136,46 @@ Public Class ManagementTests
                  End Sub)
             Assert.Equal(80.0, CDbl(Sql("SELECT YD FROM T_PO_IN_F WHERE IDATE = '20240305' AND SEQ = '001'").Rows(0)(0)))
             Assert.DoesNotContain(Messages, Function(m) m.Contains("Exception"))
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub PoIntakeChangeKeepsBothProcessLinesTheCustomerAndTheDepartment()
+        Sql("INSERT INTO CALDANOR7101 (K7101_GCODE, K7101_GNAME, K7101_SNAME, K7101_XCHK) VALUES ('1001', N'가나섬유', N'가나섬유', '1')")
+        Sql("INSERT INTO DEPT_SUB_VIEW (CUST_CODE, DEPT_CODE, DEPT_NAME, PART_CODE, PART_NAME, TEAM_CODE, TEAM_NAME) VALUES " &
+            "('1001', 'D1', N'편직사업부', 'P1', N'편직1부', 'T1', N'편직1팀'), ('1001', 'D1', N'편직사업부', 'P2', N'편직2부', 'T2', N'편직2팀')")
+        Sql("INSERT INTO T_PO_IN (IDATE, SEQ, FCODE, GJCD, PSEL, AREA, POTCD, TEAM, STNO, GCODE_SALES, DEGREE, SJCODE) VALUES " &
+            "('20261201', '001', N'싱글져지', 'K01', '1', 'D1', 'P1', 'T1', 'ST-100', '1001', '1', '000000')")
+        Sql("INSERT INTO T_PO_IN_F (IDATE, SEQ, PRCCD, YD, KG, AMT) VALUES ('20261201', '001', 'K01', 100, 40, 1000), ('20261201', '001', 'K02', 100, 38, 500)")
+        Dim main = LoginTests.StartMain("admin", "admin")
+        Try
+            Dim f = SearchPoIntake(main, New Date(2026, 12, 1), New Date(2026, 12, 31))
+            ' 변경: the order opens with its department, part and team; the first line becomes 130/50/1600,
+            ' the order a sample, and the part and team 편직2부/편직2팀
+            Dim shown As String = Nothing
+            WhenShown(Of I_PO_IN)(Sub(d)
+                                      shown = d.objGCODE_SALES.Data & "/" & d.objDEPT.cboText.Text & "/" & d.objPART.cboText.Text & "/" & d.objTEAM.cboText.Text
+                                      d.objPSEL.SelectIndex = 2
+                                      d.objPART.cboText.SelectedValue = "P2"
+                                      d.objTEAM.cboText.SelectedValue = "T2"
+                                      M_SPREAD.setData(d.vS1, 2, 0, 130, "", False)
+                                      M_SPREAD.setData(d.vS1, 3, 0, 50, "", False)
+                                      M_SPREAD.setData(d.vS1, 4, 0, 1600, "", False)
+                                      d.btnBR1.PerformClick()
+                                  End Sub)
+            OnUi(Sub()
+                     f.vS1.ActiveSheet.SetActiveCell(1, 0)
+                     f.tsbMain3.PerformButtonClick()
+                 End Sub)
+            Assert.Equal("가나섬유/편직사업부/편직1부/편직1팀", shown)
+            Dim h = Sql("SELECT PSEL, GCODE_SALES, AREA, POTCD, TEAM FROM T_PO_IN WHERE IDATE = '20261201' AND SEQ = '001'").Rows(0)
+            Assert.Equal({"2", "1001", "D1", "P2", "T2"}, h.ItemArray.Select(Function(v) CStr(v)).ToArray())
+            Dim t = Sql("SELECT PRCCD, YD, KG, AMT FROM T_PO_IN_F WHERE IDATE = '20261201' AND SEQ = '001' ORDER BY PRCCD")
+            Assert.Equal({"K01 130 50 1600", "K02 100 38 500"},
+                         t.Rows.Cast(Of DataRow).Select(Function(r) String.Join(" ", r.ItemArray.Select(Function(v) CStr(v)))).ToArray())
+            Assert.Empty(Messages)
         Finally
             OnUi(Sub() main.Dispose())
         End Try
