@@ -1484,7 +1484,8 @@ CREATE TABLE T_ORDER_INOUT (
 )
 GO
 
--- computer stock recorded by the closing of I_COMPUTER_MAGAM (BEFORE_AFTER 3 before / 4 after modification)
+-- computer stock recorded by the closing of I_COMPUTER_MAGAM (BEFORE_AFTER 3 before / 4 after modification); SALES_QTY = the same stock
+-- as the sales customer's department books it (0127/0128 compare with it)
 CREATE TABLE T_COMPUTER_STOCK (
     JDATE NVARCHAR(50) NOT NULL,
     BEFORE_AFTER NVARCHAR(50) NOT NULL,
@@ -1493,6 +1494,7 @@ CREATE TABLE T_COMPUTER_STOCK (
     PRCCD NVARCHAR(50) NOT NULL,
     QTY FLOAT DEFAULT 0,
     AMT FLOAT DEFAULT 0,
+    SALES_QTY FLOAT DEFAULT 0,
     INS_CODE NVARCHAR(100) DEFAULT '',
     INS_DATE NVARCHAR(100) DEFAULT '',
     PRIMARY KEY (JDATE, BEFORE_AFTER, FILENO, PRCCD)

@@ -178,6 +178,7 @@ Public Class StockReportTests
     <Fact>
     Public Sub DifferenceBeforeAfterModificationKeepsItsNotes()
         StockOf(80, 100, 90)
+        Sql("UPDATE T_COMPUTER_STOCK SET SALES_QTY = QTY")      ' 0127 compares the sales customer's department computer stock
         Dim main = LoginTests.StartMain("admin", "admin")
         Try
             Dim f = Open(Of P_RPT_COMPUTER_ACTUAL_STOCK_DIFFERENCE_BEFORE_AFTER_MODIFICATION)(main, Function(m) m.NODE3_RPTNO_0127)
@@ -220,11 +221,11 @@ Public Class StockReportTests
                  End Sub)
             Assert.Empty(Messages)
             Assert.Equal("업체1 ", Cell(f.vS1, 18, 1))      ' the page block's space keeps merges apart
-            Assert.Equal("002", Cell(f.vS1, 18, 2))
-            Assert.Equal("30", Cell(f.vS1, 18, 13))
+            Assert.Equal("F-1", Cell(f.vS1, 18, 2))
+            Assert.Equal({"50", "30"}, {Cell(f.vS1, 18, 5), Cell(f.vS1, 18, 6)})      ' 002 = 편직원사창고: YD 50, KG 30
             Assert.Equal("소 계", Cell(f.vS1, 19, 4))
             Assert.Equal("합 계", Cell(f.vS1, 20, 4))
-            Assert.Equal("30", Cell(f.vS1, 20, 13))
+            Assert.Equal("30", Cell(f.vS1, 20, 6))
             Assert.Equal(21, OnUi(Function() f.vS1.ActiveSheet.NonEmptyRowCount))
         Finally
             OnUi(Sub() main.Dispose())

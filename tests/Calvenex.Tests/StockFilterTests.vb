@@ -1,0 +1,148 @@
+' J28 to J31: the filters and modes of the stock reports (4.재고관리 0116, 0117, 0118, 0126 to 0128), from their
+' menu items: each search must return only the rows its conditions name, with the figures of those rows.
+Imports Calvenex
+
+Public Class StockFilterTests
+
+    Public Sub New()
+        FreshDatabase()
+    End Sub
+
+    Private Shared ReadOnly Today As String = Now.ToString("yyyyMMdd")
+
+    ''' <summary>Clicks the menu item, sets the window's conditions and runs its search.</summary>
+    Private Shared Function Searched(Of T As B_PFP1)(main As F_MAIN, item As Func(Of F_MAIN, ToolStripMenuItem), Optional conditions As Action(Of T) = Nothing) As T
+        Return OnUi(Function()
+                        item(main).PerformClick()
+                        Dim f = main.MdiChildren.OfType(Of T)().Last()
+                        If conditions IsNot Nothing Then conditions(f)
+                        f.btnSearch.PerformClick()
+                        Return f
+                    End Function)
+    End Function
+
+    ''' <summary>Changes the open window's conditions and runs its search again.</summary>
+    Private Shared Sub SearchAgain(f As B_PFP1, conditions As Action)
+        OnUi(Sub()
+                 conditions()
+                 f.btnSearch.PerformClick()
+             End Sub)
+    End Sub
+
+    ''' <summary>The texts of columns c1 to c2 of row r, trimmed.</summary>
+    Private Shared Function Cells(s As FarPoint.Win.Spread.FpSpread, r As Integer, c1 As Integer, c2 As Integer) As String()
+        Return OnUi(Function() Enumerable.Range(c1, c2 - c1 + 1).Select(Function(c) s.ActiveSheet.Cells(r, c).Text.Trim()).ToArray())
+    End Function
+
+    <Fact>
+    Public Sub ComputerStockByOutboundPersonOccurrenceAndDeliveryWeek()
+        Sql("INSERT INTO T_CUSTOMER (SJCODE, GCODE, GNAME) VALUES ('000000', 'G1', N'업체1'), ('000000', 'G2', N'업체2')")
+        Sql("INSERT INTO TCFUSER (emp_code, emp_kname) VALUES ('e1', N'담당1'), ('e2', N'담당2')")
+        Sql("INSERT INTO T_ORDER (FILENO, PONO, STNO, GCODE, PERSON, NDATE, PSEL) VALUES ('F-1', 'PO-1', 'ST-1', 'G1', 'e1', @p0, '1'), " &
+            "('F-2', 'PO-2', 'ST-2', 'G2', 'e1', @p1, '1'), ('F-3', 'PO-3', 'ST-3', 'G2', 'e2', @p0, '1')", Today, Now.AddDays(30).ToString("yyyyMMdd"))
+        Sql("INSERT INTO T_COMPUTER_STOCK (JDATE, BEFORE_AFTER, FILENO, GCODE, PRCCD, QTY, AMT) VALUES (@p0, '4', 'F-1', 'G1', 'K', 70, 700), " &
+            "(@p0, '4', 'F-2', 'G2', 'K', 10, 100), (@p0, '4', 'F-3', 'G2', 'K', 0, 0)", Today)
+        Dim main = LoginTests.StartMain("admin", "admin")
+        Try
+            ' 출고처 업체2: F-2 (10) and F-3 (0), not F-1 of 업체1
+            Dim f = Searched(Of P_RPT_NEW_STOCK2_MODIFY_YJ)(main, Function(m) m.RPTNO_0116_OUTBOUND, Sub(w) w.objOGcode.Code = "G2")
+            Assert.Equal({"업체2", "F-2", "10", "100"}, Cells(f.vS1, 18, 1, 2).Concat(Cells(f.vS1, 18, 6, 7)))
+            Assert.Equal("F-3", Cells(f.vS1, 19, 2, 2)(0))
+            Assert.Equal({"합 계", "", "10", "100"}, Cells(f.vS1, 21, 4, 7))
+            ' 발생 유: only the order with stock, F-2
+            SearchAgain(f, Sub() f.objOCCUR2.SelectIndex = 1)
+            Assert.Equal({"F-2", "소 계"}, {Cells(f.vS1, 18, 2, 2)(0), Cells(f.vS1, 19, 4, 4)(0)})
+            ' 발생 무: only F-3, whose stock is 0
+            SearchAgain(f, Sub() f.objOCCUR2.SelectIndex = 2)
+            Assert.Equal({"F-3", "소 계"}, {Cells(f.vS1, 18, 2, 2)(0), Cells(f.vS1, 19, 4, 4)(0)})
+            ' 담당자 담당1 and the delivery week of today (주별): F-1 (F-2 is due in 30 days, F-3 is 담당2's)
+            SearchAgain(f, Sub()
+                               f.objOGcode.Code = ""
+                               f.objOCCUR2.SelectIndex = 3
+                               f.objPERSON.Data = "담당1"
+                               f.OBJDELI_STAN.SelectIndex = 1
+                               f.OBJDELI_STAN.rdoMain_CLICK(f.OBJDELI_STAN, Nothing)     ' as the user's click: loads the weeks
+                           End Sub)
+            Assert.Equal({"업체1", "F-1"}, Cells(f.vS1, 18, 1, 2))
+            Assert.Equal({"합 계", "", "70", "700"}, Cells(f.vS1, 20, 4, 7))
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub PhysicalStockInItsStagesByBuyer()
+        Sql("INSERT INTO TSL15 (CODE, SNAME) VALUES ('G1', N'업체1')")
+        Sql("INSERT INTO MK_BUYER (BUY_CODE, BUY_NAME) VALUES ('B1', N'바이어1'), ('B2', N'바이어2')")
+        Sql("INSERT INTO T_ORDER (FILENO, PONO, STNO, GCODE, BUYER, PSEL) VALUES ('F-1', 'PO-1', 'ST-1', 'G1', 'B1', '1'), ('F-2', 'PO-2', 'ST-2', 'G1', 'B2', '1')")
+        ' locations 002 편직원사창고, 003 제직준비 and 004 제직대기생산, 005 검단대기생산; 009 is not a knitting location
+        For Each r In {({"002", "F-1", 50, 30}), ({"004", "F-1", 20, 12}), ({"003", "F-2", 5, 3}), ({"005", "F-2", 10, 8}), ({"009", "F-1", 99, 99})}
+            Sql("INSERT INTO CALDANOR9000 (STD_DATE, K9000_LOC, K9000_RACK, K9000_NO, K9000_DGUBN, K9000_GCODE, K9000_FILENO, K9000_FCODE, K9000_CBNO, K9000_YLOT, K9000_FLOT, K9000_STATUS, K9000_STOCKGONGJUNG, K9000_YD, K9000_KG) " &
+                "VALUES (@p0, @p1, 'R1', '1', '1', 'G1', @p2, 'FC', '1', 'Y1', 'L1', '1', 'K', @p3, @p4)", Today, r(0), r(1), r(2), r(3))
+        Next
+        Dim main = LoginTests.StartMain("admin", "admin")
+        Try
+            Dim f = Searched(Of P_RPT_REALSTOCK_NEW_COVER)(main, Function(m) m.RPTNO_0117_BUYER)
+            Assert.Empty(Messages)
+            Assert.Equal({"바이어", "FILE NO", "스타일", "PO NO", "편직원사창고", "", "제직대기생산", "", "검단대기생산", ""}, Cells(f.vS1, 16, 1, 10))
+            Assert.Equal({"바이어1", "F-1", "ST-1", "PO-1", "50", "30", "20", "12", "", ""}, Cells(f.vS1, 18, 1, 10))
+            Assert.Equal({"바이어2", "F-2", "ST-2", "PO-2", "", "", "5", "3", "10", "8"}, Cells(f.vS1, 20, 1, 10))
+            ' YD 50 | 5 + 20 = 25 | 10, KG 30 | 3 + 12 = 15 | 8
+            Assert.Equal({"합 계", "50", "30", "25", "15", "10", "8"}, Cells(f.vS1, 22, 4, 10))
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub StockDifferenceOfABuyerWhereOccurredOrNot()
+        Sql("INSERT INTO T_CUSTOMER (SJCODE, GCODE, GNAME) VALUES ('000000', 'G1', N'업체1')")
+        Sql("INSERT INTO T_ORDER (FILENO, PONO, STNO, GCODE, BUYER, PSEL) VALUES ('F-1', 'PO-1', 'ST-1', 'G1', 'B1', '1'), ('F-2', 'PO-2', 'ST-2', 'G1', 'B2', '1'), ('F-3', 'PO-3', 'ST-3', 'G1', 'B2', '1')")
+        Sql("INSERT INTO T_COMPUTER_STOCK (JDATE, BEFORE_AFTER, FILENO, GCODE, PRCCD, QTY) VALUES (@p0, '4', 'F-1', 'G1', 'K', 100), (@p0, '4', 'F-2', 'G1', 'K', 40), (@p0, '4', 'F-3', 'G1', 'K', 25)", Today)
+        For Each r In {({"F-1", 90}), ({"F-2", 40}), ({"F-3", 20})}
+            Sql("INSERT INTO CALDANOR9000 (STD_DATE, K9000_LOC, K9000_RACK, K9000_NO, K9000_DGUBN, K9000_GCODE, K9000_FILENO, K9000_FCODE, K9000_CBNO, K9000_YLOT, K9000_FLOT, K9000_STATUS, K9000_STOCKGONGJUNG, K9000_KG) " &
+                "VALUES (@p0, '002', 'R1', '1', '1', 'G1', @p1, 'FC', '1', 'Y1', 'L1', '1', 'K', @p2)", Today, r(0), r(1))
+        Next
+        Dim main = LoginTests.StartMain("admin", "admin")
+        Try
+            ' 바이어 B2, 발생 유: F-3 (25 - 20 = 5); F-2 differs by 0, F-1 is B1's
+            Dim f = Searched(Of P_RPT_STOCK_DIFFERENCE)(main, Function(m) m.RPTNO_0118, Sub(w)
+                                                                                         w.objBUYER.Code = "B2"
+                                                                                         w.objOCCUR2.SelectIndex = 1
+                                                                                     End Sub)
+            Assert.Equal({"F-3", "ST-3", "PO-3", "25", "20", "5"}, Cells(f.vS1, 18, 2, 7))
+            Assert.Equal({"합 계", "25", "20", "5"}, Cells(f.vS1, 20, 4, 7))
+            ' 발생 무: F-2 (40 - 40 = 0)
+            SearchAgain(f, Sub() f.objOCCUR2.SelectIndex = 2)
+            Assert.Equal({"F-2", "ST-2", "PO-2", "40", "40", ""}, Cells(f.vS1, 18, 2, 7))
+            Assert.Equal({"합 계", "40", "40", "0"}, Cells(f.vS1, 20, 4, 7))
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub EachDifferenceSheetComparesWhatItsTitleNames()
+        Sql("INSERT INTO T_CUSTOMER (SJCODE, GCODE, GNAME) VALUES ('000000', 'G1', N'업체1')")
+        Sql("INSERT INTO T_ORDER (FILENO, PONO, STNO, GCODE, PSEL) VALUES ('F-1', 'PO-1', 'ST-1', 'G1', '1')")
+        Sql("INSERT INTO T_COMPUTER_STOCK (JDATE, BEFORE_AFTER, FILENO, GCODE, PRCCD, QTY, SALES_QTY) VALUES (@p0, '4', 'F-1', 'G1', 'K', 100, 95)", Today)
+        Sql("INSERT INTO CALDANOR9000 (STD_DATE, K9000_LOC, K9000_RACK, K9000_NO, K9000_DGUBN, K9000_GCODE, K9000_FILENO, K9000_FCODE, K9000_CBNO, K9000_YLOT, K9000_FLOT, K9000_STATUS, K9000_STOCKGONGJUNG, K9000_KG) " &
+            "VALUES (@p0, '002', 'R1', '1', '1', 'G1', 'F-1', 'FC', '1', 'Y1', 'L1', '1', 'K', 90)", Today)
+        Dim main = LoginTests.StartMain("admin", "admin")
+        Try
+            ' 0126 자체부서전산 100 against 실물 90; 0127 매출처부서전산 95 against 실물 90; 0128 매출처전산 95 against 자체전산 100
+            Dim own = Searched(Of P_RPT_COMPUTER_ACTUAL_STOCK_DIFFERENCE_BEFORE_AFTER_MODIFICATION)(main, Function(m) m.NODE3_RPTNO_0126)
+            Assert.Equal({"F-1", "ST-1", "PO-1", "100", "90", "+10"}, Cells(own.vS1, 18, 2, 7))
+            OnUi(Sub() own.Close())
+            Dim sales = Searched(Of P_RPT_COMPUTER_ACTUAL_STOCK_DIFFERENCE_BEFORE_AFTER_MODIFICATION)(main, Function(m) m.NODE3_RPTNO_0127)
+            Assert.Equal({"95", "90", "+5"}, Cells(sales.vS1, 18, 5, 7))
+            OnUi(Sub() sales.Close())
+            Dim computer = Searched(Of P_RPT_COMPUTER_ACTUAL_STOCK_DIFFERENCE_BEFORE_AFTER_MODIFICATION)(main, Function(m) m.NODE3_RPTNO_0128)
+            Assert.Equal({"매출처전산", "자체전산", "차이"}, Cells(computer.vS1, 16, 5, 7))
+            Assert.Equal({"95", "100", "-5"}, Cells(computer.vS1, 18, 5, 7))
+            Assert.Equal({"합 계", "", "", "", "95", "100", "-5"}, Cells(computer.vS1, 20, 1, 7))
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+End Class
