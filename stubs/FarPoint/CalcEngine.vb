@@ -30,6 +30,26 @@ Namespace FarPoint.CalcEngine
             Return total
         End Function
 
+        ''' <summary>The formula copied rows and columns away: its A1 references move with it, a part
+        ''' behind "$" stays, as when the sheet copies a range.</summary>
+        Friend Function Offset(ByVal formula As String, ByVal rows As Integer, ByVal columns As Integer) As String
+            If String.IsNullOrEmpty(formula) OrElse (rows = 0 AndAlso columns = 0) Then Return formula
+            Return Text.RegularExpressions.Regex.Replace(formula, "(?<![A-Za-z0-9_])(\$?)([A-Z]{1,3})(\$?)([0-9]+)(?![A-Za-z0-9_(])",
+                Function(m)
+                    Dim c As Integer = 0
+                    For Each ch In m.Groups(2).Value
+                        c = c * 26 + (AscW(ch) - AscW("A"c) + 1)
+                    Next
+                    If m.Groups(1).Value = "" Then c += columns
+                    Dim r As Integer = CInt(m.Groups(4).Value) + If(m.Groups(3).Value = "", rows, 0)
+                    Dim name As String = ""
+                    While c > 0
+                        name = ChrW(AscW("A"c) + (c - 1) Mod 26) & name : c = (c - 1) \ 26
+                    End While
+                    Return m.Groups(1).Value & name & m.Groups(3).Value & r
+                End Function)
+        End Function
+
         Private Function Term(ByVal store As FarPoint.Win.Spread.CellStore, ByVal t As String) As Double?
             Dim n As Double
             If Double.TryParse(t, Globalization.NumberStyles.Float, Globalization.CultureInfo.InvariantCulture, n) Then Return n

@@ -274,7 +274,7 @@ Namespace FarPoint.Win.Spread
                     Dim d = CellOf(toRow + r, toColumn + c, s IsNot Nothing OrElse Not dataOnly)
                     If d Is Nothing Then Continue For
                     If s Is Nothing Then s = New CellData
-                    d.Value = s.Value : d.Formula = s.Formula : d.Tag = s.Tag : d.Note = s.Note
+                    d.Value = s.Value : d.Formula = FarPoint.CalcEngine.Formulas.Offset(s.Formula, toRow - fromRow, toColumn - fromColumn) : d.Tag = s.Tag : d.Note = s.Note
                     If Not dataOnly Then d.Style = s.Style
                 Next
             Next
