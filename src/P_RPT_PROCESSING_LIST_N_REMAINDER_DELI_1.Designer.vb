@@ -590,12 +590,12 @@ Partial Class P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2
         Me.OBJSALESDIVISION.TextBoxSQL = Nothing
         Me.OBJSALESDIVISION.TextForeColor = System.Drawing.Color.Empty
         '
-        'P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_1
+        'P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2
         '
         Me.AutoScaleDimensions = New System.Drawing.SizeF(96.0!, 96.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Dpi
         Me.ClientSize = New System.Drawing.Size(1584, 566)
-        Me.Name = "P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_1"
+        Me.Name = "P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2"
         Me.Text = ""
         Me.Controls.SetChildIndex(Me.pnlTop, 0)
         Me.Controls.SetChildIndex(Me.pnlMain, 0)

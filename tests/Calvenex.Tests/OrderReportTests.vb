@@ -148,9 +148,9 @@ Public Class OrderReportTests
             OnUi(Sub() f.btnSearch.PerformClick())
             Assert.Empty(Messages)
             Dim p = 18
-            Assert.Equal("F1", Cell(f.vS1, p, 3))
-            Assert.Equal("2", Cell(f.vS1, p + 1, 2))           ' second order of the company's delivery week
-            Assert.Equal("+50", Cell(f.vS1, p + 1, 14))        ' a 미 column shows a positive value signed
+            Assert.Equal("F1", Cell(f.vS1, p, 6))
+            Assert.Equal("2", Cell(f.vS1, p + 1, 2))           ' second order of the delivery week
+            Assert.Equal("+50", Cell(f.vS1, p + 1, 18))        ' a 미 column shows a positive value signed
         Finally
             OnUi(Sub() main.Dispose())
         End Try

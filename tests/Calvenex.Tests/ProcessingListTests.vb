@@ -1,0 +1,131 @@
+' J22 (0021 생산 작지정보) and J23 (0023–0030 영업 공정정보/납기정보): one procedure, two windows and their templates.
+Imports Calvenex
+
+Public Class ProcessingListTests
+
+    Public Sub New()
+        FreshDatabase()
+    End Sub
+
+    ''' <summary>Orders delivered 2024-03-12 (week 11): F1 가나/김영업 ORDER 100 PROD 60 제직 (03-05) + 48 염색 OUT 100,
+    ''' F2 가나/박영업 ORDER 50 PROD 20 제직, F3 다라/김영업 ORDER 7.</summary>
+    Private Shared Sub PutOrders()
+        Sql("INSERT INTO T_CUSTOMER (SJCODE, GCODE, GNAME) VALUES ('000000', 'G1', N'가나'), ('000000', 'G2', N'다라')")
+        Sql("INSERT INTO T_BUYER (SJCODE, BUYER, BNAME) VALUES ('000000', 'B1', N'바이어1'), ('000000', 'B2', N'바이어2')")
+        Sql("INSERT INTO TCFUSER (emp_code, password, emp_kname) VALUES ('e1', 'x', N'김영업'), ('e2', 'x', N'박영업')")
+        Sql("INSERT INTO CALDANOR7171 (K7171_KSEL, K7171_KCODE, K7171_KNAME) VALUES ('009', '02', N'제직'), ('009', '04', N'염색')")
+        Sql("INSERT INTO T_ORDER (FILENO, PONO, STNO, GCODE, BUYER, PERSON, JDATE, NDATE) VALUES ('F1', 'P1', 'S1', 'G1', 'B1', 'e1', '20240301', '20240312'), " &
+            "('F2', 'P2', 'S2', 'G1', 'B2', 'e2', '20240301', '20240312'), ('F3', 'P3', 'S3', 'G2', 'B1', 'e1', '20240301', '20240312')")
+        Sql("INSERT INTO T_ORDER_INOUT (JDATE, SB, KIND, FILENO, SEQ, PRCCD, QTY, AMT) VALUES ('20240301', '1', 'ORDER', 'F1', '1', '', 100, 1000), " &
+            "('20240305', '1', 'PROD', 'F1', '2', '02', 60, 0), ('20240308', '1', 'PROD', 'F1', '3', '04', 48, 0), ('20240311', '1', 'OUT', 'F1', '4', '', 100, 1000), " &
+            "('20240301', '1', 'ORDER', 'F2', '1', '', 50, 500), ('20240306', '1', 'PROD', 'F2', '2', '02', 20, 0), ('20240301', '1', 'ORDER', 'F3', '1', '', 7, 70)")
+    End Sub
+
+    Private Shared Function Open(Of T As Form)(main As F_MAIN, item As ToolStripMenuItem) As T
+        Return OnUi(Function()
+                        item.PerformClick()
+                        Return main.MdiChildren.OfType(Of T)().Last()
+                    End Function)
+    End Function
+
+    Private Shared Function Cell(s As FarPoint.Win.Spread.FpSpread, r As Integer, c As Integer) As String
+        Return OnUi(Function() s.ActiveSheet.Cells(r, c).Text)
+    End Function
+
+    ''' <summary>Item 4: 0021 lists the orders under the headings the window writes (영업순번, 생산담당, 영업담당,
+    ''' 제직납기일), each in its delivery week ("24년11주" split on two lines), with its 출고 and signed 미출고.</summary>
+    <Fact>
+    Public Sub ProductionOrderInfoPutsEachFigureUnderItsHeading()
+        PutOrders()
+        Dim main = LoginTests.StartMain("admin", "admin")
+        Try
+            Dim f = Open(Of P_RPT_PROCESSING_LIST_N_REMAINDER_DELI)(main, main.RPTNO_0021_PRCCD)
+            OnUi(Sub() f.btnSearch.PerformClick())
+            Assert.Empty(Messages)
+            Dim h = 16, p = 18
+            Assert.Equal("생산담당", Cell(f.vS1, h, 4))
+            Assert.Equal("영업담당", Cell(f.vS1, h, 5))
+            Assert.Equal("FILENO", Cell(f.vS1, h, 6))
+            Assert.Equal("제직납기일", Cell(f.vS1, h, 13))
+            Assert.Equal("출고", Cell(f.vS1, h, 17))
+            Assert.Equal(" 24년 11주", Cell(f.vS1, p, 1))
+            Assert.Equal("김영업", Cell(f.vS1, p, 5))
+            Assert.Equal("F1", Cell(f.vS1, p, 6))
+            Assert.Equal("S1", Cell(f.vS1, p, 8))
+            Assert.Equal("100", Cell(f.vS1, p, 12))                 ' 오더수량
+            Assert.Equal("20240305", Cell(f.vS1, p, 13))            ' F1's 제직 row
+            Assert.Equal("108", Cell(f.vS1, p, 16))                 ' 생산 60 + 48
+            Assert.Equal("100", Cell(f.vS1, p, 17))                 ' 출고
+            Assert.Equal("0", Cell(f.vS1, p, 18))                   ' 미출고 100 − 100
+            Assert.Equal("박영업", Cell(f.vS1, p + 1, 5))
+            Assert.Equal("1", Cell(f.vS1, p + 1, 3))                ' 박영업's first order of the week
+            Assert.Equal("+50", Cell(f.vS1, p + 1, 18))             ' 50 − 0
+            Assert.Equal("3", Cell(f.vS1, p + 2, 2))                ' third order of the week
+            Assert.Equal("2", Cell(f.vS1, p + 2, 3))                ' 김영업's second
+            Assert.Equal("+7", Cell(f.vS1, p + 2, 18))
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+
+    ''' <summary>진행.완료: 진행 leaves out F1 (100 of 100 shipped), 완료 lists it alone.</summary>
+    <Fact>
+    Public Sub ProductionOrderInfoFollowsTheShippingState()
+        PutOrders()
+        Dim main = LoginTests.StartMain("admin", "admin")
+        Try
+            Dim f = Open(Of P_RPT_PROCESSING_LIST_N_REMAINDER_DELI)(main, main.RPTNO_0021_PRCCD)
+            OnUi(Sub()
+                     f.OBJWCHK.SelectIndex = 1
+                     f.btnSearch.PerformClick()
+                 End Sub)
+            Assert.Equal("F2", Cell(f.vS1, 18, 6))
+            Assert.Equal("F3", Cell(f.vS1, 19, 6))
+            Assert.Equal("", Cell(f.vS1, 20, 6))
+            OnUi(Sub()
+                     f.OBJWCHK.SelectIndex = 2
+                     f.btnSearch.PerformClick()
+                 End Sub)
+            Assert.Equal("F1", Cell(f.vS1, 18, 6))
+            Assert.Equal("", Cell(f.vS1, 19, 6))
+            Assert.Empty(Messages)
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+
+    ''' <summary>Item 5: 0023 marks each order's processes under their headings (제직 column 20, 염색 column 22); 공정수 and
+    ''' 항목수 count them with the 14 and 12 order cells, and 합 계 counts each column; the window is named DELI_2.</summary>
+    <Fact>
+    Public Sub SalesProcessInfoMarksTheOrdersProcesses()
+        PutOrders()
+        Dim main = LoginTests.StartMain("admin", "admin")
+        Try
+            Dim f = Open(Of P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2)(main, main.RPTNO_0023_POTCD)
+            Assert.EndsWith("[P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2]", OnUi(Function() f.Text))
+            OnUi(Sub() f.btnSearch.PerformClick())
+            Assert.Empty(Messages)
+            Dim p = 18
+            Assert.Equal("제직", Cell(f.vS1, p - 1, 20))
+            Assert.Equal("염색", Cell(f.vS1, p - 1, 22))
+            Assert.Equal("F1", Cell(f.vS1, p, 5))
+            Assert.Equal("○", Cell(f.vS1, p, 20))
+            Assert.Equal("○", Cell(f.vS1, p, 22))
+            Assert.Equal("", Cell(f.vS1, p, 19))                    ' no 원사 row
+            Assert.Equal("16", Cell(f.vS1, p, 68))                  ' 공정수 14 + 2
+            Assert.Equal("14", Cell(f.vS1, p, 69))                  ' 항목수 12 + 2
+            Assert.Equal("○", Cell(f.vS1, p + 1, 20))               ' F2: 제직 only
+            Assert.Equal("", Cell(f.vS1, p + 1, 22))
+            Assert.Equal("15", Cell(f.vS1, p + 1, 68))
+            Assert.Equal("12", Cell(f.vS1, p + 2, 69))              ' F3: no process
+            Assert.Equal("합 계", Cell(f.vS1, p + 3, 1))
+            Assert.Equal("2", Cell(f.vS1, p + 3, 20))               ' two orders through 제직
+            Assert.Equal("1", Cell(f.vS1, p + 3, 22))
+            Assert.Equal("0", Cell(f.vS1, p + 3, 19))
+            Assert.Equal("45", Cell(f.vS1, p + 3, 68))              ' 16 + 15 + 14
+            Assert.Equal("39", Cell(f.vS1, p + 3, 69))              ' 14 + 13 + 12
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+End Class
