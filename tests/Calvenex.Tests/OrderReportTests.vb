@@ -21,14 +21,14 @@ Public Class OrderReportTests
     End Sub
 
     ''' <summary>Clicks the menu item and returns the report window it opened.</summary>
-    Private Shared Function Open(Of T As Form)(main As F_MAIN, item As ToolStripMenuItem) As T
+    Friend Shared Function Open(Of T As Form)(main As F_MAIN, item As ToolStripMenuItem) As T
         Return OnUi(Function()
                         item.PerformClick()
                         Return main.MdiChildren.OfType(Of T)().Last()
                     End Function)
     End Function
 
-    Private Shared Function Cell(s As FarPoint.Win.Spread.FpSpread, r As Integer, c As Integer) As String
+    Friend Shared Function Cell(s As FarPoint.Win.Spread.FpSpread, r As Integer, c As Integer) As String
         Return OnUi(Function() s.ActiveSheet.Cells(r, c).Text)
     End Function
 

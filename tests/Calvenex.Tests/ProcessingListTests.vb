@@ -1,5 +1,6 @@
 ' J22 (0021 생산 작지정보) and J23 (0023–0030 영업 공정정보/납기정보): one procedure, two windows and their templates.
 Imports Calvenex
+Imports Calvenex.Tests.OrderReportTests   ' Open (through the menu item), Cell
 
 Public Class ProcessingListTests
 
@@ -20,17 +21,6 @@ Public Class ProcessingListTests
             "('20240305', '1', 'PROD', 'F1', '2', '02', 60, 0), ('20240308', '1', 'PROD', 'F1', '3', '04', 48, 0), ('20240311', '1', 'OUT', 'F1', '4', '', 100, 1000), " &
             "('20240301', '1', 'ORDER', 'F2', '1', '', 50, 500), ('20240306', '1', 'PROD', 'F2', '2', '02', 20, 0), ('20240301', '1', 'ORDER', 'F3', '1', '', 7, 70)")
     End Sub
-
-    Private Shared Function Open(Of T As Form)(main As F_MAIN, item As ToolStripMenuItem) As T
-        Return OnUi(Function()
-                        item.PerformClick()
-                        Return main.MdiChildren.OfType(Of T)().Last()
-                    End Function)
-    End Function
-
-    Private Shared Function Cell(s As FarPoint.Win.Spread.FpSpread, r As Integer, c As Integer) As String
-        Return OnUi(Function() s.ActiveSheet.Cells(r, c).Text)
-    End Function
 
     ''' <summary>Item 4: 0021 lists the orders under the headings the window writes (영업순번, 생산담당, 영업담당,
     ''' 제직납기일), each in its delivery week ("24년11주" split on two lines), with its 출고 and signed 미출고.</summary>
