@@ -21,14 +21,14 @@ Public Class OrderReportTests
     End Sub
 
     ''' <summary>Clicks the menu item and returns the report window it opened.</summary>
-    Private Shared Function Open(Of T As Form)(main As F_MAIN, item As ToolStripMenuItem) As T
+    Friend Shared Function Open(Of T As Form)(main As F_MAIN, item As ToolStripMenuItem) As T
         Return OnUi(Function()
                         item.PerformClick()
                         Return main.MdiChildren.OfType(Of T)().Last()
                     End Function)
     End Function
 
-    Private Shared Function Cell(s As FarPoint.Win.Spread.FpSpread, r As Integer, c As Integer) As String
+    Friend Shared Function Cell(s As FarPoint.Win.Spread.FpSpread, r As Integer, c As Integer) As String
         Return OnUi(Function() s.ActiveSheet.Cells(r, c).Text)
     End Function
 
@@ -148,9 +148,9 @@ Public Class OrderReportTests
             OnUi(Sub() f.btnSearch.PerformClick())
             Assert.Empty(Messages)
             Dim p = 18
-            Assert.Equal("F1", Cell(f.vS1, p, 3))
-            Assert.Equal("2", Cell(f.vS1, p + 1, 2))           ' second order of the company's delivery week
-            Assert.Equal("+50", Cell(f.vS1, p + 1, 14))        ' a 미 column shows a positive value signed
+            Assert.Equal("F1", Cell(f.vS1, p, 6))
+            Assert.Equal("2", Cell(f.vS1, p + 1, 2))           ' second order of the delivery week
+            Assert.Equal("+50", Cell(f.vS1, p + 1, 18))        ' a 미 column shows a positive value signed
         Finally
             OnUi(Sub() main.Dispose())
         End Try
