@@ -1,5 +1,5 @@
-' J42, J43: the stock and payment invoices (P_RPT_SALES_BUYING_INVOICE, USP_PRT_ORDER_REPORT_2024_VER2), opened from
-' F_MAIN's menu items as the program joins them.
+' J42, J43: the stock and payment invoices of P_RPT_SALES_BUYING_INVOICE (USP_PRT_ORDER_REPORT_2024_VER2), each window
+' opened from its F_MAIN menu item and searched on today's rows.
 Imports Calvenex
 
 Public Class SalesInvoiceTests
@@ -8,9 +8,8 @@ Public Class SalesInvoiceTests
 
     Public Sub New()
         FreshDatabase()
-        Sql("INSERT INTO T_CUSTOMER (SJCODE, GCODE, GNAME) VALUES ('000000', 'C1', N'가나상사'), ('000000', 'C2', N'다라무역')")
-        Sql("INSERT INTO T_BUYER (SJCODE, BUYER, BNAME) VALUES ('000000', 'B1', N'바이어1')")
-        Sql("INSERT INTO T_ORDER (FILENO, PONO, STNO, GCODE, BUYER) VALUES ('F1', 'P1', 'S1', 'C1', 'B1'), ('F2', 'P2', 'S2', 'C2', 'B1')")
+        Sql("INSERT INTO T_CUSTOMER (SJCODE, GCODE, GNAME) VALUES ('000000', 'C1', N'가나상사'), ('000000', 'C2', N'다라무역') " &
+            "INSERT INTO T_ORDER (FILENO, PONO, STNO, GCODE) VALUES ('F1', 'P1', 'S1', 'C1'), ('F2', 'P2', 'S2', 'C2')")
         ' every kind on both sides today: sales (SB 1) of F1 for 가나상사, purchase (SB 2) of F2 from 다라무역
         Sql("INSERT INTO T_ORDER_INOUT (JDATE, SB, KIND, FILENO, SEQ, GCODE, PRCCD, QTY, AMT) VALUES " &
             "(@p0, '1', 'ORDER', 'F1', '1', 'C1', 'KNIT', 100, 1000), (@p0, '1', 'IN', 'F1', '1', 'C1', 'KNIT', 120, 300), " &
