@@ -707,7 +707,7 @@ ORDER BY O.STNO, O.FILENO
 GO
 
 -- P_RPT_SALES_BUYING_INVOICE report, and the closings of P_PROFIT_LOSS (@GUBN TOTAL / NOTIPGUMFAIL) and I_COMPUTER_MAGAM (STOCK).
--- Report: the order transactions of @SDATE..@EDATE of the kind @GUBN (ORDER NEED IN PROD OUT CUNGGU PAY; others = all), sales (@GUBUN1 1),
+-- Report: the order transactions of @SDATE..@EDATE of the kind @GUBN (ORDER NEED IN PROD OUT CUNGGU PAY; STOCK = IN less OUT; others = all), sales (@GUBUN1 1),
 -- buying (2) or both (3), per customer
 CREATE PROCEDURE USP_PRT_ORDER_REPORT_2024_VER2
     @WCHK NVARCHAR(4000) = '',
@@ -789,46 +789,41 @@ ELSE IF @GUBN = 'NOTIPGUMFAIL' AND @P28 = N'업무'
                               WHERE A.SB = '1' AND A.KIND IN ('CUNGGU', 'PAY') AND A.JDATE >= @SDATE AND A.JDATE <= @EDATE AND O.PSEL = T_PROFIT_LOSS.PSEL)
     WHERE JDATE = LEFT(@EDATE, 6)
 ELSE
-    -- the invoice: per day, customer and order the quantity and amount of the stage; SEL 3 the customer subtotals, 4 the total
-    SELECT SEL, JDATE, GKEY, FILENO, STNO, PONO, BNAME, PRCCD, QTY, AMT
+BEGIN
+    -- the invoice rows: the side and the kind (STOCK: IN less OUT, dated @EDATE), the 업체 @GCODE, BUYER, S/# and PO, the order's
+    -- 사업부 AREA, 부서 POTCD, 팀 TEAM and 담당 PERSON, 본작업 @P2 (the order's PSEL 1 or blank) and 샘플 @P3 (PSEL 2), 단가 유 @P24 1 (the
+    -- rows with an amount), 매입처 @P49 (a purchase row's supplier; a sales row's order bought from it); 과세 @P50 1 adds the VAT
+    SELECT CASE WHEN UPPER(@GUBN) = 'STOCK' THEN @EDATE ELSE A.JDATE END AS JDATE, ISNULL(C.GNAME, A.GCODE) AS GKEY, O.FILENO AS FILENO, ISNULL(O.STNO, '') AS STNO, ISNULL(O.PONO, '') AS PONO, ISNULL(B.BNAME, '') AS BNAME, A.PRCCD AS PRCCD,
+           CASE WHEN UPPER(@GUBN) = 'STOCK' AND A.KIND = 'OUT' THEN -A.QTY ELSE A.QTY END AS QTY,
+           CASE WHEN UPPER(@GUBN) = 'STOCK' AND A.KIND = 'OUT' THEN -A.AMT ELSE A.AMT END + CASE WHEN @P50 = '1' THEN A.VAT ELSE 0 END AS AMT
+    INTO #INV
+    FROM T_ORDER_INOUT A
+    JOIN T_ORDER O ON O.FILENO = A.FILENO
+    LEFT JOIN T_CUSTOMER C ON C.SJCODE = '000000' AND C.GCODE = A.GCODE
+    LEFT JOIN T_BUYER B ON B.SJCODE = '000000' AND B.BUYER = O.BUYER
+    WHERE A.JDATE >= @SDATE AND A.JDATE <= @EDATE
+      AND (@GUBUN1 = '3' OR (@GUBUN1 = '2' AND A.SB = '2') OR (@GUBUN1 <> '2' AND A.SB = '1'))
+      AND (UPPER(@GUBN) NOT IN ('ORDER', 'NEED', 'IN', 'PROD', 'OUT', 'CUNGGU', 'PAY', 'STOCK') OR A.KIND = UPPER(@GUBN) OR (UPPER(@GUBN) = 'STOCK' AND A.KIND IN ('IN', 'OUT')))
+      AND (@GCODE = '' OR A.GCODE = @GCODE) AND (@BUYER = '' OR O.BUYER = @BUYER)
+      AND O.STNO LIKE '%' + @STNO + '%' AND O.PONO LIKE '%' + @PONO + '%'
+      AND (ISNULL(@DEPT, '') = '' OR O.AREA = @DEPT) AND (ISNULL(@PART, '') = '' OR O.POTCD = @PART) AND (ISNULL(@TEAM, '') = '' OR O.TEAM = @TEAM)
+      AND (@PERSON_CODE = '' OR O.PERSON = @PERSON_CODE)
+      AND ((@P2 = '1' AND O.PSEL IN ('1', '')) OR (@P3 = '1' AND O.PSEL = '2'))
+      AND (@P24 <> '1' OR A.AMT <> 0)
+      AND (@P49 = '' OR (A.SB = '2' AND A.GCODE = @P49) OR (A.SB = '1' AND A.FILENO IN (SELECT FILENO FROM T_ORDER_INOUT WHERE SB = '2' AND GCODE = @P49)))
+    -- per day, customer and order the quantity, unit price and amount; SEL 3 the customer subtotals, 4 the total
+    SELECT SEL, JDATE, GKEY, FILENO, STNO, PONO, BNAME, PRCCD, QTY, CASE WHEN QTY = 0 THEN 0 ELSE ROUND(AMT / QTY, 2) END AS PRICE, AMT
     FROM (
-        SELECT 1 AS SEL, A.JDATE AS JDATE, ISNULL(C.GNAME, A.GCODE) AS GKEY, O.FILENO AS FILENO, ISNULL(O.STNO, '') AS STNO, ISNULL(O.PONO, '') AS PONO, ISNULL(B.BNAME, '') AS BNAME, A.PRCCD AS PRCCD, SUM(A.QTY) AS QTY, SUM(A.AMT) AS AMT, 0 AS ORD0, ISNULL(C.GNAME, A.GCODE) AS ORD1, 1 AS ORD2
-        FROM T_ORDER_INOUT A
-        JOIN T_ORDER O ON O.FILENO = A.FILENO
-        LEFT JOIN T_CUSTOMER C ON C.SJCODE = '000000' AND C.GCODE = A.GCODE
-        LEFT JOIN T_BUYER B ON B.SJCODE = '000000' AND B.BUYER = O.BUYER
-        WHERE A.JDATE >= @SDATE AND A.JDATE <= @EDATE
-          AND (@GUBUN1 = '3' OR (@GUBUN1 = '2' AND A.SB = '2') OR (@GUBUN1 <> '2' AND A.SB = '1'))
-          AND (UPPER(@GUBN) NOT IN ('ORDER', 'NEED', 'IN', 'PROD', 'OUT', 'CUNGGU', 'PAY') OR A.KIND = UPPER(@GUBN))
-          AND (@GCODE = '' OR A.GCODE = @GCODE) AND (@BUYER = '' OR O.BUYER = @BUYER)
-          AND O.STNO LIKE '%' + @STNO + '%' AND O.PONO LIKE '%' + @PONO + '%' AND (ISNULL(@DEPT, '') = '' OR O.POTCD = @DEPT)
-        GROUP BY A.JDATE, ISNULL(C.GNAME, A.GCODE), O.FILENO, O.STNO, O.PONO, ISNULL(B.BNAME, ''), A.PRCCD
+        SELECT 1 AS SEL, JDATE, GKEY, FILENO, STNO, PONO, BNAME, PRCCD, SUM(QTY) AS QTY, SUM(AMT) AS AMT, 0 AS ORD0, GKEY AS ORD1, 1 AS ORD2
+        FROM #INV GROUP BY JDATE, GKEY, FILENO, STNO, PONO, BNAME, PRCCD
         UNION ALL
-        SELECT 3, '', ISNULL(C.GNAME, A.GCODE), '', '', '', '', '', SUM(A.QTY), SUM(A.AMT), 0, ISNULL(C.GNAME, A.GCODE), 2
-        FROM T_ORDER_INOUT A
-        JOIN T_ORDER O ON O.FILENO = A.FILENO
-        LEFT JOIN T_CUSTOMER C ON C.SJCODE = '000000' AND C.GCODE = A.GCODE
-        LEFT JOIN T_BUYER B ON B.SJCODE = '000000' AND B.BUYER = O.BUYER
-        WHERE A.JDATE >= @SDATE AND A.JDATE <= @EDATE
-          AND (@GUBUN1 = '3' OR (@GUBUN1 = '2' AND A.SB = '2') OR (@GUBUN1 <> '2' AND A.SB = '1'))
-          AND (UPPER(@GUBN) NOT IN ('ORDER', 'NEED', 'IN', 'PROD', 'OUT', 'CUNGGU', 'PAY') OR A.KIND = UPPER(@GUBN))
-          AND (@GCODE = '' OR A.GCODE = @GCODE) AND (@BUYER = '' OR O.BUYER = @BUYER)
-          AND O.STNO LIKE '%' + @STNO + '%' AND O.PONO LIKE '%' + @PONO + '%' AND (ISNULL(@DEPT, '') = '' OR O.POTCD = @DEPT)
-        GROUP BY ISNULL(C.GNAME, A.GCODE)
+        SELECT 3, '', GKEY, '', '', '', '', '', SUM(QTY), SUM(AMT), 0, GKEY, 2 FROM #INV GROUP BY GKEY
         UNION ALL
-        SELECT 4, '', '', '', '', '', '', '', SUM(A.QTY), SUM(A.AMT), 1, '', 3
-        FROM T_ORDER_INOUT A
-        JOIN T_ORDER O ON O.FILENO = A.FILENO
-        LEFT JOIN T_CUSTOMER C ON C.SJCODE = '000000' AND C.GCODE = A.GCODE
-        LEFT JOIN T_BUYER B ON B.SJCODE = '000000' AND B.BUYER = O.BUYER
-        WHERE A.JDATE >= @SDATE AND A.JDATE <= @EDATE
-          AND (@GUBUN1 = '3' OR (@GUBUN1 = '2' AND A.SB = '2') OR (@GUBUN1 <> '2' AND A.SB = '1'))
-          AND (UPPER(@GUBN) NOT IN ('ORDER', 'NEED', 'IN', 'PROD', 'OUT', 'CUNGGU', 'PAY') OR A.KIND = UPPER(@GUBN))
-          AND (@GCODE = '' OR A.GCODE = @GCODE) AND (@BUYER = '' OR O.BUYER = @BUYER)
-          AND O.STNO LIKE '%' + @STNO + '%' AND O.PONO LIKE '%' + @PONO + '%' AND (ISNULL(@DEPT, '') = '' OR O.POTCD = @DEPT)
-        HAVING COUNT(*) > 0
+        SELECT 4, '', '', '', '', '', '', '', SUM(QTY), SUM(AMT), 1, '', 3 FROM #INV HAVING COUNT(*) > 0
     ) R
     ORDER BY ORD0, ORD1, ORD2, JDATE, FILENO, STNO, PONO, BNAME, PRCCD
+    DROP TABLE #INV
+END
 GO
 
 -- P_RPT_SALES_BUYING: the order transactions of @SDATE..@EDATE of the kind @GUBN, sales (@GUBUN1 1), buying (2) or both (3):
