@@ -1,5 +1,5 @@
 ' The modes the title or a 구분 choice picks in the stock and performance reports: J33's year and
-' week checks, the 영업/생산 and 관리 accounts of J35, J36 and J38, J40's comparisons.
+' week checks, the 영업/생산 and 관리 accounts of J35, J36 and J38, J40's comparisons and 작업구분 ticks.
 Imports Calvenex
 
 Public Class PerformanceModeTests
@@ -79,6 +79,7 @@ Public Class PerformanceModeTests
     <Fact>
     Public Sub J40_OrderQuantitiesAgainstCapacityAndLastYearsOrders()
         Sql("INSERT INTO T_PRODUCTION_EQUIPMENT (YYYYMM, PRCCD, PRCCD_NAME, CAPA_QTY, RUN_QTY, TARGET_QTY, TARGET_AMT) VALUES ('202403', '001', N'편직', 100, 60, 90, 8000), ('202503', '001', N'편직', 100, 80, 90, 9000)")
+        Sql("INSERT INTO T_ORDER (FILENO, PSEL) VALUES ('F0', '1'), ('F1', '1')")
         Sql("INSERT INTO T_ORDER_INOUT (JDATE, SB, KIND, FILENO, SEQ, PRCCD, QTY, AMT) VALUES ('20240305', '1', 'ORDER', 'F0', '1', '001', 40, 4000), ('20250310', '1', 'ORDER', 'F1', '1', '001', 50, 5000)")
         Dim main = LoginTests.StartMain("admin", "admin")
         Try
@@ -93,9 +94,39 @@ Public Class PerformanceModeTests
             Next
             Assert.Empty(Messages)
             ' capacity 100 against order quantities 40 (2024-03) and 50 (2025-03), though the hidden 금액/수량 sends 금액
-            Assert.Equal("1|월계|편직|1|100|40|-60|40.0%|100|50|-50|50.0%|0|+10|+10|+10.0%", PerformanceReportTests.Rows(orders.vS1, 20, 20, 0, 15)(0))
+            Assert.Equal("1|월계|편직|100|100|0|||40|50|+10|-60|-50|40.0%|50.0%|+10.0%", PerformanceReportTests.Rows(orders.vS1, 20, 20, 0, 15)(0))
             ' 2025: last year's orders 4,000 against this year's 5,000 = 125.0%; 2024: none in 2023 against 4,000
-            Assert.Equal("1|월계|편직|1|0|4,000|+4,000|0.0%|4,000|5,000|+1,000|125.0%|+4,000|+1,000|-3,000|+125.0%", PerformanceReportTests.Rows(lastYear.vS1, 20, 20, 0, 15)(0))
+            Assert.Equal("1|월계|편직|0|4,000|+4,000|||4,000|5,000|+1,000|+4,000|+1,000|0.0%|125.0%|+125.0%", PerformanceReportTests.Rows(lastYear.vS1, 20, 20, 0, 15)(0))
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub J40_WorkKindTicksKeepTheirOrders()
+        Sql("INSERT INTO T_PRODUCTION_EQUIPMENT (YYYYMM, PRCCD, PRCCD_NAME, TARGET_AMT) VALUES ('202503', '001', N'편직', 9000)")
+        Sql("INSERT INTO T_ORDER (FILENO, PSEL) VALUES ('F1', '1'), ('F2', '2')")          ' 본작업, 샘플
+        Sql("INSERT INTO T_ORDER_INOUT (JDATE, SB, KIND, FILENO, SEQ, PRCCD, QTY, AMT) VALUES ('20250310', '1', 'ORDER', 'F1', '1', '001', 50, 5000), ('20250320', '1', 'ORDER', 'F2', '1', '001', 20, 1500)")
+        Dim main = LoginTests.StartMain("admin", "admin")
+        Try
+            Dim f = PerformanceReportTests.Open(Of P_RPT_TARGET_SULBI)(main, Function(m) m.RPTNO_0264)
+            ' this year's orders and their % of the target 9,000, with the 작업구분 ticks given
+            Dim search = Function(work As Boolean, sample As Boolean) As String
+                             OnUi(Sub()
+                                      f.OBJYEAR.cboText.Text = "2025"
+                                      f.OBJMONTH.cboText.Text = "03"
+                                      f.OBJPSEL(0) = work
+                                      f.OBJPSEL(1) = sample
+                                      f.btnSearch.PerformClick()
+                                  End Sub)
+                             Dim r = PerformanceReportTests.Rows(f.vS1, 20, 20, 0, 15)(0).Split("|"c)
+                             Return r(9) & " " & r(14)
+                         End Function
+            Dim workOnly = search(True, False), sampleOnly = search(False, True), both = search(True, True)
+            Assert.Empty(Messages)
+            Assert.Equal("5,000 55.6%", workOnly)      ' 본작업 F1 5,000 / 9,000
+            Assert.Equal("1,500 16.7%", sampleOnly)    ' 샘플 F2 1,500 / 9,000
+            Assert.Equal("6,500 72.2%", both)          ' both 6,500 / 9,000
         Finally
             OnUi(Sub() main.Dispose())
         End Try
