@@ -162,11 +162,12 @@ Public Class PerformanceReportTests
         End Try
     End Sub
 
-    ''' <summary>Equipment of one process in 2024-03, 2025-02 and 2025-03, and an order of 2025-03.</summary>
+    ''' <summary>Equipment of one process in 2024-03, 2025-02 and 2025-03, and an order (본작업) of 2025-03.</summary>
     Private Shared Sub Equipment()
         For Each r In {New Object() {"202403", 100, 60, 90, 8000}, New Object() {"202502", 100, 70, 90, 9000}, New Object() {"202503", 100, 80, 90, 9000}}
             Sql("INSERT INTO T_PRODUCTION_EQUIPMENT (YYYYMM, PRCCD, PRCCD_NAME, CAPA_QTY, RUN_QTY, TARGET_QTY, TARGET_AMT) VALUES (@p0, '001', N'편직', @p1, @p2, @p3, @p4)", r)
         Next
+        Sql("INSERT INTO T_ORDER (FILENO, PSEL) VALUES ('F1', '1')")
         Sql("INSERT INTO T_ORDER_INOUT (JDATE, SB, KIND, FILENO, SEQ, PRCCD, QTY, AMT) VALUES ('20250310', '1', 'ORDER', 'F1', '1', '001', 50, 5000)")
     End Sub
 
@@ -217,9 +218,10 @@ Public Class PerformanceReportTests
             Dim orders = Open(Of P_RPT_TARGET_SULBI)(main, Function(m) m.RPTNO_0264)
             search(orders)
             Assert.Empty(Messages)
-            ' capacity against target quantity, and target against orders
-            Assert.Equal({"|||설비|||||목표|||||||", "1|월계|편직|1|100|90|-10|90.0%|100|90|-10|90.0%|0|0|0|0.0%"}, Rows(target.vS1, 16, 20, 0, 15).Where(Function(r, i) i = 0 OrElse i = 4))
-            Assert.Equal({"|||목표|||||수주|||||||", "1|월계|편직|1|8,000|0|-8,000|0.0%|9,000|5,000|-4,000|55.6%|+1,000|+5,000|+4,000|+55.6%"}, Rows(orders.vS1, 16, 20, 0, 15).Where(Function(r, i) i = 0 OrElse i = 4))
+            ' capacity against target quantity, and target against orders: the name the window writes over column 3 heads last
+            ' year's, this year's and the change of X, that over column 8 those of Y (columns 6 and 7 hidden); then Y - X, Y as % of X
+            Assert.Equal({"No|구분|공정|설비|||||목표|||차이||비율||", "1|월계|편직|100|100|0|||90|90|0|-10|-10|90.0%|90.0%|0.0%"}, Rows(target.vS1, 16, 20, 0, 15).Where(Function(r, i) i = 0 OrElse i = 4))
+            Assert.Equal({"No|구분|공정|목표|||||수주|||차이||비율||", "1|월계|편직|8,000|9,000|+1,000|||0|5,000|+5,000|-8,000|-4,000|0.0%|55.6%|+55.6%"}, Rows(orders.vS1, 16, 20, 0, 15).Where(Function(r, i) i = 0 OrElse i = 4))
             Assert.Contains("영업 목표대비 오더수주 현황", Rows(orders.vS1, 8, 8, 5, 5)(0))
             Assert.NotNull(Print(orders.tsbMain5))
         Finally
