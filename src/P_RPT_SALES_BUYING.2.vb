@@ -301,4 +301,14 @@ Partial Class P_RPT_SALES_BUYING
         Call XML_SET("1")
         Call COL_SET()
     End Sub
+
+    ''' <summary>
+    ''' A 구분 or 수량.금액 choice made by hand lays the grid out again for it, as Load does. Setting
+    ''' SelectIndex in code raises no SelectIndexChange, so the title choices at Load do not come here.
+    ''' </summary>
+    Private Sub OBJGUBUN_SelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles OBJQTYAMT_CHK.SelectIndexChange, objGUBUN1.SelectIndexChange, objGUBUN2.SelectIndexChange, objGUBUN3.SelectIndexChange, objGUBUN4.SelectIndexChange, objGUBUN5.SelectIndexChange, objGUBUN5_1.SelectIndexChange
+        Call XML_SET("")
+        Call COL_SET()
+        Call HEADER_SETTING("", 0, Nothing)
+    End Sub
 End Class

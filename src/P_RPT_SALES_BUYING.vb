@@ -20,14 +20,7 @@ Partial Public Class P_RPT_SALES_BUYING
 
     Dim Dsu01 As Integer
 
-    ''' <summary>
-    ''' Each As applies only to its own name: NUMCOL is Integer, rHEIGHT is Object.
-    ''' </summary>
-
     Dim dsT As DataTable
-    ''' <summary>
-    ''' The bounds are unset, so this stays Nothing until ReDim; indexing before that throws.
-    ''' </summary>
 
     Dim mPRCCD As String
 
