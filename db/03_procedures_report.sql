@@ -758,10 +758,17 @@ ELSE
     ORDER BY ORD0, ORD1, ORD2, JDATE, FILENO, STNO, PONO, BNAME, PRCCD
 GO
 
--- P_RPT_SALES_BUYING: the order transactions of @SDATE..@EDATE of the kind @GUBN, sales (@GUBUN1 1), buying (2) or both (3):
--- SEL 1 rows, 3 the group subtotals, 8 the grand total. The group is the customer; on the purchase and difference sides the
--- buyer (@P38 2) or the department (@P38 1), as the captions say. The detail kinds NOTIN, NOTOUTFAIL, NOTCUNGGU ... read the
--- rows of their stage (IN, OUT, CUNGGU; IPGUM = PAY).
+-- P_RPT_SALES_BUYING: the order movements (T_ORDER_INOUT) to @EDATE of the sales side (@GUBUN1 1), the purchase side (2) or both,
+-- sales, purchase and sales - purchase on one row (3, 차이), of the department @P28 (PRCCD 편직 KNIT, 염색 DYE, 나염 PRINT, 가공 PROCESS,
+-- 검사 INSPECT, 완성 COMPLETE; 업무 all), grouped by the breakdown @P38 (1 the order's department, 2 its buyer, 3 the vendor = the order's
+-- customer, 4 the movement's party, 5 the sales customer = the party of a sale, the order's customer of a purchase). @GUBN is the stage
+-- (ORDER NEED IN PROD OUT STOCK CUNGGU PAY; TOTAL or '' all; NOT- its 내역, -FAIL its open balance against its basis; IPGUM = PAY).
+-- A measure is a pair (quantity, amount), the amount alone when @P39 = 2, over P @SDATE..@EDATE, B before @SDATE or C to @EDATE; a
+-- return, defect or returned shipment is a negative row of its stage, a loss a LOSS row. The measures sit under the window's captions:
+-- the template's stage pairs 수주 필요 입고 생산 출고 재고 청구 결제 미결 (columns 7-24), or, where COL_SET writes captions over the
+-- last columns (purchase 입고 생산 출고 재고 청구 결제 and the 미청구/미지급 내역; 차이 but 수주), @N measures in those columns.
+-- 현황 (@P42 1): a row per group; 내역: a row per order and process with the group subtotals (SEL 3); SEL 8 the total. The values are
+-- text, blank where the layout has no measure.
 CREATE PROCEDURE USP_PRT_ORDER_REPORT_2024_VER2_TEST
     @WCHK NVARCHAR(4000) = '',
     @P2 NVARCHAR(4000) = '',
@@ -814,45 +821,122 @@ CREATE PROCEDURE USP_PRT_ORDER_REPORT_2024_VER2_TEST
     @P49 NVARCHAR(4000) = '',
     @P50 NVARCHAR(4000) = ''
 AS
-SELECT SEL, GKEY, FILENO, STNO, PONO, BNAME, PRCCD, ORDER_QTY, ORDER_AMT, NEED_QTY, NEED_AMT, IN_QTY, IN_AMT, PROD_QTY, PROD_AMT, OUT_QTY, OUT_AMT, STOCK_QTY, STOCK_AMT, CUNGGU_AMT, PAY_AMT, MIPAY_AMT
+DECLARE @STG NVARCHAR(20), @BAS NVARCHAR(20), @SB NVARCHAR(1), @PRC NVARCHAR(20), @N INT
+SET @STG = REPLACE(REPLACE(REPLACE(UPPER(@GUBN), 'NOT', ''), 'FAIL', ''), 'IPGUM', 'PAY')
+SET @SB = CASE WHEN @GUBUN1 = '2' THEN '2' ELSE '1' END
+SET @PRC = CASE @P28 WHEN N'편직' THEN 'KNIT' WHEN N'염색' THEN 'DYE' WHEN N'나염' THEN 'PRINT' WHEN N'가공' THEN 'PROCESS' WHEN N'검사' THEN 'INSPECT' WHEN N'완성' THEN 'COMPLETE' ELSE '' END
+-- the basis of the stage: of an open balance (미출고 미청구 미입금/미지급; 미처리 = 청구 - 결제) the stage it follows, else in 현황 the need
+-- or the work order, in 내역 the stage before
+SET @BAS = CASE WHEN @GUBN LIKE '%FAIL' THEN CASE @STG WHEN 'OUT' THEN 'ORDER' WHEN 'CUNGGU' THEN 'OUT' ELSE 'CUNGGU' END
+                WHEN @STG = 'TOTAL' THEN 'CUNGGU'
+                WHEN @P42 = '1' THEN CASE @STG WHEN 'IN' THEN 'NEED' ELSE 'ORDER' END
+                ELSE CASE @STG WHEN 'IN' THEN 'OUT' WHEN 'PROD' THEN 'IN' WHEN 'OUT' THEN 'PROD' WHEN 'CUNGGU' THEN 'OUT' ELSE 'CUNGGU' END END
+SET @N = CASE WHEN @GUBUN1 = '2' AND @GUBN IN ('NOTCUNGGUFAIL', 'NOTIPGUMFAIL') THEN 5
+              WHEN @GUBUN1 = '2' AND @GUBN NOT LIKE '%FAIL' AND @STG IN ('IN', 'PROD', 'OUT', 'STOCK') THEN 6
+              WHEN @GUBUN1 = '2' AND @GUBN NOT LIKE '%FAIL' AND @STG IN ('CUNGGU', 'PAY') THEN 5
+              WHEN @GUBUN1 = '3' AND @STG = 'STOCK' THEN 3
+              WHEN @GUBUN1 = '3' AND @STG IN ('NEED', 'IN', 'PROD', 'OUT', 'CUNGGU', 'PAY') THEN 6
+              ELSE 0 END
+-- the terms of the measures: measure I adds SG times the rows of side SB, kind KIND, time W and sign F ('' all, + or -)
+CREATE TABLE #M (I INT, SB NVARCHAR(1), KIND NVARCHAR(20), W NVARCHAR(1), F NVARCHAR(1), SG INT)
+IF @N = 0
+BEGIN
+    INSERT INTO #M (I, SB, KIND, W, F, SG) VALUES (1, @SB, 'ORDER', 'P', '', 1), (2, @SB, 'NEED', 'P', '', 1), (3, @SB, 'IN', 'P', '', 1), (4, @SB, 'PROD', 'P', '', 1),
+        (5, @SB, 'OUT', 'P', '', 1), (6, @SB, 'IN', 'P', '', 1), (6, @SB, 'OUT', 'P', '', -1), (6, @SB, 'LOSS', 'P', '', -1), (7, @SB, 'CUNGGU', 'P', '', 1), (8, @SB, 'PAY', 'P', '', 1),
+        (9, @SB, @BAS, 'C', '', 1), (9, @SB, CASE WHEN @STG = 'TOTAL' THEN 'PAY' ELSE @STG END, 'C', '', -1)
+    -- a stage its own pair; the stock its inputs, outputs and balance; an open balance its basis, its stage and 미결; all stages for
+    -- TOTAL, with 미결 for NOTTOTAL
+    DELETE FROM #M WHERE NOT ((I = 9 AND (@GUBN LIKE '%FAIL' OR @GUBN = 'NOTTOTAL'))
+                              OR (I < 9 AND (@STG IN ('TOTAL', '') OR (@STG = 'STOCK' AND I IN (3, 5, 6)) OR (I <> 6 AND (KIND = @STG OR (KIND = @BAS AND @GUBN LIKE '%FAIL'))))))
+    -- 차이 수주.작지: less the purchase side
+    INSERT INTO #M SELECT I, '2', KIND, W, F, -SG FROM #M WHERE @GUBUN1 = '3'
+END
+ELSE IF @GUBUN1 = '2' AND @STG = 'STOCK'
+    -- 전일재고, 입고, 사용, LOSS, 처리 (사용 + LOSS), 재고
+    INSERT INTO #M (I, SB, KIND, W, F, SG) VALUES (1, '2', 'IN', 'B', '', 1), (1, '2', 'OUT', 'B', '', -1), (1, '2', 'LOSS', 'B', '', -1), (2, '2', 'IN', 'P', '', 1), (3, '2', 'OUT', 'P', '', 1),
+        (4, '2', 'LOSS', 'P', '', 1), (5, '2', 'OUT', 'P', '', 1), (5, '2', 'LOSS', 'P', '', 1), (6, '2', 'IN', 'C', '', 1), (6, '2', 'OUT', 'C', '', -1), (6, '2', 'LOSS', 'C', '', -1)
+ELSE IF @GUBUN1 = '2' AND @N = 6
+    -- basis, stage (its positive rows), returns (its negative rows), stage, stage to date, basis to date less stage to date (미-)
+    INSERT INTO #M (I, SB, KIND, W, F, SG) VALUES (1, '2', @BAS, 'P', '', 1), (2, '2', @STG, 'P', '+', 1), (3, '2', @STG, 'P', '-', -1), (4, '2', @STG, 'P', '', 1),
+        (5, '2', @STG, 'C', '', 1), (6, '2', @BAS, 'C', '', 1), (6, '2', @STG, 'C', '', -1)
+ELSE IF @GUBUN1 = '2' AND @GUBN LIKE '%FAIL'
+    -- 미청구/미지급 내역: the open balance (계), spread by age below
+    INSERT INTO #M (I, SB, KIND, W, F, SG) VALUES (5, '2', @BAS, 'C', '', 1), (5, '2', @STG, 'C', '', -1)
+ELSE IF @GUBUN1 = '2'
+    -- 청구, 결제: basis, stage before the period, in it, to date, basis to date less stage to date (미-)
+    INSERT INTO #M (I, SB, KIND, W, F, SG) VALUES (1, '2', @BAS, 'P', '', 1), (2, '2', @STG, 'B', '', 1), (3, '2', @STG, 'P', '', 1), (4, '2', @STG, 'C', '', 1),
+        (5, '2', @BAS, 'C', '', 1), (5, '2', @STG, 'C', '', -1)
+ELSE IF @STG = 'STOCK'
+    -- 차이 재고: the sales stock, the purchase stock, sales less purchase
+    INSERT INTO #M (I, SB, KIND, W, F, SG) VALUES (1, '1', 'IN', 'P', '', 1), (1, '1', 'OUT', 'P', '', -1), (1, '1', 'LOSS', 'P', '', -1), (2, '2', 'IN', 'P', '', 1), (2, '2', 'OUT', 'P', '', -1),
+        (2, '2', 'LOSS', 'P', '', -1), (3, '1', 'IN', 'P', '', 1), (3, '1', 'OUT', 'P', '', -1), (3, '1', 'LOSS', 'P', '', -1), (3, '2', 'IN', 'P', '', -1), (3, '2', 'OUT', 'P', '', 1), (3, '2', 'LOSS', 'P', '', 1)
+ELSE
+    -- 차이: the sales stage, to date, the purchase stage, to date, sales less purchase in the period and to date
+    INSERT INTO #M (I, SB, KIND, W, F, SG) VALUES (1, '1', @STG, 'P', '', 1), (2, '1', @STG, 'C', '', 1), (3, '2', @STG, 'P', '', 1), (4, '2', @STG, 'C', '', 1),
+        (5, '1', @STG, 'P', '', 1), (5, '2', @STG, 'P', '', -1), (6, '1', @STG, 'C', '', 1), (6, '2', @STG, 'C', '', -1)
+-- the movements to @EDATE with their group (현황: the group alone)
+SELECT A.SB AS SB, CASE @P38 WHEN '1' THEN O.POTCD WHEN '2' THEN ISNULL(B.BNAME, O.BUYER) WHEN '3' THEN ISNULL(OC.GNAME, O.GCODE) WHEN '4' THEN ISNULL(C.GNAME, A.GCODE)
+       ELSE CASE WHEN A.SB = '1' THEN ISNULL(C.GNAME, A.GCODE) ELSE ISNULL(OC.GNAME, O.GCODE) END END AS GKEY,
+       CASE WHEN @P42 = '1' THEN '' ELSE O.FILENO END AS FILENO, CASE WHEN @P42 = '1' THEN '' ELSE O.STNO END AS STNO, CASE WHEN @P42 = '1' THEN '' ELSE O.PONO END AS PONO,
+       CASE WHEN @P42 = '1' THEN '' ELSE ISNULL(B.BNAME, '') END AS BNAME, CASE WHEN @P42 = '1' THEN '' ELSE A.PRCCD END AS PRCCD, A.KIND AS KIND, A.JDATE AS JDATE, A.QTY AS QTY, A.AMT AS AMT
+INTO #MV
+FROM T_ORDER_INOUT A
+JOIN T_ORDER O ON O.FILENO = A.FILENO
+LEFT JOIN T_CUSTOMER C ON C.SJCODE = '000000' AND C.GCODE = A.GCODE
+LEFT JOIN T_CUSTOMER OC ON OC.SJCODE = '000000' AND OC.GCODE = O.GCODE
+LEFT JOIN T_BUYER B ON B.SJCODE = '000000' AND B.BUYER = O.BUYER
+WHERE A.JDATE <= @EDATE AND (@PRC = '' OR A.PRCCD = @PRC)
+  AND (@GCODE = '' OR A.GCODE = @GCODE) AND (@BUYER = '' OR O.BUYER = @BUYER)
+  AND O.STNO LIKE '%' + @STNO + '%' AND O.PONO LIKE '%' + @PONO + '%' AND (ISNULL(@DEPT, '') = '' OR O.POTCD = @DEPT)
+-- the measures of each row
+SELECT 1 AS SEL, MV.GKEY AS ORD1, MV.GKEY AS GKEY, MV.FILENO AS FILENO, MV.STNO AS STNO, MV.PONO AS PONO, MV.BNAME AS BNAME, MV.PRCCD AS PRCCD, M.I AS I,
+       SUM(M.SG * MV.QTY) AS Q, SUM(M.SG * MV.AMT) AS A
+INTO #R
+FROM #MV MV
+JOIN #M M ON M.SB = MV.SB AND M.KIND = MV.KIND AND (M.W = 'C' OR (M.W = 'P' AND MV.JDATE >= @SDATE) OR (M.W = 'B' AND MV.JDATE < @SDATE))
+         AND (M.F = '' OR (M.F = '+' AND MV.QTY >= 0) OR (M.F = '-' AND MV.QTY < 0))
+GROUP BY MV.GKEY, MV.FILENO, MV.STNO, MV.PONO, MV.BNAME, MV.PRCCD, M.I
+-- 미청구/미지급 내역: the open balance by the months since the row's first basis: 정상 1-2, 당월 0, 장기 3-5, 악성 more
+INSERT INTO #R
+SELECT 1, R.ORD1, R.GKEY, R.FILENO, R.STNO, R.PONO, R.BNAME, R.PRCCD,
+       CASE WHEN ISNULL(G.AGE, 0) = 0 THEN 2 WHEN G.AGE <= 2 THEN 1 WHEN G.AGE <= 5 THEN 3 ELSE 4 END, R.Q, R.A
+FROM #R R
+LEFT JOIN (SELECT GKEY, FILENO, PRCCD, DATEDIFF(MONTH, MIN(JDATE), @EDATE) AS AGE FROM #MV WHERE SB = '2' AND KIND = @BAS GROUP BY GKEY, FILENO, PRCCD) G
+       ON G.GKEY = R.GKEY AND G.FILENO = R.FILENO AND G.PRCCD = R.PRCCD
+WHERE R.I = 5 AND @GUBUN1 = '2' AND @GUBN LIKE '%FAIL'
+-- the group subtotals (내역) and the total
+INSERT INTO #R SELECT 3, ORD1, GKEY + N' 계', '', '', '', '', '', I, Q, A FROM #R WHERE SEL = 1 AND @P42 <> '1'
+INSERT INTO #R SELECT 8, '', N'합계', '', '', '', '', '', I, Q, A FROM #R WHERE SEL = 1
+-- measure I: quantity in column QP, amount in AP
+SELECT SEL, GKEY, FILENO, STNO, PONO, BNAME, PRCCD, C7, C8, C9, C10, C11, C12, C13, C14, C15, C16, C17, C18, C19, C20, C21, C22, C23, C24
 FROM (
-    SELECT 1 AS SEL, CASE WHEN @GUBUN1 <> '1' AND @P38 = '2' THEN ISNULL(B.BNAME, O.BUYER) WHEN @GUBUN1 <> '1' AND @P38 = '1' THEN O.POTCD ELSE ISNULL(C.GNAME, A.GCODE) END AS GKEY, O.FILENO AS FILENO, O.STNO AS STNO, O.PONO AS PONO, ISNULL(B.BNAME, '') AS BNAME, A.PRCCD AS PRCCD, SUM(CASE WHEN A.KIND = 'ORDER' THEN A.QTY ELSE 0 END) AS ORDER_QTY, SUM(CASE WHEN A.KIND = 'ORDER' THEN A.AMT ELSE 0 END) AS ORDER_AMT, SUM(CASE WHEN A.KIND = 'NEED' THEN A.QTY ELSE 0 END) AS NEED_QTY, SUM(CASE WHEN A.KIND = 'NEED' THEN A.AMT ELSE 0 END) AS NEED_AMT, SUM(CASE WHEN A.KIND = 'IN' THEN A.QTY ELSE 0 END) AS IN_QTY, SUM(CASE WHEN A.KIND = 'IN' THEN A.AMT ELSE 0 END) AS IN_AMT, SUM(CASE WHEN A.KIND = 'PROD' THEN A.QTY ELSE 0 END) AS PROD_QTY, SUM(CASE WHEN A.KIND = 'PROD' THEN A.AMT ELSE 0 END) AS PROD_AMT, SUM(CASE WHEN A.KIND = 'OUT' THEN A.QTY ELSE 0 END) AS OUT_QTY, SUM(CASE WHEN A.KIND = 'OUT' THEN A.AMT ELSE 0 END) AS OUT_AMT, SUM(CASE WHEN A.KIND = 'IN' THEN A.QTY WHEN A.KIND = 'OUT' THEN -A.QTY ELSE 0 END) AS STOCK_QTY, SUM(CASE WHEN A.KIND = 'IN' THEN A.AMT WHEN A.KIND = 'OUT' THEN -A.AMT ELSE 0 END) AS STOCK_AMT, SUM(CASE WHEN A.KIND = 'CUNGGU' THEN A.AMT ELSE 0 END) AS CUNGGU_AMT, SUM(CASE WHEN A.KIND = 'PAY' THEN A.AMT ELSE 0 END) AS PAY_AMT, SUM(CASE WHEN A.KIND = 'CUNGGU' THEN A.AMT WHEN A.KIND = 'PAY' THEN -A.AMT ELSE 0 END) AS MIPAY_AMT, 0 AS ORD0, CASE WHEN @GUBUN1 <> '1' AND @P38 = '2' THEN ISNULL(B.BNAME, O.BUYER) WHEN @GUBUN1 <> '1' AND @P38 = '1' THEN O.POTCD ELSE ISNULL(C.GNAME, A.GCODE) END AS ORD1, 1 AS ORD2
-    FROM T_ORDER_INOUT A
-    JOIN T_ORDER O ON O.FILENO = A.FILENO
-    LEFT JOIN T_CUSTOMER C ON C.SJCODE = '000000' AND C.GCODE = A.GCODE
-    LEFT JOIN T_BUYER B ON B.SJCODE = '000000' AND B.BUYER = O.BUYER
-    WHERE A.JDATE >= @SDATE AND A.JDATE <= @EDATE
-      AND (@GUBUN1 = '3' OR (@GUBUN1 = '2' AND A.SB = '2') OR (@GUBUN1 <> '2' AND A.SB = '1'))
-      AND (REPLACE(REPLACE(REPLACE(UPPER(@GUBN), 'NOT', ''), 'FAIL', ''), 'IPGUM', 'PAY') NOT IN ('ORDER', 'NEED', 'IN', 'PROD', 'OUT', 'CUNGGU', 'PAY') OR A.KIND = REPLACE(REPLACE(REPLACE(UPPER(@GUBN), 'NOT', ''), 'FAIL', ''), 'IPGUM', 'PAY'))
-      AND (@GCODE = '' OR A.GCODE = @GCODE) AND (@BUYER = '' OR O.BUYER = @BUYER)
-      AND O.STNO LIKE '%' + @STNO + '%' AND O.PONO LIKE '%' + @PONO + '%' AND (ISNULL(@DEPT, '') = '' OR O.POTCD = @DEPT)
-    GROUP BY CASE WHEN @GUBUN1 <> '1' AND @P38 = '2' THEN ISNULL(B.BNAME, O.BUYER) WHEN @GUBUN1 <> '1' AND @P38 = '1' THEN O.POTCD ELSE ISNULL(C.GNAME, A.GCODE) END, O.FILENO, O.STNO, O.PONO, ISNULL(B.BNAME, ''), A.PRCCD
-    UNION ALL
-    SELECT 3, CASE WHEN @GUBUN1 <> '1' AND @P38 = '2' THEN ISNULL(B.BNAME, O.BUYER) WHEN @GUBUN1 <> '1' AND @P38 = '1' THEN O.POTCD ELSE ISNULL(C.GNAME, A.GCODE) END + N' 계', '', '', '', '', '', SUM(CASE WHEN A.KIND = 'ORDER' THEN A.QTY ELSE 0 END), SUM(CASE WHEN A.KIND = 'ORDER' THEN A.AMT ELSE 0 END), SUM(CASE WHEN A.KIND = 'NEED' THEN A.QTY ELSE 0 END), SUM(CASE WHEN A.KIND = 'NEED' THEN A.AMT ELSE 0 END), SUM(CASE WHEN A.KIND = 'IN' THEN A.QTY ELSE 0 END), SUM(CASE WHEN A.KIND = 'IN' THEN A.AMT ELSE 0 END), SUM(CASE WHEN A.KIND = 'PROD' THEN A.QTY ELSE 0 END), SUM(CASE WHEN A.KIND = 'PROD' THEN A.AMT ELSE 0 END), SUM(CASE WHEN A.KIND = 'OUT' THEN A.QTY ELSE 0 END), SUM(CASE WHEN A.KIND = 'OUT' THEN A.AMT ELSE 0 END), SUM(CASE WHEN A.KIND = 'IN' THEN A.QTY WHEN A.KIND = 'OUT' THEN -A.QTY ELSE 0 END), SUM(CASE WHEN A.KIND = 'IN' THEN A.AMT WHEN A.KIND = 'OUT' THEN -A.AMT ELSE 0 END), SUM(CASE WHEN A.KIND = 'CUNGGU' THEN A.AMT ELSE 0 END), SUM(CASE WHEN A.KIND = 'PAY' THEN A.AMT ELSE 0 END), SUM(CASE WHEN A.KIND = 'CUNGGU' THEN A.AMT WHEN A.KIND = 'PAY' THEN -A.AMT ELSE 0 END), 0, CASE WHEN @GUBUN1 <> '1' AND @P38 = '2' THEN ISNULL(B.BNAME, O.BUYER) WHEN @GUBUN1 <> '1' AND @P38 = '1' THEN O.POTCD ELSE ISNULL(C.GNAME, A.GCODE) END, 2
-    FROM T_ORDER_INOUT A
-    JOIN T_ORDER O ON O.FILENO = A.FILENO
-    LEFT JOIN T_CUSTOMER C ON C.SJCODE = '000000' AND C.GCODE = A.GCODE
-    LEFT JOIN T_BUYER B ON B.SJCODE = '000000' AND B.BUYER = O.BUYER
-    WHERE A.JDATE >= @SDATE AND A.JDATE <= @EDATE
-      AND (@GUBUN1 = '3' OR (@GUBUN1 = '2' AND A.SB = '2') OR (@GUBUN1 <> '2' AND A.SB = '1'))
-      AND (REPLACE(REPLACE(REPLACE(UPPER(@GUBN), 'NOT', ''), 'FAIL', ''), 'IPGUM', 'PAY') NOT IN ('ORDER', 'NEED', 'IN', 'PROD', 'OUT', 'CUNGGU', 'PAY') OR A.KIND = REPLACE(REPLACE(REPLACE(UPPER(@GUBN), 'NOT', ''), 'FAIL', ''), 'IPGUM', 'PAY'))
-      AND (@GCODE = '' OR A.GCODE = @GCODE) AND (@BUYER = '' OR O.BUYER = @BUYER)
-      AND O.STNO LIKE '%' + @STNO + '%' AND O.PONO LIKE '%' + @PONO + '%' AND (ISNULL(@DEPT, '') = '' OR O.POTCD = @DEPT)
-    GROUP BY CASE WHEN @GUBUN1 <> '1' AND @P38 = '2' THEN ISNULL(B.BNAME, O.BUYER) WHEN @GUBUN1 <> '1' AND @P38 = '1' THEN O.POTCD ELSE ISNULL(C.GNAME, A.GCODE) END
-    UNION ALL
-    SELECT 8, N'합계', '', '', '', '', '', SUM(CASE WHEN A.KIND = 'ORDER' THEN A.QTY ELSE 0 END), SUM(CASE WHEN A.KIND = 'ORDER' THEN A.AMT ELSE 0 END), SUM(CASE WHEN A.KIND = 'NEED' THEN A.QTY ELSE 0 END), SUM(CASE WHEN A.KIND = 'NEED' THEN A.AMT ELSE 0 END), SUM(CASE WHEN A.KIND = 'IN' THEN A.QTY ELSE 0 END), SUM(CASE WHEN A.KIND = 'IN' THEN A.AMT ELSE 0 END), SUM(CASE WHEN A.KIND = 'PROD' THEN A.QTY ELSE 0 END), SUM(CASE WHEN A.KIND = 'PROD' THEN A.AMT ELSE 0 END), SUM(CASE WHEN A.KIND = 'OUT' THEN A.QTY ELSE 0 END), SUM(CASE WHEN A.KIND = 'OUT' THEN A.AMT ELSE 0 END), SUM(CASE WHEN A.KIND = 'IN' THEN A.QTY WHEN A.KIND = 'OUT' THEN -A.QTY ELSE 0 END), SUM(CASE WHEN A.KIND = 'IN' THEN A.AMT WHEN A.KIND = 'OUT' THEN -A.AMT ELSE 0 END), SUM(CASE WHEN A.KIND = 'CUNGGU' THEN A.AMT ELSE 0 END), SUM(CASE WHEN A.KIND = 'PAY' THEN A.AMT ELSE 0 END), SUM(CASE WHEN A.KIND = 'CUNGGU' THEN A.AMT WHEN A.KIND = 'PAY' THEN -A.AMT ELSE 0 END), 1, '', 3
-    FROM T_ORDER_INOUT A
-    JOIN T_ORDER O ON O.FILENO = A.FILENO
-    LEFT JOIN T_CUSTOMER C ON C.SJCODE = '000000' AND C.GCODE = A.GCODE
-    LEFT JOIN T_BUYER B ON B.SJCODE = '000000' AND B.BUYER = O.BUYER
-    WHERE A.JDATE >= @SDATE AND A.JDATE <= @EDATE
-      AND (@GUBUN1 = '3' OR (@GUBUN1 = '2' AND A.SB = '2') OR (@GUBUN1 <> '2' AND A.SB = '1'))
-      AND (REPLACE(REPLACE(REPLACE(UPPER(@GUBN), 'NOT', ''), 'FAIL', ''), 'IPGUM', 'PAY') NOT IN ('ORDER', 'NEED', 'IN', 'PROD', 'OUT', 'CUNGGU', 'PAY') OR A.KIND = REPLACE(REPLACE(REPLACE(UPPER(@GUBN), 'NOT', ''), 'FAIL', ''), 'IPGUM', 'PAY'))
-      AND (@GCODE = '' OR A.GCODE = @GCODE) AND (@BUYER = '' OR O.BUYER = @BUYER)
-      AND O.STNO LIKE '%' + @STNO + '%' AND O.PONO LIKE '%' + @PONO + '%' AND (ISNULL(@DEPT, '') = '' OR O.POTCD = @DEPT)
-    HAVING COUNT(*) > 0
-) R
-ORDER BY ORD0, ORD1, ORD2, FILENO, STNO, PONO, BNAME, PRCCD
+    SELECT SEL, CASE WHEN SEL = 8 THEN 1 ELSE 0 END AS ORD0, ORD1, GKEY, FILENO, STNO, PONO, BNAME, PRCCD,
+           ISNULL(FORMAT(SUM(CASE WHEN QP = 7 THEN Q WHEN AP = 7 THEN A END) + 0, '0.##'), '') AS C7,
+           ISNULL(FORMAT(SUM(CASE WHEN QP = 8 THEN Q WHEN AP = 8 THEN A END) + 0, '0.##'), '') AS C8,
+           ISNULL(FORMAT(SUM(CASE WHEN QP = 9 THEN Q WHEN AP = 9 THEN A END) + 0, '0.##'), '') AS C9,
+           ISNULL(FORMAT(SUM(CASE WHEN QP = 10 THEN Q WHEN AP = 10 THEN A END) + 0, '0.##'), '') AS C10,
+           ISNULL(FORMAT(SUM(CASE WHEN QP = 11 THEN Q WHEN AP = 11 THEN A END) + 0, '0.##'), '') AS C11,
+           ISNULL(FORMAT(SUM(CASE WHEN QP = 12 THEN Q WHEN AP = 12 THEN A END) + 0, '0.##'), '') AS C12,
+           ISNULL(FORMAT(SUM(CASE WHEN QP = 13 THEN Q WHEN AP = 13 THEN A END) + 0, '0.##'), '') AS C13,
+           ISNULL(FORMAT(SUM(CASE WHEN QP = 14 THEN Q WHEN AP = 14 THEN A END) + 0, '0.##'), '') AS C14,
+           ISNULL(FORMAT(SUM(CASE WHEN QP = 15 THEN Q WHEN AP = 15 THEN A END) + 0, '0.##'), '') AS C15,
+           ISNULL(FORMAT(SUM(CASE WHEN QP = 16 THEN Q WHEN AP = 16 THEN A END) + 0, '0.##'), '') AS C16,
+           ISNULL(FORMAT(SUM(CASE WHEN QP = 17 THEN Q WHEN AP = 17 THEN A END) + 0, '0.##'), '') AS C17,
+           ISNULL(FORMAT(SUM(CASE WHEN QP = 18 THEN Q WHEN AP = 18 THEN A END) + 0, '0.##'), '') AS C18,
+           ISNULL(FORMAT(SUM(CASE WHEN QP = 19 THEN Q WHEN AP = 19 THEN A END) + 0, '0.##'), '') AS C19,
+           ISNULL(FORMAT(SUM(CASE WHEN QP = 20 THEN Q WHEN AP = 20 THEN A END) + 0, '0.##'), '') AS C20,
+           ISNULL(FORMAT(SUM(CASE WHEN QP = 21 THEN Q WHEN AP = 21 THEN A END) + 0, '0.##'), '') AS C21,
+           ISNULL(FORMAT(SUM(CASE WHEN QP = 22 THEN Q WHEN AP = 22 THEN A END) + 0, '0.##'), '') AS C22,
+           ISNULL(FORMAT(SUM(CASE WHEN QP = 23 THEN Q WHEN AP = 23 THEN A END) + 0, '0.##'), '') AS C23,
+           ISNULL(FORMAT(SUM(CASE WHEN QP = 24 THEN Q WHEN AP = 24 THEN A END) + 0, '0.##'), '') AS C24
+    FROM (SELECT R.*, CASE WHEN @P39 = '2' THEN 0 WHEN @N = 0 THEN 5 + 2 * I ELSE 23 - 2 * @N + 2 * I END AS QP,
+                 CASE WHEN @N = 0 THEN 6 + 2 * I WHEN @P39 = '2' THEN 24 - @N + I ELSE 24 - 2 * @N + 2 * I END AS AP FROM #R R) X
+    GROUP BY SEL, ORD1, GKEY, FILENO, STNO, PONO, BNAME, PRCCD
+) Y
+ORDER BY ORD0, ORD1, SEL, FILENO, STNO, PONO, BNAME, PRCCD
+DROP TABLE #R
+DROP TABLE #MV
+DROP TABLE #M
 GO
 
 -- P_RPT_PO: PO receipts (T_PO_IN) of the month of @SDATE up to @EDATE per department / buyer / vendor / sales customer (@GUBUN2 1-4)
