@@ -30,9 +30,9 @@ Public Class SalesReportTests
         Return cols.Select(Function(c) sh.Cells(r, c).Text.Trim()).ToArray()
     End Function
 
-    ''' <summary>J44: a sales input detail lists the period's sales inputs per customer, with the subtotal and total lines styled.</summary>
+    ''' <summary>J44: a sales input detail by buyer lists the period's sales inputs per buyer (both orders are 바이어1's), with the subtotal and total lines styled.</summary>
     <Fact>
-    Public Sub SalesInputDetailListsTheInputsPerCustomer()
+    Public Sub SalesInputDetailListsTheInputsPerBuyer()
         Move("1", "IN", "F1", "C1", "KNIT", 120, 300)
         Move("1", "IN", "F2", "C2", "KNIT", 80, 200)
         Move("1", "OUT", "F1", "C1", "KNIT", 50, 100)
@@ -45,15 +45,15 @@ Public Class SalesReportTests
                      Assert.StartsWith("매출_바이어별_편직부_입고_내역", f.Text)
                      f.btnSearch.PerformClick()
                      Dim sh = f.vS1.ActiveSheet
-                     Assert.Equal(23, sh.RowCount)
+                     Assert.Equal(22, sh.RowCount)
                      Assert.Equal("매출업체", sh.Cells(16, 1).Text)
-                     Assert.Equal({"가나상사", "F1", "S1", "P1", "바이어1", "KNIT", "120"}, Texts(sh, 18, 1, 2, 3, 4, 5, 6, 11))
+                     Assert.Equal({"바이어1", "F1", "S1", "P1", "바이어1", "KNIT", "120"}, Texts(sh, 18, 1, 2, 3, 4, 5, 6, 11))
                      Assert.Equal("", sh.Cells(18, 15).Text.Trim())             ' no output: the kind is 입고
-                     Assert.Equal("계", sh.Cells(19, 4).Text)
-                     Assert.Equal(M_CTR.cRPTETOT4, sh.Cells(19, 4).BackColor)
-                     Assert.Equal({"다라무역", "80"}, Texts(sh, 20, 1, 11))
-                     Assert.Equal({"전체합계", "200"}, Texts(sh, 22, 1, 11))
-                     Assert.Equal(M_CTR.cRPTETOT3, sh.Cells(22, 0).BackColor)
+                     Assert.Equal({"바이어1", "F2", "80"}, Texts(sh, 19, 1, 2, 11))
+                     Assert.Equal({"계", "200"}, Texts(sh, 20, 4, 11))
+                     Assert.Equal(M_CTR.cRPTETOT4, sh.Cells(20, 4).BackColor)
+                     Assert.Equal({"전체합계", "200"}, Texts(sh, 21, 1, 11))
+                     Assert.Equal(M_CTR.cRPTETOT3, sh.Cells(21, 0).BackColor)
                      Assert.Contains("입고 내역", sh.Cells(9, 5).Text)
                  End Sub)
             Assert.Empty(Messages)
@@ -98,10 +98,10 @@ Public Class SalesReportTests
                      Assert.StartsWith("매입_바이어별_편직부_입고_내역", f.Text)
                      f.btnSearch.PerformClick()
                      Dim sh = f.vS1.ActiveSheet
-                     Assert.Equal({"바이어", "출고량", "미입고량"}, Texts(sh, 16, 1, 10, 21))
+                     Assert.Equal({"바이어", "출고량", "입고량", "미입고량"}, Texts(sh, 16, 1, 13, 15, 24))
                      Assert.Equal(21, sh.RowCount)
-                     Assert.Equal({"바이어1", "F1", "40"}, Texts(sh, 18, 1, 2, 11))      ' grouped by the buyer, as the caption says
-                     Assert.Equal({"전체합계", "40"}, Texts(sh, 20, 1, 11))
+                     Assert.Equal({"바이어1", "F1", "40"}, Texts(sh, 18, 1, 2, 15))      ' grouped by the buyer, as the caption says
+                     Assert.Equal({"전체합계", "40"}, Texts(sh, 20, 1, 15))
                  End Sub)
             Assert.Empty(Messages)
         Finally
@@ -121,12 +121,13 @@ Public Class SalesReportTests
             OnUi(Sub()
                      f.btnSearch.PerformClick()
                      Dim sh = f.vS1.ActiveSheet
-                     Assert.Equal({"수주량", "100", "1000", ""}, {sh.Cells(16, 7).Text, sh.Cells(18, 7).Text.Trim(), sh.Cells(18, 8).Text.Trim(), sh.Cells(18, 11).Text.Trim()})
-                     Assert.Equal({"전체합계", "160"}, Texts(sh, 22, 1, 7))
+                     ' 현황 by buyer: one row, both orders being 바이어1's (100 + 60)
+                     Assert.Equal({"수주량", "160", "1600", ""}, {sh.Cells(16, 7).Text, sh.Cells(18, 7).Text.Trim(), sh.Cells(18, 8).Text.Trim(), sh.Cells(18, 11).Text.Trim()})
+                     Assert.Equal({"전체합계", "160"}, Texts(sh, 19, 1, 7))
                      f.objGCODE.Code = "C2"
                      f.btnSearch.PerformClick()
-                     Assert.Equal(21, sh.RowCount)
-                     Assert.Equal({"다라무역", "60"}, Texts(sh, 18, 1, 7))
+                     Assert.Equal(20, sh.RowCount)
+                     Assert.Equal({"바이어1", "60"}, Texts(sh, 18, 1, 7))
                      f.objGCODE.Code = "C9"
                      f.btnSearch.PerformClick()
                      Assert.Equal("", sh.Cells(18, 1).Text.Trim())
@@ -174,7 +175,7 @@ Public Class SalesReportTests
         End Try
     End Sub
 
-    ''' <summary>J48: a sales/purchase difference reads both sides of the stage; its captions follow the breakdown.</summary>
+    ''' <summary>J48: a sales/purchase difference puts both sides of the stage and sales - purchase on the order's row; its captions follow the breakdown.</summary>
     <Fact>
     Public Sub DifferenceReadsBothSides()
         Move("1", "IN", "F1", "C1", "KNIT", 50, 500)
@@ -186,8 +187,8 @@ Public Class SalesReportTests
                      Assert.StartsWith("차이_바이어별_편직부_입고.입고_내역", f.Text)
                      f.btnSearch.PerformClick()
                      Dim sh = f.vS1.ActiveSheet
-                     Assert.Equal({"바이어", "차이량누계"}, {sh.Cells(15, 1).Text, sh.Cells(16, 21).Text})
-                     Assert.Equal({"바이어1", "70"}, Texts(sh, 18, 1, 11))
+                     Assert.Equal({"바이어", "차이량누계"}, {sh.Cells(15, 1).Text, sh.Cells(16, 24).Text})
+                     Assert.Equal({"바이어1", "50", "20", "30"}, Texts(sh, 18, 1, 13, 17, 21))    ' 50 - 20
                  End Sub)
             Assert.Empty(Messages)
         Finally

@@ -1,0 +1,223 @@
+' J44 to J48 (P_RPT_SALES_BUYING, USP_PRT_ORDER_REPORT_2024_VER2_TEST): the 구분 choices made by hand, the breakdowns, the open
+' balances, the purchase and 차이 layouts, 현황 and 내역, the department and 수량.금액, opened from F_MAIN's menu items.
+Imports Calvenex
+
+Public Class SalesDetailTests
+
+    Private ReadOnly Today As String = Now.ToString("yyyyMMdd")
+    ''' <summary>Four months back: before the window's period (a month back from today).</summary>
+    Private ReadOnly Earlier As String = Now.AddMonths(-4).ToString("yyyyMMdd")
+
+    ' 3 customers, 2 buyers, orders F1 (가나상사, 바이어1), F2 (다라무역, 바이어2), F3 (가나상사, 바이어2)
+    Public Sub New()
+        FreshDatabase()
+        Sql("INSERT INTO T_CUSTOMER (SJCODE, GCODE, GNAME) VALUES ('000000', 'C1', N'가나상사'), ('000000', 'C2', N'다라무역'), ('000000', 'C3', N'마바섬유')")
+        Sql("INSERT INTO T_BUYER (SJCODE, BUYER, BNAME) VALUES ('000000', 'B1', N'바이어1'), ('000000', 'B2', N'바이어2')")
+        Sql("INSERT INTO T_ORDER (FILENO, PONO, STNO, GCODE, BUYER) VALUES ('F1', 'P1', 'S1', 'C1', 'B1'), ('F2', 'P2', 'S2', 'C2', 'B2'), ('F3', 'P3', 'S3', 'C1', 'B2')")
+    End Sub
+
+    ''' <summary>A movement of the sales (1) or purchase (2) side; the party is the customer of a sale, the supplier of a purchase.</summary>
+    Private Sub Move(sb As String, kind As String, fileno As String, party As String, qty As Double, amt As Double, Optional jdate As String = Nothing, Optional prccd As String = "KNIT")
+        Sql("INSERT INTO T_ORDER_INOUT (JDATE, SB, KIND, FILENO, SEQ, GCODE, PRCCD, QTY, AMT) VALUES (@p0, @p1, @p2, @p3, @p4, @p5, @p6, @p7, @p8)",
+            If(jdate, Today), sb, kind, fileno, Guid.NewGuid().ToString("N").Substring(0, 8), party, prccd, qty, amt)
+    End Sub
+
+    ''' <summary>The period's sales inputs: F1 120 and F3 30 of 가나상사, F2 80 of 다라무역 (amounts 300, 90, 200).</summary>
+    Private Sub SalesInputs()
+        Move("1", "IN", "F1", "C1", 120, 300)
+        Move("1", "IN", "F2", "C2", 80, 200)
+        Move("1", "IN", "F3", "C1", 30, 90)
+    End Sub
+
+    ''' <summary>Opens the menu item's window and runs its search.</summary>
+    Private Shared Function Search(main As F_MAIN, item As ToolStripMenuItem) As P_RPT_SALES_BUYING
+        Return OnUi(Function()
+                        item.PerformClick()
+                        Dim f = main.MdiChildren.OfType(Of P_RPT_SALES_BUYING)().Last()
+                        f.btnSearch.PerformClick()
+                        Return f
+                    End Function)
+    End Function
+
+    ''' <summary>Clicks a choice of a RadioSelect with the mouse, as a user does (the click raises SelectIndexChange).</summary>
+    Private Shared Sub Click(choices As RadioSelect, text As String)
+        OnUi(Sub()
+                 Dim rb = choices.Controls(0).Controls.OfType(Of RadioButton)().First(Function(b) b.Text = text)
+                 GetType(RadioButton).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(rb, {New MouseEventArgs(MouseButtons.Left, 1, 1, 1, 0)})
+             End Sub)
+    End Sub
+
+    ''' <summary>The texts of row r's cells in the given columns.</summary>
+    Private Shared Function Cells(f As P_RPT_SALES_BUYING, r As Integer, ParamArray cols() As Integer) As String()
+        Return OnUi(Function() cols.Select(Function(c) f.vS1.ActiveSheet.Cells(r, c).Text.Trim()).ToArray())
+    End Function
+
+    ''' <summary>Issue 25: a 구분 chosen by hand lays the grid out for it: 출고 its captions and OUT rows, 매입 입고 the purchase captions.</summary>
+    <Fact>
+    Public Sub AKindChosenByHandLaysTheGridOutForIt()
+        Move("1", "IN", "F1", "C1", 120, 300)
+        Move("1", "OUT", "F1", "C1", 50, 100)
+        Dim main = LoginTests.StartMain("admin", "admin")
+        Try
+            Dim f = Search(main, main.RPTNO_0298_SALES_BUYER_KNIT_ALL_STORAGEINPUT_DETAIL)
+            Assert.Equal({"출고량", "120"}, {Cells(f, 16, 9)(0), Cells(f, 18, 11)(0)})      ' 입고 내역: COL_SET names the basis 출고
+            Click(f.objGUBUN5, "출고")
+            Assert.Equal({"필요량", "출고량", "출고금"}, Cells(f, 16, 9, 15, 16))
+            Assert.EndsWith("출고 내역", Cells(f, 9, 5)(0))
+            OnUi(Sub() f.btnSearch.PerformClick())
+            Assert.Equal({"바이어1", "F1", "", "50", "100"}, Cells(f, 18, 1, 2, 11, 15, 16))
+            Click(f.objGUBUN1, "매입")
+            Click(f.objGUBUN5_1, "입고")
+            Assert.Equal({"바이어", "수주량", "출고량", "입고량", "미입고량"}, Cells(f, 16, 1, 7, 13, 15, 24))
+            Assert.EndsWith("입고 내역", Cells(f, 9, 5)(0))
+            Assert.Empty(Messages)
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+
+    ''' <summary>Issue 26.3: each breakdown groups by its own key: the sale by the order's buyer, the purchase by the order's customer (매출업체) or by the supplier (매입업체).</summary>
+    <Fact>
+    Public Sub EachBreakdownGroupsByItsOwnKey()
+        SalesInputs()
+        Move("2", "IN", "F1", "C3", 40, 90)
+        Dim main = LoginTests.StartMain("admin", "admin")
+        Try
+            Dim f = Search(main, main.RPTNO_0298_SALES_BUYER_KNIT_ALL_STORAGEINPUT_DETAIL)
+            Assert.Equal({"바이어1", "F1", "120"}, Cells(f, 18, 1, 2, 11))
+            Assert.Equal({"계", "120"}, Cells(f, 19, 4, 11))
+            Assert.Equal({"바이어2", "F2", "80"}, Cells(f, 20, 1, 2, 11))
+            Assert.Equal({"바이어2", "F3", "30"}, Cells(f, 21, 1, 2, 11))       ' 가나상사's F3 goes with its buyer
+            Assert.Equal({"계", "110"}, Cells(f, 22, 4, 11))                  ' 80 + 30
+            f = Search(main, main.RPTNO_0320_BUYING_OUTBOUND_KNIT_ALL_STORAGEINPUT_DETAIL)
+            Assert.Equal({"매출업체", "가나상사", "F1", "40"}, {Cells(f, 16, 1)(0), Cells(f, 18, 1)(0), Cells(f, 18, 2)(0), Cells(f, 18, 15)(0)})
+            f = Search(main, main.RPTNO_0320_BUYING_OUTSOURCING_KNIT_ALL_STORAGEINPUT_DETAIL)
+            Assert.Equal({"매입업체", "마바섬유", "40"}, {Cells(f, 16, 1)(0), Cells(f, 18, 1)(0), Cells(f, 18, 15)(0)})
+            Assert.Empty(Messages)
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+
+    ''' <summary>Issue 26.4: the open balance is billed less paid: 미입금 500 - 300 = +200; 미지급 by age, 400 - 150 = 250 this month, 100 four months old.</summary>
+    <Fact>
+    Public Sub OpenBalancesAreBilledLessPaid()
+        Move("1", "CUNGGU", "F1", "C1", 0, 500)
+        Move("1", "PAY", "F1", "C1", 0, 300)
+        Move("2", "CUNGGU", "F2", "C2", 0, 400)
+        Move("2", "PAY", "F2", "C2", 0, 150)
+        Move("2", "CUNGGU", "F1", "C3", 0, 100, Earlier)
+        Dim main = LoginTests.StartMain("admin", "admin")
+        Try
+            Dim f = Search(main, main.RPTNO_0307_SALES_BUYER_KNIT_ALL_MIPAY_DETAIL)
+            Assert.Equal({"청구금", "결제금", "미결금"}, Cells(f, 16, 20, 22, 24))
+            Assert.Equal({"바이어1", "+500", "+300", "+200"}, Cells(f, 18, 1, 20, 22, 24))
+            f = Search(main, main.RPTNO_0329_BUYING_BUYER_KNIT_ALL_MIPAY_DETAIL)
+            Assert.Equal({"당월미지급량", "장기미지급량", "미지급량계"}, Cells(f, 16, 17, 19, 23))
+            Assert.Equal({"바이어1", "", "+100", "+100"}, Cells(f, 18, 1, 18, 20, 24))   ' billed 4 months ago: 장기
+            Assert.Equal({"바이어2", "+250", "", "+250"}, Cells(f, 20, 1, 18, 20, 24))
+            Assert.Equal({"전체합계", "+250", "+100", "+350"}, Cells(f, 22, 1, 18, 20, 24))
+            Assert.Empty(Messages)
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+
+    ''' <summary>Issue 26.5: the purchase windows put each measure under the caption COL_SET writes over the last columns (입고 현황, 재고 내역).</summary>
+    <Fact>
+    Public Sub PurchaseMeasuresSitUnderTheirCaptions()
+        Move("2", "NEED", "F1", "C3", 50, 100)
+        Move("2", "IN", "F1", "C3", 40, 90)
+        Move("2", "IN", "F1", "C3", -5, -10)          ' a return
+        Move("2", "IN", "F1", "C3", 10, 20, Earlier)
+        Move("2", "OUT", "F1", "C3", 15, 30)
+        Move("2", "LOSS", "F1", "C3", 2, 4)
+        Dim main = LoginTests.StartMain("admin", "admin")
+        Try
+            Dim f = Search(main, main.RPTNO_0437_BUYING_BUYER_KNIT_ALL_STORAGEINPUT_STATUS)
+            Assert.Equal({"필요량", "입고량", "반품량", "입고량계", "입고량누계", "미입고량"}, Cells(f, 16, 13, 15, 17, 19, 21, 23))
+            ' need 50; in 40; returned 5; in 40 - 5 = 35; to date 35 + 10 = 45; not in 50 - 45 = 5 (amounts 100 - 100 = 0)
+            Assert.Equal({"바이어1", "50", "100", "40", "90", "5", "10", "35", "80", "45", "100", "+5", ""}, Cells(f, 18, 1, 13, 14, 15, 16, 17, 18, 19, 20, 21, 22, 23, 24))
+            f = Search(main, main.RPTNO_0462_BUYING_BUYER_KNIT_ALL_STOCK_DETAIL)
+            Assert.Equal({"전일재고량", "입고량", "사용량", "LOSS량", "처리량", "재고량"}, Cells(f, 16, 13, 15, 17, 19, 21, 23))
+            ' before 10; in 35; used 15; loss 2; processed 15 + 2 = 17; stock 10 + 35 - 17 = 28 (amounts 20 + 80 - 34 = 66)
+            Assert.Equal({"F1", "10", "20", "35", "80", "15", "30", "2", "4", "17", "34", "28", "66"}, Cells(f, 18, 2, 13, 14, 15, 16, 17, 18, 19, 20, 21, 22, 23, 24))
+            Assert.Empty(Messages)
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+
+    ''' <summary>Issue 26.6: 현황 is one row per group with no order columns; 내역 the orders with the group subtotals.</summary>
+    <Fact>
+    Public Sub StatusSumsTheGroupsDetailListsTheOrders()
+        SalesInputs()
+        Dim main = LoginTests.StartMain("admin", "admin")
+        Try
+            Dim f = Search(main, main.RPTNO_0415_SALES_OUTBOUND_KNIT_ALL_STORAGEINPUT_STATUS)
+            Assert.Equal(21, OnUi(Function() f.vS1.ActiveSheet.RowCount))
+            Assert.Equal({"가나상사", "", "150", "390"}, Cells(f, 18, 1, 2, 11, 12))     ' 120 + 30
+            Assert.Equal({"다라무역", "", "80", "200"}, Cells(f, 19, 1, 2, 11, 12))
+            Assert.Equal({"전체합계", "230"}, Cells(f, 20, 1, 11))
+            f = Search(main, main.RPTNO_0298_SALES_OUTBOUND_KNIT_ALL_STORAGEINPUT_DETAIL)
+            Assert.Equal(24, OnUi(Function() f.vS1.ActiveSheet.RowCount))
+            Assert.Equal({"가나상사", "F1", "120"}, Cells(f, 18, 1, 2, 11))
+            Assert.Equal({"가나상사", "F3", "30"}, Cells(f, 19, 1, 2, 11))
+            Assert.Equal({"계", "150"}, Cells(f, 20, 4, 11))
+            Assert.Equal({"다라무역", "F2", "80"}, Cells(f, 21, 1, 2, 11))
+            Assert.Empty(Messages)
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+
+    ''' <summary>Issue 26.7: 차이 puts sales, purchase and sales - purchase side by side on the order's row, in the period and to date; the stocks likewise.</summary>
+    <Fact>
+    Public Sub DifferencePairsSalesAndPurchaseOnTheOrder()
+        Move("1", "IN", "F1", "C1", 120, 300)
+        Move("1", "IN", "F1", "C1", 7, 7, Earlier)
+        Move("1", "OUT", "F1", "C1", 50, 100)
+        Move("1", "IN", "F2", "C2", 80, 200)
+        Move("2", "IN", "F1", "C3", 40, 90)
+        Move("2", "OUT", "F1", "C3", 10, 20)
+        Dim main = LoginTests.StartMain("admin", "admin")
+        Try
+            Dim f = Search(main, main.NODE5_RPTNO_0398_KNIT_BUYER)
+            Assert.Equal({"입고량", "입고량누계", "입고량", "차이량", "차이량누계"}, Cells(f, 16, 13, 15, 17, 21, 23))
+            ' F1: sales 120 (to date 127), purchase 40; 120 - 40 = 80, 127 - 40 = 87
+            Assert.Equal({"바이어1", "F1", "120", "127", "40", "40", "80", "87"}, Cells(f, 18, 1, 2, 13, 15, 17, 19, 21, 23))
+            Assert.Equal({"바이어2", "F2", "80", "", "80"}, Cells(f, 20, 1, 2, 13, 17, 21))    ' no purchase
+            f = Search(main, main.NODE5_RPTNO_0520_KNIT_VENDOR)
+            Assert.Equal({"재고량", "재고량", "차이량"}, Cells(f, 16, 19, 21, 23))
+            ' 가나상사: sales 120 - 50 = 70, purchase 40 - 10 = 30, 70 - 30 = 40
+            Assert.Equal({"가나상사", "70", "200", "30", "70", "40", "130"}, Cells(f, 18, 1, 19, 20, 21, 22, 23, 24))
+            Assert.Empty(Messages)
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+
+    ''' <summary>Issue 26.8: the department keeps its own process (편직부 KNIT, 염색부 DYE); 금액 shows the amounts under the amount captions.</summary>
+    <Fact>
+    Public Sub DepartmentAndAmountChoicesAreHonoured()
+        Move("2", "IN", "F1", "C3", 40, 90)
+        Move("2", "IN", "F2", "C2", 25, 50, prccd:="DYE")
+        Dim main = LoginTests.StartMain("admin", "admin")
+        Try
+            Dim f = Search(main, main.RPTNO_0320_BUYING_BUYER_KNIT_ALL_STORAGEINPUT_DETAIL)
+            Assert.Equal(21, OnUi(Function() f.vS1.ActiveSheet.RowCount))             ' the 편직부 row only
+            Assert.Equal({"바이어1", "F1", "40", "90"}, Cells(f, 18, 1, 2, 15, 16))
+            Click(f.OBJQTYAMT_CHK, "금액")
+            Assert.Equal({"출고금", "입고금", "미입고금"}, Cells(f, 16, 19, 20, 24))
+            OnUi(Sub() f.btnSearch.PerformClick())
+            Assert.Equal({"바이어1", "", "90"}, Cells(f, 18, 1, 15, 20))
+            Click(f.objGUBUN4, "염색부")
+            OnUi(Sub() f.btnSearch.PerformClick())
+            Assert.Equal({"바이어2", "F2", "50"}, Cells(f, 18, 1, 2, 20))
+            Assert.Equal({"전체합계", "50"}, Cells(f, 20, 1, 20))
+            Assert.Empty(Messages)
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+End Class
