@@ -285,23 +285,32 @@ CREATE PROCEDURE USP_RPT_PROCESSING_LIST_N_REMAINDER_DELI_1_VER8
     @P31 NVARCHAR(4000) = '',
     @P32 NVARCHAR(4000) = ''
 AS
--- P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2 sends its mode first: date, date, delivery range, ..., shipping state (9), buyer (12), company (13), department (14), team (15), person (16, a sales person when 28 is '2'), file number (17)
+-- P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2 sends its mode first: date, date, delivery range, 작업구분 (6 본작업 정작지, 7 샘플, 8 본작업
+-- 가작지), shipping state (9), 작업기준 (11, T_BASIC 022), buyer (12), company (13), department (14), team (15), person (16, a sales
+-- person when 28 is '2'), file number (17), 영업구분 (23, T_BASIC 018), C/O (24, T_BASIC 010), process (26, the n-th of the 15 below);
+-- P_RPT_PROCESSING_LIST_N_REMAINDER_DELI sends 본작업 (5) and 샘플 (6) after the delivery range
 DECLARE @MODE NVARCHAR(4000)
+DECLARE @JSEL NVARCHAR(4000)
 SET @MODE = ''
+SET @JSEL = ''
 IF @SDATE IN ('PRC', 'PRC_COVER', 'PRC_DEPT', 'PRC_COVER_DEPT', 'REM', 'SALE_PERSON', 'PROD_PERSON')
 BEGIN
     SET @MODE = @SDATE
     SET @SDATE = @EDATE
     SET @D1 = @D2
     SET @D2 = @P5
+    SET @P5 = CASE WHEN @P6 = '1' OR @P8 = '1' THEN '1' ELSE '0' END
+    SET @P6 = @P7
     SET @P8 = @BUYER
     SET @BUYER = @PART
     SET @GCODE = @TEAM
+    SET @JSEL = @DEPT
     SET @DEPT = @PONO
     SET @TEAM = @P15
     SET @PONO = ''
 END
--- the orders delivered in @D1..@D2 ('' or 'Y': all), shipping state @P8 (1 in progress, 2 fully shipped), with their quantities,
+-- the orders delivered in @D1..@D2 ('' or 'Y': all), shipping state @P8 (1 in progress, 2 fully shipped), 본작업 (T_ORDER.PSEL 1) and
+-- 샘플 (2) as checked (none: all), of the chosen 작지구분 (JSEL), 영업구분 (AREA), C/O (OSEL) and process, with their quantities,
 -- the date of their weaving (제직) and a mark under each process their process rows name (CALDANOR7171 009, else the code)
 SELECT ISNULL(C.GNAME, O.GCODE) AS GKEY, O.FILENO AS FILENO, O.PONO AS PONO, O.STNO AS STNO, ISNULL(B.BNAME, '') AS BNAME, O.JDATE AS JDATE, O.NDATE AS NDATE,
     O.PERSON AS PERSON, ISNULL(U.emp_kname, O.PERSON) AS PERSON_NAME, ISNULL(X.ORDER_QTY, 0) AS ORDER_QTY, ISNULL(X.NEED_QTY, 0) AS NEED_QTY, ISNULL(X.IN_QTY, 0) AS IN_QTY,
@@ -346,6 +355,10 @@ WHERE (@SDATE = '' OR O.JDATE <= @SDATE)
   AND (ISNULL(@TEAM, '') = '' OR O.TEAM = @TEAM)
   AND (@P28 <> '2' OR @P16 = '' OR O.PERSON = @P16)
   AND (@P8 NOT IN ('1', '2') OR @P8 = CASE WHEN ISNULL(X.ORDER_QTY, 0) > 0 AND ISNULL(X.OUT_QTY, 0) >= ISNULL(X.ORDER_QTY, 0) THEN '2' ELSE '1' END)
+  AND ((@P5 = '1' AND O.PSEL = '1') OR (@P6 = '1' AND O.PSEL = '2') OR (@P5 <> '1' AND @P6 <> '1'))
+  AND (@JSEL = '' OR O.JSEL = @JSEL) AND (@P23 = '' OR O.AREA = @P23) AND (@P24 = '' OR O.OSEL = @P24)
+  AND CASE @P26 WHEN '1' THEN P.P1 WHEN '2' THEN P.P2 WHEN '3' THEN P.P3 WHEN '4' THEN P.P4 WHEN '5' THEN P.P5 WHEN '6' THEN P.P6 WHEN '7' THEN P.P7 WHEN '8' THEN P.P8
+      WHEN '9' THEN P.P9 WHEN '10' THEN P.P10 WHEN '11' THEN P.P11 WHEN '12' THEN P.P12 WHEN '13' THEN P.P13 WHEN '14' THEN P.P14 WHEN '15' THEN P.P15 ELSE N'○' END = N'○'
   AND O.PONO LIKE '%' + @PONO + '%' AND O.FILENO LIKE @P17 + '%'
 -- F_RPT_PROCESSING_LIST (the PRC modes, columns 3 on; the window counts the columns in its own total row): delivery date, order
 -- of the week, the order, quantities, the 15 processes (columns 19 to 33), empty columns up to 68

@@ -11,13 +11,19 @@ Public Class OrderReportTests
         Return LoginTests.StartMain("admin", "admin")
     End Function
 
-    ''' <summary>Two orders of one company (one fully shipped), one of another company.</summary>
+    ''' <summary>Two orders of one company (one fully shipped), one of another company; 본작업 (PSEL 1), C/O 해외 (OSEL 002).</summary>
     Private Shared Sub PutOrders()
         Dim today = Now.ToString("yyyyMMdd")
         Sql("INSERT INTO T_CUSTOMER (SJCODE, GCODE, GNAME) VALUES ('000000', 'G1', N'가나'), ('000000', 'G2', N'다라')")
-        Sql("INSERT INTO T_ORDER (FILENO, PONO, STNO, GCODE, JDATE, NDATE) VALUES ('F1', 'P1', 'S1', 'G1', @p0, @p0), ('F2', 'P2', 'S2', 'G1', @p0, @p0), ('F3', 'P3', 'S3', 'G2', @p0, @p0)", today)
+        Sql("INSERT INTO T_ORDER (FILENO, PONO, STNO, GCODE, PSEL, OSEL, JDATE, NDATE) VALUES ('F1', 'P1', 'S1', 'G1', '1', '002', @p0, @p0), ('F2', 'P2', 'S2', 'G1', '1', '002', @p0, @p0), ('F3', 'P3', 'S3', 'G2', '1', '002', @p0, @p0)", today)
         Sql("INSERT INTO T_ORDER_INOUT (JDATE, SB, KIND, FILENO, SEQ, QTY, AMT) VALUES (@p0, '1', 'ORDER', 'F1', '1', 100, 1000), (@p0, '1', 'OUT', 'F1', '2', 100, 1000), " &
             "(@p0, '1', 'ORDER', 'F2', '1', 50, 500), (@p0, '1', 'PROD', 'F2', '2', 20, 0), (@p0, '1', 'ORDER', 'F3', '1', 7, 70)", today)
+    End Sub
+
+    ''' <summary>DELI_2 lists the orders through the process its 공정구분 names (원사 as it opens): each order goes through 원사.</summary>
+    Private Shared Sub PutYarn()
+        Sql("INSERT INTO CALDANOR7171 (K7171_KSEL, K7171_KCODE, K7171_KNAME) VALUES ('009', '01', N'원사')")
+        Sql("INSERT INTO T_ORDER_INOUT (JDATE, SB, KIND, FILENO, SEQ, PRCCD, QTY) SELECT JDATE, '1', 'PROD', FILENO, '9', '01', 0 FROM T_ORDER")
     End Sub
 
     ''' <summary>Clicks the menu item and returns the report window it opened.</summary>
@@ -198,6 +204,7 @@ Public Class OrderReportTests
     <InlineData("RPTNO_0026_BUYER", "PRC_COVER", "1", "")>
     Public Sub ProcessingListTitlePicksTheMode(item As String, mode As String, secondNo As String, legend As String)
         PutOrders()
+        PutYarn()
         Dim main = Login()
         Try
             Dim f = Open(Of P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2)(main, MenuItem(main, item))
@@ -219,6 +226,8 @@ Public Class OrderReportTests
     <Fact>
     Public Sub ProcessingListFiltersByCompanyAndPreviews()
         PutOrders()
+        PutYarn()
+        Sql("UPDATE T_ORDER SET PSEL = '2' WHERE FILENO = 'F3'")     ' a sample
         Dim main = Login()
         Try
             Dim f = Open(Of P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2)(main, main.RPTNO_0023_POTCD)

@@ -8,15 +8,15 @@ Public Class ProcessingListTests
         FreshDatabase()
     End Sub
 
-    ''' <summary>Orders delivered 2024-03-12 (week 11): F1 가나/김영업 ORDER 100 PROD 60 제직 (03-05) + 48 염색 OUT 100,
+    ''' <summary>Orders (본작업, C/O 해외) delivered 2024-03-12 (week 11): F1 가나/김영업 ORDER 100 PROD 60 제직 (03-05) + 48 염색 OUT 100,
     ''' F2 가나/박영업 ORDER 50 PROD 20 제직, F3 다라/김영업 ORDER 7.</summary>
     Private Shared Sub PutOrders()
         Sql("INSERT INTO T_CUSTOMER (SJCODE, GCODE, GNAME) VALUES ('000000', 'G1', N'가나'), ('000000', 'G2', N'다라')")
         Sql("INSERT INTO T_BUYER (SJCODE, BUYER, BNAME) VALUES ('000000', 'B1', N'바이어1'), ('000000', 'B2', N'바이어2')")
         Sql("INSERT INTO TCFUSER (emp_code, password, emp_kname) VALUES ('e1', 'x', N'김영업'), ('e2', 'x', N'박영업')")
         Sql("INSERT INTO CALDANOR7171 (K7171_KSEL, K7171_KCODE, K7171_KNAME) VALUES ('009', '02', N'제직'), ('009', '04', N'염색')")
-        Sql("INSERT INTO T_ORDER (FILENO, PONO, STNO, GCODE, BUYER, PERSON, JDATE, NDATE) VALUES ('F1', 'P1', 'S1', 'G1', 'B1', 'e1', '20240301', '20240312'), " &
-            "('F2', 'P2', 'S2', 'G1', 'B2', 'e2', '20240301', '20240312'), ('F3', 'P3', 'S3', 'G2', 'B1', 'e1', '20240301', '20240312')")
+        Sql("INSERT INTO T_ORDER (FILENO, PONO, STNO, GCODE, BUYER, PERSON, PSEL, OSEL, JDATE, NDATE) VALUES ('F1', 'P1', 'S1', 'G1', 'B1', 'e1', '1', '002', '20240301', '20240312'), " &
+            "('F2', 'P2', 'S2', 'G1', 'B2', 'e2', '1', '002', '20240301', '20240312'), ('F3', 'P3', 'S3', 'G2', 'B1', 'e1', '1', '002', '20240301', '20240312')")
         Sql("INSERT INTO T_ORDER_INOUT (JDATE, SB, KIND, FILENO, SEQ, PRCCD, QTY, AMT) VALUES ('20240301', '1', 'ORDER', 'F1', '1', '', 100, 1000), " &
             "('20240305', '1', 'PROD', 'F1', '2', '02', 60, 0), ('20240308', '1', 'PROD', 'F1', '3', '04', 48, 0), ('20240311', '1', 'OUT', 'F1', '4', '', 100, 1000), " &
             "('20240301', '1', 'ORDER', 'F2', '1', '', 50, 500), ('20240306', '1', 'PROD', 'F2', '2', '02', 20, 0), ('20240301', '1', 'ORDER', 'F3', '1', '', 7, 70)")
@@ -84,8 +84,69 @@ Public Class ProcessingListTests
         End Try
     End Sub
 
-    ''' <summary>Item 5: 0023 marks each order's processes under their headings (제직 column 20, 염색 column 22); 공정수 and
-    ''' 항목수 count them with the 14 and 12 order cells, and 합 계 counts each column; the window is named DELI_2.</summary>
+    ''' <summary>0021's 작업구분 stays on 본작업 (the window locks it): the sample order F4 (가나, T_ORDER.PSEL 2) is not listed.</summary>
+    <Fact>
+    Public Sub ProductionOrderInfoListsTheMainWorkOrders()
+        PutOrders()
+        Sql("INSERT INTO T_ORDER (FILENO, PONO, STNO, GCODE, BUYER, PERSON, PSEL, JDATE, NDATE) VALUES ('F4', 'P4', 'S4', 'G1', 'B1', 'e1', '2', '20240301', '20240312')")
+        Sql("INSERT INTO T_ORDER_INOUT (JDATE, SB, KIND, FILENO, SEQ, PRCCD, QTY, AMT) VALUES ('20240301', '1', 'ORDER', 'F4', '1', '', 30, 300)")
+        Dim main = LoginTests.StartMain("admin", "admin")
+        Try
+            Dim f = Open(Of P_RPT_PROCESSING_LIST_N_REMAINDER_DELI)(main, main.RPTNO_0021_PRCCD)
+            OnUi(Sub() f.btnSearch.PerformClick())
+            Assert.Equal({"F1", "F2", "F3", ""}, PerformanceReportTests.Rows(f.vS1, 18, 21, 6, 6))
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+
+    ''' <summary>0023's filters, on F1 to F3 (영업구분 001 but F2 002; 작업기준 01 but F3 02; F3 also through 원사) and F4 (다라, 샘플,
+    ''' 제직), F5 (가나, C/O 국내, 제직): as it opens (원사, 본작업 정작지, C/O 해외) F3 alone; 제직 with 샘플 and 본작업 가작지 F1 to F4;
+    ''' 제직, 본작업 정작지, C/O 전체, 영업구분 001 and 작업기준 01 F1 and F5.</summary>
+    <Fact>
+    Public Sub SalesProcessInfoFollowsItsFilters()
+        PutOrders()
+        Sql("INSERT INTO CALDANOR7171 (K7171_KSEL, K7171_KCODE, K7171_KNAME) VALUES ('009', '01', N'원사')")
+        Sql("INSERT INTO T_BASIC (SJCODE, KSEL, KCODE, KNAME) VALUES ('000000', '022', '01', N'수출용1'), ('000000', '022', '02', N'수출용2')")
+        Sql("INSERT INTO T_ORDER (FILENO, PONO, STNO, GCODE, BUYER, PERSON, PSEL, OSEL, JDATE, NDATE) VALUES ('F4', 'P4', 'S4', 'G2', 'B1', 'e1', '2', '002', '20240301', '20240312'), " &
+            "('F5', 'P5', 'S5', 'G1', 'B1', 'e1', '1', '001', '20240301', '20240312')")
+        Sql("UPDATE T_ORDER SET AREA = CASE FILENO WHEN 'F2' THEN '002' ELSE '001' END, JSEL = CASE FILENO WHEN 'F3' THEN '02' ELSE '01' END")
+        Sql("INSERT INTO T_ORDER_INOUT (JDATE, SB, KIND, FILENO, SEQ, PRCCD, QTY, AMT) VALUES ('20240302', '1', 'PROD', 'F3', '2', '01', 7, 0), ('20240303', '1', 'PROD', 'F3', '3', '02', 7, 0), " &
+            "('20240304', '1', 'PROD', 'F4', '1', '02', 30, 0), ('20240304', '1', 'PROD', 'F5', '1', '02', 9, 0)")
+        Dim main = LoginTests.StartMain("admin", "admin")
+        Try
+            Dim f = Open(Of P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2)(main, main.RPTNO_0023_POTCD)
+            OnUi(Sub() f.btnSearch.PerformClick())
+            Assert.Equal({"F3"}, PerformanceReportTests.Rows(f.vS1, 18, 18, 5, 5))
+            Assert.Equal("합 계", Cell(f.vS1, 19, 1))
+            PerformanceReportTests.Choose(f.objprccd1, 2)               ' 제직
+            OnUi(Sub()
+                     f.OBJPSEL_CHK(0) = False
+                     f.OBJPSEL_CHK(1) = True
+                     f.OBJPSEL_CHK(2) = True
+                     f.btnSearch.PerformClick()
+                 End Sub)
+            Assert.Equal({"F1", "F2", "F3", "F4"}, PerformanceReportTests.Rows(f.vS1, 18, 21, 5, 5))
+            Assert.Equal("합 계", Cell(f.vS1, 22, 1))
+            OnUi(Sub()
+                     f.OBJPSEL_CHK(0) = True
+                     f.OBJPSEL_CHK(1) = False
+                     f.OBJPSEL_CHK(2) = False
+                     f.objCO.cboText.SelectedIndex = 0                   ' 전체
+                     f.objAREA.Code = "001"
+                     f.objJSEL.SelectedValue = "01"
+                     f.btnSearch.PerformClick()
+                 End Sub)
+            Assert.Equal({"F1", "F5"}, PerformanceReportTests.Rows(f.vS1, 18, 19, 5, 5))
+            Assert.Equal("합 계", Cell(f.vS1, 20, 1))
+            Assert.Empty(Messages)
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+
+    ''' <summary>Item 5: 0023 lists the 제직 orders (F1, F2) and marks each order's processes under their headings (제직 column 20,
+    ''' 염색 column 22); 공정수 and 항목수 count them with the 14 and 12 order cells, and 합 계 counts each column; the window is named DELI_2.</summary>
     <Fact>
     Public Sub SalesProcessInfoMarksTheOrdersProcesses()
         PutOrders()
@@ -93,6 +154,7 @@ Public Class ProcessingListTests
         Try
             Dim f = Open(Of P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2)(main, main.RPTNO_0023_POTCD)
             Assert.EndsWith("[P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2]", OnUi(Function() f.Text))
+            PerformanceReportTests.Choose(f.objprccd1, 2)               ' 공정구분 제직
             OnUi(Sub() f.btnSearch.PerformClick())
             Assert.Empty(Messages)
             Dim p = 18
@@ -107,13 +169,12 @@ Public Class ProcessingListTests
             Assert.Equal("○", Cell(f.vS1, p + 1, 20))               ' F2: 제직 only
             Assert.Equal("", Cell(f.vS1, p + 1, 22))
             Assert.Equal("15", Cell(f.vS1, p + 1, 68))
-            Assert.Equal("12", Cell(f.vS1, p + 2, 69))              ' F3: no process
-            Assert.Equal("합 계", Cell(f.vS1, p + 3, 1))
-            Assert.Equal("2", Cell(f.vS1, p + 3, 20))               ' two orders through 제직
-            Assert.Equal("1", Cell(f.vS1, p + 3, 22))
-            Assert.Equal("0", Cell(f.vS1, p + 3, 19))
-            Assert.Equal("45", Cell(f.vS1, p + 3, 68))              ' 16 + 15 + 14
-            Assert.Equal("39", Cell(f.vS1, p + 3, 69))              ' 14 + 13 + 12
+            Assert.Equal("합 계", Cell(f.vS1, p + 2, 1))            ' F3 has no 제직
+            Assert.Equal("2", Cell(f.vS1, p + 2, 20))               ' two orders through 제직
+            Assert.Equal("1", Cell(f.vS1, p + 2, 22))
+            Assert.Equal("0", Cell(f.vS1, p + 2, 19))
+            Assert.Equal("31", Cell(f.vS1, p + 2, 68))              ' 16 + 15
+            Assert.Equal("27", Cell(f.vS1, p + 2, 69))              ' 14 + 13
         Finally
             OnUi(Sub() main.Dispose())
         End Try
