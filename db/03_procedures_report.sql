@@ -762,14 +762,15 @@ CREATE PROCEDURE USP_PRT_ORDER_REPORT_2024_VER2
     @P50 NVARCHAR(4000) = ''
 AS
 -- closings (results not read; their callers pass the business stage 업무 as @P28, the reports their own stage): STOCK records the computer stock of @EDATE (inputs less outputs since @SDATE) as before (3) or
--- after (4) modification; TOTAL and NOTIPGUMFAIL record the month's sales into the profit and loss rows of the month
+-- after (4) modification (SALES_QTY: the same of the sales side's rows, SB 1); TOTAL and NOTIPGUMFAIL record the month's sales into the profit and loss rows of the month
 IF @GUBN = 'STOCK' AND @P28 = N'업무'
 BEGIN
     DELETE FROM T_COMPUTER_STOCK WHERE JDATE = @EDATE AND BEFORE_AFTER = @VAR_F
-    INSERT INTO T_COMPUTER_STOCK (JDATE, BEFORE_AFTER, FILENO, GCODE, PRCCD, QTY, AMT, INS_CODE, INS_DATE)
+    INSERT INTO T_COMPUTER_STOCK (JDATE, BEFORE_AFTER, FILENO, GCODE, PRCCD, QTY, AMT, SALES_QTY, INS_CODE, INS_DATE)
     SELECT @EDATE, @VAR_F, FILENO, MAX(GCODE), PRCCD,
            SUM(CASE WHEN KIND = 'IN' THEN QTY WHEN KIND = 'OUT' THEN -QTY ELSE 0 END),
-           SUM(CASE WHEN KIND = 'IN' THEN AMT WHEN KIND = 'OUT' THEN -AMT ELSE 0 END), '', CONVERT(NVARCHAR(8), GETDATE(), 112)
+           SUM(CASE WHEN KIND = 'IN' THEN AMT WHEN KIND = 'OUT' THEN -AMT ELSE 0 END),
+           SUM(CASE WHEN SB <> '1' THEN 0 WHEN KIND = 'IN' THEN QTY WHEN KIND = 'OUT' THEN -QTY ELSE 0 END), '', CONVERT(NVARCHAR(8), GETDATE(), 112)
     FROM T_ORDER_INOUT
     WHERE JDATE >= @SDATE AND JDATE <= @EDATE
     GROUP BY FILENO, PRCCD
@@ -1071,7 +1072,8 @@ LEFT JOIN CALDANOR7171 P ON P.K7171_KSEL = '009' AND P.K7171_KCODE = S.PRCCD
 WHERE S.BEFORE_AFTER = '4' AND S.JDATE = (SELECT MAX(JDATE) FROM T_COMPUTER_STOCK WHERE JDATE <= @SDATE AND BEFORE_AFTER = '4')
 GROUP BY S.JDATE, S.PRCCD
 -- the stock per customer (@P37 BUYER: per buyer) and order; @P42 the 출고처 (the customer of the stock), @P48 the 담당자's name,
--- @P45..@P46 the delivery week when @P47 = 1 (주별)
+-- @P45..@P46 the delivery week when @P47 = 1 (주별), 사업부 @DEPT, 부서 @PART, 팀 @TEAM, 본작업 @P2 / 샘플 @P3 (the order's PSEL 1 / 2),
+-- 진행.완료 @WCHK (1 in progress, 2 fully shipped: the sales side's OUT reaches its ORDER quantity)
 SELECT CASE WHEN @P37 = 'BUYER' THEN ISNULL(B.BUY_NAME, O.BUYER) ELSE ISNULL(C.GNAME, S.GCODE) END AS GKEY, S.FILENO AS FILENO, O.STNO AS STNO, O.PONO AS PONO, N.NO AS NO, S.QTY AS QTY, S.AMT AS AMT
 INTO #STK
 FROM T_COMPUTER_STOCK S
@@ -1079,10 +1081,13 @@ JOIN #PRC N ON N.PRCCD = S.PRCCD
 JOIN T_ORDER O ON O.FILENO = S.FILENO
 LEFT JOIN T_CUSTOMER C ON C.SJCODE = '000000' AND C.GCODE = S.GCODE
 LEFT JOIN MK_BUYER B ON B.BUY_CODE = O.BUYER
+LEFT JOIN (SELECT FILENO, SUM(CASE WHEN KIND = 'ORDER' THEN QTY ELSE 0 END) AS ORDER_QTY, SUM(CASE WHEN KIND = 'OUT' THEN QTY ELSE 0 END) AS OUT_QTY FROM T_ORDER_INOUT WHERE SB = '1' GROUP BY FILENO) X ON X.FILENO = O.FILENO
 WHERE S.BEFORE_AFTER = '4' AND S.JDATE = (SELECT MAX(JDATE) FROM T_COMPUTER_STOCK WHERE JDATE <= @SDATE AND BEFORE_AFTER = '4')
   AND (@GCODE = '' OR S.GCODE = @GCODE) AND O.STNO LIKE '%' + @STNO + '%' AND O.PONO LIKE '%' + @PONO + '%'
   AND (@BUYER = '' OR O.BUYER = @BUYER)
-  AND (ISNULL(@DEPT, '') = '' OR O.POTCD = @DEPT)
+  AND (ISNULL(@DEPT, '') = '' OR O.AREA = @DEPT) AND (ISNULL(@PART, '') = '' OR O.POTCD = @PART) AND (ISNULL(@TEAM, '') = '' OR O.TEAM = @TEAM)
+  AND ((@P2 = '1' AND O.PSEL = '1') OR (@P3 = '1' AND O.PSEL = '2') OR (@P2 <> '1' AND @P3 <> '1'))
+  AND (@WCHK NOT IN ('1', '2') OR @WCHK = CASE WHEN ISNULL(X.ORDER_QTY, 0) > 0 AND ISNULL(X.OUT_QTY, 0) >= ISNULL(X.ORDER_QTY, 0) THEN '2' ELSE '1' END)
   AND (@P42 = '' OR S.GCODE = @P42)
   AND (@P48 = '' OR O.PERSON IN (SELECT emp_code FROM TCFUSER WHERE emp_kname = @P48))
   AND (@P47 <> '1' OR (O.NDATE >= REPLACE(@P45, '-', '') AND O.NDATE <= REPLACE(@P46, '-', '')))
@@ -1195,7 +1200,8 @@ ORDER BY ORD0, ORD1, ORD2, FILENO, STNO, PONO, PRCCD_NAME
 GO
 
 -- P_RPT_STOCK_DIFFERENCE: computer stock (last closing up to @SDATE) against the physical stock (CALDANOR9000) of @SDATE per customer
--- and order; 발생 (@P48): 1 (유) only the orders with a difference, 2 (무) only those without, 3 all
+-- and order; 발생 (@P48): 1 (유) only the orders with a difference, 2 (무) only those without, 3 all; the order's 담당자 by name (@P46),
+-- 사업부 @DEPT, 부서 @PART, 팀 @TEAM, 본작업 @P2 / 샘플 @P3, 진행.완료 @WCHK as USP_RPT_STOCK_VER15
 CREATE PROCEDURE USP_RPT_DIFFERENCE_STOCK_YJ_VER1
     @WCHK NVARCHAR(4000) = '',
     @P2 NVARCHAR(4000) = '',
@@ -1254,8 +1260,11 @@ FROM (SELECT FILENO, GCODE, QTY AS COM_QTY, 0 AS REAL_QTY FROM T_COMPUTER_STOCK 
       SELECT K9000_FILENO, K9000_GCODE, 0, K9000_KG FROM CALDANOR9000 WHERE STD_DATE = @SDATE) D
 JOIN T_ORDER O ON O.FILENO = D.FILENO
 LEFT JOIN T_CUSTOMER C ON C.SJCODE = '000000' AND C.GCODE = D.GCODE
+LEFT JOIN (SELECT FILENO, SUM(CASE WHEN KIND = 'ORDER' THEN QTY ELSE 0 END) AS ORDER_QTY, SUM(CASE WHEN KIND = 'OUT' THEN QTY ELSE 0 END) AS OUT_QTY FROM T_ORDER_INOUT WHERE SB = '1' GROUP BY FILENO) X ON X.FILENO = O.FILENO
 WHERE (@GCODE = '' OR D.GCODE = @GCODE) AND O.STNO LIKE '%' + @STNO + '%' AND O.PONO LIKE '%' + @PONO + '%'
-  AND (@BUYER = '' OR O.BUYER = @BUYER)
+  AND (@BUYER = '' OR O.BUYER = @BUYER) AND (@P46 = '' OR O.PERSON IN (SELECT emp_code FROM TCFUSER WHERE emp_kname = @P46))
+  AND (ISNULL(@DEPT, '') = '' OR O.AREA = @DEPT) AND (ISNULL(@PART, '') = '' OR O.POTCD = @PART) AND (ISNULL(@TEAM, '') = '' OR O.TEAM = @TEAM)
+  AND ((@P2 = '1' AND O.PSEL = '1') OR (@P3 = '1' AND O.PSEL = '2') OR (@P2 <> '1' AND @P3 <> '1')) AND (@WCHK NOT IN ('1', '2') OR @WCHK = CASE WHEN ISNULL(X.ORDER_QTY, 0) > 0 AND ISNULL(X.OUT_QTY, 0) >= ISNULL(X.ORDER_QTY, 0) THEN '2' ELSE '1' END)
 DELETE FROM #D WHERE @P48 IN ('1', '2') AND FILENO IN (SELECT FILENO FROM #D GROUP BY FILENO HAVING CASE WHEN SUM(COM_QTY - REAL_QTY) <> 0 THEN '1' ELSE '2' END <> @P48)
 SELECT SEL, GKEY, FILENO, STNO, PONO, COM_QTY, REAL_QTY, DIFF_QTY
 FROM (
@@ -1315,7 +1324,9 @@ ORDER BY SEQ
 GO
 
 -- P_RPT_REALSTOCK_NEW_COVER: physical stock (CALDANOR9000) of @SDATE in the knitting locations @LOC, per customer (@TITLE OUTBOUND)
--- or buyer (BUYER) and order; YD and KG per stock stage: 002 편직원사창고, 003 제직준비 and 004 제직대기생산, 005 검단대기생산
+-- or buyer (BUYER) and order; YD and KG per stock stage: 002 편직원사창고, 003 제직준비 and 004 제직대기생산, 005 검단대기생산;
+-- the order's 담당자 by name (@PERSON), 사업부 @DEPT, 부서 @PART, 팀 @TEAM, 진행.완료 @P20 as USP_RPT_STOCK_VER15, and 작업구분 @P7,
+-- the list of the ticked kinds in doubled quotes (''1'','''' main work, with the orders of no kind; ''2'' sample; ''3'' return)
 CREATE PROCEDURE USP_CALDANOR9000_RPT_SERACH_20220914
     @PRCCD NVARCHAR(4000) = '',
     @TITLE NVARCHAR(4000) = '',
@@ -1348,9 +1359,12 @@ FROM CALDANOR9000 K
 LEFT JOIN TSL15 T ON T.CODE = K.K9000_GCODE
 LEFT JOIN T_ORDER O ON O.FILENO = K.K9000_FILENO
 LEFT JOIN MK_BUYER B ON B.BUY_CODE = O.BUYER
+LEFT JOIN (SELECT FILENO, SUM(CASE WHEN KIND = 'ORDER' THEN QTY ELSE 0 END) AS ORDER_QTY, SUM(CASE WHEN KIND = 'OUT' THEN QTY ELSE 0 END) AS OUT_QTY FROM T_ORDER_INOUT WHERE SB = '1' GROUP BY FILENO) X ON X.FILENO = O.FILENO
 WHERE K.STD_DATE = @SDATE AND (@GCODE = '' OR K.K9000_GCODE = @GCODE) AND ISNULL(O.PONO, '') LIKE '%' + @PONO + '%'
   AND (@LOC = '' OR CHARINDEX('''' + K.K9000_LOC + '''', @LOC) > 0)
-  AND (ISNULL(@DEPT, '') = '' OR ISNULL(O.POTCD, '') = @DEPT)
+  AND (ISNULL(@DEPT, '') = '' OR ISNULL(O.AREA, '') = @DEPT) AND (ISNULL(@PART, '') = '' OR ISNULL(O.POTCD, '') = @PART) AND (ISNULL(@TEAM, '') = '' OR ISNULL(O.TEAM, '') = @TEAM)
+  AND (@PERSON = '' OR O.PERSON IN (SELECT emp_code FROM TCFUSER WHERE emp_kname = @PERSON))
+  AND (@P7 = '' OR CHARINDEX('''''' + ISNULL(O.PSEL, '') + '''''', @P7) > 0) AND (@P20 NOT IN ('1', '2') OR @P20 = CASE WHEN ISNULL(X.ORDER_QTY, 0) > 0 AND ISNULL(X.OUT_QTY, 0) >= ISNULL(X.ORDER_QTY, 0) THEN '2' ELSE '1' END)
 -- SEL 1 the orders, 2 the subtotal of each customer or buyer, 4 the total
 SELECT SEL, GKEY, FILENO, STNO, PONO, YD1, KG1, YD2, KG2, YD3, KG3
 FROM (

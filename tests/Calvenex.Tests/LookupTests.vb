@@ -19,7 +19,7 @@ Public Class LookupTests
     End Function
 
     ''' <summary>Clicks a field's title button, showing the condition panel first when the grid took the focus (the user's Ctrl+A).</summary>
-    Private Shared Sub Title(f As B_PFP1, field As TextSelect)
+    Friend Shared Sub Title(f As B_PFP1, field As TextSelect)
         If Not f.grpCond.Visible Then f.btnCond.PerformClick()
         field.btnTitle.PerformClick()
     End Sub
@@ -43,7 +43,7 @@ Public Class LookupTests
     End Sub
 
     ''' <summary>Double-clicks a row of the dialog's list, as the user picks it.</summary>
-    Private Shared Sub DoubleClick(f As Form, row As Integer, Optional col As Integer = 0)
+    Friend Shared Sub DoubleClick(f As Form, row As Integer, Optional col As Integer = 0)
         Dim vS1 = CType(f.Controls.Find("vS1", True)(0), FpSpread)
         vS1.ActiveSheet.SetActiveCell(row, col)
         GetType(FpSpread).GetMethod("OnCellDoubleClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance) _

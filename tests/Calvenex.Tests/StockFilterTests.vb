@@ -34,6 +34,73 @@ Public Class StockFilterTests
         Return OnUi(Function() Enumerable.Range(c1, c2 - c1 + 1).Select(Function(c) s.ActiveSheet.Cells(r, c).Text.Trim()).ToArray())
     End Function
 
+    ''' <summary>Orders F-1 to F-5 of 다라무역 (0034) with their computer stock 10, 20, 30, 40, 50: F-1 to F-4 of 편직사업부 (F-1 편직1부
+    ''' 편직1팀, F-2 편직1부 편직2팀, F-3 편직2부 편직3팀, F-4 편직1부 편직1팀), F-5 of 염색사업부; all main work but the sample F-4;
+    ''' 담당1's but F-3 and F-5 (담당2's); F-1 fully shipped (OUT 100 of ORDER 100), F-2 in progress (40 of 100), the others
+    ''' without sales rows (in progress).</summary>
+    Private Shared Sub DepartmentOrders()
+        Sql("INSERT INTO TSL15 (CODE, KNAME, SNAME) VALUES ('0034', N'다라무역 주식회사', N'다라무역')")
+        Sql("INSERT INTO T_CUSTOMER (SJCODE, GCODE, GNAME) VALUES ('000000', '0034', N'다라무역')")
+        Sql("INSERT INTO DEPT_SUB_VIEW (CUST_CODE, DEPT_CODE, DEPT_NAME, PART_CODE, PART_NAME, TEAM_CODE, TEAM_NAME) VALUES " &
+            "('0034', 'D1', N'편직사업부', 'P1', N'편직1부', 'T1', N'편직1팀'), ('0034', 'D1', N'편직사업부', 'P1', N'편직1부', 'T2', N'편직2팀'), " &
+            "('0034', 'D1', N'편직사업부', 'P2', N'편직2부', 'T3', N'편직3팀'), ('0034', 'D2', N'염색사업부', 'P3', N'염색1부', 'T4', N'염색1팀')")
+        Sql("INSERT INTO TCFUSER (emp_code, emp_kname) VALUES ('e1', N'담당1'), ('e2', N'담당2')")
+        Sql("INSERT INTO T_ORDER (FILENO, PONO, STNO, GCODE, AREA, POTCD, TEAM, PSEL, PERSON) VALUES ('F-1', 'PO-1', 'ST-1', '0034', 'D1', 'P1', 'T1', '1', 'e1'), " &
+            "('F-2', 'PO-2', 'ST-2', '0034', 'D1', 'P1', 'T2', '1', 'e1'), ('F-3', 'PO-3', 'ST-3', '0034', 'D1', 'P2', 'T3', '1', 'e2'), " &
+            "('F-4', 'PO-4', 'ST-4', '0034', 'D1', 'P1', 'T1', '2', 'e1'), ('F-5', 'PO-5', 'ST-5', '0034', 'D2', 'P3', 'T4', '1', 'e2')")
+        Sql("INSERT INTO T_ORDER_INOUT (JDATE, SB, KIND, FILENO, SEQ, GCODE, PRCCD, QTY) VALUES (@p0, '1', 'ORDER', 'F-1', '1', '0034', 'K', 100), " &
+            "(@p0, '1', 'OUT', 'F-1', '2', '0034', 'K', 100), (@p0, '1', 'ORDER', 'F-2', '1', '0034', 'K', 100), (@p0, '1', 'OUT', 'F-2', '2', '0034', 'K', 40)", Today)
+        For i = 1 To 5
+            Sql("INSERT INTO T_COMPUTER_STOCK (JDATE, BEFORE_AFTER, FILENO, GCODE, PRCCD, QTY) VALUES (@p0, '4', @p1, '0034', 'K', @p2)", Today, "F-" & i, i * 10)
+        Next
+    End Sub
+
+    ''' <summary>Opens the window from its menu item and picks 다라무역 through the 업체 lookup, which loads its 사업부 list.</summary>
+    Private Shared Function OpenFor다라무역(Of T As B_PFP1)(main As F_MAIN, item As Func(Of F_MAIN, ToolStripMenuItem), gcode As Func(Of T, TextSelect)) As T
+        Dim f = StockReportTests.Open(Of T)(main, item)
+        WhenShown(Of H_CUSTOMER)(Sub(h) LookupTests.DoubleClick(h, 0))
+        OnUi(Sub() LookupTests.Title(f, gcode(f)))
+        Return f
+    End Function
+
+    ''' <summary>The orders listed (column 2 from row 18) and the quantity in column c of the 합 계 row.</summary>
+    Private Shared Function Listed(s As FarPoint.Win.Spread.FpSpread, c As Integer) As String
+        Return OnUi(Function()
+                        Dim rows = Enumerable.Range(18, s.ActiveSheet.RowCount - 18)
+                        Dim total = rows.First(Function(r) s.ActiveSheet.Cells(r, 4).Text.Trim() = "합 계")
+                        Return String.Join(",", rows.Select(Function(r) s.ActiveSheet.Cells(r, 2).Text.Trim()).Where(Function(t) t.StartsWith("F-"))) & " = " & s.ActiveSheet.Cells(total, c).Text.Trim()
+                    End Function)
+    End Function
+
+    ''' <summary>Searches the window (picked for 다라무역) with (when person) 담당자 담당2 first, then 사업부 편직사업부, 부서 편직1부, 팀
+    ''' 편직1팀, 작업구분 샘플 alone, and 사업부 전체 with 본작업 alone and 진행.완료 완료; returns what each search listed (Listed, column c).</summary>
+    Private Shared Function Narrowed(f As B_PFP1, c As Integer, Optional person As Boolean = False) As String()
+        Dim vS1 = CType(f.Controls.Find("vS1", True)(0), FarPoint.Win.Spread.FpSpread)
+        Dim work = CType(f.Controls.Find("objBSEL", True)(0), CheckSelect)
+        Dim workAlone = Sub(k As Integer)
+                            For i = 0 To work.clbText.Items.Count - 1
+                                work(i) = (i = k)
+                            Next
+                        End Sub
+        Dim combo = Function(name As String) CType(f.Controls.Find(name, True)(0), ComboSelect).cboText
+        Dim named = CType(f.Controls.Find("objPERSON", True)(0), TextSelect)
+        Dim steps As Action() = {Sub() named.Data = "담당2",
+                                 Sub()
+                                     named.Data = ""
+                                     combo("objDEPT").SelectedIndex = 1
+                                 End Sub, Sub() combo("objPART").SelectedIndex = 1, Sub() combo("objTEAM").SelectedIndex = 1,
+                                 Sub() workAlone(1),
+                                 Sub()
+                                     combo("objDEPT").SelectedIndex = 0
+                                     workAlone(0)
+                                     CType(f.Controls.Find("OBJWCHK", True)(0), RadioSelect).SelectIndex = 2
+                                 End Sub}
+        Return steps.Skip(If(person, 0, 1)).Select(Function(a)
+                                SearchAgain(f, a)
+                                Return Listed(vS1, c)
+                            End Function).ToArray()
+    End Function
+
     <Fact>
     Public Sub ComputerStockByOutboundPersonOccurrenceAndDeliveryWeek()
         Sql("INSERT INTO T_CUSTOMER (SJCODE, GCODE, GNAME) VALUES ('000000', 'G1', N'업체1'), ('000000', 'G2', N'업체2')")
@@ -65,6 +132,52 @@ Public Class StockFilterTests
                            End Sub)
             Assert.Equal({"업체1", "F-1"}, Cells(f.vS1, 18, 1, 2))
             Assert.Equal({"합 계", "", "70", "700"}, Cells(f.vS1, 20, 4, 7))
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ComputerStockByDepartmentPartTeamWorkKindAndShipping()
+        DepartmentOrders()
+        Dim main = LoginTests.StartMain("admin", "admin")
+        Try
+            Dim f = OpenFor다라무역(Of P_RPT_NEW_STOCK2_MODIFY_YJ)(main, Function(m) m.RPTNO_0116_OUTBOUND, Function(w) w.objGCODE)
+            ' 본작업 alone (the window's default): 편직사업부 F-1 10 + F-2 20 + F-3 30 = 60; 편직1부 10 + 20 = 30; 편직1팀 F-1 10;
+            ' 샘플 alone F-4 40 (편직1팀); all 사업부, 본작업, 완료: F-1 10 (shipped 100 of 100)
+            Assert.Equal({"F-1,F-2,F-3 = 60", "F-1,F-2 = 30", "F-1 = 10", "F-4 = 40", "F-1 = 10"}, Narrowed(f, 6))
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub PhysicalStockByPersonDepartmentPartTeamWorkKindAndShipping()
+        DepartmentOrders()
+        For i = 1 To 5
+            Sql("INSERT INTO CALDANOR9000 (STD_DATE, K9000_LOC, K9000_RACK, K9000_NO, K9000_DGUBN, K9000_GCODE, K9000_FILENO, K9000_FCODE, K9000_CBNO, K9000_YLOT, K9000_FLOT, K9000_STATUS, K9000_STOCKGONGJUNG, K9000_YD, K9000_KG) " &
+                "VALUES (@p0, '002', 'R1', '1', '1', '0034', @p1, 'FC', '1', 'Y1', 'L1', '1', 'K', @p2, 1)", Today, "F-" & i, i * 10)
+        Next
+        Dim main = LoginTests.StartMain("admin", "admin")
+        Try
+            Dim f = OpenFor다라무역(Of P_RPT_REALSTOCK_NEW_COVER)(main, Function(m) m.RPTNO_0117_OUTBOUND, Function(w) w.objGCODE)
+            ' YD 편직원사창고, all three work kinds ticked (the window's default): 담당2 F-3 30 + F-5 50 = 80; 편직사업부 10 + 20 + 30 + 40 = 100;
+            ' 편직1부 F-1 10 + F-2 20 + F-4 40 = 70; 편직1팀 F-1 10 + F-4 40 = 50; 샘플 alone F-4 40; all 사업부, 본작업, 완료: F-1 10
+            Assert.Equal({"F-3,F-5 = 80", "F-1,F-2,F-3,F-4 = 100", "F-1,F-2,F-4 = 70", "F-1,F-4 = 50", "F-4 = 40", "F-1 = 10"}, Narrowed(f, 5, True))
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub StockDifferenceByPersonDepartmentPartTeamWorkKindAndShipping()
+        DepartmentOrders()
+        Dim main = LoginTests.StartMain("admin", "admin")
+        Try
+            Dim f = OpenFor다라무역(Of P_RPT_STOCK_DIFFERENCE)(main, Function(m) m.RPTNO_0118, Function(w) w.objGCODE)
+            ' computer stock, 본작업 alone (the window's default): 담당2 F-3 30 + F-5 50 = 80; 편직사업부 10 + 20 + 30 = 60; 편직1부 10 + 20 = 30;
+            ' 편직1팀 F-1 10; 샘플 alone F-4 40; all 사업부, 본작업, 완료: F-1 10
+            Assert.Equal({"F-3,F-5 = 80", "F-1,F-2,F-3 = 60", "F-1,F-2 = 30", "F-1 = 10", "F-4 = 40", "F-1 = 10"}, Narrowed(f, 5, True))
         Finally
             OnUi(Sub() main.Dispose())
         End Try
@@ -116,6 +229,29 @@ Public Class StockFilterTests
             SearchAgain(f, Sub() f.objOCCUR2.SelectIndex = 2)
             Assert.Equal({"F-2", "ST-2", "PO-2", "40", "40", ""}, Cells(f.vS1, 18, 2, 7))
             Assert.Equal({"합 계", "40", "40", "0"}, Cells(f.vS1, 20, 4, 7))
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ComputerStockClosingKeepsTheSalesSideForTheSalesDepartmentSheets()
+        Sql("INSERT INTO T_CUSTOMER (SJCODE, GCODE, GNAME) VALUES ('000000', 'G1', N'업체1')")
+        Sql("INSERT INTO T_ORDER (FILENO, PONO, STNO, GCODE, PSEL) VALUES ('F-1', 'PO-1', 'ST-1', 'G1', '1')")
+        ' the sales side (SB 1) IN 100 OUT 30, the buying side (SB 2) IN 50 OUT 10
+        Sql("INSERT INTO T_ORDER_INOUT (JDATE, SB, KIND, FILENO, SEQ, GCODE, PRCCD, QTY) VALUES (@p0, '1', 'IN', 'F-1', '1', 'G1', 'K', 100), (@p0, '1', 'OUT', 'F-1', '2', 'G1', 'K', 30), " &
+            "(@p0, '2', 'IN', 'F-1', '3', 'G1', 'K', 50), (@p0, '2', 'OUT', 'F-1', '4', 'G1', 'K', 10)", Today)
+        Dim main = LoginTests.StartMain("admin", "admin")
+        Try
+            Dim closing = StockReportTests.Open(Of I_COMPUTER_MAGAM)(main, Function(m) m.COMPUTER_MAGAM)
+            OnUi(Sub()
+                     closing.objMODIFY.SelectIndex = 2      ' 수정 후
+                     closing.btnBR1.PerformClick()
+                     closing.Close()
+                 End Sub)
+            ' 0128: 매출처전산 100 - 30 = 70 against 자체전산 100 + 50 - 30 - 10 = 110
+            Dim f = Searched(Of P_RPT_COMPUTER_ACTUAL_STOCK_DIFFERENCE_BEFORE_AFTER_MODIFICATION)(main, Function(m) m.NODE3_RPTNO_0128)
+            Assert.Equal({"F-1", "ST-1", "PO-1", "70", "110", "-40"}, Cells(f.vS1, 18, 2, 7))
         Finally
             OnUi(Sub() main.Dispose())
         End Try
