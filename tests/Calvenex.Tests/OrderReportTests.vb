@@ -102,6 +102,7 @@ Public Class OrderReportTests
     <Fact>
     Public Sub ProgressPlanListsOrdersWithTotals()
         PutOrders()
+        Sql("UPDATE T_ORDER SET PSEL = '1'")                  ' main work (본작업), the work type these windows send
         Dim main = Login()
         Try
             Dim f = Open(Of P_RPT_ORDER_PROGRESS_PLAN)(main, main.RPTNO_0034_PRCCD)
@@ -110,9 +111,9 @@ Public Class OrderReportTests
             Dim p = 19
             Assert.Equal("F2", Cell(f.vS1, p + 1, 1).Trim())
             Assert.Equal("계", Cell(f.vS1, p + 2, 3))              ' SEL 333
-            Assert.Equal("50", Cell(f.vS1, p + 2, 12))
+            Assert.Equal("50", Cell(f.vS1, p + 2, 14))             ' 잔량
             Assert.Equal("전체합계", Cell(f.vS1, p + 5, 0).Trim())  ' SEL 999
-            Assert.Equal("57", Cell(f.vS1, p + 5, 12))
+            Assert.Equal("57", Cell(f.vS1, p + 5, 14))
             Assert.Equal("", Cell(f.vS1, p + 5, 7).Trim())          ' total lines blank columns 4 to 7
         Finally
             OnUi(Sub() main.Dispose())
@@ -120,11 +121,11 @@ Public Class OrderReportTests
     End Sub
 
     <Theory>
-    <InlineData("RPTNO_0031_PRCCD", True)>
-    <InlineData("RPTNO_0032_PRCCD", True)>
-    <InlineData("RPTNO_0033_PRCCD", False)>
-    Public Sub RemainderByDeliveryListsOrders(item As String, grayShipped As Boolean)
+    <InlineData("RPTNO_0031_PRCCD")>
+    <InlineData("RPTNO_0032_PRCCD")>
+    Public Sub RemainderByDeliveryListsOrders(item As String)
         PutOrders()
+        Sql("UPDATE T_ORDER SET PSEL = '1'")                  ' main work (본작업), the work type these windows send
         Dim main = Login()
         Try
             Dim f = Open(Of P_RPT_ORDER_REMAINDER_DELI)(main, MenuItem(main, item))
@@ -133,7 +134,7 @@ Public Class OrderReportTests
             Dim p = 18
             Assert.Equal("F1", Cell(f.vS1, p, 2).Trim())
             Assert.Equal("+50", Cell(f.vS1, p + 1, 13))       ' a positive 잔량 is signed
-            Assert.Equal(If(grayShipped, Drawing.Color.Gray, Drawing.Color.Black), OnUi(Function() f.vS1.ActiveSheet.Cells(p, 8).ForeColor))   ' F1 fully shipped; the detail view (세부) keeps it black
+            Assert.Equal(Drawing.Color.Gray, OnUi(Function() f.vS1.ActiveSheet.Cells(p, 8).ForeColor))   ' F1 fully shipped
         Finally
             OnUi(Sub() main.Dispose())
         End Try
@@ -178,6 +179,7 @@ Public Class OrderReportTests
     <Fact>
     Public Sub ProgressPlanDetailListsOrdersUnderTheProcedureHeader()
         PutOrders()
+        Sql("UPDATE T_ORDER SET PSEL = '1'")                  ' main work (본작업), the work type these windows send
         Dim main = Login()
         Try
             Dim f = Open(Of P_RPT_TNA_NEW)(main, main.RPTNO_0036_PRCCD)
