@@ -93,7 +93,7 @@ Public Class P_RPT_PO
         End If
     End Sub
     Private Sub OBJbtn_btnTitleClick(ByVal sender As Object, ByVal e As System.EventArgs) Handles objPERSON.btnTitleClick, objGCODE_SALES.btnTitleClick, objBUYER.btnTitleClick, OBJGCODE.btnTitleClick
-        If sender.Equals(Me.objPERSON.btnTitle) = True Then Call M_L_CODE.OBJ_SANO(Me.objPERSON) '영업담당자
+        If sender.Equals(Me.objPERSON.btnTitle) = True Then Call M_L_CODE.OBJ_SANO(Me.objPERSON, Keys.F1, "1") '영업담당자
         ' A newly chosen ordering company empties division, department and team, then reloads
         ' divisions for it.
         If sender.Equals(Me.objGCODE_SALES.btnTitle) = True Then
@@ -109,7 +109,7 @@ Public Class P_RPT_PO
     Private Sub obj_textTextKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles objPERSON.txtTextKeyDown
         Select Case e.KeyCode
             Case Keys.Return
-                If sender.Equals(objPERSON.txtText) = True Then M_L_CODE.OBJ_SANO(Me.objPERSON) '영업담당자
+                If sender.Equals(objPERSON.txtText) = True Then M_L_CODE.OBJ_SANO(Me.objPERSON, Keys.F1, "1") '영업담당자
         End Select
     End Sub
     Private Sub vS1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles vS1.KeyDown

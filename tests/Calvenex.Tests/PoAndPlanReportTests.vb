@@ -17,10 +17,11 @@ Public Class PoAndPlanReportTests
         Return StockReportTests.Cell(s, r, c).Trim()
     End Function
 
-    ''' <summary>This month's receipts: ST-1 (바이어1, 김영업) 100 + 10 YD, ST-3 (바이어1, 박영업) 7 YD, ST-2 (바이어2, 박영업) 30 YD;
-    ''' one order F-1 of ST-1 for 80 YD.</summary>
+    ''' <summary>This month's receipts: ST-1 (바이어1, 김영업) 편직 100 + 염색 10 YD, ST-3 (바이어1, 박영업) 편직 7 YD, ST-2 (바이어2, 박영업)
+    ''' 편직 30 YD; one order F-1 of ST-1 for 80 YD (no process: 편직).</summary>
     Private Shared Sub ReceiptsAndAnOrder()
         Dim today = Now.ToString("yyyyMMdd")
+        Sql("INSERT INTO CALDANOR7171 (K7171_KSEL, K7171_KCODE, K7171_KNAME) VALUES ('009', 'K', N'편직'), ('009', 'D', N'염색')")
         Sql("INSERT INTO MK_BUYER (BUY_CODE, BUY_NAME) VALUES ('B1', N'바이어1'), ('B2', N'바이어2')")
         Sql("INSERT INTO TCFUSER (emp_code, password, emp_kname, team_code, use_ox) VALUES ('e1', 'x', N'김영업', '01', '0'), ('e2', 'x', N'박영업', '01', '0')")
         Sql("INSERT INTO T_PO_IN (IDATE, SEQ, PSEL, BUYER, PERSON, STNO, FCODE) VALUES (@p0, '001', '1', 'B1', 'e1', 'ST-1', 'FA'), (@p0, '002', '1', 'B2', 'e2', 'ST-2', 'FB'), (@p0, '003', '1', 'B1', 'e2', 'ST-3', 'FC')", today)
@@ -45,11 +46,35 @@ Public Class PoAndPlanReportTests
             Dim d = Open(Of P_RPT_PO)(main, Function(m) m.NODE5_RPTNO_0003_KNIT_BUYER)
             OnUi(Sub() d.btnSearch.PerformClick())
             Assert.Empty(Messages)
-            Assert.Equal("+67", Cell(d.vS1, 19, 7))               ' 합 계: receipts 110 + 7 + 30 - order 80
-            Assert.Equal({"1", "바이어1 계", "+37"}, {Cell(d.vS1, 20, 0), Cell(d.vS1, 20, 1), Cell(d.vS1, 20, 7)})      ' 117 - 80
-            Assert.Equal({"1", "ST-1", "+30", "-250"}, {Cell(d.vS1, 21, 0), Cell(d.vS1, 21, 4), Cell(d.vS1, 21, 7), Cell(d.vS1, 21, 9)})   ' 110 - 80, 550 - 800
+            ' 편직부: the knitting receipts alone (ST-1's dyeing 10 left out)
+            Assert.Equal("+57", Cell(d.vS1, 19, 7))               ' 합 계: receipts 100 + 7 + 30 - order 80
+            Assert.Equal({"1", "바이어1 계", "+27"}, {Cell(d.vS1, 20, 0), Cell(d.vS1, 20, 1), Cell(d.vS1, 20, 7)})      ' 107 - 80
+            Assert.Equal({"1", "ST-1", "+20", "-300"}, {Cell(d.vS1, 21, 0), Cell(d.vS1, 21, 4), Cell(d.vS1, 21, 7), Cell(d.vS1, 21, 9)})   ' 100 - 80, 500 - 800
             Assert.Equal({"1", "ST-3", "+7"}, {Cell(d.vS1, 22, 0), Cell(d.vS1, 22, 4), Cell(d.vS1, 22, 7)})
             Assert.Equal({"2", "바이어2 계", "+30"}, {Cell(d.vS1, 23, 0), Cell(d.vS1, 23, 1), Cell(d.vS1, 23, 7)})     ' the second buyer numbered 2
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub DyeingTitleListsTheDyeingReceiptsOnly()
+        ReceiptsAndAnOrder()
+        Dim main = LoginTests.StartMain("admin", "admin")
+        Try
+            ' the menu handler titles a window by its item's name: a DYE item opens "염색부 바이어별 작지접수"
+            Dim o = OnUi(Function()
+                             GetType(F_MAIN).GetMethod("M__RPT_PO_Click", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance) _
+                                 .Invoke(main, {New ToolStripMenuItem() With {.Name = "NODE5_RPTNO_0001_DYE_BUYER"}, EventArgs.Empty})
+                             Return main.MdiChildren.OfType(Of P_RPT_PO)().Last()
+                         End Function)
+            OnUi(Sub() o.btnSearch.PerformClick())
+            Assert.Empty(Messages)
+            Assert.Equal(2, OnUi(Function() o.GUBUN3.SelectIndex))
+            Assert.Equal({"합 계", "10"}, {Cell(o.vS1, 18, 1), Cell(o.vS1, 18, 7)})      ' ST-1's dyeing 10 YD; 편직 100, 7, 30 left out
+            Assert.Equal({"1", "바이어1 계", "10"}, {Cell(o.vS1, 19, 0), Cell(o.vS1, 19, 1), Cell(o.vS1, 19, 7)})
+            Assert.Equal({"1", "ST-1", "10", "4", "50"}, {Cell(o.vS1, 20, 0), Cell(o.vS1, 20, 4), Cell(o.vS1, 20, 7), Cell(o.vS1, 20, 8), Cell(o.vS1, 20, 9)})
+            Assert.Equal(21, OnUi(Function() o.vS1.ActiveSheet.RowCount))
         Finally
             OnUi(Sub() main.Dispose())
         End Try
@@ -67,8 +92,19 @@ Public Class PoAndPlanReportTests
         Try
             Dim r = Open(Of P_RPT_PO)(main, Function(m) m.NODE5_RPTNO_0001_KNIT_BUYER)
             Dim l = Open(Of P_RPT_PRODOUT_STOCK4)(main, Function(m) m.RPTNO_0007)
+            ' Enter in 담당자 opens the persons (H_SANO); the pick of 박영업 fills the field
+            Dim listed = ""
+            WhenShown(Of H_SANO)(Sub(h)
+                                     Dim list = CType(h.Controls.Find("vS1", True)(0), FarPoint.Win.Spread.FpSpread).ActiveSheet
+                                     listed = String.Join(",", Enumerable.Range(0, list.RowCount).Select(Function(i) list.Cells(i, 0).Text))
+                                     list.SetActiveCell(2, 0)
+                                     h.btnBR1.PerformClick()
+                                 End Sub)
+            OnUi(Sub() GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance) _
+                     .Invoke(r.objPERSON.txtText, {New KeyEventArgs(Keys.Enter)}))
+            Assert.Equal("관리자,김영업,박영업", listed)
+            Assert.Equal({"박영업", "e2"}, OnUi(Function() {r.objPERSON.Data, r.objPERSON.Code}))
             OnUi(Sub()
-                     r.objPERSON.Data = "박영업"
                      r.btnSearch.PerformClick()
                      l.objPERSON.Data = "박영업"
                      l.btnSearch.PerformClick()
@@ -90,6 +126,9 @@ Public Class PoAndPlanReportTests
         Sql("INSERT INTO T_CUSTOMER (SJCODE, GCODE, GNAME) VALUES ('000000', 'G1', N'가나'), ('000000', 'G2', N'다라')")
         Sql("INSERT INTO T_ORDER (FILENO, PONO, STNO, GCODE, JDATE, NDATE) VALUES ('F1', 'P1', 'S1', 'G1', '20261201', '20261215'), ('F2', 'P2', 'S2', 'G1', '20261201', '20261215'), " &
             "('F3', 'P3', 'S3', 'G2', '20261201', '20261222'), ('F4', 'P4', 'S4', 'G1', '20261201', '20270105')")
+        Sql("UPDATE T_ORDER SET PERSON = 'e1', POTCD = 'P1', TEAM = 'T1' WHERE FILENO = 'F1'")
+        Sql("INSERT INTO TCFUSER (emp_code, password, emp_kname, team_code, use_ox) VALUES ('e1', 'x', N'김영업', '01', '0')")
+        Sql("INSERT INTO DEPT_SUB_VIEW (CUST_CODE, DEPT_CODE, DEPT_NAME, PART_CODE, PART_NAME, TEAM_CODE, TEAM_NAME) VALUES ('G1', 'D1', N'편직사업부', 'P1', N'편직1부', 'T1', N'편직1팀')")
         Sql("INSERT INTO T_ORDER_INOUT (JDATE, SB, KIND, FILENO, SEQ, QTY) VALUES ('20261201', '1', 'ORDER', 'F1', '1', 100), ('20261214', '1', 'OUT', 'F1', '2', 100), " &
             "('20261201', '1', 'ORDER', 'F2', '1', 50), ('20261201', '1', 'ORDER', 'F3', '1', 7), ('20261201', '1', 'ORDER', 'F4', '1', 30)")
         Dim main = LoginTests.StartMain("admin", "admin")
@@ -104,6 +143,7 @@ Public Class PoAndPlanReportTests
             Assert.Equal({"51 주", "52 주", "01 주", "02 주", "03 주"}, {Cell(f.vS1, 16, 19), Cell(f.vS1, 16, 21), Cell(f.vS1, 16, 23), Cell(f.vS1, 16, 25), Cell(f.vS1, 16, 27)})
             Assert.Equal({"12/13 ~ 12/19", "01/03 ~ 01/09"}, {Cell(f.vS1, 17, 19), Cell(f.vS1, 17, 25)})
             Assert.Equal({"1", "F1", "0", "100"}, {Cell(f.vS1, 19, 0), Cell(f.vS1, 19, 1), Cell(f.vS1, 19, 19), Cell(f.vS1, 19, 20)})   ' due 12/15: 100 shipped, 0 left
+            Assert.Equal({"김영업", "편직1부", "편직1팀"}, {Cell(f.vS1, 19, 16), Cell(f.vS1, 19, 17), Cell(f.vS1, 19, 18)})           ' 담당, 부서, 팀 by name
             Assert.Equal({"1", "F2", "50"}, {Cell(f.vS1, 20, 0), Cell(f.vS1, 20, 1), Cell(f.vS1, 20, 19)})
             Assert.Equal({"1", "F4", "0", "30"}, {Cell(f.vS1, 21, 0), Cell(f.vS1, 21, 1), Cell(f.vS1, 21, 19), Cell(f.vS1, 21, 25)})      ' due 01/05: week 02
             ' 가나's total row, HEAD_1 blank: 100 + 50 + 30 ordered, 180 - 100 = 80 left

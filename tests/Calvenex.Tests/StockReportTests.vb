@@ -46,8 +46,8 @@ Public Class StockReportTests
         Sql("INSERT INTO TSL15 (CODE, SNAME) VALUES ('V1', N'벤더1')")
         Sql("INSERT INTO T_PO_IN (IDATE, SEQ, PSEL, BUYER, GCODE, STNO, FCODE) VALUES (@p0, '001', '1', 'B1', 'V1', 'ST-1', 'F1')", today)
         Sql("INSERT INTO T_PO_IN (IDATE, SEQ, PSEL, BUYER, STNO, FCODE) VALUES (@p0, '002', '2', 'B1', 'ST-2', 'F1')", today)
-        Sql("INSERT INTO T_PO_IN_F (IDATE, SEQ, PRCCD, YD, KG, AMT) VALUES (@p0, '001', 'K', 100, 40, 500)", today)
-        Sql("INSERT INTO T_PO_IN_F (IDATE, SEQ, PRCCD, YD, KG, AMT) VALUES (@p0, '002', 'K', 7, 3, 9)", today)
+        Sql("INSERT INTO T_PO_IN_F (IDATE, SEQ, PRCCD, YD, KG, AMT) VALUES (@p0, '001', '', 100, 40, 500)", today)
+        Sql("INSERT INTO T_PO_IN_F (IDATE, SEQ, PRCCD, YD, KG, AMT) VALUES (@p0, '002', '', 7, 3, 9)", today)
         Dim main = LoginTests.StartMain("admin", "admin")
         Try
             Dim f = Open(Of P_RPT_PO)(main, Function(m) m.NODE5_RPTNO_0001_KNIT_BUYER)
@@ -263,7 +263,7 @@ Public Class StockReportTests
         Dim today = Now.ToString("yyyyMMdd")
         Sql("INSERT INTO MK_BUYER (BUY_CODE, BUY_NAME) VALUES ('B1', N'바이어1')")
         Sql("INSERT INTO T_PO_IN (IDATE, SEQ, PSEL, BUYER, STNO, FCODE) VALUES (@p0, '001', '1', 'B1', 'ST-1', 'F1')", today)
-        Sql("INSERT INTO T_PO_IN_F (IDATE, SEQ, PRCCD, YD, KG, AMT) VALUES (@p0, '001', 'K', 100, 40, 500)", today)
+        Sql("INSERT INTO T_PO_IN_F (IDATE, SEQ, PRCCD, YD, KG, AMT) VALUES (@p0, '001', '', 100, 40, 500)", today)
         Dim main = LoginTests.StartMain("admin", "admin")
         Try
             Dim f = Open(Of P_RPT_PO)(main, Function(m) m.NODE5_RPTNO_0001_KNIT_BUYER)
