@@ -932,7 +932,8 @@ GO
 -- (T_PO_IN, @GUBUN1 1), the orders with their ORDER quantity (T_ORDER, 2) or per received style the receipt less its orders (3).
 -- The 합 계 row comes first and each group's " 계" row (SEL 1: the window numbers the groups from it) heads the group's rows.
 -- Only the lines of the department of the title (@GUBUN3 1-7: 편직 염색 날염 가공 검사 완성 생산) count, by the process code that names it
--- (KNIT DYE PRINT PROCESS INSPECT COMPLETE PROD, as F_MAIN's items); a receipt line without a process is 편직 (P_PO_IN's 구분 편직 enters so).
+-- (KNIT DYE PRINT PROCESS INSPECT COMPLETE PROD, as F_MAIN's items); a receipt line of any other process
+-- (none, or a route of H_PRCCD) is 편직: P_PO_IN's 구분 offers 편직 alone.
 CREATE PROCEDURE USP_RPT_PO_VER1
     @SDATE NVARCHAR(4000) = '',
     @EDATE NVARCHAR(4000) = '',
@@ -963,7 +964,7 @@ SELECT CASE @GUBUN2 WHEN '1' THEN A.POTCD WHEN '2' THEN ISNULL(B.BUY_NAME, A.BUY
 INTO #RCV
 FROM T_PO_IN A
 JOIN (SELECT IDATE, SEQ, SUM(YD) AS YD, SUM(KG) AS KG, SUM(AMT) AS AMT FROM T_PO_IN_F
-      WHERE CASE WHEN ISNULL(PRCCD, '') = '' THEN 'KNIT' ELSE PRCCD END = @PRC GROUP BY IDATE, SEQ) F ON F.IDATE = A.IDATE AND F.SEQ = A.SEQ
+      WHERE CASE WHEN PRCCD IN ('DYE', 'PRINT', 'PROCESS', 'INSPECT', 'COMPLETE', 'PROD') THEN PRCCD ELSE 'KNIT' END = @PRC GROUP BY IDATE, SEQ) F ON F.IDATE = A.IDATE AND F.SEQ = A.SEQ
 LEFT JOIN TSL15 S ON S.CODE = A.GCODE_SALES
 LEFT JOIN TSL15 V ON V.CODE = A.GCODE
 LEFT JOIN MK_BUYER B ON B.BUY_CODE = A.BUYER
