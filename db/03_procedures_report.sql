@@ -835,8 +835,10 @@ GO
 -- return, defect or returned shipment is a negative row of its stage, a loss a LOSS row. The measures sit under the window's captions:
 -- the template's stage pairs 수주 필요 입고 생산 출고 재고 청구 결제 미결 (columns 7-24), or, where COL_SET writes captions over the
 -- last columns (purchase 입고 생산 출고 재고 청구 결제 and the 미청구/미지급 내역; 차이 but 수주), @N measures in those columns.
--- 현황 (@P42 1): a row per group; 내역: a row per order and process with the group subtotals (SEL 3); SEL 8 the total. The values are
--- text, blank where the layout has no measure.
+-- 현황 (@P42 1): a row per group; 내역: a row per order and process with the group subtotals (SEL 3), on the sheets @P40 2, 4 and 5
+-- also those of the order's team, person and S/# (SEL 2); SEL 8 the total. The values are text, blank where the layout has no measure.
+-- Filters as the invoice's: 업체 @GCODE (the party of a sale, the order's customer of a purchase), BUYER, S/#, PO, 사업부/부서/팀/담당
+-- (the order's AREA POTCD TEAM PERSON), 본작업 @P2 / 샘플 @P3 (PSEL 1 or blank / 2), 단가 유 @P24 1, 매입처 @P49.
 CREATE PROCEDURE USP_PRT_ORDER_REPORT_2024_VER2_TEST
     @WCHK NVARCHAR(4000) = '',
     @P2 NVARCHAR(4000) = '',
@@ -946,7 +948,8 @@ ELSE
 SELECT A.SB AS SB, CASE @P38 WHEN '1' THEN O.POTCD WHEN '2' THEN ISNULL(B.BNAME, O.BUYER) WHEN '3' THEN ISNULL(OC.GNAME, O.GCODE) WHEN '4' THEN ISNULL(C.GNAME, A.GCODE)
        ELSE CASE WHEN A.SB = '1' THEN ISNULL(C.GNAME, A.GCODE) ELSE ISNULL(OC.GNAME, O.GCODE) END END AS GKEY,
        CASE WHEN @P42 = '1' THEN '' ELSE O.FILENO END AS FILENO, CASE WHEN @P42 = '1' THEN '' ELSE O.STNO END AS STNO, CASE WHEN @P42 = '1' THEN '' ELSE O.PONO END AS PONO,
-       CASE WHEN @P42 = '1' THEN '' ELSE ISNULL(B.BNAME, '') END AS BNAME, CASE WHEN @P42 = '1' THEN '' ELSE A.PRCCD END AS PRCCD, A.KIND AS KIND, A.JDATE AS JDATE, A.QTY AS QTY, A.AMT AS AMT
+       CASE WHEN @P42 = '1' THEN '' ELSE ISNULL(B.BNAME, '') END AS BNAME, CASE WHEN @P42 = '1' THEN '' ELSE A.PRCCD END AS PRCCD, A.KIND AS KIND, A.JDATE AS JDATE, A.QTY AS QTY, A.AMT AS AMT,
+       CASE WHEN @P42 = '1' THEN '' WHEN @P40 = '2' THEN ISNULL(O.TEAM, '') WHEN @P40 = '4' THEN ISNULL(O.PERSON, '') WHEN @P40 = '5' THEN O.STNO ELSE '' END AS SUBK
 INTO #MV
 FROM T_ORDER_INOUT A
 JOIN T_ORDER O ON O.FILENO = A.FILENO
@@ -954,31 +957,37 @@ LEFT JOIN T_CUSTOMER C ON C.SJCODE = '000000' AND C.GCODE = A.GCODE
 LEFT JOIN T_CUSTOMER OC ON OC.SJCODE = '000000' AND OC.GCODE = O.GCODE
 LEFT JOIN T_BUYER B ON B.SJCODE = '000000' AND B.BUYER = O.BUYER
 WHERE A.JDATE <= @EDATE AND (@PRC = '' OR A.PRCCD = @PRC)
-  AND (@GCODE = '' OR A.GCODE = @GCODE) AND (@BUYER = '' OR O.BUYER = @BUYER)
-  AND O.STNO LIKE '%' + @STNO + '%' AND O.PONO LIKE '%' + @PONO + '%' AND (ISNULL(@DEPT, '') = '' OR O.POTCD = @DEPT)
+  AND (@GCODE = '' OR (A.SB = '1' AND A.GCODE = @GCODE) OR (A.SB = '2' AND O.GCODE = @GCODE)) AND (@BUYER = '' OR O.BUYER = @BUYER)
+  AND O.STNO LIKE '%' + @STNO + '%' AND O.PONO LIKE '%' + @PONO + '%'
+  AND (ISNULL(@DEPT, '') = '' OR O.AREA = @DEPT) AND (ISNULL(@PART, '') = '' OR O.POTCD = @PART) AND (ISNULL(@TEAM, '') = '' OR O.TEAM = @TEAM)
+  AND (@PERSON_CODE = '' OR O.PERSON = @PERSON_CODE)
+  AND ((@P2 = '1' AND O.PSEL IN ('1', '')) OR (@P3 = '1' AND O.PSEL = '2'))
+  AND (@P24 <> '1' OR A.AMT <> 0)
+  AND (@P49 = '' OR (A.SB = '2' AND A.GCODE = @P49) OR (A.SB = '1' AND A.FILENO IN (SELECT FILENO FROM T_ORDER_INOUT WHERE SB = '2' AND GCODE = @P49)))
 -- the measures of each row
-SELECT 1 AS SEL, MV.GKEY AS ORD1, MV.GKEY AS GKEY, MV.FILENO AS FILENO, MV.STNO AS STNO, MV.PONO AS PONO, MV.BNAME AS BNAME, MV.PRCCD AS PRCCD, M.I AS I,
+SELECT 1 AS SEL, MV.GKEY AS ORD1, MV.SUBK AS ORD2, MV.GKEY AS GKEY, MV.FILENO AS FILENO, MV.STNO AS STNO, MV.PONO AS PONO, MV.BNAME AS BNAME, MV.PRCCD AS PRCCD, M.I AS I,
        SUM(M.SG * MV.QTY) AS Q, SUM(M.SG * MV.AMT) AS A
 INTO #R
 FROM #MV MV
 JOIN #M M ON M.SB = MV.SB AND M.KIND = MV.KIND AND (M.W = 'C' OR (M.W = 'P' AND MV.JDATE >= @SDATE) OR (M.W = 'B' AND MV.JDATE < @SDATE))
          AND (M.F = '' OR (M.F = '+' AND MV.QTY >= 0) OR (M.F = '-' AND MV.QTY < 0))
-GROUP BY MV.GKEY, MV.FILENO, MV.STNO, MV.PONO, MV.BNAME, MV.PRCCD, M.I
+GROUP BY MV.GKEY, MV.SUBK, MV.FILENO, MV.STNO, MV.PONO, MV.BNAME, MV.PRCCD, M.I
 -- 미청구/미지급 내역: the open balance by the months since the row's first basis: 정상 1-2, 당월 0, 장기 3-5, 악성 more
 INSERT INTO #R
-SELECT 1, R.ORD1, R.GKEY, R.FILENO, R.STNO, R.PONO, R.BNAME, R.PRCCD,
+SELECT 1, R.ORD1, R.ORD2, R.GKEY, R.FILENO, R.STNO, R.PONO, R.BNAME, R.PRCCD,
        CASE WHEN ISNULL(G.AGE, 0) = 0 THEN 2 WHEN G.AGE <= 2 THEN 1 WHEN G.AGE <= 5 THEN 3 ELSE 4 END, R.Q, R.A
 FROM #R R
 LEFT JOIN (SELECT GKEY, FILENO, PRCCD, DATEDIFF(MONTH, MIN(JDATE), @EDATE) AS AGE FROM #MV WHERE SB = '2' AND KIND = @BAS GROUP BY GKEY, FILENO, PRCCD) G
        ON G.GKEY = R.GKEY AND G.FILENO = R.FILENO AND G.PRCCD = R.PRCCD
 WHERE R.I = 5 AND @GUBUN1 = '2' AND @GUBN LIKE '%FAIL'
--- the group subtotals (내역) and the total
-INSERT INTO #R SELECT 3, ORD1, GKEY + N' 계', '', '', '', '', '', I, Q, A FROM #R WHERE SEL = 1 AND @P42 <> '1'
-INSERT INTO #R SELECT 8, '', N'합계', '', '', '', '', '', I, Q, A FROM #R WHERE SEL = 1
+-- 내역: the subtotals of the sheet's level within a group (SEL 2: sheet 2 팀계, 4 담당계, 5 S/#계), the group subtotals; the total
+INSERT INTO #R SELECT 2, ORD1, ORD2, GKEY, '', '', '', '', '', I, Q, A FROM #R WHERE SEL = 1 AND @P42 <> '1' AND @P40 IN ('2', '4', '5')
+INSERT INTO #R SELECT 3, ORD1, '', GKEY + N' 계', '', '', '', '', '', I, Q, A FROM #R WHERE SEL = 1 AND @P42 <> '1'
+INSERT INTO #R SELECT 8, '', '', N'합계', '', '', '', '', '', I, Q, A FROM #R WHERE SEL = 1
 -- measure I: quantity in column QP, amount in AP
 SELECT SEL, GKEY, FILENO, STNO, PONO, BNAME, PRCCD, C7, C8, C9, C10, C11, C12, C13, C14, C15, C16, C17, C18, C19, C20, C21, C22, C23, C24
 FROM (
-    SELECT SEL, CASE WHEN SEL = 8 THEN 1 ELSE 0 END AS ORD0, ORD1, GKEY, FILENO, STNO, PONO, BNAME, PRCCD,
+    SELECT SEL, CASE WHEN SEL = 8 THEN 1 ELSE 0 END AS ORD0, ORD1, ORD2, GKEY, FILENO, STNO, PONO, BNAME, PRCCD,
            ISNULL(FORMAT(SUM(CASE WHEN QP = 7 THEN Q WHEN AP = 7 THEN A END) + 0, '0.##'), '') AS C7,
            ISNULL(FORMAT(SUM(CASE WHEN QP = 8 THEN Q WHEN AP = 8 THEN A END) + 0, '0.##'), '') AS C8,
            ISNULL(FORMAT(SUM(CASE WHEN QP = 9 THEN Q WHEN AP = 9 THEN A END) + 0, '0.##'), '') AS C9,
@@ -999,9 +1008,9 @@ FROM (
            ISNULL(FORMAT(SUM(CASE WHEN QP = 24 THEN Q WHEN AP = 24 THEN A END) + 0, '0.##'), '') AS C24
     FROM (SELECT R.*, CASE WHEN @P39 = '2' THEN 0 WHEN @N = 0 THEN 5 + 2 * I ELSE 23 - 2 * @N + 2 * I END AS QP,
                  CASE WHEN @N = 0 THEN 6 + 2 * I WHEN @P39 = '2' THEN 24 - @N + I ELSE 24 - 2 * @N + 2 * I END AS AP FROM #R R) X
-    GROUP BY SEL, ORD1, GKEY, FILENO, STNO, PONO, BNAME, PRCCD
+    GROUP BY SEL, ORD1, ORD2, GKEY, FILENO, STNO, PONO, BNAME, PRCCD
 ) Y
-ORDER BY ORD0, ORD1, SEL, FILENO, STNO, PONO, BNAME, PRCCD
+ORDER BY ORD0, ORD1, CASE WHEN SEL = 3 THEN 1 ELSE 0 END, ORD2, SEL, FILENO, STNO, PONO, BNAME, PRCCD
 DROP TABLE #R
 DROP TABLE #MV
 DROP TABLE #M

@@ -220,4 +220,92 @@ Public Class SalesDetailTests
             OnUi(Sub() main.Dispose())
         End Try
     End Sub
+
+    ''' <summary>The visible filters as the invoice's: 작업구분 (PSEL 본작업 1 or blank, 샘플 2), 단가 유, 매입처 (a sale's order bought from it), 업체 with
+    ''' its 사업부/부서/팀/담당 (the order's AREA/POTCD/TEAM/PERSON; on the purchase side the order's customer); sheet 2 adds the 팀계 rows.</summary>
+    <Fact>
+    Public Sub VisibleFiltersAndTheSheetNarrowTheRows()
+        Sql("INSERT INTO T_CUSTOMER (SJCODE, GCODE, GNAME) VALUES ('000000', '0012', N'사하직물'), ('000000', '0056', N'아자상사') " &
+            "INSERT INTO TSL15 (CODE, KNAME, SNAME) VALUES ('0012', N'사하직물', N'사하직물') " &
+            "INSERT INTO DEPT_SUB_VIEW (CUST_CODE, DEPT_CODE, DEPT_NAME, PART_CODE, PART_NAME, TEAM_CODE, TEAM_NAME) VALUES ('0012', 'D1', N'편직사업부', 'P1', N'편직1부', 'T1', N'편직1팀') " &
+            "INSERT INTO TCFUSER (emp_code, password, emp_kname, team_code, use_ox) VALUES ('e1', 'x', N'김영업', 'T1', '0') " &
+            "INSERT INTO T_ORDER (FILENO, GCODE, BUYER, AREA, POTCD, TEAM, PERSON, PSEL) VALUES ('G1', '0012', 'B1', 'D1', 'P1', 'T1', 'e1', '1'), " &
+            "('G2', '0012', 'B1', 'D1', 'P1', 'T2', 'e1', '1'), ('G3', '0012', 'B1', 'D1', 'P1', 'T1', 'e1', '2'), ('G4', '0012', 'B1', 'D2', 'P1', 'T1', 'e1', ''), " &
+            "('G5', '0012', 'B1', 'D1', 'P2', 'T1', 'e1', '1'), ('G6', '0012', 'B1', 'D1', 'P1', 'T1', 'e2', '1')")
+        ' the sales inputs of 사하직물 (G3 a sample, G4 without price); G1 bought from 아자상사, G2 from 다라무역
+        Move("1", "IN", "G1", "0012", 10, 100)
+        Move("1", "IN", "G2", "0012", 4, 40)
+        Move("1", "IN", "G3", "0012", 2, 20)
+        Move("1", "IN", "G4", "0012", 5, 0)
+        Move("1", "IN", "G5", "0012", 1, 10)
+        Move("1", "IN", "G6", "0012", 3, 30)
+        Move("2", "IN", "G1", "0056", 8, 80)
+        Move("2", "IN", "G2", "C2", 4, 40)
+        Dim main = LoginTests.StartMain("admin", "admin")
+        Try
+            ' searches; gives the orders listed (SEL 2 rows as their label), then the total's quantity and amount (columns qc, qc + 1)
+            Dim shown = Function(f As P_RPT_SALES_BUYING, qc As Integer) OnUi(Function()
+                                                                                 f.btnSearch.PerformClick()
+                                                                                 Dim sh = f.vS1.ActiveSheet
+                                                                                 Dim rows = Enumerable.Range(18, sh.RowCount - 19).Select(Function(r) If(sh.Cells(r, 5).Text.EndsWith("계"), sh.Cells(r, 5).Text & " " & sh.Cells(r, qc).Text, sh.Cells(r, 2).Text)).Where(Function(t) t.StartsWith("G") OrElse t.Contains("계"))
+                                                                                 Return String.Join(",", rows) & " | " & sh.Cells(sh.RowCount - 1, qc).Text & " " & sh.Cells(sh.RowCount - 1, qc + 1).Text
+                                                                             End Function)
+            Dim s = OnUi(Function()
+                             main.RPTNO_0298_SALES_BUYER_KNIT_ALL_STORAGEINPUT_DETAIL.PerformClick()
+                             Return main.MdiChildren.OfType(Of P_RPT_SALES_BUYING)().Last()
+                         End Function)
+            ' 본작업 (G4 blank too): 23 = 10 + 4 + 5 + 1 + 3, 180 = 100 + 40 + 0 + 10 + 30; the sample G3 left out
+            Assert.Equal("G1,G2,G4,G5,G6 | 23 180", shown(s, 11))
+            OnUi(Sub() s.objPRI.SelectIndex = 1)
+            Assert.Equal("G1,G2,G5,G6 | 18 180", shown(s, 11))          ' 단가 유: G4 (amount 0) out, 23 - 5
+            OnUi(Sub()
+                     s.objPRI.SelectIndex = 2
+                     s.objPSEL(0) = False
+                     s.objPSEL(1) = True
+                 End Sub)
+            Assert.Equal("G3 | 2 20", shown(s, 11))                     ' 샘플 only
+            OnUi(Sub()
+                     s.objPSEL(0) = True
+                     s.objPSEL(1) = False
+                     s.objOUTGCODE.Code = "0056"
+                 End Sub)
+            Assert.Equal("G1 | 10 100", shown(s, 11))                   ' 매입처 아자상사: the order G1 bought from it
+            ' sheet 2 (업체 and 사업부 chosen): D1's orders (G4 is D2's) with the 팀계 of T1 (G1 10 + G5 1 + G6 3 = 14) and T2 (G2 4)
+            WhenShown(Of H_CUSTOMER)(Sub(h) h.btnBR1.PerformClick())
+            OnUi(Sub()
+                     s.objOUTGCODE.Code = ""
+                     s.vS1.ActiveSheetIndex = 2
+                     If Not s.grpCond.Visible Then s.btnCond.PerformClick()
+                     s.objGCODE.btnTitle.PerformClick()
+                     s.objDEPT.cboText.SelectedIndex = 1
+                 End Sub)
+            Assert.Equal("G1,G5,G6,팀계 14,G2,팀계 4 | 18 180", shown(s, 11))
+            ' then 부서 P1, 팀 T1 and 담당 김영업: G5 (P2), G2 (T2), G6 (e2) out
+            WhenShown(Of H_SANO)(Sub(h)
+                                     CType(h.Controls.Find("vS1", True)(0), FarPoint.Win.Spread.FpSpread).ActiveSheet.SetActiveCell(1, 0)   ' 관리자, 김영업
+                                     h.btnBR1.PerformClick()
+                                 End Sub)
+            OnUi(Sub()
+                     If Not s.grpCond.Visible Then s.btnCond.PerformClick()
+                     s.objPART.cboText.SelectedIndex = 1
+                     s.objTEAM.cboText.SelectedIndex = 1
+                     s.objPERSON.btnTitle.PerformClick()
+                 End Sub)
+            Assert.Equal({"0012", "D1", "P1", "T1", "e1"}, OnUi(Function() {s.objGCODE.Code, s.objDEPT.cboText.SelectedValue, s.objPART.cboText.SelectedValue, s.objTEAM.cboText.SelectedValue, s.objPERSON.Code}))
+            Assert.Equal("G1,팀계 10 | 10 100", shown(s, 11))
+            ' the purchase side: 업체 사하직물 keeps the purchases of its orders (G1 8 from 아자상사, G2 4 from 다라무역), 매입처 아자상사 its own
+            Dim b = OnUi(Function()
+                             main.RPTNO_0320_BUYING_BUYER_KNIT_ALL_STORAGEINPUT_DETAIL.PerformClick()
+                             Dim w = main.MdiChildren.OfType(Of P_RPT_SALES_BUYING)().Last()
+                             w.objGCODE.Code = "0012"
+                             Return w
+                         End Function)
+            Assert.Equal("G1,G2 | 12 120", shown(b, 15))
+            OnUi(Sub() b.objOUTGCODE.Code = "0056")
+            Assert.Equal("G1 | 8 80", shown(b, 15))
+            Assert.Empty(Messages)
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
 End Class
