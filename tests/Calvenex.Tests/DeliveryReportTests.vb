@@ -1,5 +1,6 @@
 ' J24 to J26 (추가레포트 › 2.납기관리): the remaining orders by delivery date, the progress plan and its detail, opened
-' through F_MAIN's menu as the program joins them, searched and read back from the grid.
+' through F_MAIN's menu as the program joins them, searched and read back from the grid; and the filters of J19 to J22, J24
+' and J27 (사업부 = the order's AREA, 부서 = POTCD, 본작업 = PSEL 1 or blank, 샘플 = 2, 진행/완료 by the sales side's shipments).
 Imports Calvenex
 
 Public Class DeliveryReportTests
@@ -15,11 +16,11 @@ Public Class DeliveryReportTests
     ''' <summary>Main-work orders of 가나: F1 100 (all 100 shipped, 1000 each way), F2 50 (500, 20 produced), F4 30 (300, due
     ''' later); of 다라: F3 7 (70). A sample order F5 9 of 가나. All taken today by 김영업; F1 to F3 and F5 due today.</summary>
     Private Shared Sub PutOrders()
-        Sql("INSERT INTO T_CUSTOMER (SJCODE, GCODE, GNAME) VALUES ('000000', 'G1', N'가나'), ('000000', 'G2', N'다라')")
+        Sql("INSERT INTO T_CUSTOMER (SJCODE, GCODE, GNAME) VALUES ('000000', '0011', N'가나'), ('000000', '0022', N'다라')")
         Sql("INSERT INTO TCFUSER (emp_code, password, emp_kname, team_code, use_ox) VALUES ('e1', 'x', N'김영업', '01', '0')")
-        Sql("INSERT INTO T_ORDER (FILENO, PONO, STNO, GCODE, PERSON, PSEL, JDATE, NDATE) VALUES ('F1', 'P1', 'S1', 'G1', 'e1', '1', @p0, @p0), " &
-            "('F2', 'P2', 'S2', 'G1', 'e1', '1', @p0, @p0), ('F3', 'P3', 'S3', 'G2', 'e1', '1', @p0, @p0), ('F4', 'P4', 'S4', 'G1', 'e1', '1', @p0, @p1), " &
-            "('F5', 'P5', 'S5', 'G1', 'e1', '2', @p0, @p0)", Today, Later.ToString("yyyyMMdd"))
+        Sql("INSERT INTO T_ORDER (FILENO, PONO, STNO, GCODE, PERSON, PSEL, JDATE, NDATE) VALUES ('F1', 'P1', 'S1', '0011', 'e1', '1', @p0, @p0), " &
+            "('F2', 'P2', 'S2', '0011', 'e1', '1', @p0, @p0), ('F3', 'P3', 'S3', '0022', 'e1', '1', @p0, @p0), ('F4', 'P4', 'S4', '0011', 'e1', '1', @p0, @p1), " &
+            "('F5', 'P5', 'S5', '0011', 'e1', '2', @p0, @p0)", Today, Later.ToString("yyyyMMdd"))
         Sql("INSERT INTO T_ORDER_INOUT (JDATE, SB, KIND, FILENO, SEQ, QTY, AMT) VALUES (@p0, '1', 'ORDER', 'F1', '1', 100, 1000), (@p0, '1', 'OUT', 'F1', '2', 100, 1000), " &
             "(@p0, '1', 'ORDER', 'F2', '1', 50, 500), (@p0, '1', 'PROD', 'F2', '2', 20, 0), (@p0, '1', 'ORDER', 'F3', '1', 7, 70), " &
             "(@p0, '1', 'ORDER', 'F4', '1', 30, 300), (@p0, '1', 'ORDER', 'F5', '1', 9, 90)", Today)
@@ -112,6 +113,121 @@ Public Class DeliveryReportTests
             Assert.Equal({"F1", "1000", "1000"}, {Cell(f.vS1, p, 2), Cell(f.vS1, p, 14), Cell(f.vS1, p, 15)})
             Assert.Equal("+50", Cell(f.vS1, p + 1, 13))            ' F2: 50 - 0 still to ship
             Assert.Equal({"합계", "+187", "+87", "1870", "1000"}, {Cell(f.vS1, p + 6, 3), Cell(f.vS1, p + 6, 8), Cell(f.vS1, p + 6, 13), Cell(f.vS1, p + 6, 14), Cell(f.vS1, p + 6, 15)})   ' 100 + 50 + 30 + 7; 0 + 50 + 30 + 7
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+
+    ''' <summary>가나 as a customer to pick (TSL15) with its 사업부 and 부서 (DEPT_SUB_VIEW): F1 (and the sample F5) 편직사업부 편직1부,
+    ''' F2 편직사업부 편직2부, F4 염색사업부 염색1부 and without a work type (PSEL blank: 본작업).</summary>
+    Private Shared Sub PutDepartments()
+        Sql("INSERT INTO TSL15 (CODE, KNAME, SNAME) VALUES ('0011', N'가나 주식회사', N'가나')")
+        Sql("INSERT INTO DEPT_SUB_VIEW (CUST_CODE, DEPT_CODE, DEPT_NAME, PART_CODE, PART_NAME, TEAM_CODE, TEAM_NAME) VALUES ('0011', 'D1', N'편직사업부', 'P1', N'편직1부', 'T1', N'편직1팀'), " &
+            "('0011', 'D1', N'편직사업부', 'P2', N'편직2부', 'T2', N'편직2팀'), ('0011', 'D2', N'염색사업부', 'P3', N'염색1부', 'T3', N'염색1팀')")
+        Sql("UPDATE T_ORDER SET AREA = 'D1', POTCD = 'P1' WHERE FILENO IN ('F1', 'F5')")
+        Sql("UPDATE T_ORDER SET AREA = 'D1', POTCD = 'P2' WHERE FILENO = 'F2'")
+        Sql("UPDATE T_ORDER SET AREA = 'D2', POTCD = 'P3', PSEL = '' WHERE FILENO = 'F4'")
+    End Sub
+
+    ''' <summary>The orders listed (the F… texts of column c from row 18) and, when t is not -1, column t of the last row (the grand total).</summary>
+    Private Shared Function Listed(s As FarPoint.Win.Spread.FpSpread, c As Integer, Optional t As Integer = -1) As String
+        Return OnUi(Function()
+                        Dim sh = s.ActiveSheet
+                        Dim files = Enumerable.Range(18, sh.RowCount - 18).Select(Function(r) sh.Cells(r, c).Text.Trim()).Where(Function(x) x Like "F#")
+                        Return String.Join(",", files) & If(t = -1, "", " = " & sh.Cells(sh.RowCount - 1, t).Text.Trim())
+                    End Function)
+    End Function
+
+    ''' <summary>Searches the window as it stands, then with 가나 picked through the 업체 lookup (which loads its 사업부 list), with
+    ''' 사업부 편직사업부 and with 부서 편직1부; gives what each search listed (Listed on columns c, t).</summary>
+    Private Shared Function ByDepartment(f As B_PFP1, c As Integer, Optional t As Integer = -1) As String()
+        Dim combo = Function(name As String) CType(f.Controls.Find(name, True)(0), ComboSelect).cboText
+        WhenShown(Of H_CUSTOMER)(Sub(h) LookupTests.DoubleClick(h, 0))
+        Dim steps As Action() = {Sub() Return, Sub() LookupTests.Title(f, CType(f.Controls.Find("objGCODE", True)(0), TextSelect)),
+                                 Sub() combo("objDEPT").SelectedIndex = 1, Sub() combo("objPART").SelectedIndex = 1}
+        Return steps.Select(Function(a)
+                                OnUi(Sub()
+                                         a()
+                                         f.btnSearch.PerformClick()
+                                     End Sub)
+                                Return Listed(CType(f.Controls.Find("vS1", True)(0), FarPoint.Win.Spread.FpSpread), c, t)
+                            End Function).ToArray()
+    End Function
+
+    ''' <summary>J20 and J21 keep the 작업구분 their windows lock on 본작업: the sample F5 (9) is left out.</summary>
+    <Fact>
+    Public Sub MoreOrLessAndShippedPlanKeepTheLockedMainWork()
+        PutOrders()
+        Dim main = LoginTests.StartMain("admin", "admin")
+        Try
+            Dim m = Open(Of P_RPT_ORDER_MORE_OR_LESS)(main, main.RPTNO_0017_PRCCD)
+            OnUi(Sub() m.btnSearch.PerformClick())
+            Assert.Equal("F1,F2,F4,F3 = 187", Listed(m.vS1, 1, 7))        ' 100 + 50 + 30 + 7
+            Dim p = Open(Of P_RPT_ORDER_SHIPPED_PLAN)(main, main.RPTNO_0020_PRCCD)
+            OnUi(Sub() p.btnSearch.PerformClick())
+            Assert.Equal("F1,F2,F4,F3", Listed(p.vS1, 1))
+            Assert.Equal({"가나 계", "180"}, {Cell(p.vS1, 22, 1), Cell(p.vS1, 22, 9)})   ' 100 + 50 + 30
+            Assert.Empty(Messages)
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+
+    ''' <summary>The orders of the delivery windows (DELI_ORDERS through 0031, NEW8_1 through 0037) and of 0021 (DELI_1_VER8) follow
+    ''' 업체, 사업부 and 부서; F4 without a work type counts as 본작업, the sample F5 never shows.</summary>
+    <Fact>
+    Public Sub DeliveryWindowsFollowDivisionAndDepartment()
+        PutOrders()
+        PutDepartments()
+        Dim main = LoginTests.StartMain("admin", "admin")
+        Try
+            ' as opened: 100 + 50 + 30 + 7; 가나: 100 + 50 + 30; 편직사업부: F1 100 + F2 50; 편직1부: F1
+            Dim expected = {"F1,F2,F4,F3 = 187", "F1,F2,F4 = 180", "F1,F2 = 150", "F1 = 100"}
+            Assert.Equal(expected, ByDepartment(Open(Of P_RPT_ORDER_REMAINDER_DELI)(main, main.RPTNO_0031_PRCCD), 2, 8))
+            Assert.Equal(expected, ByDepartment(Open(Of P_RPT_ORDER_PROGRESS_OR_NOT)(main, main.RPTNO_0037_PRCCD), 1, 7))
+            Assert.Equal({"F1,F2,F3,F4", "F1,F2,F4", "F1,F2", "F1"}, ByDepartment(Open(Of P_RPT_PROCESSING_LIST_N_REMAINDER_DELI)(main, main.RPTNO_0021_PRCCD), 6))
+            Assert.Empty(Messages)
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+
+    ''' <summary>J19 0007: 구분 진행 (F1, shipped in full, left out) and 완료 (F1 alone), 작업구분 샘플 alone (F5), 업체, 사업부 and 부서;
+    ''' 0008: the week picked (F4's, five weeks on) holds F4 alone.</summary>
+    <Fact>
+    Public Sub LossDifferenceFollowsItsFilters()
+        PutOrders()
+        PutDepartments()
+        Dim main = LoginTests.StartMain("admin", "admin")
+        Try
+            Dim f = Open(Of P_RPT_PRODOUT_STOCK4)(main, main.RPTNO_0007)
+            Dim searched = Function(a As Action)
+                               OnUi(Sub()
+                                        a()
+                                        f.btnSearch.PerformClick()
+                                    End Sub)
+                               Return Listed(f.vS1, 2, 6)
+                           End Function
+            Assert.Equal("F2,F4,F3 = 87", searched(Sub() f.objWCHK.SelectIndex = 1))      ' 진행: 50 + 30 + 7
+            Assert.Equal("F1 = 100", searched(Sub() f.objWCHK.SelectIndex = 2))           ' 완료: OUT 100 of ORDER 100
+            Assert.Equal("F5 = 9", searched(Sub()
+                                                f.objWCHK.SelectIndex = 3
+                                                f.objPSEL.Item(0) = False
+                                                f.objPSEL.Item(1) = True
+                                            End Sub))
+            OnUi(Sub()
+                     f.objPSEL.Item(0) = True
+                     f.objPSEL.Item(1) = False
+                 End Sub)
+            Assert.Equal({"F1,F2,F4,F3 = 187", "F1,F2,F4 = 180", "F1,F2 = 150", "F1 = 100"}, ByDepartment(f, 2, 6))
+            Dim w = Open(Of P_RPT_PRODOUT_STOCK4)(main, main.RPTNO_0008)
+            Dim sunday = Later.AddDays(-CInt(Later.DayOfWeek))
+            OnUi(Sub()
+                     w.OBJDELI_COMBO.cboText.SelectedValue = sunday.ToString("yyyyMMdd") & "~" & sunday.AddDays(6).ToString("yyyyMMdd")
+                     w.btnSearch.PerformClick()
+                 End Sub)
+            Assert.Equal("F4 = 30", Listed(w.vS1, 2, 6))
+            Assert.Empty(Messages)
         Finally
             OnUi(Sub() main.Dispose())
         End Try
