@@ -1467,7 +1467,7 @@ CREATE TABLE CALDANOR5146_B (
 )
 GO
 
--- order transactions by kind (SB 1 sales / 2 buying; KIND ORDER NEED INPUT PROD OUTPUT STOCK ACCOUNT PAYMENT), read by the sales/buying reports; VAT the tax on AMT
+-- order transactions by kind (SB 1 sales / 2 buying; KIND ORDER NEED IN PROD OUT LOSS CUNGGU PAY), read by the sales/buying reports; VAT the tax on AMT
 CREATE TABLE T_ORDER_INOUT (
     JDATE NVARCHAR(50) NOT NULL,
     SB NVARCHAR(50) NOT NULL,

@@ -1,4 +1,4 @@
-' J28 to J31: the filters and modes of the stock reports (4.재고관리 0116, 0117, 0118, 0126 to 0128), from their
+' J28 to J32: the filters and modes of the stock reports (4.재고관리 0116, 0117, 0118, 0126 to 0128, 0122), from their
 ' menu items: each search must return only the rows its conditions name, with the figures of those rows.
 Imports Calvenex
 
@@ -67,7 +67,7 @@ Public Class StockFilterTests
     Private Shared Function Listed(s As FarPoint.Win.Spread.FpSpread, c As Integer) As String
         Return OnUi(Function()
                         Dim rows = Enumerable.Range(18, s.ActiveSheet.RowCount - 18)
-                        Dim total = rows.First(Function(r) s.ActiveSheet.Cells(r, 4).Text.Trim() = "합 계")
+                        Dim total = rows.First(Function(r) {1, 4}.Any(Function(k) s.ActiveSheet.Cells(r, k).Text.Trim() = "합 계"))
                         Return String.Join(",", rows.Select(Function(r) s.ActiveSheet.Cells(r, 2).Text.Trim()).Where(Function(t) t.StartsWith("F-"))) & " = " & s.ActiveSheet.Cells(total, c).Text.Trim()
                     End Function)
     End Function
@@ -76,7 +76,7 @@ Public Class StockFilterTests
     ''' 편직1팀, 작업구분 샘플 alone, and 사업부 전체 with 본작업 alone and 진행.완료 완료; returns what each search listed (Listed, column c).</summary>
     Private Shared Function Narrowed(f As B_PFP1, c As Integer, Optional person As Boolean = False) As String()
         Dim vS1 = CType(f.Controls.Find("vS1", True)(0), FarPoint.Win.Spread.FpSpread)
-        Dim work = CType(f.Controls.Find("objBSEL", True)(0), CheckSelect)
+        Dim work = CType(If(f.Controls.Find("objBSEL", True).FirstOrDefault(), f.Controls.Find("objPSEL", True)(0)), CheckSelect)
         Dim workAlone = Sub(k As Integer)
                             For i = 0 To work.clbText.Items.Count - 1
                                 work(i) = (i = k)
@@ -184,6 +184,23 @@ Public Class StockFilterTests
     End Sub
 
     <Fact>
+    Public Sub ProcessNeedByPersonDepartmentPartTeamWorkKindAndShipping()
+        DepartmentOrders()
+        For i = 1 To 5
+            Sql("INSERT INTO T_ORDER_INOUT (JDATE, SB, KIND, FILENO, SEQ, GCODE, PRCCD, QTY) VALUES (@p0, '1', 'NEED', @p1, '9', '0034', 'K', @p2)", Today, "F-" & i, i * 10)
+        Next
+        Dim main = LoginTests.StartMain("admin", "admin")
+        Try
+            Dim f = OpenFor다라무역(Of P_RPT_PRODOUT_STOCK3)(main, Function(m) m.RPTNO_0122, Function(w) w.objGCODE)
+            ' 공정필요 (NEED 10 to 50), 본작업 alone (the window's default): 담당2 F-3 30 + F-5 50 = 80; 편직사업부 10 + 20 + 30 = 60;
+            ' 편직1부 10 + 20 = 30; 편직1팀 F-1 10; 샘플 alone F-4 40; all 사업부, 본작업, 완료: F-1 10 (shipped 100 of 100)
+            Assert.Equal({"F-3,F-5 = 80", "F-1,F-2,F-3 = 60", "F-1,F-2 = 30", "F-1 = 10", "F-4 = 40", "F-1 = 10"}, Narrowed(f, 6, True))
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub PhysicalStockInItsStagesByBuyer()
         Sql("INSERT INTO TSL15 (CODE, SNAME) VALUES ('G1', N'업체1')")
         Sql("INSERT INTO MK_BUYER (BUY_CODE, BUY_NAME) VALUES ('B1', N'바이어1'), ('B2', N'바이어2')")
@@ -235,12 +252,13 @@ Public Class StockFilterTests
     End Sub
 
     <Fact>
-    Public Sub ComputerStockClosingKeepsTheSalesSideForTheSalesDepartmentSheets()
-        Sql("INSERT INTO T_CUSTOMER (SJCODE, GCODE, GNAME) VALUES ('000000', 'G1', N'업체1')")
-        Sql("INSERT INTO T_ORDER (FILENO, PONO, STNO, GCODE, PSEL) VALUES ('F-1', 'PO-1', 'ST-1', 'G1', '1')")
-        ' the sales side (SB 1) IN 100 OUT 30, the buying side (SB 2) IN 50 OUT 10
+    Public Sub ComputerStockClosingKeepsTheSalesSideAndCustomerForTheSalesDepartmentSheets()
+        Sql("INSERT INTO T_CUSTOMER (SJCODE, GCODE, GNAME) VALUES ('000000', 'G1', N'업체1'), ('000000', 'G2', N'업체2'), ('000000', '0001', N'염색처')")
+        Sql("INSERT INTO T_ORDER (FILENO, PONO, STNO, GCODE, PSEL) VALUES ('F-1', 'PO-1', 'ST-1', 'G1', '1'), ('F-2', 'PO-2', 'ST-2', 'G2', '1')")
+        ' F-1: the sales side (SB 1, 업체1) IN 100 OUT 30, the buying side (SB 2, from 염색처 0001) IN 50 OUT 10 and, in dyeing (D), IN 20
+        ' bought alone; F-2: only bought from 염색처, IN 40
         Sql("INSERT INTO T_ORDER_INOUT (JDATE, SB, KIND, FILENO, SEQ, GCODE, PRCCD, QTY) VALUES (@p0, '1', 'IN', 'F-1', '1', 'G1', 'K', 100), (@p0, '1', 'OUT', 'F-1', '2', 'G1', 'K', 30), " &
-            "(@p0, '2', 'IN', 'F-1', '3', 'G1', 'K', 50), (@p0, '2', 'OUT', 'F-1', '4', 'G1', 'K', 10)", Today)
+            "(@p0, '2', 'IN', 'F-1', '3', '0001', 'K', 50), (@p0, '2', 'OUT', 'F-1', '4', '0001', 'K', 10), (@p0, '2', 'IN', 'F-1', '5', '0001', 'D', 20), (@p0, '2', 'IN', 'F-2', '1', '0001', 'K', 40)", Today)
         Dim main = LoginTests.StartMain("admin", "admin")
         Try
             Dim closing = StockReportTests.Open(Of I_COMPUTER_MAGAM)(main, Function(m) m.COMPUTER_MAGAM)
@@ -249,9 +267,43 @@ Public Class StockFilterTests
                      closing.btnBR1.PerformClick()
                      closing.Close()
                  End Sub)
-            ' 0128: 매출처전산 100 - 30 = 70 against 자체전산 100 + 50 - 30 - 10 = 110
+            ' 0128, each order under its sales customer, never the vendor: F-1 (업체1) 매출처전산 100 - 30 = 70 against 자체전산
+            ' 100 + 50 - 30 - 10 + 20 = 130; F-2 (업체2, no sales side: the order's customer) 0 (blank) against 40; 합 계 70 against 170
             Dim f = Searched(Of P_RPT_COMPUTER_ACTUAL_STOCK_DIFFERENCE_BEFORE_AFTER_MODIFICATION)(main, Function(m) m.NODE3_RPTNO_0128)
-            Assert.Equal({"F-1", "ST-1", "PO-1", "70", "110", "-40"}, Cells(f.vS1, 18, 2, 7))
+            Assert.Equal({"업체1", "F-1", "ST-1", "PO-1", "70", "130", "-60"}, Cells(f.vS1, 18, 1, 7))
+            Assert.Equal({"업체2", "F-2", "ST-2", "PO-2", "", "40", "-40"}, Cells(f.vS1, 20, 1, 7))
+            Assert.Equal({"합 계", "70", "170", "-100"}, {Cells(f.vS1, 22, 1, 1)(0)}.Concat(Cells(f.vS1, 22, 5, 7)))
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub DifferenceSheetByWorkKindAndCustomerWithTheirNotes()
+        Sql("INSERT INTO T_CUSTOMER (SJCODE, GCODE, GNAME) VALUES ('000000', 'G1', N'업체1'), ('000000', 'G2', N'업체2')")
+        Sql("INSERT INTO T_ORDER (FILENO, PONO, STNO, GCODE, PSEL) VALUES ('F-1', 'PO-1', 'ST-1', 'G1', ''), ('F-2', 'PO-2', 'ST-2', 'G2', '2')")
+        Sql("INSERT INTO T_COMPUTER_STOCK (JDATE, BEFORE_AFTER, FILENO, GCODE, PRCCD, QTY) VALUES (@p0, '4', 'F-1', 'G1', 'K', 100), (@p0, '4', 'F-2', 'G2', 'K', 60)", Today)
+        ' 0126's notes (after modification) saved under 본작업 (1) for no 업체, under both work kinds (3) for 업체1
+        Sql("INSERT INTO T_COMPUTER_ACTUAL_STOCK_DIFFERENCE_BEFORE_AFTER_MODIFICATION_SPECIAL_NOTE (JDATE, PSEL, COM_CODE, BEFORE_AFTER, SHEET_INDEX, SEQ, NOTE) " &
+            "VALUES (@p0, '1', '', '2', '0', '001', N'본작업 메모'), (@p0, '3', 'G1', '2', '0', '001', N'업체1 메모')", Today)
+        Dim main = LoginTests.StartMain("admin", "admin")
+        Try
+            ' 본작업 alone (the window's default): F-1, whose work kind is blank, 100 against no physical stock; 본작업's note
+            Dim f = Searched(Of P_RPT_COMPUTER_ACTUAL_STOCK_DIFFERENCE_BEFORE_AFTER_MODIFICATION)(main, Function(m) m.NODE3_RPTNO_0126)
+            Assert.Equal({"F-1", "100", "+100"}, {Cells(f.vS1, 18, 2, 2)(0)}.Concat(Cells(f.vS1, 18, 5, 5)).Concat(Cells(f.vS1, 18, 7, 7)))
+            Assert.Equal({"합 계", "본작업 메모"}, {Cells(f.vS1, 20, 1, 1)(0), Cells(f.vS1, 21, 1, 1)(0)})
+            ' 업체1, both work kinds: F-1 alone (F-2 is 업체2's) and 업체1's note
+            SearchAgain(f, Sub()
+                               f.objGCODE.Code = "G1"
+                               f.objPSEL(1) = True
+                           End Sub)
+            Assert.Equal({"F-1", "합 계", "업체1 메모"}, {Cells(f.vS1, 18, 2, 2)(0), Cells(f.vS1, 20, 1, 1)(0), Cells(f.vS1, 21, 1, 1)(0)})
+            ' no 업체, 샘플 alone: F-2 60, and no note saved under those conditions
+            SearchAgain(f, Sub()
+                               f.objGCODE.Code = ""
+                               f.objPSEL(0) = False
+                           End Sub)
+            Assert.Equal({"F-2", "60", "합 계", ""}, {Cells(f.vS1, 18, 2, 2)(0), Cells(f.vS1, 18, 5, 5)(0), Cells(f.vS1, 20, 1, 1)(0), Cells(f.vS1, 21, 1, 1)(0)})
         Finally
             OnUi(Sub() main.Dispose())
         End Try
