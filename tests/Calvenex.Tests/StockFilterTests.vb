@@ -252,7 +252,7 @@ Public Class StockFilterTests
     End Sub
 
     <Fact>
-    Public Sub ComputerStockClosingKeepsTheSalesSideAndCustomerForTheSalesDepartmentSheets()
+    Public Sub ComputerStockClosingKeepsTheSalesSideForTheSalesDepartmentSheets()
         Sql("INSERT INTO T_CUSTOMER (SJCODE, GCODE, GNAME) VALUES ('000000', 'G1', N'업체1'), ('000000', 'G2', N'업체2'), ('000000', '0001', N'염색처')")
         Sql("INSERT INTO T_ORDER (FILENO, PONO, STNO, GCODE, PSEL) VALUES ('F-1', 'PO-1', 'ST-1', 'G1', '1'), ('F-2', 'PO-2', 'ST-2', 'G2', '1')")
         ' F-1: the sales side (SB 1, 업체1) IN 100 OUT 30, the buying side (SB 2, from 염색처 0001) IN 50 OUT 10 and, in dyeing (D), IN 20
