@@ -73,7 +73,7 @@ FROM T_PROFIT_LOSS_PROD
 WHERE JDATE = REPLACE(@JDATE, '-', '')
 GO
 
--- P_PO_IN: PO receipts of a period (@PSEL1/@PSEL2 True = main work '1' / sample '2'), one row per process quantity
+-- P_PO_IN: PO receipts of a period (@PSEL1/@PSEL2 True = main work '1' or blank / sample '2'), one row per process quantity
 -- when @PRCCDCHK is 2 (P_PO_IN shows the process column), else one row per receipt with its quantities summed
 CREATE PROCEDURE USP_PO_IN_MANAGEMENT_VER1
     @SDATE NVARCHAR(4000) = '', @EDATE NVARCHAR(4000) = '', @PSEL1 NVARCHAR(4000) = '', @PSEL2 NVARCHAR(4000) = '', @P5 NVARCHAR(4000) = '',
@@ -103,7 +103,7 @@ LEFT JOIN MK_BUYER B ON B.BUY_CODE = A.BUYER
 LEFT JOIN CALDANOR7111 FB ON FB.K7111_FCODE = A.FCODE
 LEFT JOIN CALDANOR7171 PR ON PR.K7171_KSEL = '009' AND PR.K7171_KCODE = F.PRCCD
 WHERE A.IDATE >= @SDATE AND A.IDATE <= @EDATE
-  AND ((@PSEL1 = 'True' AND A.PSEL = '1') OR (@PSEL2 = 'True' AND A.PSEL = '2'))
+  AND ((@PSEL1 = 'True' AND ISNULL(A.PSEL, '') IN ('1', '')) OR (@PSEL2 = 'True' AND A.PSEL = '2'))
   AND (LTRIM(@DEPT) = '' OR A.AREA = @DEPT) AND (LTRIM(@PART) = '' OR A.POTCD = @PART) AND (LTRIM(@TEAM) = '' OR A.TEAM = @TEAM)
   AND ISNULL(U.emp_kname, '') LIKE '%' + @PERSON + '%' AND A.STNO LIKE '%' + @STNO + '%'
   AND ISNULL(FB.K7111_FNAME, A.FCODE) LIKE '%' + @FCODE + '%' AND (@GCODE_SALES = '' OR A.GCODE_SALES = @GCODE_SALES)

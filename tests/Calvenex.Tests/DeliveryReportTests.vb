@@ -1,6 +1,6 @@
 ' J24 to J26 (추가레포트 › 2.납기관리): the remaining orders by delivery date, the progress plan and its detail, opened
 ' through F_MAIN's menu as the program joins them, searched and read back from the grid; and the filters of J19 to J22, J24
-' and J27 (사업부 = the order's AREA, 부서 = POTCD, 본작업 = PSEL 1 or blank, 샘플 = 2, 진행/완료 by the sales side's shipments).
+' and J27 (사업부 = the order's AREA, 부서 = POTCD, 본작업 = PSEL 1 or blank, 샘플 = 2, 진행/완료 by the order's state, T_ORDER.WCHK 2 = 완료).
 Imports Calvenex
 
 Public Class DeliveryReportTests
@@ -13,14 +13,14 @@ Public Class DeliveryReportTests
     ''' <summary>F4's delivery, five weeks on: a week of its own.</summary>
     Private Shared ReadOnly Later As Date = Now.Date.AddDays(35)
 
-    ''' <summary>Main-work orders of 가나: F1 100 (all 100 shipped, 1000 each way), F2 50 (500, 20 produced), F4 30 (300, due
+    ''' <summary>Main-work orders of 가나: F1 100 (all 100 shipped, 1000 each way; 완료, WCHK 2), F2 50 (500, 20 produced), F4 30 (300, due
     ''' later); of 다라: F3 7 (70). A sample order F5 9 of 가나. All taken today by 김영업; F1 to F3 and F5 due today.</summary>
     Private Shared Sub PutOrders()
         Sql("INSERT INTO T_CUSTOMER (SJCODE, GCODE, GNAME) VALUES ('000000', '0011', N'가나'), ('000000', '0022', N'다라')")
         Sql("INSERT INTO TCFUSER (emp_code, password, emp_kname, team_code, use_ox) VALUES ('e1', 'x', N'김영업', '01', '0')")
-        Sql("INSERT INTO T_ORDER (FILENO, PONO, STNO, GCODE, PERSON, PSEL, JDATE, NDATE) VALUES ('F1', 'P1', 'S1', '0011', 'e1', '1', @p0, @p0), " &
-            "('F2', 'P2', 'S2', '0011', 'e1', '1', @p0, @p0), ('F3', 'P3', 'S3', '0022', 'e1', '1', @p0, @p0), ('F4', 'P4', 'S4', '0011', 'e1', '1', @p0, @p1), " &
-            "('F5', 'P5', 'S5', '0011', 'e1', '2', @p0, @p0)", Today, Later.ToString("yyyyMMdd"))
+        Sql("INSERT INTO T_ORDER (FILENO, PONO, STNO, GCODE, PERSON, PSEL, JDATE, NDATE, WCHK) VALUES ('F1', 'P1', 'S1', '0011', 'e1', '1', @p0, @p0, '2'), " &
+            "('F2', 'P2', 'S2', '0011', 'e1', '1', @p0, @p0, '1'), ('F3', 'P3', 'S3', '0022', 'e1', '1', @p0, @p0, ''), ('F4', 'P4', 'S4', '0011', 'e1', '1', @p0, @p1, ''), " &
+            "('F5', 'P5', 'S5', '0011', 'e1', '2', @p0, @p0, '')", Today, Later.ToString("yyyyMMdd"))
         Sql("INSERT INTO T_ORDER_INOUT (JDATE, SB, KIND, FILENO, SEQ, QTY, AMT) VALUES (@p0, '1', 'ORDER', 'F1', '1', 100, 1000), (@p0, '1', 'OUT', 'F1', '2', 100, 1000), " &
             "(@p0, '1', 'ORDER', 'F2', '1', 50, 500), (@p0, '1', 'PROD', 'F2', '2', 20, 0), (@p0, '1', 'ORDER', 'F3', '1', 7, 70), " &
             "(@p0, '1', 'ORDER', 'F4', '1', 30, 300), (@p0, '1', 'ORDER', 'F5', '1', 9, 90)", Today)
@@ -192,7 +192,7 @@ Public Class DeliveryReportTests
         End Try
     End Sub
 
-    ''' <summary>J19 0007: 구분 진행 (F1, shipped in full, left out) and 완료 (F1 alone), 작업구분 샘플 alone (F5), 업체, 사업부 and 부서;
+    ''' <summary>J19 0007: 구분 진행 (F1, 완료, left out) and 완료 (F1 alone), 작업구분 샘플 alone (F5), 업체, 사업부 and 부서;
     ''' 0008: the week picked (F4's, five weeks on) holds F4 alone.</summary>
     <Fact>
     Public Sub LossDifferenceFollowsItsFilters()
@@ -208,8 +208,8 @@ Public Class DeliveryReportTests
                                     End Sub)
                                Return Listed(f.vS1, 2, 6)
                            End Function
-            Assert.Equal("F2,F4,F3 = 87", searched(Sub() f.objWCHK.SelectIndex = 1))      ' 진행: 50 + 30 + 7
-            Assert.Equal("F1 = 100", searched(Sub() f.objWCHK.SelectIndex = 2))           ' 완료: OUT 100 of ORDER 100
+            Assert.Equal("F2,F4,F3 = 87", searched(Sub() f.objWCHK.SelectIndex = 1))      ' 진행 (WCHK 1 or blank): 50 + 30 + 7
+            Assert.Equal("F1 = 100", searched(Sub() f.objWCHK.SelectIndex = 2))           ' 완료: F1's WCHK 2
             Assert.Equal("F5 = 9", searched(Sub()
                                                 f.objWCHK.SelectIndex = 3
                                                 f.objPSEL.Item(0) = False

@@ -15,13 +15,16 @@ Public Class PerformanceModeTests
         Dim sunday = New Date(Now.Year - 1, 6, 10)
         sunday = sunday.AddDays(-sunday.DayOfWeek)
         Dim saturday = sunday.AddDays(6)
+        Dim d = Function(x As Date) x.ToString("yyyyMMdd")
+        ' F-1 due in the week, F-2 in the year (January), F-3 the year before
         Sql("INSERT INTO T_CUSTOMER (SJCODE, GCODE, GNAME) VALUES ('000000', 'G1', N'업체1')")
-        Sql("INSERT INTO T_ORDER (FILENO, PONO, STNO, GCODE, PSEL) VALUES ('F-1', 'PO-1', 'ST-1', 'G1', '1')")
-        For Each r In {New Object() {sunday, "NEED", 110}, New Object() {saturday, "OUT", 100},           ' in the week
-                       New Object() {New Date(Now.Year - 1, 1, 2), "NEED", 50},                          ' in the year, not the week
-                       New Object() {New Date(Now.Year - 2, 12, 20), "OUT", 30},                         ' the year before
-                       New Object() {saturday.AddDays(1), "OUT", 999}}                                   ' after the date
-            Sql("INSERT INTO T_ORDER_INOUT (JDATE, SB, KIND, FILENO, SEQ, PRCCD, QTY) VALUES (@p0, '1', @p1, 'F-1', '1', 'K', @p2)", CDate(r(0)).ToString("yyyyMMdd"), r(1), r(2))
+        Sql("INSERT INTO T_ORDER (FILENO, PONO, STNO, GCODE, PSEL, NDATE) VALUES ('F-1', 'PO-1', 'ST-1', 'G1', '1', @p0), ('F-2', 'PO-2', 'ST-2', 'G1', '', @p1), ('F-3', 'PO-3', 'ST-3', 'G1', '1', @p2)",
+            d(sunday.AddDays(3)), d(New Date(Now.Year - 1, 1, 15)), d(New Date(Now.Year - 2, 12, 30)))
+        For Each r In {New Object() {"F-1", sunday.AddDays(-7), "NEED", 110}, New Object() {"F-1", saturday, "OUT", 100},      ' before and in the week
+                       New Object() {"F-1", saturday.AddDays(1), "OUT", 999},                                               ' after the date
+                       New Object() {"F-2", New Date(Now.Year - 1, 1, 2), "NEED", 50}, New Object() {"F-2", New Date(Now.Year - 2, 12, 20), "OUT", 30},
+                       New Object() {"F-3", New Date(Now.Year - 2, 12, 1), "NEED", 20}}
+            Sql("INSERT INTO T_ORDER_INOUT (JDATE, SB, KIND, FILENO, SEQ, PRCCD, QTY) VALUES (@p0, '1', @p1, @p2, '1', 'K', @p3)", d(CDate(r(1))), r(2), r(0), r(3))
         Next
         Dim main = LoginTests.StartMain("admin", "admin")
         Try
@@ -35,14 +38,19 @@ Public Class PerformanceModeTests
             Next
             Dim week = PerformanceReportTests.Open(Of P_RPT_PRODOUT_STOCK2)(main, Function(m) m.RPTNO_0138)
             OnUi(Sub()
-                     week.OBJDELI_COMBO.cboText.SelectedValue = sunday.ToString("yyyyMMdd") & "~" & saturday.ToString("yyyyMMdd")
+                     week.OBJDELI_COMBO.cboText.SelectedValue = d(sunday) & "~" & d(saturday)
                      week.btnSearch.PerformClick()
                  End Sub)
             Assert.Empty(Messages)
-            ' 작지출고 | 생산 | 실제출고 | 차이 | 재고 of F-1
-            Assert.Equal("160||130|+30|-130", PerformanceReportTests.Rows(all.vS1, 18, 18, 6, 10)(0))     ' need 110 + 50, out 100 + 30: up to the date
-            Assert.Equal("160||100|+60|-100", PerformanceReportTests.Rows(yearly.vS1, 18, 18, 6, 10)(0))    ' need 110 + 50, out 100: last year up to the date
-            Assert.Equal("110||100|+10|-100", PerformanceReportTests.Rows(week.vS1, 18, 18, 6, 10)(0))    ' the week's need 110 and out 100
+            ' each order with its movements up to the date, whenever made: F-1 NEED 110 − OUT 100 = +10 (its 999 after the date left
+            ' out), F-2 50 − 30 = +20, F-3 20 − 0 = +20; 재고 IN 0 − OUT
+            Dim f1 = "F-1|110||100|+10|-100", f2 = "F-2|50||30|+20|-30", f3 = "F-3|20|||+20|"
+            ' FILENO | 작지출고 | 생산 | 실제출고 | 차이 | 재고 of the n orders listed, then the label of the row after them
+            Dim listed = Function(f As P_RPT_PRODOUT_STOCK2, n As Integer) PerformanceReportTests.Rows(f.vS1, 18, 17 + n, 2, 2).Zip(PerformanceReportTests.Rows(f.vS1, 18, 17 + n, 6, 10), Function(a, b) a & "|" & b) _
+                                                                       .Append(PerformanceReportTests.Rows(f.vS1, 18 + n, 18 + n, 1, 1)(0)).ToArray()
+            Assert.Equal({f1, f2, f3, "업체1 계"}, listed(all, 3))          ' 전체: every order
+            Assert.Equal({f1, f2, "업체1 계"}, listed(yearly, 2))           ' 년: the orders due last year
+            Assert.Equal({f1, "업체1 계"}, listed(week, 1))                 ' 주: the order due in the week
             Assert.Contains("차이 주체크", PerformanceReportTests.Rows(week.vS1, 9, 9, 1, 1)(0))
         Finally
             OnUi(Sub() main.Dispose())

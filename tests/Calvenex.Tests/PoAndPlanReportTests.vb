@@ -18,14 +18,14 @@ Public Class PoAndPlanReportTests
     End Function
 
     ''' <summary>This month's receipts: ST-1 (바이어1, 김영업) 편직 100 + 염색 10 YD, ST-3 (바이어1, 박영업) 편직 7 YD, ST-2 (바이어2, 박영업)
-    ''' 편직 30 YD; one order F-1 of ST-1 for 편직 80 YD.</summary>
+    ''' 편직 30 YD; one order F-1 of ST-1 for 편직 80 YD. Main work (PSEL 1), ST-3 and F-1 of no work kind (also 본작업).</summary>
     Private Shared Sub ReceiptsAndAnOrder()
         Dim today = Now.ToString("yyyyMMdd")
         Sql("INSERT INTO MK_BUYER (BUY_CODE, BUY_NAME) VALUES ('B1', N'바이어1'), ('B2', N'바이어2')")
         Sql("INSERT INTO TCFUSER (emp_code, password, emp_kname, team_code, use_ox) VALUES ('e1', 'x', N'김영업', '01', '0'), ('e2', 'x', N'박영업', '01', '0')")
-        Sql("INSERT INTO T_PO_IN (IDATE, SEQ, PSEL, BUYER, PERSON, STNO, FCODE) VALUES (@p0, '001', '1', 'B1', 'e1', 'ST-1', 'FA'), (@p0, '002', '1', 'B2', 'e2', 'ST-2', 'FB'), (@p0, '003', '1', 'B1', 'e2', 'ST-3', 'FC')", today)
+        Sql("INSERT INTO T_PO_IN (IDATE, SEQ, PSEL, BUYER, PERSON, STNO, FCODE) VALUES (@p0, '001', '1', 'B1', 'e1', 'ST-1', 'FA'), (@p0, '002', '1', 'B2', 'e2', 'ST-2', 'FB'), (@p0, '003', '', 'B1', 'e2', 'ST-3', 'FC')", today)
         Sql("INSERT INTO T_PO_IN_F (IDATE, SEQ, PRCCD, YD, KG, AMT) VALUES (@p0, '001', 'KNIT', 100, 40, 500), (@p0, '001', 'DYE', 10, 4, 50), (@p0, '002', 'KNIT', 30, 12, 300), (@p0, '003', 'KNIT', 7, 3, 70)", today)
-        Sql("INSERT INTO T_ORDER (FILENO, PONO, STNO, BUYER, PERSON, PSEL, JDATE, NDATE) VALUES ('F-1', 'PO-1', 'ST-1', 'B1', 'e1', '1', @p0, @p0)", today)
+        Sql("INSERT INTO T_ORDER (FILENO, PONO, STNO, BUYER, PERSON, PSEL, JDATE, NDATE) VALUES ('F-1', 'PO-1', 'ST-1', 'B1', 'e1', '', @p0, @p0)", today)
         Sql("INSERT INTO T_ORDER_INOUT (JDATE, SB, KIND, FILENO, SEQ, PRCCD, QTY, AMT) VALUES (@p0, '1', 'ORDER', 'F-1', '1', 'KNIT', 80, 800)", today)
     End Sub
 

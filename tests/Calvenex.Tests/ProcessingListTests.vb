@@ -8,15 +8,15 @@ Public Class ProcessingListTests
         FreshDatabase()
     End Sub
 
-    ''' <summary>Orders (본작업, C/O 해외) delivered 2024-03-12 (week 11): F1 가나/김영업 ORDER 100 PROD 60 제직 (03-05) + 48 염색 OUT 100,
+    ''' <summary>Orders (본작업, C/O 해외) delivered 2024-03-12 (week 11): F1 가나/김영업 ORDER 100 PROD 60 제직 (03-05) + 48 염색 OUT 100 (완료, WCHK 2),
     ''' F2 가나/박영업 ORDER 50 PROD 20 제직, F3 다라/김영업 ORDER 7.</summary>
     Private Shared Sub PutOrders()
         Sql("INSERT INTO T_CUSTOMER (SJCODE, GCODE, GNAME) VALUES ('000000', 'G1', N'가나'), ('000000', 'G2', N'다라')")
         Sql("INSERT INTO T_BUYER (SJCODE, BUYER, BNAME) VALUES ('000000', 'B1', N'바이어1'), ('000000', 'B2', N'바이어2')")
         Sql("INSERT INTO TCFUSER (emp_code, password, emp_kname) VALUES ('e1', 'x', N'김영업'), ('e2', 'x', N'박영업')")
         Sql("INSERT INTO CALDANOR7171 (K7171_KSEL, K7171_KCODE, K7171_KNAME) VALUES ('009', '02', N'제직'), ('009', '04', N'염색')")
-        Sql("INSERT INTO T_ORDER (FILENO, PONO, STNO, GCODE, BUYER, PERSON, PSEL, OSEL, JDATE, NDATE) VALUES ('F1', 'P1', 'S1', 'G1', 'B1', 'e1', '1', '002', '20240301', '20240312'), " &
-            "('F2', 'P2', 'S2', 'G1', 'B2', 'e2', '1', '002', '20240301', '20240312'), ('F3', 'P3', 'S3', 'G2', 'B1', 'e1', '1', '002', '20240301', '20240312')")
+        Sql("INSERT INTO T_ORDER (FILENO, PONO, STNO, GCODE, BUYER, PERSON, PSEL, OSEL, JDATE, NDATE, WCHK) VALUES ('F1', 'P1', 'S1', 'G1', 'B1', 'e1', '1', '002', '20240301', '20240312', '2'), " &
+            "('F2', 'P2', 'S2', 'G1', 'B2', 'e2', '1', '002', '20240301', '20240312', '1'), ('F3', 'P3', 'S3', 'G2', 'B1', 'e1', '1', '002', '20240301', '20240312', '')")
         Sql("INSERT INTO T_ORDER_INOUT (JDATE, SB, KIND, FILENO, SEQ, PRCCD, QTY, AMT) VALUES ('20240301', '1', 'ORDER', 'F1', '1', '', 100, 1000), " &
             "('20240305', '1', 'PROD', 'F1', '2', '02', 60, 0), ('20240308', '1', 'PROD', 'F1', '3', '04', 48, 0), ('20240311', '1', 'OUT', 'F1', '4', '', 100, 1000), " &
             "('20240301', '1', 'ORDER', 'F2', '1', '', 50, 500), ('20240306', '1', 'PROD', 'F2', '2', '02', 20, 0), ('20240301', '1', 'ORDER', 'F3', '1', '', 7, 70)")
@@ -58,7 +58,7 @@ Public Class ProcessingListTests
         End Try
     End Sub
 
-    ''' <summary>진행.완료: 진행 leaves out F1 (100 of 100 shipped), 완료 lists it alone.</summary>
+    ''' <summary>진행.완료: 진행 leaves out F1 (완료, T_ORDER.WCHK 2), 완료 lists it alone.</summary>
     <Fact>
     Public Sub ProductionOrderInfoFollowsTheShippingState()
         PutOrders()

@@ -321,7 +321,7 @@ Public Class ProfitLossTests
     <Fact>
     Public Sub SalesClosingRecordsTheMonthsSales()     ' J12
         SeedProfitLoss(OldMonth, "1", 0, 0, 0, 0, 0)
-        Sql("INSERT INTO T_ORDER (FILENO, PSEL) VALUES ('F1', '1'), ('F2', '2')")
+        Sql("INSERT INTO T_ORDER (FILENO, PSEL) VALUES ('F1', ''), ('F2', '2')")          ' F1 of no work kind: 본작업
         Sql("INSERT INTO T_ORDER_INOUT (JDATE, SB, KIND, FILENO, SEQ, AMT) VALUES " &
             "('20240305', '1', 'OUT', 'F1', '1', 500), ('20240331', '1', 'CUNGGU', 'F1', '1', 300), ('20240320', '1', 'PAY', 'F1', '1', 100), " &
             "('20240401', '1', 'OUT', 'F1', '1', 7000), ('20240310', '1', 'OUT', 'F2', '1', 9000)")

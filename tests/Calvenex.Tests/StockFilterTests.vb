@@ -35,9 +35,10 @@ Public Class StockFilterTests
     End Function
 
     ''' <summary>Orders F-1 to F-5 of 다라무역 (0034) with their computer stock 10, 20, 30, 40, 50: F-1 to F-4 of 편직사업부 (F-1 편직1부
-    ''' 편직1팀, F-2 편직1부 편직2팀, F-3 편직2부 편직3팀, F-4 편직1부 편직1팀), F-5 of 염색사업부; all main work but the sample F-4;
-    ''' 담당1's but F-3 and F-5 (담당2's); F-1 fully shipped (OUT 100 of ORDER 100), F-2 in progress (40 of 100), the others
-    ''' without sales rows (in progress).</summary>
+    ''' 편직1팀, F-2 편직1부 편직2팀, F-3 편직2부 편직3팀, F-4 편직1부 편직1팀), F-5 of 염색사업부; all main work (F-3 of no work kind:
+    ''' 본작업) but the sample F-4;
+    ''' 담당1's but F-3 and F-5 (담당2's); F-1 완료 (T_ORDER.WCHK 2) with 40 of 100 shipped, F-2 진행 (WCHK 1) though shipped in full
+    ''' (100 of 100), the others 진행 (WCHK blank) without sales rows.</summary>
     Private Shared Sub DepartmentOrders()
         Sql("INSERT INTO TSL15 (CODE, KNAME, SNAME) VALUES ('0034', N'다라무역 주식회사', N'다라무역')")
         Sql("INSERT INTO T_CUSTOMER (SJCODE, GCODE, GNAME) VALUES ('000000', '0034', N'다라무역')")
@@ -45,11 +46,11 @@ Public Class StockFilterTests
             "('0034', 'D1', N'편직사업부', 'P1', N'편직1부', 'T1', N'편직1팀'), ('0034', 'D1', N'편직사업부', 'P1', N'편직1부', 'T2', N'편직2팀'), " &
             "('0034', 'D1', N'편직사업부', 'P2', N'편직2부', 'T3', N'편직3팀'), ('0034', 'D2', N'염색사업부', 'P3', N'염색1부', 'T4', N'염색1팀')")
         Sql("INSERT INTO TCFUSER (emp_code, emp_kname) VALUES ('e1', N'담당1'), ('e2', N'담당2')")
-        Sql("INSERT INTO T_ORDER (FILENO, PONO, STNO, GCODE, AREA, POTCD, TEAM, PSEL, PERSON) VALUES ('F-1', 'PO-1', 'ST-1', '0034', 'D1', 'P1', 'T1', '1', 'e1'), " &
-            "('F-2', 'PO-2', 'ST-2', '0034', 'D1', 'P1', 'T2', '1', 'e1'), ('F-3', 'PO-3', 'ST-3', '0034', 'D1', 'P2', 'T3', '1', 'e2'), " &
-            "('F-4', 'PO-4', 'ST-4', '0034', 'D1', 'P1', 'T1', '2', 'e1'), ('F-5', 'PO-5', 'ST-5', '0034', 'D2', 'P3', 'T4', '1', 'e2')")
+        Sql("INSERT INTO T_ORDER (FILENO, PONO, STNO, GCODE, AREA, POTCD, TEAM, PSEL, PERSON, WCHK) VALUES ('F-1', 'PO-1', 'ST-1', '0034', 'D1', 'P1', 'T1', '1', 'e1', '2'), " &
+            "('F-2', 'PO-2', 'ST-2', '0034', 'D1', 'P1', 'T2', '1', 'e1', '1'), ('F-3', 'PO-3', 'ST-3', '0034', 'D1', 'P2', 'T3', '', 'e2', ''), " &
+            "('F-4', 'PO-4', 'ST-4', '0034', 'D1', 'P1', 'T1', '2', 'e1', ''), ('F-5', 'PO-5', 'ST-5', '0034', 'D2', 'P3', 'T4', '1', 'e2', '')")
         Sql("INSERT INTO T_ORDER_INOUT (JDATE, SB, KIND, FILENO, SEQ, GCODE, PRCCD, QTY) VALUES (@p0, '1', 'ORDER', 'F-1', '1', '0034', 'K', 100), " &
-            "(@p0, '1', 'OUT', 'F-1', '2', '0034', 'K', 100), (@p0, '1', 'ORDER', 'F-2', '1', '0034', 'K', 100), (@p0, '1', 'OUT', 'F-2', '2', '0034', 'K', 40)", Today)
+            "(@p0, '1', 'OUT', 'F-1', '2', '0034', 'K', 40), (@p0, '1', 'ORDER', 'F-2', '1', '0034', 'K', 100), (@p0, '1', 'OUT', 'F-2', '2', '0034', 'K', 100)", Today)
         For i = 1 To 5
             Sql("INSERT INTO T_COMPUTER_STOCK (JDATE, BEFORE_AFTER, FILENO, GCODE, PRCCD, QTY) VALUES (@p0, '4', @p1, '0034', 'K', @p2)", Today, "F-" & i, i * 10)
         Next
@@ -144,7 +145,7 @@ Public Class StockFilterTests
         Try
             Dim f = OpenFor다라무역(Of P_RPT_NEW_STOCK2_MODIFY_YJ)(main, Function(m) m.RPTNO_0116_OUTBOUND, Function(w) w.objGCODE)
             ' 본작업 alone (the window's default): 편직사업부 F-1 10 + F-2 20 + F-3 30 = 60; 편직1부 10 + 20 = 30; 편직1팀 F-1 10;
-            ' 샘플 alone F-4 40 (편직1팀); all 사업부, 본작업, 완료: F-1 10 (shipped 100 of 100)
+            ' 샘플 alone F-4 40 (편직1팀); all 사업부, 본작업, 완료: F-1 10 (WCHK 2)
             Assert.Equal({"F-1,F-2,F-3 = 60", "F-1,F-2 = 30", "F-1 = 10", "F-4 = 40", "F-1 = 10"}, Narrowed(f, 6))
         Finally
             OnUi(Sub() main.Dispose())
@@ -193,7 +194,7 @@ Public Class StockFilterTests
         Try
             Dim f = OpenFor다라무역(Of P_RPT_PRODOUT_STOCK3)(main, Function(m) m.RPTNO_0122, Function(w) w.objGCODE)
             ' 공정필요 (NEED 10 to 50), 본작업 alone (the window's default): 담당2 F-3 30 + F-5 50 = 80; 편직사업부 10 + 20 + 30 = 60;
-            ' 편직1부 10 + 20 = 30; 편직1팀 F-1 10; 샘플 alone F-4 40; all 사업부, 본작업, 완료: F-1 10 (shipped 100 of 100)
+            ' 편직1부 10 + 20 = 30; 편직1팀 F-1 10; 샘플 alone F-4 40; all 사업부, 본작업, 완료: F-1 10 (WCHK 2)
             Assert.Equal({"F-3,F-5 = 80", "F-1,F-2,F-3 = 60", "F-1,F-2 = 30", "F-1 = 10", "F-4 = 40", "F-1 = 10"}, Narrowed(f, 6, True))
         Finally
             OnUi(Sub() main.Dispose())
