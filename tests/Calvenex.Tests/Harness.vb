@@ -32,6 +32,7 @@ Public Module Harness
     Public Sub FreshDatabase()
         StopServer()
         If template Is Nothing Then
+            If Directory.Exists(Work) Then Directory.Delete(Work, True)   ' a folder of an earlier process of the same id: its database is not new
             Directory.CreateDirectory(Work)
             template = Path.Combine(Work, "template.db")
             StartServer(template, True)
