@@ -108,7 +108,6 @@ Public Class OrderReportTests
     <Fact>
     Public Sub ProgressPlanListsOrdersWithTotals()
         PutOrders()
-        Sql("UPDATE T_ORDER SET PSEL = '1'")                  ' main work (본작업), the work type these windows send
         Dim main = Login()
         Try
             Dim f = Open(Of P_RPT_ORDER_PROGRESS_PLAN)(main, main.RPTNO_0034_PRCCD)
@@ -131,7 +130,6 @@ Public Class OrderReportTests
     <InlineData("RPTNO_0032_PRCCD")>
     Public Sub RemainderByDeliveryListsOrders(item As String)
         PutOrders()
-        Sql("UPDATE T_ORDER SET PSEL = '1'")                  ' main work (본작업), the work type these windows send
         Dim main = Login()
         Try
             Dim f = Open(Of P_RPT_ORDER_REMAINDER_DELI)(main, MenuItem(main, item))
@@ -185,7 +183,6 @@ Public Class OrderReportTests
     <Fact>
     Public Sub ProgressPlanDetailListsOrdersUnderTheProcedureHeader()
         PutOrders()
-        Sql("UPDATE T_ORDER SET PSEL = '1'")                  ' main work (본작업), the work type these windows send
         Dim main = Login()
         Try
             Dim f = Open(Of P_RPT_TNA_NEW)(main, main.RPTNO_0036_PRCCD)
