@@ -680,7 +680,8 @@ GO
 -- A measure is a pair (quantity, amount), the amount alone when @P39 = 2, over P @SDATE..@EDATE, B before @SDATE or C to @EDATE; a
 -- return, defect or returned shipment is a negative row of its stage, a loss a LOSS row. The measures sit under the window's captions:
 -- the template's stage pairs 수주 필요 입고 생산 출고 재고 청구 결제 미결 (columns 7-24), or, where COL_SET writes captions over the
--- last columns (purchase 입고 생산 출고 재고 청구 결제 and the 미청구/미지급 내역; 차이 but 수주), @N measures in those columns.
+-- last columns (purchase 입고 생산 출고 재고 청구 결제 and the 미청구/미지급 내역; 차이), @N measures in those columns; none in 수량 where
+-- it whitens them (purchase 결제 and 미지급, 차이 결제). Sales 내역 입고, 청구, 결제 add the basis quantity under the caption COL_SET names.
 -- 현황 (@P42 1): a row per group; 내역: a row per order and process with the group subtotals (SEL 3), on the sheets @P40 2, 4 and 5
 -- also those of the order's team, person and S/# (SEL 2); SEL 8 the total. The values are text, blank where the layout has no measure.
 -- Filters as the invoice's: 업체 @GCODE (the party of a sale, the order's customer of a purchase), BUYER, S/#, PO, 사업부/부서/팀/담당
@@ -737,7 +738,7 @@ CREATE PROCEDURE USP_PRT_ORDER_REPORT_2024_VER2_TEST
     @P49 NVARCHAR(4000) = '',
     @P50 NVARCHAR(4000) = ''
 AS
-DECLARE @STG NVARCHAR(20), @BAS NVARCHAR(20), @SB NVARCHAR(1), @PRC NVARCHAR(20), @N INT
+DECLARE @STG NVARCHAR(20), @BAS NVARCHAR(20), @SB NVARCHAR(1), @PRC NVARCHAR(20), @N INT, @BI INT, @WH INT
 SET @STG = REPLACE(REPLACE(REPLACE(UPPER(@GUBN), 'NOT', ''), 'FAIL', ''), 'IPGUM', 'PAY')
 SET @SB = CASE WHEN @GUBUN1 = '2' THEN '2' ELSE '1' END
 SET @PRC = CASE @P28 WHEN N'편직' THEN 'KNIT' WHEN N'염색' THEN 'DYE' WHEN N'나염' THEN 'PRINT' WHEN N'가공' THEN 'PROCESS' WHEN N'검사' THEN 'INSPECT' WHEN N'완성' THEN 'COMPLETE' ELSE '' END
@@ -751,8 +752,12 @@ SET @N = CASE WHEN @GUBUN1 = '2' AND @GUBN IN ('NOTCUNGGUFAIL', 'NOTIPGUMFAIL') 
               WHEN @GUBUN1 = '2' AND @GUBN NOT LIKE '%FAIL' AND @STG IN ('IN', 'PROD', 'OUT', 'STOCK') THEN 6
               WHEN @GUBUN1 = '2' AND @GUBN NOT LIKE '%FAIL' AND @STG IN ('CUNGGU', 'PAY') THEN 5
               WHEN @GUBUN1 = '3' AND @STG = 'STOCK' THEN 3
-              WHEN @GUBUN1 = '3' AND @STG IN ('NEED', 'IN', 'PROD', 'OUT', 'CUNGGU', 'PAY') THEN 6
+              WHEN @GUBUN1 = '3' AND @STG IN ('ORDER', 'NEED', 'IN', 'PROD', 'OUT', 'CUNGGU', 'PAY') THEN 6
               ELSE 0 END
+-- sales 내역: measure @BI is the basis quantity (입고 column 9 출고량, 청구 column 7 출고량, 결제 column 7 청구량), without its amount;
+-- @WH 1 (수량 of purchase 결제/미지급 and 차이 결제, whose captions COL_SET whitens): no measure shown
+SET @BI = CASE WHEN @GUBUN1 <> '1' THEN 0 WHEN @GUBN = 'NOTIN' THEN 2 WHEN @GUBN IN ('NOTCUNGGU', 'NOTIPGUM') THEN 1 ELSE 0 END
+SET @WH = CASE WHEN @P39 <> '2' AND @STG = 'PAY' AND @GUBUN1 IN ('2', '3') THEN 1 ELSE 0 END
 -- the terms of the measures: measure I adds SG times the rows of side SB, kind KIND, time W and sign F ('' all, + or -)
 CREATE TABLE #M (I INT, SB NVARCHAR(1), KIND NVARCHAR(20), W NVARCHAR(1), F NVARCHAR(1), SG INT)
 IF @N = 0
@@ -764,7 +769,8 @@ BEGIN
     -- TOTAL, with 미결 for NOTTOTAL
     DELETE FROM #M WHERE NOT ((I = 9 AND (@GUBN LIKE '%FAIL' OR @GUBN = 'NOTTOTAL'))
                               OR (I < 9 AND (@STG IN ('TOTAL', '') OR (@STG = 'STOCK' AND I IN (3, 5, 6)) OR (I <> 6 AND (KIND = @STG OR (KIND = @BAS AND @GUBN LIKE '%FAIL'))))))
-    -- 차이 수주.작지: less the purchase side
+    IF @BI > 0 INSERT INTO #M (I, SB, KIND, W, F, SG) VALUES (@BI, @SB, @BAS, 'P', '', 1)
+    -- 차이 of a kind without its own layout: less the purchase side
     INSERT INTO #M SELECT I, '2', KIND, W, F, -SG FROM #M WHERE @GUBUN1 = '3'
 END
 ELSE IF @GUBUN1 = '2' AND @STG = 'STOCK'
@@ -783,9 +789,9 @@ ELSE IF @GUBUN1 = '2'
     INSERT INTO #M (I, SB, KIND, W, F, SG) VALUES (1, '2', @BAS, 'P', '', 1), (2, '2', @STG, 'B', '', 1), (3, '2', @STG, 'P', '', 1), (4, '2', @STG, 'C', '', 1),
         (5, '2', @BAS, 'C', '', 1), (5, '2', @STG, 'C', '', -1)
 ELSE IF @STG = 'STOCK'
-    -- 차이 재고: the sales stock, the purchase stock, sales less purchase
-    INSERT INTO #M (I, SB, KIND, W, F, SG) VALUES (1, '1', 'IN', 'P', '', 1), (1, '1', 'OUT', 'P', '', -1), (1, '1', 'LOSS', 'P', '', -1), (2, '2', 'IN', 'P', '', 1), (2, '2', 'OUT', 'P', '', -1),
-        (2, '2', 'LOSS', 'P', '', -1), (3, '1', 'IN', 'P', '', 1), (3, '1', 'OUT', 'P', '', -1), (3, '1', 'LOSS', 'P', '', -1), (3, '2', 'IN', 'P', '', -1), (3, '2', 'OUT', 'P', '', 1), (3, '2', 'LOSS', 'P', '', 1)
+    -- 차이 재고: the sales stock, the purchase stock (to date, as the purchase 재고 window's), sales less purchase
+    INSERT INTO #M (I, SB, KIND, W, F, SG) VALUES (1, '1', 'IN', 'P', '', 1), (1, '1', 'OUT', 'P', '', -1), (1, '1', 'LOSS', 'P', '', -1), (2, '2', 'IN', 'C', '', 1), (2, '2', 'OUT', 'C', '', -1),
+        (2, '2', 'LOSS', 'C', '', -1), (3, '1', 'IN', 'P', '', 1), (3, '1', 'OUT', 'P', '', -1), (3, '1', 'LOSS', 'P', '', -1), (3, '2', 'IN', 'C', '', -1), (3, '2', 'OUT', 'C', '', 1), (3, '2', 'LOSS', 'C', '', 1)
 ELSE
     -- 차이: the sales stage, to date, the purchase stage, to date, sales less purchase in the period and to date
     INSERT INTO #M (I, SB, KIND, W, F, SG) VALUES (1, '1', @STG, 'P', '', 1), (2, '1', @STG, 'C', '', 1), (3, '2', @STG, 'P', '', 1), (4, '2', @STG, 'C', '', 1),
@@ -852,8 +858,8 @@ FROM (
            ISNULL(FORMAT(SUM(CASE WHEN QP = 22 THEN Q WHEN AP = 22 THEN A END) + 0, '0.##'), '') AS C22,
            ISNULL(FORMAT(SUM(CASE WHEN QP = 23 THEN Q WHEN AP = 23 THEN A END) + 0, '0.##'), '') AS C23,
            ISNULL(FORMAT(SUM(CASE WHEN QP = 24 THEN Q WHEN AP = 24 THEN A END) + 0, '0.##'), '') AS C24
-    FROM (SELECT R.*, CASE WHEN @P39 = '2' THEN 0 WHEN @N = 0 THEN 5 + 2 * I ELSE 23 - 2 * @N + 2 * I END AS QP,
-                 CASE WHEN @N = 0 THEN 6 + 2 * I WHEN @P39 = '2' THEN 24 - @N + I ELSE 24 - 2 * @N + 2 * I END AS AP FROM #R R) X
+    FROM (SELECT R.*, CASE WHEN @P39 = '2' OR @WH = 1 THEN 0 WHEN @N = 0 THEN 5 + 2 * I ELSE 23 - 2 * @N + 2 * I END AS QP,
+                 CASE WHEN @WH = 1 OR I = @BI THEN 0 WHEN @N = 0 THEN 6 + 2 * I WHEN @P39 = '2' THEN 24 - @N + I ELSE 24 - 2 * @N + 2 * I END AS AP FROM #R R) X
     GROUP BY SEL, ORD1, ORD2, GKEY, FILENO, STNO, PONO, BNAME, PRCCD
 ) Y
 ORDER BY ORD0, ORD1, CASE WHEN SEL = 3 THEN 1 ELSE 0 END, ORD2, SEL, FILENO, STNO, PONO, BNAME, PRCCD

@@ -100,7 +100,7 @@ Public Class SalesDetailTests
         End Try
     End Sub
 
-    ''' <summary>Issue 26.4: the open balance is billed less paid: 미입금 500 - 300 = +200; 미지급 by age, 400 - 150 = 250 this month, 100 four months old.</summary>
+    ''' <summary>Issue 26.4: the open balance is billed less paid: 미입금 500 - 300 = +200; 미지급 (금액) by age, 400 - 150 = 250 this month, 100 four months old.</summary>
     <Fact>
     Public Sub OpenBalancesAreBilledLessPaid()
         Move("1", "CUNGGU", "F1", "C1", 0, 500)
@@ -114,10 +114,12 @@ Public Class SalesDetailTests
             Assert.Equal({"청구금", "결제금", "미결금"}, Cells(f, 16, 20, 22, 24))
             Assert.Equal({"바이어1", "+500", "+300", "+200"}, Cells(f, 18, 1, 20, 22, 24))
             f = Search(main, main.RPTNO_0329_BUYING_BUYER_KNIT_ALL_MIPAY_DETAIL)
-            Assert.Equal({"당월미지급량", "장기미지급량", "미지급량계"}, Cells(f, 16, 17, 19, 23))
-            Assert.Equal({"바이어1", "", "+100", "+100"}, Cells(f, 18, 1, 18, 20, 24))   ' billed 4 months ago: 장기
-            Assert.Equal({"바이어2", "+250", "", "+250"}, Cells(f, 20, 1, 18, 20, 24))
-            Assert.Equal({"전체합계", "+250", "+100", "+350"}, Cells(f, 22, 1, 18, 20, 24))
+            Click(f.OBJQTYAMT_CHK, "금액")
+            OnUi(Sub() f.btnSearch.PerformClick())
+            Assert.Equal({"당월미지급금", "장기미지급금", "미지급금계"}, Cells(f, 16, 21, 22, 24))
+            Assert.Equal({"바이어1", "", "+100", "+100"}, Cells(f, 18, 1, 21, 22, 24))   ' billed 4 months ago: 장기
+            Assert.Equal({"바이어2", "+250", "", "+250"}, Cells(f, 20, 1, 21, 22, 24))
+            Assert.Equal({"전체합계", "+250", "+100", "+350"}, Cells(f, 22, 1, 21, 22, 24))
             Assert.Empty(Messages)
         Finally
             OnUi(Sub() main.Dispose())
@@ -216,6 +218,77 @@ Public Class SalesDetailTests
             OnUi(Sub() f.btnSearch.PerformClick())
             Assert.Equal({"바이어2", "F2", "50"}, Cells(f, 18, 1, 2, 20))
             Assert.Equal({"전체합계", "50"}, Cells(f, 20, 1, 20))
+            Assert.Empty(Messages)
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+
+    ''' <summary>Issue 34.6: in 수량, COL_SET whitens the trailing captions of purchase 지급결제 and 미지급 내역 and of 차이 결제: no figures under them; 금액 shows them.</summary>
+    <Fact>
+    Public Sub NoFiguresUnderWhitenedCaptions()
+        Move("2", "CUNGGU", "F2", "C2", 40, 400)
+        Move("2", "PAY", "F2", "C2", 15, 150)
+        Move("1", "PAY", "F1", "C1", 30, 300)
+        Dim main = LoginTests.StartMain("admin", "admin")
+        Try
+            Dim f As P_RPT_SALES_BUYING = Nothing
+            For Each item In {main.RPTNO_0328_BUYING_BUYER_KNIT_ALL_PAYMENT_DETAIL, main.RPTNO_0329_BUYING_BUYER_KNIT_ALL_MIPAY_DETAIL, main.NODE5_RPTNO_0523_KNIT_BUYER}
+                f = Search(main, item)
+                Assert.StartsWith("바이어", Cells(f, 18, 1)(0))
+                Assert.Equal(Enumerable.Repeat("", 12), Cells(f, 18, Enumerable.Range(13, 12).ToArray()))
+            Next
+            Click(f.OBJQTYAMT_CHK, "금액")
+            OnUi(Sub() f.btnSearch.PerformClick())
+            ' 입금 | 누계 | 지급금 | 누계 | 차이금 | 누계
+            Assert.Equal({"바이어1", "300", "300", "", "", "300", "300"}, Cells(f, 18, 1, 19, 20, 21, 22, 23, 24))
+            Assert.Equal({"바이어2", "", "", "150", "150", "-150", "-150"}, Cells(f, 19, 1, 19, 20, 21, 22, 23, 24))
+            Assert.Empty(Messages)
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+
+    ''' <summary>Issue 34.7: sales 내역 puts the basis quantity under the caption COL_SET names for it: 입고 column 9 출고량, 청구 column 7 출고량, 결제 column 7 청구량.</summary>
+    <Fact>
+    Public Sub SalesDetailShowsItsBasisUnderItsCaption()
+        Move("1", "IN", "F1", "C1", 120, 300)
+        Move("1", "OUT", "F1", "C1", 50, 100)
+        Move("1", "CUNGGU", "F1", "C1", 40, 500)
+        Move("1", "PAY", "F1", "C1", 25, 300)
+        Dim main = LoginTests.StartMain("admin", "admin")
+        Try
+            Dim f = Search(main, main.RPTNO_0298_SALES_BUYER_KNIT_ALL_STORAGEINPUT_DETAIL)
+            Assert.Equal({"출고량", "F1", "50", "", "120"}, {Cells(f, 16, 9)(0), Cells(f, 18, 2)(0), Cells(f, 18, 9)(0), Cells(f, 18, 10)(0), Cells(f, 18, 11)(0)})
+            f = Search(main, main.RPTNO_0304_SALES_BUYER_KNIT_ALL_ACCOUNT_DETAIL)
+            Assert.Equal({"출고량", "F1", "50", "", "500"}, {Cells(f, 16, 7)(0), Cells(f, 18, 2)(0), Cells(f, 18, 7)(0), Cells(f, 18, 8)(0), Cells(f, 18, 20)(0)})
+            f = Search(main, main.RPTNO_0306_SALES_BUYER_KNIT_ALL_PAYMENT_DETAIL)
+            Assert.Equal({"청구량", "F1", "40", "", "300"}, {Cells(f, 16, 7)(0), Cells(f, 18, 2)(0), Cells(f, 18, 7)(0), Cells(f, 18, 8)(0), Cells(f, 18, 22)(0)})
+            Assert.Empty(Messages)
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+
+    ''' <summary>Issue 34.8: 차이 수주.작지 gives the sales order, the work order and their difference, in the period and to date; 차이 재고 the purchase stock
+    ''' to date, as the purchase 재고 window does.</summary>
+    <Fact>
+    Public Sub DifferenceOfOrdersAndOfStocksAsTheOtherWindows()
+        Move("1", "ORDER", "F1", "C1", 100, 1000)
+        Move("2", "ORDER", "F1", "C3", 90, 900)
+        Move("2", "ORDER", "F1", "C3", 5, 50, Earlier)
+        Move("1", "IN", "F1", "C1", 120, 300)
+        Move("1", "OUT", "F1", "C1", 50, 100)
+        Move("2", "IN", "F1", "C3", 40, 90)
+        Move("2", "IN", "F1", "C3", 10, 20, Earlier)
+        Dim main = LoginTests.StartMain("admin", "admin")
+        Try
+            ' 수주 100/1000 (to date the same), 작지 90/900 (to date 95/950), 100 - 90 = 10/100, to date 5/50
+            Dim f = Search(main, main.NODE5_RPTNO_0390_KNIT_BUYER)
+            Assert.Equal({"F1", "", "100", "1000", "100", "1000", "90", "900", "95", "950", "10", "100", "+5", "+50"}, Cells(f, 18, 2, 7, 13, 14, 15, 16, 17, 18, 19, 20, 21, 22, 23, 24))
+            ' 가나상사: sales 120 - 50 = 70/200, purchase to date 40 + 10 = 50/110, 70 - 50 = 20/90
+            f = Search(main, main.NODE5_RPTNO_0520_KNIT_VENDOR)
+            Assert.Equal({"가나상사", "70", "200", "50", "110", "20", "90"}, Cells(f, 18, 1, 19, 20, 21, 22, 23, 24))
             Assert.Empty(Messages)
         Finally
             OnUi(Sub() main.Dispose())
