@@ -451,7 +451,8 @@ ORDER BY ORD0, ORD1, ORD2, FILENO
 GO
 
 -- P_RPT_ORDER_SHIPPED_PLAN: one row per order (HEAD_1 customer ... HEAD_20 style) with its quantities, then from field 32 four per week
--- for the five weeks from the one of @SDATE: the week (yyyyWW of its Saturday), its days, to ship and shipped in it (by the delivery date);
+-- for the five weeks from the one of @SDATE: the week (yyyyWW of its Saturday), its days, to ship and shipped in it (by the delivery date;
+-- an order due before the first week counts in the first);
 -- after each customer's orders its total row (SEL 2) with a blank HEAD_1, the customer in HEAD_2: the window numbers the customers from it.
 -- The orders of the work types checked: @COLSWITCH 본작업 (PSEL 1 or blank), @ROWSWITCH 샘플 (2)
 CREATE PROCEDURE USP_RPT_ORDER_SHIPPED_PLAN_ver8
@@ -474,7 +475,7 @@ DECLARE @W0 DATETIME
 SET @W0 = DATEADD(DAY, 1 - DATEPART(DW, @SDATE), @SDATE)
 SELECT ISNULL(C.GNAME, O.GCODE) AS GKEY, O.FILENO, O.NDATE, O.PONO, ISNULL(B.BNAME, '') AS BNAME, O.STNO, ISNULL(X.ORDER_QTY, 0) AS ORDER_QTY, ISNULL(X.OUT_QTY, 0) AS OUT_QTY,
        O.JDATE, ISNULL(U.emp_kname, O.PERSON) AS PERSON, ISNULL(PO.PART_NAME, O.POTCD) AS POTCD, ISNULL(TM.TEAM_NAME, O.TEAM) AS TEAM,
-       CASE WHEN O.NDATE >= CONVERT(NVARCHAR(8), @W0, 112) THEN DATEDIFF(DAY, @W0, O.NDATE) / 7 ELSE -1 END AS WK
+       CASE WHEN O.NDATE >= CONVERT(NVARCHAR(8), @W0, 112) THEN DATEDIFF(DAY, @W0, O.NDATE) / 7 ELSE 0 END AS WK
 INTO #PLAN
 FROM T_ORDER O
 LEFT JOIN (SELECT FILENO, SUM(CASE WHEN KIND = 'ORDER' THEN QTY ELSE 0 END) AS ORDER_QTY, SUM(CASE WHEN KIND = 'OUT' THEN QTY ELSE 0 END) AS OUT_QTY
@@ -908,7 +909,8 @@ WHERE LEFT(A.IDATE, 6) = LEFT(@SDATE, 6) AND A.IDATE <= @EDATE
   AND ISNULL(B.BUY_NAME, A.BUYER) LIKE '%' + @BUYER + '%' AND (@GCODE = '' OR A.GCODE = @GCODE) AND (@GCODE_SALES = '' OR A.GCODE_SALES = @GCODE_SALES)
   AND A.STNO LIKE '%' + @STNO + '%' AND ISNULL(U.emp_kname, '') LIKE '%' + @PERSON + '%'
   AND (ISNULL(@DEPT, '') = '' OR A.AREA = @DEPT) AND (ISNULL(@PART, '') = '' OR A.POTCD = @PART) AND (ISNULL(@TEAM, '') = '' OR A.TEAM = @TEAM)
--- the orders of the month (the order's customer stands for vendor and sales customer); the difference takes those of the received styles
+-- the orders of the month (the order's customer stands for vendor and sales customer); the difference takes all those of the received styles,
+-- the others by the filters
 SELECT CASE @GUBUN2 WHEN '1' THEN O.POTCD WHEN '2' THEN ISNULL(B.BUY_NAME, O.BUYER) ELSE ISNULL(V.SNAME, O.GCODE) END AS GKEY,
        O.JDATE AS IDATE, O.FILENO AS SEQ, O.STNO AS STNO, '' AS FCODE, '' AS DEGREE, ISNULL(X.QTY, 0) AS YD, 0 AS KG, ISNULL(X.AMT, 0) AS AMT
 INTO #ORD
@@ -919,17 +921,22 @@ LEFT JOIN MK_BUYER B ON B.BUY_CODE = O.BUYER
 LEFT JOIN TCFUSER U ON U.emp_code = O.PERSON
 WHERE LEFT(O.JDATE, 6) = LEFT(@SDATE, 6) AND O.JDATE <= @EDATE
   AND ((@JOB_YN = '1' AND ISNULL(O.PSEL, '') IN ('1', '')) OR (@SMP_YN = '1' AND O.PSEL = '2') OR (@JOB_YN <> '1' AND @SMP_YN <> '1'))
-  AND (@GUBUN1 = '3' OR (ISNULL(B.BUY_NAME, O.BUYER) LIKE '%' + @BUYER + '%' AND (@GCODE = '' OR O.GCODE = @GCODE) AND (@GCODE_SALES = '' OR O.GCODE = @GCODE_SALES)
+  AND ((@GUBUN1 = '3' AND O.STNO IN (SELECT STNO FROM #RCV)) OR (ISNULL(B.BUY_NAME, O.BUYER) LIKE '%' + @BUYER + '%' AND (@GCODE = '' OR O.GCODE = @GCODE) AND (@GCODE_SALES = '' OR O.GCODE = @GCODE_SALES)
       AND O.STNO LIKE '%' + @STNO + '%' AND ISNULL(U.emp_kname, '') LIKE '%' + @PERSON + '%'
       AND (ISNULL(@DEPT, '') = '' OR O.AREA = @DEPT) AND (ISNULL(@PART, '') = '' OR O.POTCD = @PART) AND (ISNULL(@TEAM, '') = '' OR O.TEAM = @TEAM)))
 SELECT GKEY, IDATE, SEQ, STNO, FCODE, DEGREE, YD, KG, AMT INTO #ROW FROM #RCV WHERE @GUBUN1 = '1'
 INSERT INTO #ROW SELECT GKEY, IDATE, SEQ, STNO, FCODE, DEGREE, YD, KG, AMT FROM #ORD WHERE @GUBUN1 = '2'
+-- 차이: each order is taken once, from its style's row of the order's own group, else from the style's first row;
+-- an ordered style with no receipt is a row of its own (with the order's date and number)
 INSERT INTO #ROW
-SELECT R.GKEY, MAX(R.IDATE), MAX(R.SEQ), R.STNO, MAX(R.FCODE), MAX(R.DEGREE), SUM(R.YD) - ISNULL(MAX(X.YD), 0), SUM(R.KG), SUM(R.AMT) - ISNULL(MAX(X.AMT), 0)
-FROM #RCV R
-LEFT JOIN (SELECT STNO, SUM(YD) AS YD, SUM(AMT) AS AMT FROM #ORD GROUP BY STNO) X ON X.STNO = R.STNO
+SELECT GKEY, ISNULL(MAX(IDATE), ''), ISNULL(MAX(SEQ), ''), STNO, ISNULL(MAX(FCODE), ''), ISNULL(MAX(DEGREE), ''), SUM(YD), SUM(KG), SUM(AMT)
+FROM (SELECT GKEY, IDATE, SEQ, STNO, FCODE, DEGREE, YD, KG, AMT FROM #RCV
+      UNION ALL
+      SELECT ISNULL(MKEY, GKEY), CASE WHEN MKEY IS NULL THEN IDATE END, CASE WHEN MKEY IS NULL THEN SEQ END, STNO, NULL, NULL, -YD, 0, -AMT
+      FROM (SELECT O.*, ISNULL((SELECT MAX(R.GKEY) FROM #RCV R WHERE R.STNO = O.STNO AND R.GKEY = O.GKEY), (SELECT MIN(R.GKEY) FROM #RCV R WHERE R.STNO = O.STNO)) AS MKEY
+            FROM #ORD O) O) D
 WHERE @GUBUN1 = '3'
-GROUP BY R.GKEY, R.STNO
+GROUP BY GKEY, STNO
 SELECT SEL, GKEY, IDATE, SEQ, STNO, FCODE, DEGREE, CAST(YD AS NVARCHAR(30)) AS YD, CAST(KG AS NVARCHAR(30)) AS KG, CAST(AMT AS NVARCHAR(30)) AS AMT
 FROM (
     SELECT 6 AS SEL, N'합 계' AS GKEY, '' AS IDATE, '' AS SEQ, '' AS STNO, '' AS FCODE, '' AS DEGREE, SUM(YD) AS YD, SUM(KG) AS KG, SUM(AMT) AS AMT, 0 AS ORD0, '' AS ORD1, 0 AS ORD2

@@ -57,6 +57,40 @@ Public Class PoAndPlanReportTests
     End Sub
 
     <Fact>
+    Public Sub DifferenceTakesEachOrderOnceAndShowsAStyleOrderedNotReceived()
+        ReceiptsAndAnOrder()
+        Dim today = Now.ToString("yyyyMMdd")
+        ' ST-1 received from 벤더1 (100) and 벤더2 (20); ST-4 ordered (F-3 12, 김영업, its customer 벤더2) and not received
+        Sql("INSERT INTO TSL15 (CODE, KNAME, SNAME) VALUES ('V1', N'벤더1 주식회사', N'벤더1'), ('V2', N'벤더2 주식회사', N'벤더2')")
+        Sql("UPDATE T_PO_IN SET GCODE = CASE WHEN SEQ = '002' THEN 'V2' ELSE 'V1' END")
+        Sql("INSERT INTO T_PO_IN (IDATE, SEQ, PSEL, BUYER, GCODE, PERSON, STNO, FCODE) VALUES (@p0, '004', '1', 'B1', 'V2', 'e1', 'ST-1', 'FA')", today)
+        Sql("INSERT INTO T_PO_IN_F (IDATE, SEQ, PRCCD, YD, KG, AMT) VALUES (@p0, '004', 'KNIT', 20, 8, 200)", today)
+        Sql("INSERT INTO T_ORDER (FILENO, PONO, STNO, GCODE, BUYER, PERSON, PSEL, JDATE, NDATE) VALUES ('F-3', 'PO-3', 'ST-4', 'V2', 'B1', 'e1', '1', @p0, @p0)", today)
+        Sql("INSERT INTO T_ORDER_INOUT (JDATE, SB, KIND, FILENO, SEQ, PRCCD, QTY, AMT) VALUES (@p0, '1', 'ORDER', 'F-3', '1', 'KNIT', 12, 120)", today)
+        Dim main = LoginTests.StartMain("admin", "admin")
+        Try
+            Dim d = Open(Of P_RPT_PO)(main, Function(m) m.NODE5_RPTNO_0003_KNIT_VENDOR)
+            OnUi(Sub() d.btnSearch.PerformClick())
+            Assert.Empty(Messages)
+            Assert.Equal("+65", Cell(d.vS1, 19, 7))               ' 합 계: receipts 100 + 7 + 30 + 20 - orders 80 + 12
+            Assert.Equal({"벤더1 계", "+27"}, {Cell(d.vS1, 20, 1), Cell(d.vS1, 20, 7)})
+            Assert.Equal({"ST-1", "+20", "ST-3", "+7"}, {Cell(d.vS1, 21, 4), Cell(d.vS1, 21, 7), Cell(d.vS1, 22, 4), Cell(d.vS1, 22, 7)})   ' F-1's 80 once, on ST-1's first row
+            Assert.Equal({"벤더2 계", "+38"}, {Cell(d.vS1, 23, 1), Cell(d.vS1, 23, 7)})
+            Assert.Equal({"ST-2", "+30", "ST-1", "+20"}, {Cell(d.vS1, 24, 4), Cell(d.vS1, 24, 7), Cell(d.vS1, 25, 4), Cell(d.vS1, 25, 7)})
+            Assert.Equal({"2", "F-3", "ST-4", "-12", "-120"}, {Cell(d.vS1, 26, 0), Cell(d.vS1, 26, 3), Cell(d.vS1, 26, 4), Cell(d.vS1, 26, 7), Cell(d.vS1, 26, 9)})
+            ' 담당 박영업 (ST-2 and ST-3): ST-4's order of 김영업 is filtered out
+            OnUi(Sub()
+                     d.objPERSON.Data = "박영업"
+                     d.btnSearch.PerformClick()
+                 End Sub)
+            Assert.Equal({"+37", "벤더2 계", "ST-2"}, {Cell(d.vS1, 19, 7), Cell(d.vS1, 22, 1), Cell(d.vS1, 23, 4)})
+            Assert.Equal(24, OnUi(Function() d.vS1.ActiveSheet.RowCount))
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub DyeingTitleListsTheDyeingReceiptsOnly()
         ReceiptsAndAnOrder()
         Dim main = LoginTests.StartMain("admin", "admin")
@@ -124,12 +158,12 @@ Public Class PoAndPlanReportTests
     Public Sub ShippedPlanLabelsFiveWeeksAndNumbersTheCustomers()
         Sql("INSERT INTO T_CUSTOMER (SJCODE, GCODE, GNAME) VALUES ('000000', 'G1', N'가나'), ('000000', 'G2', N'다라')")
         Sql("INSERT INTO T_ORDER (FILENO, PONO, STNO, GCODE, JDATE, NDATE) VALUES ('F1', 'P1', 'S1', 'G1', '20261201', '20261215'), ('F2', 'P2', 'S2', 'G1', '20261201', '20261215'), " &
-            "('F3', 'P3', 'S3', 'G2', '20261201', '20261222'), ('F4', 'P4', 'S4', 'G1', '20261201', '20270105')")
+            "('F3', 'P3', 'S3', 'G2', '20261201', '20261222'), ('F4', 'P4', 'S4', 'G1', '20261201', '20270105'), ('F5', 'P5', 'S5', 'G2', '20261101', '20261124')")
         Sql("UPDATE T_ORDER SET PERSON = 'e1', POTCD = 'P1', TEAM = 'T1' WHERE FILENO = 'F1'")
         Sql("INSERT INTO TCFUSER (emp_code, password, emp_kname, team_code, use_ox) VALUES ('e1', 'x', N'김영업', '01', '0')")
         Sql("INSERT INTO DEPT_SUB_VIEW (CUST_CODE, DEPT_CODE, DEPT_NAME, PART_CODE, PART_NAME, TEAM_CODE, TEAM_NAME) VALUES ('G1', 'D1', N'편직사업부', 'P1', N'편직1부', 'T1', N'편직1팀')")
         Sql("INSERT INTO T_ORDER_INOUT (JDATE, SB, KIND, FILENO, SEQ, QTY) VALUES ('20261201', '1', 'ORDER', 'F1', '1', 100), ('20261214', '1', 'OUT', 'F1', '2', 100), " &
-            "('20261201', '1', 'ORDER', 'F2', '1', 50), ('20261201', '1', 'ORDER', 'F3', '1', 7), ('20261201', '1', 'ORDER', 'F4', '1', 30)")
+            "('20261201', '1', 'ORDER', 'F2', '1', 50), ('20261201', '1', 'ORDER', 'F3', '1', 7), ('20261201', '1', 'ORDER', 'F4', '1', 30), ('20261101', '1', 'ORDER', 'F5', '1', 12)")
         Dim main = LoginTests.StartMain("admin", "admin")
         Try
             Dim f = Open(Of P_RPT_ORDER_SHIPPED_PLAN)(main, Function(m) m.RPTNO_0020_PRCCD)
@@ -148,7 +182,8 @@ Public Class PoAndPlanReportTests
             ' 가나's total row, HEAD_1 blank: 100 + 50 + 30 ordered, 180 - 100 = 80 left
             Assert.Equal({"", "가나 계", "180", "100", "80", "50", "30"}, {Cell(f.vS1, 22, 0), Cell(f.vS1, 22, 1), Cell(f.vS1, 22, 9), Cell(f.vS1, 22, 11), Cell(f.vS1, 22, 13), Cell(f.vS1, 22, 19), Cell(f.vS1, 22, 25)})
             Assert.Equal({"2", "F3", "7"}, {Cell(f.vS1, 23, 0), Cell(f.vS1, 23, 1), Cell(f.vS1, 23, 21)})                                 ' due 12/22: week 52
-            Assert.Equal("다라 계", Cell(f.vS1, 24, 1))
+            Assert.Equal({"2", "F5", "12"}, {Cell(f.vS1, 24, 0), Cell(f.vS1, 24, 1), Cell(f.vS1, 24, 19)})                                 ' due 11/24, overdue: the first week
+            Assert.Equal({"다라 계", "19", "12", "7"}, {Cell(f.vS1, 25, 1), Cell(f.vS1, 25, 13), Cell(f.vS1, 25, 19), Cell(f.vS1, 25, 21)})
         Finally
             OnUi(Sub() main.Dispose())
         End Try
