@@ -1010,7 +1010,7 @@ FROM T_COMPUTER_STOCK S
 LEFT JOIN CALDANOR7171 P ON P.K7171_KSEL = '009' AND P.K7171_KCODE = S.PRCCD
 WHERE S.BEFORE_AFTER = '4' AND S.JDATE = (SELECT MAX(JDATE) FROM T_COMPUTER_STOCK WHERE JDATE <= @SDATE AND BEFORE_AFTER = '4')
 GROUP BY S.JDATE, S.PRCCD
--- the stock per customer (@P37 BUYER: per buyer) and order; @P42 the 출고처 (the customer of the stock), @P48 the 담당자's name,
+-- the stock per customer (@P37 BUYER: per buyer) and order; @P42 the 출고처 (the customer of the stock: @P40 2 "<>" leaves it out, else keeps it), @P48 the 담당자's name,
 -- @P45..@P46 the delivery week when @P47 = 1 (주별), 사업부 @DEPT, 부서 @PART, 팀 @TEAM, 본작업 @P2 / 샘플 @P3 (the order's PSEL 1 or blank / 2),
 -- 진행.완료 @WCHK (the order's state T_ORDER.WCHK: 1 진행 = any but 2, 2 완료, 3 all)
 SELECT CASE WHEN @P37 = 'BUYER' THEN ISNULL(B.BUY_NAME, O.BUYER) ELSE ISNULL(C.GNAME, S.GCODE) END AS GKEY, S.FILENO AS FILENO, O.STNO AS STNO, O.PONO AS PONO, N.NO AS NO, S.QTY AS QTY, S.AMT AS AMT
@@ -1026,7 +1026,7 @@ WHERE S.BEFORE_AFTER = '4' AND S.JDATE = (SELECT MAX(JDATE) FROM T_COMPUTER_STOC
   AND (ISNULL(@DEPT, '') = '' OR O.AREA = @DEPT) AND (ISNULL(@PART, '') = '' OR O.POTCD = @PART) AND (ISNULL(@TEAM, '') = '' OR O.TEAM = @TEAM)
   AND ((@P2 = '1' AND ISNULL(O.PSEL, '') IN ('1', '')) OR (@P3 = '1' AND O.PSEL = '2') OR (@P2 <> '1' AND @P3 <> '1'))
   AND (@WCHK NOT IN ('1', '2') OR @WCHK = CASE WHEN O.WCHK = '2' THEN '2' ELSE '1' END)
-  AND (@P42 = '' OR S.GCODE = @P42)
+  AND (@P42 = '' OR (@P40 = '2' AND S.GCODE <> @P42) OR (@P40 <> '2' AND S.GCODE = @P42))
   AND (@P48 = '' OR O.PERSON IN (SELECT emp_code FROM TCFUSER WHERE emp_kname = @P48))
   AND (@P47 <> '1' OR (O.NDATE >= REPLACE(@P45, '-', '') AND O.NDATE <= REPLACE(@P46, '-', '')))
 -- 발생 (@P50): 1 (유) only the orders with stock in a process, 2 (무) only those without, 3 all
@@ -1610,7 +1610,7 @@ GO
 -- 2 quarter, 3 half year; SEL 1, 합계 SEL 6) and for the year up to @MM (년계), last year's and this year's pair of
 -- measures X/Y, their difference and Y as % of X, and this year less last year. @GUBUN2: 1 capacity/run (utilization),
 -- 2 capacity/target quantity, 3 capacity/order quantity, 4 target/orders, 5 the year before's orders/orders (X of a month
--- = the orders of that month a year earlier); @QTYAMT (4, 5) 2 quantities, else amounts. The orders are those of the
+-- = the orders of that month a year earlier); @QTYAMT (4, 5; 2 and 3 in the year, @GUBUN 4) 2 quantities, else amounts. The orders are those of the
 -- work kinds ticked (@P5 본작업, @P6 샘플: T_ORDER.PSEL 1 or blank, 2; none ticked: all); capacity and target carry no work kind.
 -- Numbers come formatted as text, as the windows write them with "%" or "+" joined on.
 CREATE PROCEDURE USP_RPT_PRODUCTION_EQUIPMENT_UTILIZATION_RATE_VER2
@@ -1633,15 +1633,21 @@ LEFT JOIN T_ORDER O ON O.FILENO = A.FILENO
 WHERE A.SB = '1' AND A.KIND = 'ORDER'
   AND ((@P5 = '1' AND ISNULL(O.PSEL, '') IN ('1', '')) OR (@P6 = '1' AND O.PSEL = '2') OR (@P5 <> '1' AND @P6 <> '1'))
 GROUP BY LEFT(A.JDATE, 6), A.PRCCD
--- each process's months of this year and last year up to @MM, with the pair X/Y of the mode
-SELECT LEFT(E.YYYYMM, 4) AS YY, RIGHT(E.YYYYMM, 2) AS MM, E.PRCCD AS PRCCD, E.PRCCD_NAME AS PRCCD_NAME,
-       CASE WHEN @GUBUN2 IN ('1', '2', '3') THEN E.CAPA_QTY WHEN @GUBUN2 = '4' THEN CASE WHEN @QTYAMT = '2' THEN E.TARGET_QTY ELSE E.TARGET_AMT END ELSE CASE WHEN @QTYAMT = '2' THEN ISNULL(P.ORDER_QTY, 0) ELSE ISNULL(P.ORDER_AMT, 0) END END AS X,
-       CASE WHEN @GUBUN2 = '1' THEN E.RUN_QTY WHEN @GUBUN2 = '2' THEN E.TARGET_QTY WHEN @GUBUN2 = '3' THEN ISNULL(X.ORDER_QTY, 0) ELSE CASE WHEN @QTYAMT = '2' THEN ISNULL(X.ORDER_QTY, 0) ELSE ISNULL(X.ORDER_AMT, 0) END END AS Y
+-- each process's months of this year and last year up to @MM (those with an equipment row, and those with orders where the
+-- mode reads them: of the month, or for 5 of the month a year earlier), with the pair X/Y of the mode
+SELECT LEFT(K.YYYYMM, 4) AS YY, RIGHT(K.YYYYMM, 2) AS MM, K.PRCCD AS PRCCD,
+       COALESCE((SELECT MAX(N.PRCCD_NAME) FROM T_PRODUCTION_EQUIPMENT N WHERE N.PRCCD = K.PRCCD), C.K7171_KNAME, K.PRCCD) AS PRCCD_NAME,
+       ISNULL(CASE WHEN @GUBUN2 IN ('1', '2', '3') THEN CASE WHEN @GUBUN2 <> '1' AND @GUBUN = '4' AND @QTYAMT = '1' THEN E.CAPA_AMT ELSE E.CAPA_QTY END WHEN @GUBUN2 = '4' THEN CASE WHEN @QTYAMT = '2' THEN E.TARGET_QTY ELSE E.TARGET_AMT END ELSE CASE WHEN @QTYAMT = '2' THEN P.ORDER_QTY ELSE P.ORDER_AMT END END, 0) AS X,
+       ISNULL(CASE WHEN @GUBUN2 = '1' THEN E.RUN_QTY WHEN @GUBUN2 IN ('2', '3') AND @GUBUN = '4' AND @QTYAMT = '1' THEN CASE WHEN @GUBUN2 = '2' THEN E.TARGET_AMT ELSE X.ORDER_AMT END WHEN @GUBUN2 = '2' THEN E.TARGET_QTY WHEN @GUBUN2 = '3' THEN X.ORDER_QTY ELSE CASE WHEN @QTYAMT = '2' THEN X.ORDER_QTY ELSE X.ORDER_AMT END END, 0) AS Y
 INTO #M
-FROM T_PRODUCTION_EQUIPMENT E
-LEFT JOIN #O X ON X.YYYYMM = E.YYYYMM AND X.PRCCD = E.PRCCD
-LEFT JOIN #O P ON P.YYYYMM = CAST(CAST(LEFT(E.YYYYMM, 4) AS INT) - 1 AS NVARCHAR(4)) + RIGHT(E.YYYYMM, 2) AND P.PRCCD = E.PRCCD
-WHERE LEFT(E.YYYYMM, 4) IN (@YYYY, CAST(CAST(@YYYY AS INT) - 1 AS NVARCHAR(4))) AND RIGHT(E.YYYYMM, 2) <= @MM
+FROM (SELECT YYYYMM, PRCCD FROM T_PRODUCTION_EQUIPMENT
+      UNION SELECT YYYYMM, PRCCD FROM #O WHERE @GUBUN2 IN ('3', '4', '5')
+      UNION SELECT CAST(CAST(LEFT(YYYYMM, 4) AS INT) + 1 AS NVARCHAR(4)) + RIGHT(YYYYMM, 2), PRCCD FROM #O WHERE @GUBUN2 = '5') K
+LEFT JOIN T_PRODUCTION_EQUIPMENT E ON E.YYYYMM = K.YYYYMM AND E.PRCCD = K.PRCCD
+LEFT JOIN CALDANOR7171 C ON C.K7171_KSEL = '009' AND C.K7171_KCODE = K.PRCCD
+LEFT JOIN #O X ON X.YYYYMM = K.YYYYMM AND X.PRCCD = K.PRCCD
+LEFT JOIN #O P ON P.YYYYMM = CAST(CAST(LEFT(K.YYYYMM, 4) AS INT) - 1 AS NVARCHAR(4)) + RIGHT(K.YYYYMM, 2) AND P.PRCCD = K.PRCCD
+WHERE LEFT(K.YYYYMM, 4) IN (@YYYY, CAST(CAST(@YYYY AS INT) - 1 AS NVARCHAR(4))) AND RIGHT(K.YYYYMM, 2) <= @MM
 -- KIND 1 the months of the period of @MM (none for the year, @GUBUN 4), KIND 2 the year up to @MM; A last year, B this year
 SELECT K.KIND AS KIND, CASE WHEN K.KIND = 2 THEN N'년계' WHEN @GUBUN = '2' THEN N'분기계' WHEN @GUBUN = '3' THEN N'반기계' ELSE N'월계' END AS KIND_NAME, M.PRCCD AS PRCCD, M.PRCCD_NAME AS PRCCD_NAME,
        CASE WHEN M.YY = @YYYY THEN 0 ELSE M.X END AS A_X, CASE WHEN M.YY = @YYYY THEN 0 ELSE M.Y END AS A_Y, CASE WHEN M.YY = @YYYY THEN M.X ELSE 0 END AS B_X, CASE WHEN M.YY = @YYYY THEN M.Y ELSE 0 END AS B_Y

@@ -85,10 +85,11 @@ Public Class PerformanceModeTests
     End Sub
 
     <Fact>
-    Public Sub J40_OrderQuantitiesAgainstCapacityAndLastYearsOrders()
-        Sql("INSERT INTO T_PRODUCTION_EQUIPMENT (YYYYMM, PRCCD, PRCCD_NAME, CAPA_QTY, RUN_QTY, TARGET_QTY, TARGET_AMT) VALUES ('202403', '001', N'편직', 100, 60, 90, 8000), ('202503', '001', N'편직', 100, 80, 90, 9000)")
+    Public Sub J40_OrdersOfEveryProcessAgainstCapacityAndLastYearsOrders()
+        Sql("INSERT INTO T_PRODUCTION_EQUIPMENT (YYYYMM, PRCCD, PRCCD_NAME, CAPA_QTY, CAPA_AMT, RUN_QTY, TARGET_QTY, TARGET_AMT) VALUES ('202403', '001', N'편직', 100, 10000, 60, 90, 8000), ('202503', '001', N'편직', 100, 10000, 80, 90, 9000)")
         Sql("INSERT INTO T_ORDER (FILENO, PSEL) VALUES ('F0', '1'), ('F1', '1')")
-        Sql("INSERT INTO T_ORDER_INOUT (JDATE, SB, KIND, FILENO, SEQ, PRCCD, QTY, AMT) VALUES ('20240305', '1', 'ORDER', 'F0', '1', '001', 40, 4000), ('20250310', '1', 'ORDER', 'F1', '1', '001', 50, 5000)")
+        ' and an order of PRINT, a process with no equipment row: 15 / 1,200
+        Sql("INSERT INTO T_ORDER_INOUT (JDATE, SB, KIND, FILENO, SEQ, PRCCD, QTY, AMT) VALUES ('20240305', '1', 'ORDER', 'F0', '1', '001', 40, 4000), ('20250310', '1', 'ORDER', 'F1', '1', '001', 50, 5000), ('20250315', '1', 'ORDER', 'F1', '2', 'PRINT', 15, 1200)")
         Dim main = LoginTests.StartMain("admin", "admin")
         Try
             Dim orders = PerformanceReportTests.Open(Of P_RPT_TARGET_SULBI)(main, Function(m) m.RPTNO_0263)
@@ -105,6 +106,13 @@ Public Class PerformanceModeTests
             Assert.Equal("1|월계|편직|100|100|0|||40|50|+10|-60|-50|40.0%|50.0%|+10.0%", PerformanceReportTests.Rows(orders.vS1, 20, 20, 0, 15)(0))
             ' 2025: last year's orders 4,000 against this year's 5,000 = 125.0%; 2024: none in 2023 against 4,000
             Assert.Equal("1|월계|편직|0|4,000|+4,000|||4,000|5,000|+1,000|+4,000|+1,000|0.0%|125.0%|+125.0%", PerformanceReportTests.Rows(lastYear.vS1, 20, 20, 0, 15)(0))
+            ' PRINT's 1,200 this year in its own row and in the 합계: 5,000 + 1,200 = 6,200 against last year's 4,000 = 155.0%
+            Assert.Equal({"1|월계|PRINT|0|0|0|||0|1,200|+1,200|0|+1,200|0.0%|0.0%|0.0%", "|부서계|합계|0|4,000|+4,000|||4,000|6,200|+2,200|+4,000|+2,200|0.0%|155.0%|+155.0%"}, PerformanceReportTests.Rows(lastYear.vS1, 21, 22, 0, 15))
+            ' 년, 금액 (the choice it opens with): capacity 10,000 a year against order amounts 4,000 and 5,000, PRINT 1,200
+            PerformanceReportTests.Choose(orders.OBJGUBUN, 4)
+            OnUi(Sub() orders.btnSearch.PerformClick())
+            Assert.EndsWith("(금액)", PerformanceReportTests.Rows(orders.vS1, 8, 8, 5, 5)(0))
+            Assert.Equal({"1|년계|편직|10,000|10,000|0|||4,000|5,000|+1,000|-6,000|-5,000|40.0%|50.0%|+10.0%", "1|년계|PRINT|0|0|0|||0|1,200|+1,200|0|+1,200|0.0%|0.0%|0.0%"}, PerformanceReportTests.Rows(orders.vS1, 19, 20, 0, 15))
         Finally
             OnUi(Sub() main.Dispose())
         End Try

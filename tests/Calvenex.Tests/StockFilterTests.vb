@@ -112,8 +112,11 @@ Public Class StockFilterTests
             "(@p0, '4', 'F-2', 'G2', 'K', 10, 100), (@p0, '4', 'F-3', 'G2', 'K', 0, 0)", Today)
         Dim main = LoginTests.StartMain("admin", "admin")
         Try
-            ' 출고처 업체2: F-2 (10) and F-3 (0), not F-1 of 업체1
-            Dim f = Searched(Of P_RPT_NEW_STOCK2_MODIFY_YJ)(main, Function(m) m.RPTNO_0116_OUTBOUND, Sub(w) w.objOGcode.Code = "G2")
+            ' 출고처 = 업체2: F-2 (10) and F-3 (0), not F-1 of 업체1
+            Dim f = Searched(Of P_RPT_NEW_STOCK2_MODIFY_YJ)(main, Function(m) m.RPTNO_0116_OUTBOUND, Sub(w)
+                                                                                                   w.objOGcode.Code = "G2"
+                                                                                                   w.objRdEqual.Checked = True
+                                                                                               End Sub)
             Assert.Equal({"업체2", "F-2", "10", "100"}, Cells(f.vS1, 18, 1, 2).Concat(Cells(f.vS1, 18, 6, 7)))
             Assert.Equal("F-3", Cells(f.vS1, 19, 2, 2)(0))
             Assert.Equal({"합 계", "", "10", "100"}, Cells(f.vS1, 21, 4, 7))
@@ -123,10 +126,16 @@ Public Class StockFilterTests
             ' 발생 무: only F-3, whose stock is 0
             SearchAgain(f, Sub() f.objOCCUR2.SelectIndex = 2)
             Assert.Equal({"F-3", "소 계"}, {Cells(f.vS1, 18, 2, 2)(0), Cells(f.vS1, 19, 4, 4)(0)})
+            ' 출고처 <> 업체2, 발생 전체: F-1 of 업체1 alone (70)
+            SearchAgain(f, Sub()
+                               f.objOCCUR2.SelectIndex = 3
+                               f.objRdExcept.Checked = True
+                           End Sub)
+            Assert.Equal({"업체1", "F-1"}, Cells(f.vS1, 18, 1, 2))
+            Assert.Equal({"합 계", "", "70", "700"}, Cells(f.vS1, 20, 4, 7))
             ' 담당자 담당1 and the delivery week of today (주별): F-1 (F-2 is due in 30 days, F-3 is 담당2's)
             SearchAgain(f, Sub()
                                f.objOGcode.Code = ""
-                               f.objOCCUR2.SelectIndex = 3
                                f.objPERSON.Data = "담당1"
                                f.OBJDELI_STAN.SelectIndex = 1
                                f.OBJDELI_STAN.rdoMain_CLICK(f.OBJDELI_STAN, Nothing)     ' as the user's click: loads the weeks
