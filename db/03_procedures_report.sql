@@ -638,7 +638,9 @@ ELSE
 BEGIN
     -- the invoice rows: the side and the kind (STOCK: IN less OUT, dated @EDATE), the 업체 @GCODE, BUYER, S/# and PO, the order's
     -- 사업부 AREA, 부서 POTCD, 팀 TEAM and 담당 PERSON, 본작업 @P2 (the order's PSEL 1 or blank) and 샘플 @P3 (PSEL 2), 단가 유 @P24 1 (the
-    -- rows with an amount), 매입처 @P49 (a purchase row's supplier; a sales row's order bought from it); 과세 @P50 1 adds the VAT
+    -- rows with an amount), 매입처 @P49 (a purchase row's supplier; a sales row's order bought from it); 과세 @P50 1 adds the VAT;
+    -- 진행.완료 @WCHK (1 진행: the order's WCHK other than 2, 2 완료: 2), the title's department @P28 (편직 KNIT ... 완성 COMPLETE in
+    -- PRCCD; 업무 all), 공정 @P43 (the picked processes, by code or by their name in the process codes 009)
     SELECT CASE WHEN UPPER(@GUBN) = 'STOCK' THEN @EDATE ELSE A.JDATE END AS JDATE, ISNULL(C.GNAME, A.GCODE) AS GKEY, O.FILENO AS FILENO, ISNULL(O.STNO, '') AS STNO, ISNULL(O.PONO, '') AS PONO, ISNULL(B.BNAME, '') AS BNAME, A.PRCCD AS PRCCD,
            CASE WHEN UPPER(@GUBN) = 'STOCK' AND A.KIND = 'OUT' THEN -A.QTY ELSE A.QTY END AS QTY,
            CASE WHEN UPPER(@GUBN) = 'STOCK' AND A.KIND = 'OUT' THEN -A.AMT ELSE A.AMT END + CASE WHEN @P50 = '1' THEN A.VAT ELSE 0 END AS AMT
@@ -657,6 +659,11 @@ BEGIN
       AND ((@P2 = '1' AND ISNULL(O.PSEL, '') IN ('1', '')) OR (@P3 = '1' AND O.PSEL = '2'))
       AND (@P24 <> '1' OR A.AMT <> 0)
       AND (@P49 = '' OR (A.SB = '2' AND A.GCODE = @P49) OR (A.SB = '1' AND A.FILENO IN (SELECT FILENO FROM T_ORDER_INOUT WHERE SB = '2' AND GCODE = @P49)))
+      AND (@WCHK NOT IN ('1', '2') OR @WCHK = CASE WHEN O.WCHK = '2' THEN '2' ELSE '1' END)
+      AND (@P28 NOT IN (N'편직', N'염색', N'나염', N'가공', N'검사', N'완성') OR A.PRCCD = CASE @P28 WHEN N'편직' THEN 'KNIT' WHEN N'염색' THEN 'DYE'
+           WHEN N'나염' THEN 'PRINT' WHEN N'가공' THEN 'PROCESS' WHEN N'검사' THEN 'INSPECT' ELSE 'COMPLETE' END)
+      AND (@P43 = '' OR CHARINDEX(',' + A.PRCCD + ',', ',' + REPLACE(REPLACE(@P43, '''', ''), ', ', ',') + ',') > 0
+           OR A.PRCCD IN (SELECT K7171_KCODE FROM CALDANOR7171 WHERE K7171_KSEL = '009' AND CHARINDEX(',' + K7171_PROCESS + ',', ',' + REPLACE(REPLACE(@P43, '''', ''), ', ', ',') + ',') > 0))
     -- per day, customer and order the quantity, unit price and amount; SEL 3 the customer subtotals, 4 the total
     SELECT SEL, JDATE, GKEY, FILENO, STNO, PONO, BNAME, PRCCD, QTY, CASE WHEN QTY = 0 THEN 0 ELSE ROUND(AMT / QTY, 2) END AS PRICE, AMT
     FROM (
@@ -684,7 +691,8 @@ GO
 -- 현황 (@P42 1): a row per group; 내역: a row per order and process with the group subtotals (SEL 3), on the sheets @P40 2, 4 and 5
 -- also those of the order's team, person and S/# (SEL 2); SEL 8 the total. The values are text, blank where the layout has no measure.
 -- Filters as the invoice's: 업체 @GCODE (the party of a sale, the order's customer of a purchase), BUYER, S/#, PO, 사업부/부서/팀/담당
--- (the order's AREA POTCD TEAM PERSON), 본작업 @P2 / 샘플 @P3 (PSEL 1 or blank / 2), 단가 유 @P24 1, 매입처 @P49.
+-- (the order's AREA POTCD TEAM PERSON), 본작업 @P2 / 샘플 @P3 (PSEL 1 or blank / 2), 단가 유 @P24 1, 매입처 @P49, 진행.완료 @WCHK, 공정 @P43;
+-- 기준 @P46 of 처리종합 (1 당월: the period, 2 누계: to @EDATE); 발생기준 @P23 0 (발생) keeps the rows with a figure in the period.
 CREATE PROCEDURE USP_PRT_ORDER_REPORT_2024_VER2_TEST
     @WCHK NVARCHAR(4000) = '',
     @P2 NVARCHAR(4000) = '',
@@ -790,6 +798,8 @@ ELSE
     -- 차이: the sales stage, to date, the purchase stage, to date, sales less purchase in the period and to date
     INSERT INTO #M (I, SB, KIND, W, F, SG) VALUES (1, '1', @STG, 'P', '', 1), (2, '1', @STG, 'C', '', 1), (3, '2', @STG, 'P', '', 1), (4, '2', @STG, 'C', '', 1),
         (5, '1', @STG, 'P', '', 1), (5, '2', @STG, 'P', '', -1), (6, '1', @STG, 'C', '', 1), (6, '2', @STG, 'C', '', -1)
+-- 처리종합 누계: its stages to date
+UPDATE #M SET W = 'C' WHERE W = 'P' AND @STG = 'TOTAL' AND @P46 = '2'
 -- the movements to @EDATE with their group (현황: the group alone)
 SELECT A.SB AS SB, CASE @P38 WHEN '1' THEN O.POTCD WHEN '2' THEN ISNULL(B.BNAME, O.BUYER) WHEN '3' THEN ISNULL(OC.GNAME, O.GCODE) WHEN '4' THEN ISNULL(C.GNAME, A.GCODE)
        ELSE CASE WHEN A.SB = '1' THEN ISNULL(C.GNAME, A.GCODE) ELSE ISNULL(OC.GNAME, O.GCODE) END END AS GKEY,
@@ -810,6 +820,9 @@ WHERE A.JDATE <= @EDATE AND (@PRC = '' OR A.PRCCD = @PRC)
   AND ((@P2 = '1' AND ISNULL(O.PSEL, '') IN ('1', '')) OR (@P3 = '1' AND O.PSEL = '2'))
   AND (@P24 <> '1' OR A.AMT <> 0)
   AND (@P49 = '' OR (A.SB = '2' AND A.GCODE = @P49) OR (A.SB = '1' AND A.FILENO IN (SELECT FILENO FROM T_ORDER_INOUT WHERE SB = '2' AND GCODE = @P49)))
+  AND (@WCHK NOT IN ('1', '2') OR @WCHK = CASE WHEN O.WCHK = '2' THEN '2' ELSE '1' END)
+  AND (@P43 = '' OR CHARINDEX(',' + A.PRCCD + ',', ',' + REPLACE(REPLACE(@P43, '''', ''), ', ', ',') + ',') > 0
+       OR A.PRCCD IN (SELECT K7171_KCODE FROM CALDANOR7171 WHERE K7171_KSEL = '009' AND CHARINDEX(',' + K7171_PROCESS + ',', ',' + REPLACE(REPLACE(@P43, '''', ''), ', ', ',') + ',') > 0))
 -- the measures of each row
 SELECT 1 AS SEL, MV.GKEY AS ORD1, MV.SUBK AS ORD2, MV.GKEY AS GKEY, MV.FILENO AS FILENO, MV.STNO AS STNO, MV.PONO AS PONO, MV.BNAME AS BNAME, MV.PRCCD AS PRCCD, M.I AS I,
        SUM(M.SG * MV.QTY) AS Q, SUM(M.SG * MV.AMT) AS A
@@ -818,6 +831,10 @@ FROM #MV MV
 JOIN #M M ON M.SB = MV.SB AND M.KIND = MV.KIND AND (M.W = 'C' OR (M.W = 'P' AND MV.JDATE >= @SDATE) OR (M.W = 'B' AND MV.JDATE < @SDATE))
          AND (M.F = '' OR (M.F = '+' AND MV.QTY >= 0) OR (M.F = '-' AND MV.QTY < 0))
 GROUP BY MV.GKEY, MV.SUBK, MV.FILENO, MV.STNO, MV.PONO, MV.BNAME, MV.PRCCD, M.I
+-- 발생: only the rows with a movement of their measures in the period
+DELETE FROM #R WHERE @P23 = '0' AND NOT EXISTS (SELECT 1 FROM #MV MV JOIN #M M ON M.SB = MV.SB AND M.KIND = MV.KIND
+    WHERE MV.JDATE >= @SDATE AND (MV.QTY <> 0 OR MV.AMT <> 0) AND ISNULL(MV.GKEY, '') = ISNULL(#R.GKEY, '') AND MV.SUBK = #R.ORD2 AND MV.FILENO = #R.FILENO
+      AND MV.STNO = #R.STNO AND MV.PONO = #R.PONO AND MV.BNAME = #R.BNAME AND ISNULL(MV.PRCCD, '') = ISNULL(#R.PRCCD, ''))
 -- 미청구/미지급 내역: the open balance by the months since the row's first basis: 정상 1-2, 당월 0, 장기 3-5, 악성 more
 INSERT INTO #R
 SELECT 1, R.ORD1, R.ORD2, R.GKEY, R.FILENO, R.STNO, R.PONO, R.BNAME, R.PRCCD,

@@ -309,4 +309,87 @@ Public Class SalesDetailTests
             OnUi(Sub() main.Dispose())
         End Try
     End Sub
+
+    ''' <summary>Issue 34.2: 진행.완료 keeps the orders of its state: 완료 those of WCHK 2 (F3), 진행 the rest.</summary>
+    <Fact>
+    Public Sub OrderStateKeepsItsOrders()
+        SalesInputs()
+        Sql("UPDATE T_ORDER SET WCHK = '2' WHERE FILENO = 'F3'")
+        Dim main = LoginTests.StartMain("admin", "admin")
+        Try
+            Dim f = Search(main, main.RPTNO_0415_SALES_OUTBOUND_KNIT_ALL_STORAGEINPUT_STATUS)
+            Click(f.objWCHK, "완료")
+            OnUi(Sub() f.btnSearch.PerformClick())
+            Assert.Equal({"가나상사", "30", "90"}, Cells(f, 18, 1, 11, 12))
+            Assert.Equal({"전체합계", "30"}, Cells(f, 19, 1, 11))
+            Click(f.objWCHK, "진행")
+            OnUi(Sub() f.btnSearch.PerformClick())
+            Assert.Equal({"가나상사", "120", "300"}, Cells(f, 18, 1, 11, 12))      ' F1 alone
+            Assert.Equal({"전체합계", "200"}, Cells(f, 20, 1, 11))                 ' 120 + 다라무역 80
+            Assert.Empty(Messages)
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+
+    ''' <summary>Issue 34.3: 처리종합's 기준 누계 (the default) takes the movements before the period too, 당월 the period alone.</summary>
+    <Fact>
+    Public Sub SynthesisBasisTakesToDateOrThePeriod()
+        Move("1", "IN", "F1", "C1", 120, 300)
+        Move("1", "IN", "F1", "C1", 7, 7, Earlier)
+        Move("1", "OUT", "F1", "C1", 50, 100)
+        Dim main = LoginTests.StartMain("admin", "admin")
+        Try
+            Dim f = Search(main, main.RPTNO_0458_SALES_BUYER_KNIT_ALL_SYNTHESIS_DETAIL)
+            ' 누계: 입고 120 + 7 = 127 / 307, 재고 127 - 50 = 77 / 207
+            Assert.Equal({"F1", "127", "307", "50", "77", "207"}, Cells(f, 18, 2, 11, 12, 15, 17, 18))
+            Click(f.objNU, "당월")
+            OnUi(Sub() f.btnSearch.PerformClick())
+            Assert.Equal({"F1", "120", "300", "50", "70", "200"}, Cells(f, 18, 2, 11, 12, 15, 17, 18))
+            Assert.Empty(Messages)
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+
+    ''' <summary>Issue 34.4: the 공정 field keeps its processes: in 생산부 (all departments) 공정 DYE leaves F2's DYE input alone.</summary>
+    <Fact>
+    Public Sub ProcessFieldKeepsItsProcesses()
+        Move("1", "IN", "F1", "C1", 120, 300)
+        Move("1", "IN", "F2", "C2", 15, 45, prccd:="DYE")
+        Dim main = LoginTests.StartMain("admin", "admin")
+        Try
+            Dim f = Search(main, main.RPTNO_0298_SALES_BUYER_KNIT_ALL_STORAGEINPUT_DETAIL)
+            Click(f.objGUBUN4, "생산부")
+            OnUi(Sub()
+                     f.objPROCESSING.Data = "DYE"
+                     f.btnSearch.PerformClick()
+                 End Sub)
+            Assert.Equal({"바이어2", "F2", "DYE", "15", "45"}, Cells(f, 18, 1, 2, 6, 11, 12))
+            Assert.Equal({"전체합계", "15", "45"}, Cells(f, 20, 1, 11, 12))
+            Assert.Empty(Messages)
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+
+    ''' <summary>Issue 34.5: 발생기준 발생 keeps the rows with a figure in the period: 지급청구 내역 drops F3, billed four months ago.</summary>
+    <Fact>
+    Public Sub OccurrenceKeepsTheRowsWithAFigureInThePeriod()
+        Move("2", "CUNGGU", "F2", "C2", 0, 400)
+        Move("2", "CUNGGU", "F3", "C3", 0, 70, Earlier)
+        Dim main = LoginTests.StartMain("admin", "admin")
+        Try
+            Dim f = Search(main, main.RPTNO_0325_BUYING_BUYER_KNIT_ALL_ACCOUNT_DETAIL)
+            Assert.Equal({"F2", "F3"}, {Cells(f, 18, 2)(0), Cells(f, 19, 2)(0)})      ' 전체 (the default)
+            Click(f.objOccur, "발생")
+            OnUi(Sub() f.btnSearch.PerformClick())
+            Assert.Equal({"F2", "400"}, Cells(f, 18, 2, 22))                      ' 청구 누계
+            Assert.Equal({"전체합계", "400"}, Cells(f, 20, 1, 22))
+            Assert.Equal(21, OnUi(Function() f.vS1.ActiveSheet.RowCount))
+            Assert.Empty(Messages)
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
 End Class

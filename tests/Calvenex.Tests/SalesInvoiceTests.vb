@@ -156,4 +156,35 @@ Public Class SalesInvoiceTests
             OnUi(Sub() main.Dispose())
         End Try
     End Sub
+
+    ''' <summary>Issue 34.1, 34.2: the 편직부 입고 송장 leaves out 다라무역's DYE input (F4); 진행.완료 완료 keeps the orders of WCHK 2, 진행 the rest.</summary>
+    <Fact>
+    Public Sub InvoiceKeepsTheTitlesDepartmentAndTheOrderState()
+        Sql("INSERT INTO T_ORDER (FILENO, GCODE, WCHK) VALUES ('F3', 'C1', '2'), ('F4', 'C2', '1') " &
+            "INSERT INTO T_ORDER_INOUT (JDATE, SB, KIND, FILENO, SEQ, GCODE, PRCCD, QTY, AMT) VALUES (@p0, '1', 'IN', 'F3', '1', 'C1', 'KNIT', 30, 90), (@p0, '1', 'IN', 'F4', '1', 'C2', 'DYE', 15, 45)", Today)
+        Dim main = LoginTests.StartMain("admin", "admin")
+        Try
+            Dim sh = Search(main, main.RPTNO_0309_KNIT)
+            ' 가나상사 F1 120 / 300 and F3 30 / 90; no 다라무역 row
+            Assert.Equal({"F1", "F3"}, {Texts(sh, 18, 2)(0), Texts(sh, 19, 2)(0)})
+            Assert.Equal({"소 계", "150", "390"}, Texts(sh, 21, 1, 7, 9))
+            Assert.Equal(22, OnUi(Function() sh.RowCount))
+            Dim f = OnUi(Function() main.MdiChildren.OfType(Of P_RPT_SALES_BUYING_INVOICE)().Last())
+            OnUi(Sub()
+                     f.objWCHK.SelectIndex = 2
+                     f.btnSearch.PerformClick()
+                 End Sub)
+            Assert.Equal({"F3", "30", "90"}, Texts(sh, 18, 2, 7, 9))          ' 완료
+            Assert.Equal({"소 계", "30", "90"}, Texts(sh, 20, 1, 7, 9))
+            OnUi(Sub()
+                     f.objWCHK.SelectIndex = 1
+                     f.btnSearch.PerformClick()
+                 End Sub)
+            Assert.Equal({"F1", "120", "300"}, Texts(sh, 18, 2, 7, 9))        ' 진행
+            Assert.Equal({"소 계", "120", "300"}, Texts(sh, 20, 1, 7, 9))
+            Assert.Empty(Messages)
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
 End Class
