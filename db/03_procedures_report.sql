@@ -419,7 +419,8 @@ GO
 -- P_RPT_TNA_NEW (F_RPT_TNA_NEW_KNIT): first result = one row when there are orders, the headings the window writes over row pROW - 1
 -- from the 오더잔량 column on (a heading that starts with 미 signs its column); second = the orders delivered in @D1..@D2, each
 -- company's total (SEL 2) and the grand total (7, 합계). The window fills the sheet up to the next-to-last column, so the last (C16)
--- is left empty. The quantities go as text, which the window signs by prefixing '+'. @CHK_MIN is set by 본작업, @CHK_MAX by 샘플
+-- is left empty. The quantities go as text; the window signs (prefixes '+') the first column under the 오더잔량 heading, which holds
+-- what remains to ship (오더수량 - 출고), the figures follow it. @CHK_MIN is set by 본작업, @CHK_MAX by 샘플
 CREATE PROCEDURE USP_RPT_PROCESSING_LIST_N_REMAINDER_DELI_NEW6_1_VER3
     @SDATE NVARCHAR(4000) = '',
     @EDATE NVARCHAR(4000) = '',
@@ -442,10 +443,10 @@ CREATE TABLE #O (SEL INT, GKEY NVARCHAR(100), FILENO NVARCHAR(50), PONO NVARCHAR
     ORDER_QTY FLOAT, NEED_QTY FLOAT, IN_QTY FLOAT, PROD_QTY FLOAT, OUT_QTY FLOAT, REMAIN_QTY FLOAT, ORDER_AMT FLOAT, OUT_AMT FLOAT, ORD0 INT, ORD1 NVARCHAR(100), ORD2 INT)
 INSERT INTO #O EXEC USP_RPT_PROCESSING_LIST_N_REMAINDER_DELI_ORDERS @SDATE, @D1, @D2, @CHK_MIN, @CHK_MAX, '', @BUYER, @GCODE, @DEPT, @TEAM, @PERSON, @PONO, @PART
 IF EXISTS (SELECT * FROM #O)
-    SELECT N'오더수량' AS HEAD_1, N'필요수량' AS HEAD_2, N'입고' AS HEAD_3, N'생산' AS HEAD_4, N'출고' AS HEAD_5, N'미출고' AS HEAD_6, N'오더금액' AS HEAD_7, N'출고금액' AS HEAD_8
-SELECT CASE SEL WHEN 3 THEN 7 ELSE SEL END AS SEL, GKEY, FILENO, PONO, STNO, BNAME, JDATE, NDATE, CAST(ORDER_QTY AS NVARCHAR(30)) AS ORDER_QTY, CAST(NEED_QTY AS NVARCHAR(30)) AS NEED_QTY, CAST(IN_QTY AS NVARCHAR(30)) AS IN_QTY,
-    CAST(PROD_QTY AS NVARCHAR(30)) AS PROD_QTY, CAST(OUT_QTY AS NVARCHAR(30)) AS OUT_QTY, CAST(REMAIN_QTY AS NVARCHAR(30)) AS REMAIN_QTY, CAST(ORDER_AMT AS NVARCHAR(30)) AS ORDER_AMT,
-    CAST(OUT_AMT AS NVARCHAR(30)) AS OUT_AMT, '' AS C16
+    SELECT N'잔량' AS HEAD_1, N'오더수량' AS HEAD_2, N'필요수량' AS HEAD_3, N'입고' AS HEAD_4, N'생산' AS HEAD_5, N'출고' AS HEAD_6, N'오더금액' AS HEAD_7, N'출고금액' AS HEAD_8
+SELECT CASE SEL WHEN 3 THEN 7 ELSE SEL END AS SEL, GKEY, FILENO, PONO, STNO, BNAME, JDATE, NDATE, CAST(REMAIN_QTY AS NVARCHAR(30)) AS REMAIN_QTY, CAST(ORDER_QTY AS NVARCHAR(30)) AS ORDER_QTY,
+    CAST(NEED_QTY AS NVARCHAR(30)) AS NEED_QTY, CAST(IN_QTY AS NVARCHAR(30)) AS IN_QTY, CAST(PROD_QTY AS NVARCHAR(30)) AS PROD_QTY, CAST(OUT_QTY AS NVARCHAR(30)) AS OUT_QTY,
+    CAST(ORDER_AMT AS NVARCHAR(30)) AS ORDER_AMT, CAST(OUT_AMT AS NVARCHAR(30)) AS OUT_AMT, '' AS C16
 FROM #O
 ORDER BY ORD0, ORD1, ORD2, FILENO
 GO

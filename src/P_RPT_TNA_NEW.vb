@@ -225,7 +225,7 @@ Public Class P_RPT_TNA_NEW
             End If
         End If
         If sender.Equals(objPERSON.btnTitle) = True Then
-            OBJ_SANO(objPERSON, Keys.F1)
+            OBJ_SANO(objPERSON, Keys.F1, "1")
         End If
         If sender.Equals(objSTYLE.btnTitle) = True Then
             Dim xseacrh As String = ""
@@ -258,7 +258,7 @@ Public Class P_RPT_TNA_NEW
         End If
 
         If sender.Equals(objPERSON.txtText) = True Then
-            OBJ_SANO(objPERSON, Keys.F1)
+            OBJ_SANO(objPERSON, Keys.F1, "1")
         End If
         If sender.Equals(objSTYLE.txtText) = True Then
             Dim xseacrh As String = ""

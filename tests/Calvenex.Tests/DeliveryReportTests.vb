@@ -99,9 +99,10 @@ Public Class DeliveryReportTests
         End Try
     End Sub
 
-    ''' <summary>0036: the headings stay 오더수량 ... 출고금액, 출고금액 is filled, 미출고 is signed.</summary>
+    ''' <summary>0036: the first column under 오더잔량 holds what remains to ship, signed; 오더수량 and the rest follow their headings,
+    ''' 출고금액 filled. The 담당자 title button and Enter in 담당자 open the persons (H_SANO).</summary>
     <Fact>
-    Public Sub ProgressPlanDetailKeepsItsHeadingsAndFillsTheShippedAmount()
+    Public Sub ProgressPlanDetailPutsEachFigureUnderItsHeadingAndLooksUpThePerson()
         PutOrders()
         Dim main = LoginTests.StartMain("admin", "admin")
         Try
@@ -109,10 +110,24 @@ Public Class DeliveryReportTests
             OnUi(Sub() f.btnSearch.PerformClick())
             Assert.Empty(Messages)
             Dim p = 18
-            Assert.Equal({"오더수량", "필요수량", "미출고", "출고금액"}, {Cell(f.vS1, p - 1, 8), Cell(f.vS1, p - 1, 9), Cell(f.vS1, p - 1, 13), Cell(f.vS1, p - 1, 15)})
-            Assert.Equal({"F1", "1000", "1000"}, {Cell(f.vS1, p, 2), Cell(f.vS1, p, 14), Cell(f.vS1, p, 15)})
-            Assert.Equal("+50", Cell(f.vS1, p + 1, 13))            ' F2: 50 - 0 still to ship
-            Assert.Equal({"합계", "+187", "+87", "1870", "1000"}, {Cell(f.vS1, p + 6, 3), Cell(f.vS1, p + 6, 8), Cell(f.vS1, p + 6, 13), Cell(f.vS1, p + 6, 14), Cell(f.vS1, p + 6, 15)})   ' 100 + 50 + 30 + 7; 0 + 50 + 30 + 7
+            Assert.Equal({"오더잔량", "잔량", "오더수량", "출고", "출고금액"}, {Cell(f.vS1, p - 2, 8), Cell(f.vS1, p - 1, 8), Cell(f.vS1, p - 1, 9), Cell(f.vS1, p - 1, 13), Cell(f.vS1, p - 1, 15)})
+            Assert.Equal({"F1", "0", "100", "100", "1000", "1000"}, {Cell(f.vS1, p, 2), Cell(f.vS1, p, 8), Cell(f.vS1, p, 9), Cell(f.vS1, p, 13), Cell(f.vS1, p, 14), Cell(f.vS1, p, 15)})
+            Assert.Equal({"+50", "50"}, {Cell(f.vS1, p + 1, 8), Cell(f.vS1, p + 1, 9)})     ' F2: 50 - 0 still to ship
+            Assert.Equal({"합계", "+87", "187", "1870", "1000"}, {Cell(f.vS1, p + 6, 3), Cell(f.vS1, p + 6, 8), Cell(f.vS1, p + 6, 9), Cell(f.vS1, p + 6, 14), Cell(f.vS1, p + 6, 15)})   ' 0 + 50 + 30 + 7; 100 + 50 + 30 + 7
+            ' the title button, then Enter in the field: H_SANO lists the persons
+            Dim listed As New List(Of String)
+            Dim opens As Action() = {Sub() LookupTests.Title(f, f.objPERSON),
+                                     Sub() GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(f.objPERSON.txtText, {New KeyEventArgs(Keys.Enter)})}
+            For Each a In opens
+                WhenShown(Of H_SANO)(Sub(h)
+                                         Dim list = CType(h.Controls.Find("vS1", True)(0), FarPoint.Win.Spread.FpSpread).ActiveSheet
+                                         listed.Add(String.Join(",", Enumerable.Range(0, list.RowCount).Select(Function(i) list.Cells(i, 0).Text)))
+                                         h.Close()
+                                     End Sub)
+                OnUi(a)
+            Next
+            Assert.Equal({"관리자,김영업", "관리자,김영업"}, listed)
+            Assert.Empty(Messages)
         Finally
             OnUi(Sub() main.Dispose())
         End Try
