@@ -199,7 +199,8 @@ CREATE PROCEDURE USP_RPT_PROCESSING_LIST_N_REMAINDER_DELI_1_VER8
 AS
 -- P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2 sends its mode first: date, date, delivery range, 작업구분 (6 본작업 정작지, 7 샘플, 8 본작업
 -- 가작지), 선적상태 (9), 작업기준 (11, T_BASIC 022), buyer (12), company (13), department (14), team (15), person (16, a sales
--- person when 28 is '2'), file number (17), 영업구분 (23, T_BASIC 018), C/O (24, T_BASIC 010), process (26, the n-th of the 15 below);
+-- person when 28 is '2'), file number (17), 영업구분 (23, T_BASIC 018), C/O (24, T_BASIC 010), process (26, the n-th of the 15 below),
+-- 사업부 (31, the order's AREA: 1 KR, 2 GT, 4 VN; 3 KR and GT, 5 KR and VN);
 -- P_RPT_PROCESSING_LIST_N_REMAINDER_DELI sends 본작업 (5) and 샘플 (6) after the delivery range, 사업부 (11, the order's AREA) and
 -- 부서 (12, its POTCD); the department of DELI_2 is a 부서 too
 DECLARE @MODE NVARCHAR(4000)
@@ -274,13 +275,15 @@ WHERE (@SDATE = '' OR O.JDATE <= @SDATE)
       WHEN ISNULL(X.ORDER_QTY, 0) > 0 AND ISNULL(X.OUT_QTY, 0) >= ISNULL(X.ORDER_QTY, 0) THEN '2' ELSE '1' END)
   AND ((@P5 = '1' AND ISNULL(O.PSEL, '') IN ('1', '')) OR (@P6 = '1' AND O.PSEL = '2') OR (@P5 <> '1' AND @P6 <> '1'))
   AND (@JSEL = '' OR O.JSEL = @JSEL) AND (@P23 = '' OR O.AREA = @P23) AND (@P24 = '' OR O.OSEL = @P24)
+  AND (@P31 = '' OR O.AREA = @P31 OR (@P31 = '3' AND O.AREA IN ('1', '2')) OR (@P31 = '5' AND O.AREA IN ('1', '4')))
   AND CASE @P26 WHEN '1' THEN P.P1 WHEN '2' THEN P.P2 WHEN '3' THEN P.P3 WHEN '4' THEN P.P4 WHEN '5' THEN P.P5 WHEN '6' THEN P.P6 WHEN '7' THEN P.P7 WHEN '8' THEN P.P8
       WHEN '9' THEN P.P9 WHEN '10' THEN P.P10 WHEN '11' THEN P.P11 WHEN '12' THEN P.P12 WHEN '13' THEN P.P13 WHEN '14' THEN P.P14 WHEN '15' THEN P.P15 ELSE N'○' END = N'○'
   AND O.PONO LIKE '%' + @PONO + '%' AND O.FILENO LIKE @P17 + '%'
--- F_RPT_PROCESSING_LIST (the PRC modes, columns 3 on; the window counts the columns in its own total row): delivery date, order
--- of the week, the order, quantities, the 15 processes (columns 19 to 33), empty columns up to 68
+-- F_RPT_PROCESSING_LIST (the PRC modes, columns 3 on; the window counts the columns in its own total row): delivery date, the
+-- order's place in the list (the PRC window starts a new NO where it changes), the order, quantities, the 15 processes (columns 19
+-- to 33), empty columns up to 68
 IF @MODE LIKE 'PRC%'
-    SELECT 1 AS SEL, NDATE, ROW_NUMBER() OVER (PARTITION BY WEEKEND ORDER BY GKEY, NDATE, FILENO) AS WEEKSEQ, FILENO, PONO, STNO, GKEY, BNAME, JDATE,
+    SELECT 1 AS SEL, NDATE, ROW_NUMBER() OVER (ORDER BY WEEKEND, GKEY, NDATE, FILENO) AS ORDSEQ, FILENO, PONO, STNO, GKEY, BNAME, JDATE,
         ORDER_QTY, NEED_QTY, IN_QTY, PROD_QTY, OUT_QTY, REMAIN_QTY, ORDER_AMT, OUT_AMT, P1, P2, P3, P4, P5, P6, P7, P8, P9, P10, P11, P12, P13, P14, P15,
         '' AS C32, '' AS C33, '' AS C34, '' AS C35, '' AS C36, '' AS C37, '' AS C38, '' AS C39, '' AS C40, '' AS C41, '' AS C42, '' AS C43, '' AS C44, '' AS C45, '' AS C46, '' AS C47, '' AS C48, '' AS C49, '' AS C50, '' AS C51, '' AS C52, '' AS C53, '' AS C54, '' AS C55, '' AS C56, '' AS C57, '' AS C58, '' AS C59, '' AS C60, '' AS C61, '' AS C62, '' AS C63, '' AS C64, '' AS C65, '' AS C66, COLOR, WEEKEND
     FROM #R

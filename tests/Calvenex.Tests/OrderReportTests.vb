@@ -20,8 +20,10 @@ Public Class OrderReportTests
             "(@p0, '1', 'ORDER', 'F2', '1', 50, 500), (@p0, '1', 'PROD', 'F2', '2', 20, 0), (@p0, '1', 'ORDER', 'F3', '1', 7, 70)", today)
     End Sub
 
-    ''' <summary>DELI_2 lists the orders through the process its 공정구분 names (원사 as it opens): each order goes through 원사.</summary>
+    ''' <summary>DELI_2 lists the orders through the process its 공정구분 names (원사 as it opens) of the 사업부 it names (KR, AREA 1):
+    ''' each order goes through 원사, in KR.</summary>
     Private Shared Sub PutYarn()
+        Sql("UPDATE T_ORDER SET AREA = '1'")
         Sql("INSERT INTO CALDANOR7171 (K7171_KSEL, K7171_KCODE, K7171_KNAME) VALUES ('009', '01', N'원사')")
         Sql("INSERT INTO T_ORDER_INOUT (JDATE, SB, KIND, FILENO, SEQ, PRCCD, QTY) SELECT JDATE, '1', 'PROD', FILENO, '9', '01', 0 FROM T_ORDER")
     End Sub
@@ -190,7 +192,7 @@ Public Class OrderReportTests
             Assert.Empty(Messages)
             Dim p = 18
             Assert.Equal("F1", Cell(f.vS1, p, 2))
-            Assert.Equal("+50", Cell(f.vS1, p + 1, 13))                 ' a 미 column shows a positive value signed
+            Assert.Equal("+50", Cell(f.vS1, p + 1, 8))                  ' the 오더잔량 column shows what remains, signed
         Finally
             OnUi(Sub() main.Dispose())
         End Try

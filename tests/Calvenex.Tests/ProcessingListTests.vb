@@ -8,15 +8,15 @@ Public Class ProcessingListTests
         FreshDatabase()
     End Sub
 
-    ''' <summary>Orders (본작업, C/O 해외) delivered 2024-03-12 (week 11): F1 가나/김영업 ORDER 100 PROD 60 제직 (03-05) + 48 염색 OUT 100 (완료, WCHK 2),
+    ''' <summary>Orders (본작업, C/O 해외, 사업부 KR: AREA 1) delivered 2024-03-12 (week 11): F1 가나/김영업 ORDER 100 PROD 60 제직 (03-05) + 48 염색 OUT 100 (완료, WCHK 2),
     ''' F2 가나/박영업 ORDER 50 PROD 20 제직, F3 다라/김영업 ORDER 7.</summary>
     Private Shared Sub PutOrders()
         Sql("INSERT INTO T_CUSTOMER (SJCODE, GCODE, GNAME) VALUES ('000000', 'G1', N'가나'), ('000000', 'G2', N'다라')")
         Sql("INSERT INTO T_BUYER (SJCODE, BUYER, BNAME) VALUES ('000000', 'B1', N'바이어1'), ('000000', 'B2', N'바이어2')")
         Sql("INSERT INTO TCFUSER (emp_code, password, emp_kname) VALUES ('e1', 'x', N'김영업'), ('e2', 'x', N'박영업')")
         Sql("INSERT INTO CALDANOR7171 (K7171_KSEL, K7171_KCODE, K7171_KNAME) VALUES ('009', '02', N'제직'), ('009', '04', N'염색')")
-        Sql("INSERT INTO T_ORDER (FILENO, PONO, STNO, GCODE, BUYER, PERSON, PSEL, OSEL, JDATE, NDATE, WCHK) VALUES ('F1', 'P1', 'S1', 'G1', 'B1', 'e1', '1', '002', '20240301', '20240312', '2'), " &
-            "('F2', 'P2', 'S2', 'G1', 'B2', 'e2', '1', '002', '20240301', '20240312', '1'), ('F3', 'P3', 'S3', 'G2', 'B1', 'e1', '1', '002', '20240301', '20240312', '')")
+        Sql("INSERT INTO T_ORDER (FILENO, PONO, STNO, GCODE, BUYER, PERSON, PSEL, OSEL, JDATE, NDATE, WCHK, AREA) VALUES ('F1', 'P1', 'S1', 'G1', 'B1', 'e1', '1', '002', '20240301', '20240312', '2', '1'), " &
+            "('F2', 'P2', 'S2', 'G1', 'B2', 'e2', '1', '002', '20240301', '20240312', '1', '1'), ('F3', 'P3', 'S3', 'G2', 'B1', 'e1', '1', '002', '20240301', '20240312', '', '1')")
         Sql("INSERT INTO T_ORDER_INOUT (JDATE, SB, KIND, FILENO, SEQ, PRCCD, QTY, AMT) VALUES ('20240301', '1', 'ORDER', 'F1', '1', '', 100, 1000), " &
             "('20240305', '1', 'PROD', 'F1', '2', '02', 60, 0), ('20240308', '1', 'PROD', 'F1', '3', '04', 48, 0), ('20240311', '1', 'OUT', 'F1', '4', '', 100, 1000), " &
             "('20240301', '1', 'ORDER', 'F2', '1', '', 50, 500), ('20240306', '1', 'PROD', 'F2', '2', '02', 20, 0), ('20240301', '1', 'ORDER', 'F3', '1', '', 7, 70)")
@@ -100,9 +100,9 @@ Public Class ProcessingListTests
         End Try
     End Sub
 
-    ''' <summary>0023's filters, on F1 to F3 (영업구분 001 but F2 002; 작업기준 01 but F3 02; F3 also through 원사) and F4 (다라, 샘플,
-    ''' 제직), F5 (가나, C/O 국내, 제직): as it opens (원사, 본작업 정작지, C/O 해외) F3 alone; 제직 with 샘플 and 본작업 가작지 F1 to F4;
-    ''' 제직, 본작업 정작지, C/O 전체, 영업구분 001 and 작업기준 01 F1 and F5.</summary>
+    ''' <summary>0023's filters, on F1 to F3 (AREA 1 but F2 2; 작업기준 01 but F3 02; F3 also through 원사) and F4 (다라, 샘플,
+    ''' 제직), F5 (가나, C/O 국내, 제직): as it opens (원사, 본작업 정작지, C/O 해외, 사업부 KR) F3 alone; 제직 with 샘플 and 본작업 가작지,
+    ''' 사업부 KR.GT F1 to F4; 제직, 본작업 정작지, C/O 전체, 영업구분 1 and 작업기준 01 F1 and F5.</summary>
     <Fact>
     Public Sub SalesProcessInfoFollowsItsFilters()
         PutOrders()
@@ -110,7 +110,7 @@ Public Class ProcessingListTests
         Sql("INSERT INTO T_BASIC (SJCODE, KSEL, KCODE, KNAME) VALUES ('000000', '022', '01', N'수출용1'), ('000000', '022', '02', N'수출용2')")
         Sql("INSERT INTO T_ORDER (FILENO, PONO, STNO, GCODE, BUYER, PERSON, PSEL, OSEL, JDATE, NDATE) VALUES ('F4', 'P4', 'S4', 'G2', 'B1', 'e1', '2', '002', '20240301', '20240312'), " &
             "('F5', 'P5', 'S5', 'G1', 'B1', 'e1', '1', '001', '20240301', '20240312')")
-        Sql("UPDATE T_ORDER SET AREA = CASE FILENO WHEN 'F2' THEN '002' ELSE '001' END, JSEL = CASE FILENO WHEN 'F3' THEN '02' ELSE '01' END")
+        Sql("UPDATE T_ORDER SET AREA = CASE FILENO WHEN 'F2' THEN '2' ELSE '1' END, JSEL = CASE FILENO WHEN 'F3' THEN '02' ELSE '01' END")
         Sql("INSERT INTO T_ORDER_INOUT (JDATE, SB, KIND, FILENO, SEQ, PRCCD, QTY, AMT) VALUES ('20240302', '1', 'PROD', 'F3', '2', '01', 7, 0), ('20240303', '1', 'PROD', 'F3', '3', '02', 7, 0), " &
             "('20240304', '1', 'PROD', 'F4', '1', '02', 30, 0), ('20240304', '1', 'PROD', 'F5', '1', '02', 9, 0)")
         Dim main = LoginTests.StartMain("admin", "admin")
@@ -124,6 +124,7 @@ Public Class ProcessingListTests
                      f.OBJPSEL_CHK(0) = False
                      f.OBJPSEL_CHK(1) = True
                      f.OBJPSEL_CHK(2) = True
+                     f.OBJ_OH.SelectedIndex = 2                          ' KR.GT 사업부
                      f.btnSearch.PerformClick()
                  End Sub)
             Assert.Equal({"F1", "F2", "F3", "F4"}, PerformanceReportTests.Rows(f.vS1, 18, 21, 5, 5))
@@ -133,7 +134,7 @@ Public Class ProcessingListTests
                      f.OBJPSEL_CHK(1) = False
                      f.OBJPSEL_CHK(2) = False
                      f.objCO.cboText.SelectedIndex = 0                   ' 전체
-                     f.objAREA.Code = "001"
+                     f.objAREA.Code = "1"
                      f.objJSEL.SelectedValue = "01"
                      f.btnSearch.PerformClick()
                  End Sub)
@@ -175,6 +176,39 @@ Public Class ProcessingListTests
             Assert.Equal("0", Cell(f.vS1, p + 2, 19))
             Assert.Equal("31", Cell(f.vS1, p + 2, 68))              ' 16 + 15
             Assert.Equal("27", Cell(f.vS1, p + 2, 69))              ' 14 + 13
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+
+    ''' <summary>0023 with 염색: F1 (week 11) and F4 (다라, week 12) each alone in its week are NO 1 and 2, each 순번 1 in its week,
+    ''' 오더순번 1 and 2; F6 (가나, week 12) of 사업부 GT (AREA 2) shows under GT alone and with KR.GT between them.</summary>
+    <Fact>
+    Public Sub SalesProcessInfoNumbersEachOrderAndFollowsTheDivision()
+        PutOrders()
+        Sql("INSERT INTO T_ORDER (FILENO, PONO, STNO, GCODE, BUYER, PERSON, PSEL, OSEL, JDATE, NDATE, AREA) VALUES ('F4', 'P4', 'S4', 'G2', 'B1', 'e1', '1', '002', '20240301', '20240319', '1'), " &
+            "('F6', 'P6', 'S6', 'G1', 'B1', 'e1', '1', '002', '20240301', '20240319', '2')")
+        Sql("INSERT INTO T_ORDER_INOUT (JDATE, SB, KIND, FILENO, SEQ, PRCCD, QTY, AMT) VALUES ('20240308', '1', 'PROD', 'F4', '1', '04', 5, 0), ('20240308', '1', 'PROD', 'F6', '1', '04', 6, 0)")
+        Dim main = LoginTests.StartMain("admin", "admin")
+        Try
+            Dim f = Open(Of P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2)(main, main.RPTNO_0023_POTCD)
+            PerformanceReportTests.Choose(f.objprccd1, 4)               ' 공정구분 염색
+            OnUi(Sub() f.btnSearch.PerformClick())
+            Assert.Empty(Messages)
+            Dim row = Function(r As Integer) String.Join(" ", {0, 1, 2, 4, 5}.Select(Function(c) Cell(f.vS1, r, c).Trim()))
+            Assert.Equal("오더순번", Cell(f.vS1, 17, 4))
+            Assert.Equal({"1 11주 1 1 F1", "2 12주 1 2 F4", "합 계"}, {row(18), row(19), Cell(f.vS1, 20, 1)})
+            OnUi(Sub()
+                     f.OBJ_OH.SelectedIndex = 1                          ' GT 사업부
+                     f.btnSearch.PerformClick()
+                 End Sub)
+            Assert.Equal({"1 12주 1 1 F6", "합 계"}, {row(18), Cell(f.vS1, 19, 1)})
+            OnUi(Sub()
+                     f.OBJ_OH.SelectedIndex = 2                          ' KR.GT 사업부
+                     f.btnSearch.PerformClick()
+                 End Sub)
+            Assert.Equal({"F1", "F6", "F4"}, PerformanceReportTests.Rows(f.vS1, 18, 20, 5, 5))
+            Assert.Empty(Messages)
         Finally
             OnUi(Sub() main.Dispose())
         End Try
