@@ -226,7 +226,7 @@ BEGIN
 END
 -- the orders delivered in @D1..@D2 ('' or 'Y': all), @P8 1 진행 / 2 완료 (P_RPT_PROCESSING_LIST_N_REMAINDER_DELI's 진행.완료: the order's
 -- state, T_ORDER.WCHK 2 완료, else 진행; DELI_2's 선적상태: the sales side's OUT reaches its ORDER quantity or not), 본작업 (T_ORDER.PSEL 1 or blank) and
--- 샘플 (2) as checked (none: all), of the chosen 작지구분 (JSEL), 영업구분 (AREA), C/O (OSEL) and process, with their quantities,
+-- 샘플 (2) as checked (none: all), of the chosen 작지구분 (JSEL), 영업구분 (DIVISION), 사업부 (AREA), C/O (OSEL) and process, with their quantities,
 -- the date of their weaving (제직) and a mark under each process their process rows name (CALDANOR7171 009, else the code)
 SELECT ISNULL(C.GNAME, O.GCODE) AS GKEY, O.FILENO AS FILENO, O.PONO AS PONO, O.STNO AS STNO, ISNULL(B.BNAME, '') AS BNAME, O.JDATE AS JDATE, O.NDATE AS NDATE,
     O.PERSON AS PERSON, ISNULL(U.emp_kname, O.PERSON) AS PERSON_NAME, ISNULL(X.ORDER_QTY, 0) AS ORDER_QTY, ISNULL(X.NEED_QTY, 0) AS NEED_QTY, ISNULL(X.IN_QTY, 0) AS IN_QTY,
@@ -274,7 +274,7 @@ WHERE (@SDATE = '' OR O.JDATE <= @SDATE)
   AND (@P8 NOT IN ('1', '2') OR @P8 = CASE WHEN @MODE = '' AND O.WCHK = '2' THEN '2' WHEN @MODE = '' THEN '1'
       WHEN ISNULL(X.ORDER_QTY, 0) > 0 AND ISNULL(X.OUT_QTY, 0) >= ISNULL(X.ORDER_QTY, 0) THEN '2' ELSE '1' END)
   AND ((@P5 = '1' AND ISNULL(O.PSEL, '') IN ('1', '')) OR (@P6 = '1' AND O.PSEL = '2') OR (@P5 <> '1' AND @P6 <> '1'))
-  AND (@JSEL = '' OR O.JSEL = @JSEL) AND (@P23 = '' OR O.AREA = @P23) AND (@P24 = '' OR O.OSEL = @P24)
+  AND (@JSEL = '' OR O.JSEL = @JSEL) AND (@P23 = '' OR O.DIVISION = @P23) AND (@P24 = '' OR O.OSEL = @P24)
   AND (@P31 = '' OR O.AREA = @P31 OR (@P31 = '3' AND O.AREA IN ('1', '2')) OR (@P31 = '5' AND O.AREA IN ('1', '4')))
   AND CASE @P26 WHEN '1' THEN P.P1 WHEN '2' THEN P.P2 WHEN '3' THEN P.P3 WHEN '4' THEN P.P4 WHEN '5' THEN P.P5 WHEN '6' THEN P.P6 WHEN '7' THEN P.P7 WHEN '8' THEN P.P8
       WHEN '9' THEN P.P9 WHEN '10' THEN P.P10 WHEN '11' THEN P.P11 WHEN '12' THEN P.P12 WHEN '13' THEN P.P13 WHEN '14' THEN P.P14 WHEN '15' THEN P.P15 ELSE N'○' END = N'○'
