@@ -100,7 +100,7 @@ Public Class ProcessingListTests
         End Try
     End Sub
 
-    ''' <summary>0023's filters, on F1 to F3 (AREA 1 but F2 2; 영업구분 001 but F3; 작업기준 01 but F3 02; F3 also through 원사) and F4 (다라, 샘플,
+    ''' <summary>0023's filters, on F1 to F3 (AREA 1 but F2 2; 영업구분 001 but F2; 작업기준 01 but F3 02; F3 also through 원사) and F4 (다라, 샘플,
     ''' 제직), F5 (가나, C/O 국내, 제직): as it opens (원사, 본작업 정작지, C/O 해외, 사업부 KR) F3 alone; 제직 with 샘플 and 본작업 가작지,
     ''' 사업부 KR.GT F1 to F4; 제직, 본작업 정작지, C/O 전체, 영업구분 001 and 작업기준 01 F1 and F5.</summary>
     <Fact>
@@ -110,7 +110,7 @@ Public Class ProcessingListTests
         Sql("INSERT INTO T_BASIC (SJCODE, KSEL, KCODE, KNAME) VALUES ('000000', '022', '01', N'수출용1'), ('000000', '022', '02', N'수출용2')")
         Sql("INSERT INTO T_ORDER (FILENO, PONO, STNO, GCODE, BUYER, PERSON, PSEL, OSEL, JDATE, NDATE) VALUES ('F4', 'P4', 'S4', 'G2', 'B1', 'e1', '2', '002', '20240301', '20240312'), " &
             "('F5', 'P5', 'S5', 'G1', 'B1', 'e1', '1', '001', '20240301', '20240312')")
-        Sql("UPDATE T_ORDER SET AREA = CASE FILENO WHEN 'F2' THEN '2' ELSE '1' END, DIVISION = CASE FILENO WHEN 'F3' THEN '' ELSE '001' END, JSEL = CASE FILENO WHEN 'F3' THEN '02' ELSE '01' END")
+        Sql("UPDATE T_ORDER SET AREA = CASE FILENO WHEN 'F2' THEN '2' ELSE '1' END, DIVISION = CASE FILENO WHEN 'F2' THEN '' ELSE '001' END, JSEL = CASE FILENO WHEN 'F3' THEN '02' ELSE '01' END")
         Sql("INSERT INTO T_ORDER_INOUT (JDATE, SB, KIND, FILENO, SEQ, PRCCD, QTY, AMT) VALUES ('20240302', '1', 'PROD', 'F3', '2', '01', 7, 0), ('20240303', '1', 'PROD', 'F3', '3', '02', 7, 0), " &
             "('20240304', '1', 'PROD', 'F4', '1', '02', 30, 0), ('20240304', '1', 'PROD', 'F5', '1', '02', 9, 0)")
         Dim main = LoginTests.StartMain("admin", "admin")
