@@ -891,7 +891,7 @@ DROP TABLE #M
 GO
 
 -- P_RPT_PO: of the month of @SDATE up to @EDATE, per department / buyer / vendor / sales customer (@GUBUN2 1-4): the PO receipts
--- (T_PO_IN, @GUBUN1 1), the orders with their ORDER quantity (T_ORDER, 2) or per received style the receipt less its orders (3).
+-- (T_PO_IN, @GUBUN1 1), the orders with their ORDER quantity (T_ORDER, 2) or per style its receipts less its orders (3).
 -- The 합 계 row comes first and each group's " 계" row (SEL 1: the window numbers the groups from it) heads the group's rows.
 -- Only the lines of the department of the title (@GUBUN3 1-7: 편직 염색 날염 가공 검사 완성 생산) count, by the process code that names it
 -- (KNIT DYE PRINT PROCESS INSPECT COMPLETE PROD, as F_MAIN's items); a receipt line of any other process
@@ -936,8 +936,8 @@ WHERE LEFT(A.IDATE, 6) = LEFT(@SDATE, 6) AND A.IDATE <= @EDATE
   AND ISNULL(B.BUY_NAME, A.BUYER) LIKE '%' + @BUYER + '%' AND (@GCODE = '' OR A.GCODE = @GCODE) AND (@GCODE_SALES = '' OR A.GCODE_SALES = @GCODE_SALES)
   AND A.STNO LIKE '%' + @STNO + '%' AND ISNULL(U.emp_kname, '') LIKE '%' + @PERSON + '%'
   AND (ISNULL(@DEPT, '') = '' OR A.AREA = @DEPT) AND (ISNULL(@PART, '') = '' OR A.POTCD = @PART) AND (ISNULL(@TEAM, '') = '' OR A.TEAM = @TEAM)
--- the orders of the month (the order's customer stands for vendor and sales customer); the difference takes all those of the received styles,
--- the others by the filters
+-- the orders of the month (the order's customer stands for vendor and sales customer) by the filters; an order names no vendor,
+-- so under a vendor the difference takes all those of the styles received from it
 SELECT CASE @GUBUN2 WHEN '1' THEN O.POTCD WHEN '2' THEN ISNULL(B.BUY_NAME, O.BUYER) ELSE ISNULL(V.SNAME, O.GCODE) END AS GKEY,
        O.JDATE AS IDATE, O.FILENO AS SEQ, O.STNO AS STNO, '' AS FCODE, '' AS DEGREE, ISNULL(X.QTY, 0) AS YD, 0 AS KG, ISNULL(X.AMT, 0) AS AMT
 INTO #ORD
@@ -948,19 +948,19 @@ LEFT JOIN MK_BUYER B ON B.BUY_CODE = O.BUYER
 LEFT JOIN TCFUSER U ON U.emp_code = O.PERSON
 WHERE LEFT(O.JDATE, 6) = LEFT(@SDATE, 6) AND O.JDATE <= @EDATE
   AND ((@JOB_YN = '1' AND ISNULL(O.PSEL, '') IN ('1', '')) OR (@SMP_YN = '1' AND O.PSEL = '2') OR (@JOB_YN <> '1' AND @SMP_YN <> '1'))
-  AND ((@GUBUN1 = '3' AND O.STNO IN (SELECT STNO FROM #RCV)) OR (ISNULL(B.BUY_NAME, O.BUYER) LIKE '%' + @BUYER + '%' AND (@GCODE = '' OR O.GCODE = @GCODE) AND (@GCODE_SALES = '' OR O.GCODE = @GCODE_SALES)
+  AND ISNULL(B.BUY_NAME, O.BUYER) LIKE '%' + @BUYER + '%' AND (@GCODE = '' OR O.GCODE = @GCODE OR (@GUBUN1 = '3' AND O.STNO IN (SELECT STNO FROM #RCV))) AND (@GCODE_SALES = '' OR O.GCODE = @GCODE_SALES)
       AND O.STNO LIKE '%' + @STNO + '%' AND ISNULL(U.emp_kname, '') LIKE '%' + @PERSON + '%'
-      AND (ISNULL(@DEPT, '') = '' OR O.AREA = @DEPT) AND (ISNULL(@PART, '') = '' OR O.POTCD = @PART) AND (ISNULL(@TEAM, '') = '' OR O.TEAM = @TEAM)))
+      AND (ISNULL(@DEPT, '') = '' OR O.AREA = @DEPT) AND (ISNULL(@PART, '') = '' OR O.POTCD = @PART) AND (ISNULL(@TEAM, '') = '' OR O.TEAM = @TEAM)
 SELECT GKEY, IDATE, SEQ, STNO, FCODE, DEGREE, YD, KG, AMT INTO #ROW FROM #RCV WHERE @GUBUN1 = '1'
 INSERT INTO #ROW SELECT GKEY, IDATE, SEQ, STNO, FCODE, DEGREE, YD, KG, AMT FROM #ORD WHERE @GUBUN1 = '2'
--- 차이: each order is taken once, from its style's row of the order's own group, else from the style's first row;
--- an ordered style with no receipt is a row of its own (with the order's date and number)
+-- 차이: each order is taken once, from its style's row of the order's own group, else (벤더별: an order names no vendor) from the
+-- style's first row; an order with no such row is a row of its own (with the order's date and number)
 INSERT INTO #ROW
 SELECT GKEY, ISNULL(MAX(IDATE), ''), ISNULL(MAX(SEQ), ''), STNO, ISNULL(MAX(FCODE), ''), ISNULL(MAX(DEGREE), ''), SUM(YD), SUM(KG), SUM(AMT)
 FROM (SELECT GKEY, IDATE, SEQ, STNO, FCODE, DEGREE, YD, KG, AMT FROM #RCV
       UNION ALL
       SELECT ISNULL(MKEY, GKEY), CASE WHEN MKEY IS NULL THEN IDATE END, CASE WHEN MKEY IS NULL THEN SEQ END, STNO, NULL, NULL, -YD, 0, -AMT
-      FROM (SELECT O.*, ISNULL((SELECT MAX(R.GKEY) FROM #RCV R WHERE R.STNO = O.STNO AND R.GKEY = O.GKEY), (SELECT MIN(R.GKEY) FROM #RCV R WHERE R.STNO = O.STNO)) AS MKEY
+      FROM (SELECT O.*, ISNULL((SELECT MAX(R.GKEY) FROM #RCV R WHERE R.STNO = O.STNO AND R.GKEY = O.GKEY), (SELECT MIN(R.GKEY) FROM #RCV R WHERE R.STNO = O.STNO AND @GUBUN2 = '3')) AS MKEY
             FROM #ORD O) O) D
 WHERE @GUBUN1 = '3'
 GROUP BY GKEY, STNO

@@ -60,31 +60,36 @@ Public Class PoAndPlanReportTests
     Public Sub DifferenceTakesEachOrderOnceAndShowsAStyleOrderedNotReceived()
         ReceiptsAndAnOrder()
         Dim today = Now.ToString("yyyyMMdd")
-        ' ST-1 received from 벤더1 (100) and 벤더2 (20); ST-4 ordered (F-3 12, 김영업, its customer 벤더2) and not received
+        ' ST-1 received from 벤더1 (100) and 벤더2 (20); ST-4 ordered (F-3 12, 김영업, its customer 벤더2) and not received;
+        ' ST-3 (received by 박영업 for 바이어1) also ordered by 김영업 for 바이어2 (F-5 5)
         Sql("INSERT INTO TSL15 (CODE, KNAME, SNAME) VALUES ('V1', N'벤더1 주식회사', N'벤더1'), ('V2', N'벤더2 주식회사', N'벤더2')")
         Sql("UPDATE T_PO_IN SET GCODE = CASE WHEN SEQ = '002' THEN 'V2' ELSE 'V1' END")
         Sql("INSERT INTO T_PO_IN (IDATE, SEQ, PSEL, BUYER, GCODE, PERSON, STNO, FCODE) VALUES (@p0, '004', '1', 'B1', 'V2', 'e1', 'ST-1', 'FA')", today)
         Sql("INSERT INTO T_PO_IN_F (IDATE, SEQ, PRCCD, YD, KG, AMT) VALUES (@p0, '004', 'KNIT', 20, 8, 200)", today)
-        Sql("INSERT INTO T_ORDER (FILENO, PONO, STNO, GCODE, BUYER, PERSON, PSEL, JDATE, NDATE) VALUES ('F-3', 'PO-3', 'ST-4', 'V2', 'B1', 'e1', '1', @p0, @p0)", today)
-        Sql("INSERT INTO T_ORDER_INOUT (JDATE, SB, KIND, FILENO, SEQ, PRCCD, QTY, AMT) VALUES (@p0, '1', 'ORDER', 'F-3', '1', 'KNIT', 12, 120)", today)
+        Sql("INSERT INTO T_ORDER (FILENO, PONO, STNO, GCODE, BUYER, PERSON, PSEL, JDATE, NDATE) VALUES ('F-3', 'PO-3', 'ST-4', 'V2', 'B1', 'e1', '1', @p0, @p0), ('F-5', 'PO-5', 'ST-3', '', 'B2', 'e1', '1', @p0, @p0)", today)
+        Sql("INSERT INTO T_ORDER_INOUT (JDATE, SB, KIND, FILENO, SEQ, PRCCD, QTY, AMT) VALUES (@p0, '1', 'ORDER', 'F-3', '1', 'KNIT', 12, 120), (@p0, '1', 'ORDER', 'F-5', '1', 'KNIT', 5, 50)", today)
         Dim main = LoginTests.StartMain("admin", "admin")
         Try
             Dim d = Open(Of P_RPT_PO)(main, Function(m) m.NODE5_RPTNO_0003_KNIT_VENDOR)
             OnUi(Sub() d.btnSearch.PerformClick())
             Assert.Empty(Messages)
-            Assert.Equal("+65", Cell(d.vS1, 19, 7))               ' 합 계: receipts 100 + 7 + 30 + 20 - orders 80 + 12
-            Assert.Equal({"벤더1 계", "+27"}, {Cell(d.vS1, 20, 1), Cell(d.vS1, 20, 7)})
-            Assert.Equal({"ST-1", "+20", "ST-3", "+7"}, {Cell(d.vS1, 21, 4), Cell(d.vS1, 21, 7), Cell(d.vS1, 22, 4), Cell(d.vS1, 22, 7)})   ' F-1's 80 once, on ST-1's first row
+            Assert.Equal("+60", Cell(d.vS1, 19, 7))               ' 합 계: receipts 100 + 7 + 30 + 20 - orders 80 + 12 + 5
+            Assert.Equal({"벤더1 계", "+22"}, {Cell(d.vS1, 20, 1), Cell(d.vS1, 20, 7)})
+            Assert.Equal({"ST-1", "+20", "ST-3", "+2"}, {Cell(d.vS1, 21, 4), Cell(d.vS1, 21, 7), Cell(d.vS1, 22, 4), Cell(d.vS1, 22, 7)})   ' F-1's 80 once, on ST-1's first row
             Assert.Equal({"벤더2 계", "+38"}, {Cell(d.vS1, 23, 1), Cell(d.vS1, 23, 7)})
             Assert.Equal({"ST-2", "+30", "ST-1", "+20"}, {Cell(d.vS1, 24, 4), Cell(d.vS1, 24, 7), Cell(d.vS1, 25, 4), Cell(d.vS1, 25, 7)})
             Assert.Equal({"2", "F-3", "ST-4", "-12", "-120"}, {Cell(d.vS1, 26, 0), Cell(d.vS1, 26, 3), Cell(d.vS1, 26, 4), Cell(d.vS1, 26, 7), Cell(d.vS1, 26, 9)})
-            ' 담당 박영업 (ST-2 and ST-3): ST-4's order of 김영업 is filtered out
+            ' 담당 박영업 (ST-2 and ST-3): the orders of 김영업 (ST-4's, ST-3's) are filtered out
             OnUi(Sub()
                      d.objPERSON.Data = "박영업"
                      d.btnSearch.PerformClick()
                  End Sub)
             Assert.Equal({"+37", "벤더2 계", "ST-2"}, {Cell(d.vS1, 19, 7), Cell(d.vS1, 22, 1), Cell(d.vS1, 23, 4)})
             Assert.Equal(24, OnUi(Function() d.vS1.ActiveSheet.RowCount))
+            ' 바이어별: F-5 is 바이어2's, a row of its own there (바이어1 has ST-3's receipt)
+            Dim b = Open(Of P_RPT_PO)(main, Function(m) m.NODE5_RPTNO_0003_KNIT_BUYER)
+            OnUi(Sub() b.btnSearch.PerformClick())
+            Assert.Equal({"바이어2 계", "+25", "F-5", "ST-3", "-5"}, {Cell(b.vS1, 24, 1), Cell(b.vS1, 24, 7), Cell(b.vS1, 26, 3), Cell(b.vS1, 26, 4), Cell(b.vS1, 26, 7)})
         Finally
             OnUi(Sub() main.Dispose())
         End Try
