@@ -180,8 +180,8 @@ Public Class DeliveryReportTests
             Assert.Equal("F1,F2,F4,F3 = 187", Listed(m.vS1, 1, 7))        ' 100 + 50 + 30 + 7
             Dim p = Open(Of P_RPT_ORDER_SHIPPED_PLAN)(main, main.RPTNO_0020_PRCCD)
             OnUi(Sub() p.btnSearch.PerformClick())
-            Assert.Equal("F1,F2,F4,F3", Listed(p.vS1, 1))
-            Assert.Equal({"가나 계", "180"}, {Cell(p.vS1, 22, 1), Cell(p.vS1, 22, 9)})   ' 100 + 50 + 30
+            Assert.Equal("F1,F2,F3", Listed(p.vS1, 1))                          ' F4, due after the plan's fifth week, is not in it
+            Assert.Equal({"가나 계", "150"}, {Cell(p.vS1, 21, 1), Cell(p.vS1, 21, 9)})   ' 100 + 50
             Assert.Empty(Messages)
         Finally
             OnUi(Sub() main.Dispose())

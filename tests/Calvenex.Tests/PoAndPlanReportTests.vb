@@ -163,12 +163,12 @@ Public Class PoAndPlanReportTests
     Public Sub ShippedPlanLabelsFiveWeeksAndNumbersTheCustomers()
         Sql("INSERT INTO T_CUSTOMER (SJCODE, GCODE, GNAME) VALUES ('000000', 'G1', N'가나'), ('000000', 'G2', N'다라')")
         Sql("INSERT INTO T_ORDER (FILENO, PONO, STNO, GCODE, JDATE, NDATE) VALUES ('F1', 'P1', 'S1', 'G1', '20261201', '20261215'), ('F2', 'P2', 'S2', 'G1', '20261201', '20261215'), " &
-            "('F3', 'P3', 'S3', 'G2', '20261201', '20261222'), ('F4', 'P4', 'S4', 'G1', '20261201', '20270105'), ('F5', 'P5', 'S5', 'G2', '20261101', '20261124')")
+            "('F3', 'P3', 'S3', 'G2', '20261201', '20261222'), ('F4', 'P4', 'S4', 'G1', '20261201', '20270105'), ('F5', 'P5', 'S5', 'G2', '20261101', '20261124'), ('F6', 'P6', 'S6', 'G2', '20261201', '20270120')")
         Sql("UPDATE T_ORDER SET PERSON = 'e1', POTCD = 'P1', TEAM = 'T1' WHERE FILENO = 'F1'")
         Sql("INSERT INTO TCFUSER (emp_code, password, emp_kname, team_code, use_ox) VALUES ('e1', 'x', N'김영업', '01', '0')")
         Sql("INSERT INTO DEPT_SUB_VIEW (CUST_CODE, DEPT_CODE, DEPT_NAME, PART_CODE, PART_NAME, TEAM_CODE, TEAM_NAME) VALUES ('G1', 'D1', N'편직사업부', 'P1', N'편직1부', 'T1', N'편직1팀')")
         Sql("INSERT INTO T_ORDER_INOUT (JDATE, SB, KIND, FILENO, SEQ, QTY) VALUES ('20261201', '1', 'ORDER', 'F1', '1', 100), ('20261214', '1', 'OUT', 'F1', '2', 100), " &
-            "('20261201', '1', 'ORDER', 'F2', '1', 50), ('20261201', '1', 'ORDER', 'F3', '1', 7), ('20261201', '1', 'ORDER', 'F4', '1', 30), ('20261101', '1', 'ORDER', 'F5', '1', 12)")
+            "('20261201', '1', 'ORDER', 'F2', '1', 50), ('20261201', '1', 'ORDER', 'F3', '1', 7), ('20261201', '1', 'ORDER', 'F4', '1', 30), ('20261101', '1', 'ORDER', 'F5', '1', 12), ('20261201', '1', 'ORDER', 'F6', '1', 9)")
         Dim main = LoginTests.StartMain("admin", "admin")
         Try
             Dim f = Open(Of P_RPT_ORDER_SHIPPED_PLAN)(main, Function(m) m.RPTNO_0020_PRCCD)
@@ -188,6 +188,7 @@ Public Class PoAndPlanReportTests
             Assert.Equal({"", "가나 계", "180", "100", "80", "50", "30"}, {Cell(f.vS1, 22, 0), Cell(f.vS1, 22, 1), Cell(f.vS1, 22, 9), Cell(f.vS1, 22, 11), Cell(f.vS1, 22, 13), Cell(f.vS1, 22, 19), Cell(f.vS1, 22, 25)})
             Assert.Equal({"2", "F3", "7"}, {Cell(f.vS1, 23, 0), Cell(f.vS1, 23, 1), Cell(f.vS1, 23, 21)})                                 ' due 12/22: week 52
             Assert.Equal({"2", "F5", "12"}, {Cell(f.vS1, 24, 0), Cell(f.vS1, 24, 1), Cell(f.vS1, 24, 19)})                                 ' due 11/24, overdue: the first week
+            ' F6, due 01/20 after the fifth week, is not in the plan
             Assert.Equal({"다라 계", "19", "12", "7"}, {Cell(f.vS1, 25, 1), Cell(f.vS1, 25, 13), Cell(f.vS1, 25, 19), Cell(f.vS1, 25, 21)})
         Finally
             OnUi(Sub() main.Dispose())
