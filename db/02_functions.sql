@@ -36,3 +36,15 @@ BEGIN
     RETURN (SELECT MAX(CAST(FCODE AS INT)) + 1 FROM T_FABRIC WHERE SJCODE = @SJCODE)
 END
 GO
+
+-- 1 where the process @PRCCD is among those a report's 공정 field picks (codes, or names of the process codes 009, comma-separated,
+-- perhaps quoted), or the field is empty; else 0
+CREATE FUNCTION dbo.isPICKED_PROCESS (@PRCCD NVARCHAR(50), @PICKED NVARCHAR(4000))
+RETURNS INT
+AS
+BEGIN
+    RETURN (SELECT CASE WHEN @PICKED = '' OR CHARINDEX(',' + @PRCCD + ',', ',' + REPLACE(REPLACE(@PICKED, '''', ''), ', ', ',') + ',') > 0
+                             OR EXISTS (SELECT 1 FROM CALDANOR7171 WHERE K7171_KSEL = '009' AND K7171_KCODE = @PRCCD
+                                        AND CHARINDEX(',' + K7171_PROCESS + ',', ',' + REPLACE(REPLACE(@PICKED, '''', ''), ', ', ',') + ',') > 0) THEN 1 ELSE 0 END)
+END
+GO
