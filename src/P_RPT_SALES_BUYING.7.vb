@@ -329,6 +329,12 @@ Partial Public Class P_RPT_SALES_BUYING
                 Else
                     strCAP = {"입금", "입금누계", "지급금", "지급금누계", "차이금", "차이금누계"}
                 End If
+            ElseIf objGUBUN5.SelectIndex = 1 Then
+                If OBJQTYAMT_CHK.SelectIndex = 1 Then
+                    strCAP = {"수주량", "수주량", "수주량누계", "수주량누계", "작지량", "작지량", "작지량누계", "작지량누계", "차이량", "차이량", "차이량누계", "차이량누계"}
+                Else
+                    strCAP = {"수주금", "수주금누계", "작지금", "작지금누계", "차이금", "차이금누계"}
+                End If
             End If
 
             ' If objGUBUN5 matched no branch, strCAP is Nothing and the trailing headers keep

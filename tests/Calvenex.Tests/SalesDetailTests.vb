@@ -270,7 +270,7 @@ Public Class SalesDetailTests
         End Try
     End Sub
 
-    ''' <summary>Issue 34.8: 차이 수주.작지 gives the sales order, the work order and their difference, in the period and to date; 차이 재고 the purchase stock
+    ''' <summary>Issue 34.8, 37.4: 차이 수주.작지 gives the sales order, the work order and their difference, in the period and to date, under their captions; 차이 재고 the purchase stock
     ''' to date, as the purchase 재고 window does.</summary>
     <Fact>
     Public Sub DifferenceOfOrdersAndOfStocksAsTheOtherWindows()
@@ -285,7 +285,12 @@ Public Class SalesDetailTests
         Try
             ' 수주 100/1000 (to date the same), 작지 90/900 (to date 95/950), 100 - 90 = 10/100, to date 5/50
             Dim f = Search(main, main.NODE5_RPTNO_0390_KNIT_BUYER)
-            Assert.Equal({"F1", "", "100", "1000", "100", "1000", "90", "900", "95", "950", "10", "100", "+5", "+50"}, Cells(f, 18, 2, 7, 13, 14, 15, 16, 17, 18, 19, 20, 21, 22, 23, 24))
+            Assert.Equal({"수주량", "수주량누계", "작지량", "작지량누계", "차이량", "차이량누계"}, Cells(f, 16, 13, 15, 17, 19, 21, 23))
+            Assert.Equal({"F1", "", "100", "1000", "100", "1000", "90", "900", "95", "950", "10", "100", "5", "50"}, Cells(f, 18, 2, 7, 13, 14, 15, 16, 17, 18, 19, 20, 21, 22, 23, 24))
+            Click(f.OBJQTYAMT_CHK, "금액")
+            OnUi(Sub() f.btnSearch.PerformClick())
+            Assert.Equal({"수주금", "수주금누계", "작지금", "작지금누계", "차이금", "차이금누계"}, Cells(f, 16, 19, 20, 21, 22, 23, 24))
+            Assert.Equal({"1,000", "1000", "900", "950", "100", "50"}, Cells(f, 18, 19, 20, 21, 22, 23, 24))
             ' 가나상사: sales 120 - 50 = 70/200, purchase to date 40 + 10 = 50/110, 70 - 50 = 20/90
             f = Search(main, main.NODE5_RPTNO_0520_KNIT_VENDOR)
             Assert.Equal({"가나상사", "70", "200", "50", "110", "20", "90"}, Cells(f, 18, 1, 19, 20, 21, 22, 23, 24))
