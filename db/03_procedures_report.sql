@@ -931,11 +931,11 @@ LEFT JOIN MK_BUYER B ON B.BUY_CODE = A.BUYER
 LEFT JOIN TCFUSER U ON U.emp_code = A.PERSON
 WHERE LEFT(A.IDATE, 6) = LEFT(@SDATE, 6) AND A.IDATE <= @EDATE
   AND ((@JOB_YN = '1' AND ISNULL(A.PSEL, '') IN ('1', '')) OR (@SMP_YN = '1' AND A.PSEL = '2') OR (@JOB_YN <> '1' AND @SMP_YN <> '1'))
-  AND ISNULL(B.BUY_NAME, A.BUYER) LIKE '%' + @BUYER + '%' AND (@GCODE = '' OR A.GCODE = @GCODE) AND (@GCODE_SALES = '' OR A.GCODE_SALES = @GCODE_SALES)
+  AND ISNULL(B.BUY_NAME, A.BUYER) LIKE '%' + @BUYER + '%' AND (@GCODE = '' OR A.GCODE = @GCODE OR (@GUBUN1 = '3' AND @GUBUN2 = '3')) AND (@GCODE_SALES = '' OR A.GCODE_SALES = @GCODE_SALES)
   AND A.STNO LIKE '%' + @STNO + '%' AND ISNULL(U.emp_kname, '') LIKE '%' + @PERSON + '%'
   AND (ISNULL(@DEPT, '') = '' OR A.AREA = @DEPT) AND (ISNULL(@PART, '') = '' OR A.POTCD = @PART) AND (ISNULL(@TEAM, '') = '' OR A.TEAM = @TEAM)
 -- the orders of the month (the order's customer stands for vendor and sales customer) by the filters; an order names no vendor,
--- so under a vendor the difference takes all those of the styles received from it
+-- so under a vendor the difference takes all those of the styles received (벤더별: from any vendor, whose first row takes them)
 SELECT CASE @GUBUN2 WHEN '1' THEN O.POTCD WHEN '2' THEN ISNULL(B.BUY_NAME, O.BUYER) ELSE ISNULL(V.SNAME, O.GCODE) END AS GKEY,
        O.JDATE AS IDATE, O.FILENO AS SEQ, O.STNO AS STNO, '' AS FCODE, '' AS DEGREE, ISNULL(X.QTY, 0) AS YD, 0 AS KG, ISNULL(X.AMT, 0) AS AMT
 INTO #ORD
@@ -952,7 +952,8 @@ WHERE LEFT(O.JDATE, 6) = LEFT(@SDATE, 6) AND O.JDATE <= @EDATE
 SELECT GKEY, IDATE, SEQ, STNO, FCODE, DEGREE, YD, KG, AMT INTO #ROW FROM #RCV WHERE @GUBUN1 = '1'
 INSERT INTO #ROW SELECT GKEY, IDATE, SEQ, STNO, FCODE, DEGREE, YD, KG, AMT FROM #ORD WHERE @GUBUN1 = '2'
 -- 차이: each order is taken once, from its style's row of the order's own group, else (벤더별: an order names no vendor) from the
--- style's first row; an order with no such row is a row of its own (with the order's date and number)
+-- style's first row; an order with no such row is a row of its own (with the order's date and number); 벤더별 with a vendor
+-- places them among all vendors' receipts and keeps that vendor's rows alone
 INSERT INTO #ROW
 SELECT GKEY, ISNULL(MAX(IDATE), ''), ISNULL(MAX(SEQ), ''), STNO, ISNULL(MAX(FCODE), ''), ISNULL(MAX(DEGREE), ''), SUM(YD), SUM(KG), SUM(AMT)
 FROM (SELECT GKEY, IDATE, SEQ, STNO, FCODE, DEGREE, YD, KG, AMT FROM #RCV
@@ -960,7 +961,7 @@ FROM (SELECT GKEY, IDATE, SEQ, STNO, FCODE, DEGREE, YD, KG, AMT FROM #RCV
       SELECT ISNULL(MKEY, GKEY), CASE WHEN MKEY IS NULL THEN IDATE END, CASE WHEN MKEY IS NULL THEN SEQ END, STNO, NULL, NULL, -YD, 0, -AMT
       FROM (SELECT O.*, ISNULL((SELECT MAX(R.GKEY) FROM #RCV R WHERE R.STNO = O.STNO AND R.GKEY = O.GKEY), (SELECT MIN(R.GKEY) FROM #RCV R WHERE R.STNO = O.STNO AND @GUBUN2 = '3')) AS MKEY
             FROM #ORD O) O) D
-WHERE @GUBUN1 = '3'
+WHERE @GUBUN1 = '3' AND (@GCODE = '' OR @GUBUN2 <> '3' OR GKEY = ISNULL((SELECT SNAME FROM TSL15 WHERE CODE = @GCODE), @GCODE))
 GROUP BY GKEY, STNO
 SELECT SEL, GKEY, IDATE, SEQ, STNO, FCODE, DEGREE, CAST(YD AS NVARCHAR(30)) AS YD, CAST(KG AS NVARCHAR(30)) AS KG, CAST(AMT AS NVARCHAR(30)) AS AMT
 FROM (

@@ -105,11 +105,13 @@ Public Class P_RPT_PO
             End If
         End If
         If sender.Equals(Me.objBUYER.btnTitle) = True Then M_L_CODE.OBJ_BUYER(Me.objBUYER, "KNITTING") '바이어
+        If sender.Equals(Me.OBJGCODE.btnTitle) = True Then M_L_CODE.OBJ_GCODE(Me.OBJGCODE, Keys.F1, "A", "") '벤더
     End Sub
-    Private Sub obj_textTextKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles objPERSON.txtTextKeyDown
+    Private Sub obj_textTextKeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles objPERSON.txtTextKeyDown, OBJGCODE.txtTextKeyDown
         Select Case e.KeyCode
             Case Keys.Return
                 If sender.Equals(objPERSON.txtText) = True Then M_L_CODE.OBJ_SANO(Me.objPERSON, Keys.F1, "1") '영업담당자
+                If sender.Equals(OBJGCODE.txtText) = True Then M_L_CODE.OBJ_GCODE(Me.OBJGCODE, Keys.F1, "A", "") '벤더
         End Select
     End Sub
     Private Sub vS1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles vS1.KeyDown

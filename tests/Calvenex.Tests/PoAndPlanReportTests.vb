@@ -96,6 +96,35 @@ Public Class PoAndPlanReportTests
     End Sub
 
     <Fact>
+    Public Sub VendorFieldTakesItsLookupAndShowsItsRowsOfTheWholeDifference()
+        ReceiptsAndAnOrder()
+        ' ST-1 received from 벤더1 (100) and 벤더2 (20), ST-2 from 벤더2 (30): F-1's 80 stays on ST-1's first vendor row, 벤더1's
+        Sql("INSERT INTO TSL15 (CODE, KNAME, SNAME) VALUES ('0101', N'벤더1 주식회사', N'벤더1'), ('0102', N'벤더2 주식회사', N'벤더2')")
+        Sql("UPDATE T_PO_IN SET GCODE = CASE WHEN SEQ = '002' THEN '0102' ELSE '0101' END")
+        Sql("INSERT INTO T_PO_IN (IDATE, SEQ, PSEL, BUYER, GCODE, PERSON, STNO, FCODE) VALUES (@p0, '004', '1', 'B1', '0102', 'e1', 'ST-1', 'FA')", Now.ToString("yyyyMMdd"))
+        Sql("INSERT INTO T_PO_IN_F (IDATE, SEQ, PRCCD, YD, KG, AMT) VALUES (@p0, '004', 'KNIT', 20, 8, 200)", Now.ToString("yyyyMMdd"))
+        Dim main = LoginTests.StartMain("admin", "admin")
+        Try
+            Dim d = Open(Of P_RPT_PO)(main, Function(m) m.NODE5_RPTNO_0003_KNIT_VENDOR)
+            ' Enter in Vender (벤더2 typed) opens the companies (H_CUSTOMER) found by it; the pick fills the field
+            WhenShown(Of H_CUSTOMER)(Sub(h) LookupTests.DoubleClick(h, 0))
+            OnUi(Sub()
+                     d.OBJGCODE.Data = "벤더2"
+                     GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance) _
+                         .Invoke(d.OBJGCODE.txtText, {New KeyEventArgs(Keys.Enter)})
+                     d.btnSearch.PerformClick()
+                 End Sub)
+            Assert.Equal({"벤더2", "0102"}, OnUi(Function() {d.OBJGCODE.Data, d.OBJGCODE.Code}))
+            Assert.Empty(Messages)
+            Assert.Equal({"+50", "벤더2 계", "+50"}, {Cell(d.vS1, 19, 7), Cell(d.vS1, 20, 1), Cell(d.vS1, 20, 7)})
+            Assert.Equal({"ST-2", "+30", "ST-1", "+20"}, {Cell(d.vS1, 21, 4), Cell(d.vS1, 21, 7), Cell(d.vS1, 22, 4), Cell(d.vS1, 22, 7)})   ' as unfiltered: not 20 - 80
+            Assert.Equal(23, OnUi(Function() d.vS1.ActiveSheet.RowCount))
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub DyeingTitleListsTheDyeingReceiptsOnly()
         ReceiptsAndAnOrder()
         Dim main = LoginTests.StartMain("admin", "admin")
