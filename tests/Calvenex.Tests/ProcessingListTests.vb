@@ -27,6 +27,7 @@ Public Class ProcessingListTests
     <Fact>
     Public Sub ProductionOrderInfoPutsEachFigureUnderItsHeading()
         PutOrders()
+        PutProductionPersons()
         Dim main = LoginTests.StartMain("admin", "admin")
         Try
             Dim f = Open(Of P_RPT_PROCESSING_LIST_N_REMAINDER_DELI)(main, main.RPTNO_0021_PRCCD)
@@ -40,6 +41,7 @@ Public Class ProcessingListTests
             Assert.Equal("출고", Cell(f.vS1, h, 17))
             Assert.Equal(" 24년 11주", Cell(f.vS1, p, 1))
             Assert.Equal("김영업", Cell(f.vS1, p, 5))
+            Assert.Equal({"이생산", "최생산", ""}, PerformanceReportTests.Rows(f.vS1, p, p + 2, 4, 4))   ' F1, F2; F3 has none
             Assert.Equal("F1", Cell(f.vS1, p, 6))
             Assert.Equal("S1", Cell(f.vS1, p, 8))
             Assert.Equal("100", Cell(f.vS1, p, 12))                 ' 오더수량
@@ -176,6 +178,34 @@ Public Class ProcessingListTests
             Assert.Equal("0", Cell(f.vS1, p + 2, 19))
             Assert.Equal("31", Cell(f.vS1, p + 2, 68))              ' 16 + 15
             Assert.Equal("27", Cell(f.vS1, p + 2, 69))              ' 14 + 13
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+
+    ''' <summary>The production persons (T_PERSON, as H_PERSON lists them): F1 000201 이생산, F2 000202 최생산, F3 none.</summary>
+    Private Shared Sub PutProductionPersons()
+        Sql("INSERT INTO T_PERSON (SJCODE, SANO, SNAME, POTCD, XCHK) VALUES ('000000', '000201', N'이생산', '', '1'), ('000000', '000202', N'최생산', '', '1')")
+        Sql("UPDATE T_ORDER SET PROD_PERSON = CASE FILENO WHEN 'F1' THEN '000201' WHEN 'F2' THEN '000202' ELSE '' END")
+    End Sub
+
+    ''' <summary>0023 with 제직 (F1, F2) and 담당 선택 생산담당: 생산담당 이생산, picked in H_PERSON through its title button, keeps F1 alone.</summary>
+    <Fact>
+    Public Sub SalesProcessInfoFollowsTheProductionPerson()
+        PutOrders()
+        PutProductionPersons()
+        Dim main = LoginTests.StartMain("admin", "admin")
+        Try
+            Dim f = Open(Of P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2)(main, main.RPTNO_0023_POTCD)
+            PerformanceReportTests.Choose(f.objprccd1, 2)               ' 공정구분 제직
+            WhenShown(Of H_PERSON)(Sub(h) LookupTests.DoubleClick(h, 0))
+            OnUi(Sub()
+                     LookupTests.Title(f, f.OBJPROD_PERSON)
+                     f.btnSearch.PerformClick()
+                 End Sub)
+            Assert.Equal("000201", OnUi(Function() f.OBJPROD_PERSON.Code))
+            Assert.Equal({"F1", "합 계"}, {Cell(f.vS1, 18, 5), Cell(f.vS1, 19, 1)})
+            Assert.Empty(Messages)
         Finally
             OnUi(Sub() main.Dispose())
         End Try
