@@ -201,6 +201,7 @@ AS
 -- 가작지), 선적상태 (9), 작업기준 (11, T_BASIC 022), buyer (12), company (13), department (14), team (15), person (16, a sales
 -- person when 28 is '2'), file number (17), 영업구분 (23, T_BASIC 018), C/O (24, T_BASIC 010), process (26, the n-th of the 15 below),
 -- 사업부 (31, the order's AREA: 1 KR, 2 GT, 4 VN; 3 KR and GT, 5 KR and VN);
+-- 과 (32, T_BASIC 025: the SALESDIVISION I_PO_IN records on T_PO_IN, the order's through the receipts of its style);
 -- P_RPT_PROCESSING_LIST_N_REMAINDER_DELI sends 본작업 (5) and 샘플 (6) after the delivery range, 사업부 (11, the order's AREA) and
 -- 부서 (12, its POTCD); the department of DELI_2 is a 부서 too
 DECLARE @MODE NVARCHAR(4000)
@@ -276,6 +277,7 @@ WHERE (@SDATE = '' OR O.JDATE <= @SDATE)
   AND ((@P5 = '1' AND ISNULL(O.PSEL, '') IN ('1', '')) OR (@P6 = '1' AND O.PSEL = '2') OR (@P5 <> '1' AND @P6 <> '1'))
   AND (@JSEL = '' OR O.JSEL = @JSEL) AND (@P23 = '' OR O.DIVISION = @P23) AND (@P24 = '' OR O.OSEL = @P24)
   AND (@P31 = '' OR O.AREA = @P31 OR (@P31 = '3' AND O.AREA IN ('1', '2')) OR (@P31 = '5' AND O.AREA IN ('1', '4')))
+  AND (@P32 = '' OR O.STNO IN (SELECT STNO FROM T_PO_IN WHERE SALESDIVISION = @P32))
   AND CASE @P26 WHEN '1' THEN P.P1 WHEN '2' THEN P.P2 WHEN '3' THEN P.P3 WHEN '4' THEN P.P4 WHEN '5' THEN P.P5 WHEN '6' THEN P.P6 WHEN '7' THEN P.P7 WHEN '8' THEN P.P8
       WHEN '9' THEN P.P9 WHEN '10' THEN P.P10 WHEN '11' THEN P.P11 WHEN '12' THEN P.P12 WHEN '13' THEN P.P13 WHEN '14' THEN P.P14 WHEN '15' THEN P.P15 ELSE N'○' END = N'○'
   AND O.PONO LIKE '%' + @PONO + '%' AND O.FILENO LIKE @P17 + '%'

@@ -146,6 +146,29 @@ Public Class ProcessingListTests
         End Try
     End Sub
 
+    ''' <summary>0023's 과 (T_BASIC 025), picked in its lookup: 염색과 (002), which I_PO_IN recorded on the receipt of S2, keeps F2
+    ''' alone of the 제직 orders F1 (S1, 편직과) and F2.</summary>
+    <Fact>
+    Public Sub SalesProcessInfoFollowsTheOrdersDivision()
+        PutOrders()
+        Sql("INSERT INTO T_BASIC (SJCODE, KSEL, KCODE, KNAME) VALUES ('000000', '025', '001', N'편직과'), ('000000', '025', '002', N'염색과')")
+        Sql("INSERT INTO T_PO_IN (IDATE, SEQ, STNO, SALESDIVISION) VALUES ('20240301', '001', 'S1', '001'), ('20240301', '002', 'S2', '002')")
+        Dim main = LoginTests.StartMain("admin", "admin")
+        Try
+            Dim f = Open(Of P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2)(main, main.RPTNO_0023_POTCD)
+            PerformanceReportTests.Choose(f.objprccd1, 2)               ' 제직
+            WhenShown(Of H_BASIC)(Sub(h) LookupTests.DoubleClick(h, 1))  ' 002 염색과
+            OnUi(Sub() LookupTests.Title(f, f.OBJSALESDIVISION))
+            Assert.Equal("002", OnUi(Function() f.OBJSALESDIVISION.Code))
+            OnUi(Sub() f.btnSearch.PerformClick())
+            Assert.Equal({"F2"}, PerformanceReportTests.Rows(f.vS1, 18, 18, 5, 5))
+            Assert.Equal("합 계", Cell(f.vS1, 19, 1))
+            Assert.Empty(Messages)
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+
     ''' <summary>Item 5: 0023 lists the 제직 orders (F1, F2) and marks each order's processes under their headings (제직 column 20,
     ''' 염색 column 22); 공정수 and 항목수 count them with the 14 and 12 order cells, and 합 계 counts each column; the window is named DELI_2.</summary>
     <Fact>
