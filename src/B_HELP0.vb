@@ -19,7 +19,7 @@ Public Class B_HELP0
         Me.CancelButton = btnbr2
     End Sub
 
-    Private Sub btnBR2_Click(sender As Object, e As EventArgs) Handles btnbL1.Click
+    Private Sub btnBR2_Click(sender As Object, e As EventArgs) Handles btnbr2.Click
         Me.Close()
     End Sub
 End Class
