@@ -55,9 +55,9 @@ Public Class B_HELP3
         ' closes.
         If Me.MultiSelect = True Then
             Dim RetMulti As String = ""
-            For I = 1 To Me.vS1.ActiveSheet.Rows.Count
+            For I = 0 To Me.vS1.ActiveSheet.Rows.Count - 1
                 If getData(vS1, 0, I) = "1" And getData(vS1, 1, I) <> "" Then
-                    RetMulti = RetMulti + "[" & getData(vS1, 0, I) & "]" & getData(vS1, 2, I) & ";"
+                    RetMulti = RetMulti + "[" & getData(vS1, 1, I) & "]" & getData(vS1, 2, I) & ";"
                     K += 1
                 End If
             Next
@@ -78,10 +78,8 @@ Public Class B_HELP3
 
     Private Sub btnSearch_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnSearch.Click
         '출력
-        If Me.MultiSelect = True Then
-            If DATA_SEARCH01(proHEAD) = False Then
-                Me.objSearch.Focus()
-            End If
+        If DATA_SEARCH01(proHEAD) = False Then
+            Me.objSearch.Focus()
         End If
 
     End Sub
@@ -117,7 +115,10 @@ Public Class B_HELP3
             If sender.Equals(Me.vS1) Then
                 ' A double-click on a data row goes through the select button. Double-clicking
                 ' column 2 sets proHEAD to 1; any other column sets it to 2.
-                If e.Row <> -1 Then btnBR1.PerformClick()
+                If e.Row <> -1 Then
+                    btnBR1.PerformClick()
+                    Exit Sub
+                End If
                 If e.Column = 2 Then
                     proHEAD = 1
                 Else
