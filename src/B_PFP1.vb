@@ -305,7 +305,7 @@ Public Class B_PFP1
             prtInfo.RowStart = inf.ActiveSheet.Models.Selection.AnchorRow
             prtInfo.RowEnd = inf.ActiveSheet.Models.Selection.LeadRow
             '
-            prtInfo.PrintType = PrintType.All
+            prtInfo.PrintType = PrintType.CellRange
             ' These are Spread header codes: font name, size 14.25, bold on, italic, underline and
             ' strikeout off, the form text centred (/c), then a new line (/n).
             prtInfo.Header = "/fn" & Chr(34) & "굴림" & Chr(34) & "/fz" & Chr(34) & "14.25" & Chr(34) & "/fb1/fi0/fu0/fk0/c" & Me.Text & "/n"
