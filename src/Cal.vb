@@ -227,12 +227,12 @@ Public Class Cal
 		If Row < 0 Then
 			'DAY TITLE
 		Else
-			If getCell(vS1, Col, Row) = tmpTCal Then
+			If getCell(vS1, Col, Row) = Pub.DAT Then
 				vS1.Sheets(0).Cells(Row, Col, Row, Col).BackColor = Color.Yellow
 			Else
 				vS1.Sheets(0).Cells(Row, Col, Row, Col).BackColor = Color.White
 			End If
-			If e.Column < 0 Or e.Row < 0 Then
+			If e.NewColumn < 0 Or e.NewRow < 0 Then
 				vS1.Sheets(0).Cells(Row, Col, Row, Col).BackColor = Color.YellowGreen
 			End If
 		End If
