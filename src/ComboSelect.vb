@@ -66,7 +66,7 @@ Public Class ComboSelect
     <System.ComponentModel.DefaultValue("Title")> _
     Public Property ButtonTitle() As String
         Get
-            Return m_ButtonTitle
+            Return Me.btnTitle.Text
         End Get
         Set(value As String)
             m_ButtonTitle = value
