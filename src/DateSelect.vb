@@ -23,7 +23,7 @@ Public Class DateSelect
     Private m_SendTab As Boolean = True                          '*** [Tab]키 입력 보내기
     Private m_CellBorderStyle As TableLayoutPanelCellBorderStyle = System.Windows.Forms.TableLayoutPanelCellBorderStyle.Single '*** 내부선설정값
     Private m_ButtonTitle As String                              '*** 버튼 타이틀
-    Private m_ButtonEnabled As Boolean = False                   '*** 버튼 사용여부 
+    Private m_ButtonEnabled As Boolean = True                    '*** 버튼 사용여부 
 
 #End Region
 
@@ -142,6 +142,7 @@ Public Class DateSelect
         ' The dialog starts from the date the picker currently shows.
         Dim frmCal As New Cal(Pipe, dtpSDate.Value)
         frmCal.ShowDialog()
+        frmCal.Dispose()
         ' ShowDialog is modal, so the host hears about the click only after the calendar dialog
         ' has closed.
         RaiseEvent btnTitleClick(sender, e)
