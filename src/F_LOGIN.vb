@@ -103,11 +103,9 @@ Public Class F_LOGIN
             If System.IO.Directory.Exists(Application.StartupPath & "\en-US\") = False Then
                 '풀더생성
                 System.IO.Directory.CreateDirectory(Application.StartupPath & "\en-US\")
-            Else
-                NATint = CInt(Mid(cboLanguage.SelectedItem, 1, InStr(cboLanguage.SelectedItem, " : ")))
-                System.Threading.Thread.CurrentThread.CurrentUICulture = New System.Globalization.CultureInfo(NATint)
-
             End If
+            NATint = CInt(Mid(cboLanguage.SelectedItem, 1, InStr(cboLanguage.SelectedItem, " : ")))
+            System.Threading.Thread.CurrentThread.CurrentUICulture = New System.Globalization.CultureInfo(NATint)
 
             If System.IO.Directory.Exists(Application.StartupPath & "\REPORT_XML\") = False Then
                 '풀더생성
@@ -126,14 +124,6 @@ Public Class F_LOGIN
             If Not M_G_DB.SQLServer_Connection(M_L_VAR.cn, M_L_VAR.cn2, False) Then
                 Exit Sub
             End If
-
-            If txtLOGID.Text = "CALVENEX" And txtPASWD.Text = "..." Then
-                M_L_VAR.Pub.SAJ = "000000"
-                M_L_VAR.Pub.SAN = M_L_VAR.cPEACESAN
-                M_L_VAR.Pub.SNAM = "CALVENEX"
-                M_L_VAR.Pub.NAM = "CALVENEX6847"
-                M_L_VAR.Pub.LVL = 10
-            Else
 
                 If Not TCFUSER.SEARCH_TCFUSER(True, " WHERE emp_code  = '" & txtLOGID.Text & "'    AND password  = '" & txtPASWD.Text & "' ") Then
                     M_CTR.MsgBoxEx("[ID]와 [비밀번호]가 일치하지 않습니다.",
@@ -161,9 +151,8 @@ Public Class F_LOGIN
                 M_L_VAR.Pub.TEAM = TCFUSER.D_TCFUSER.TEAM
                 M_L_VAR.Pub.GRPCD_MENU = TCFUSER.D_TCFUSER.GRPCD
                 M_L_VAR.Pub.LVL = 10
-            End If
 
-            WRITE_TO_ID("ID.DAT", txtLOGID.Text, txtPASWD.Text)
+            WRITE_TO_ID("ID.DAT", txtLOGID.Text, "")
 
         Catch oExcept As Exception
             M_CTR.MsgLogBox(oExcept)
