@@ -126,10 +126,11 @@ Public Class H_BASIC
             If sender.Equals(vS1) Then '2014-11-14 - Keyup, MouseUp에서 변경 -> 더블클릭 변경 
                 If e.Row <> -1 Then
                     btnBR1.PerformClick()
+                    Exit Sub
                 End If
 
                 ' Double-clicking the name column sets Head_No to 1. Any other column sets 2.
-                If e.Column = 2 Then
+                If e.Column = 1 Then
                     W1_Head = 1
                 Else
                     W1_Head = 2
