@@ -142,6 +142,7 @@ Public Class H_BUSEO
                 If e.Row <> -1 Then
 
                     btnBR1.PerformClick()
+                    Exit Sub
 
                 End If
 
