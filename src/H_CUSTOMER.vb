@@ -97,6 +97,7 @@ Public Class H_CUSTOMER
             If sender.Equals(vS1) Then
                 If e.Row <> -1 Then
                     btnBR1.PerformClick()
+                    Exit Sub
                 End If
 
                 ' A double-click on column 2 searches with head 1, and any other column searches
