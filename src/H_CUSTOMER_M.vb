@@ -159,10 +159,26 @@ Public Class H_CUSTOMER_M
                     Case System.Windows.Forms.Keys.Left, System.Windows.Forms.Keys.Right
                         vS2.Focus()
                     Case System.Windows.Forms.Keys.Space
-                        If getData(vS1, 0, pos) = True Then
-                            setData(vS1, 0, pos, False)
+                        If getData(vS1, 0, pos) <> 0 Then
+                            setData(vS1, 0, pos, 0)
+                            For i As Int32 = 0 To CustomerList.Count - 1
+                                If CustomerList(i).GCODE = getData(vS1, 1, pos) Then
+                                    CustomerList.RemoveAt(i)
+                                    CUST_COUNT -= 1
+                                    Exit For
+                                End If
+                            Next i
                         Else
-                            setData(vS1, 0, pos, True)
+                            If CustomerList.Count > 9 Then
+                                MsgBox("출고처는 10개 까지 선택 가능합니다.")
+                                Exit Sub
+                            End If
+                            setData(vS1, 0, pos, 1)
+                            CUST(CUST_COUNT).CHK = 1
+                            CUST(CUST_COUNT).GCODE = getData(vS1, 1, pos)
+                            CUST(CUST_COUNT).GNAME = getData(vS1, 2, pos)
+                            CustomerList.Add(CUST(CUST_COUNT))
+                            CUST_COUNT += 1
                         End If
                 End Select
             End If
