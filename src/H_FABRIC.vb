@@ -58,7 +58,7 @@ Public Class H_FABRIC
             For I = 0 To vS1.ActiveSheet.RowCount - 1
                 If getData(vS1, 0, I) = "1" And getData(vS1, 1, I) <> "" Then
                     Data01 = Data01 & "[" & getData(vS1, 1, I) & "]" & getData(vS1, 2, I) & ";"
-                    Data02 = Data02 & getData(vS1, 0, I) & ";"
+                    Data02 = Data02 & getData(vS1, 1, I) & ";"
                     J = J + 1
                 End If
             Next
