@@ -109,7 +109,10 @@ Public Class H_FABRIC_KNIT
         Else
 
             If sender.Equals(vS1) Then
-                If e.Row <> -1 Then btnBR1.PerformClick()
+                If e.Row <> -1 Then
+                    btnBR1.PerformClick()
+                    Exit Sub
+                End If
                 If e.Column = 2 Then
                     W1_Head = 1
                 Else
