@@ -56,8 +56,8 @@ Public Class H_FABRIC_M
             Me.Close()
             Exit Sub
         End If
-        If M_SPREAD.getData(vS1, 0, ROW1) <> "" Then
-            Pipe.RetValue = "[" + Trim(M_SPREAD.getData(vS1, 0, ROW1)) + "] " + Trim(M_SPREAD.getData(vS1, 1, ROW1))
+        If M_SPREAD.getData(vS1, 1, ROW1) <> "" Then
+            Pipe.RetValue = "[" + Trim(M_SPREAD.getData(vS1, 1, ROW1)) + "] " + Trim(M_SPREAD.getData(vS1, 3, ROW1))
             Me.Close()
         End If
 
@@ -120,7 +120,7 @@ Public Class H_FABRIC_M
                     btnBR1.PerformClick()
                 End If
 
-                If e.Column = 2 Then
+                If e.Column = 1 Then
                     W1_Head = 1
                 Else
                     W1_Head = 2
@@ -156,10 +156,10 @@ Public Class H_FABRIC_M
                         vS2.Focus()
 
                     Case Windows.Forms.Keys.Space
-                        If M_SPREAD.getData(vS1, 0, ROW1) = True Then
-                            M_SPREAD.setData(vS1, 0, ROW1, False)
+                        If M_SPREAD.getData(vS1, 0, ROW1) = "1" Then
+                            M_SPREAD.setData(vS1, 0, ROW1, 0)
                         Else
-                            M_SPREAD.setData(vS1, 0, ROW1, True)
+                            M_SPREAD.setData(vS1, 0, ROW1, 1)
                         End If
 
                 End Select
