@@ -211,12 +211,21 @@ Public Class H_GJ
 
                 ' Single quotes in the search text are doubled so they stay inside the LIKE
                 ' literal. Matches are sorted by code.
+                ' The letter range runs from SWORD up to EWORD; an empty bound, or the "A" that
+                ' ends the last initial 하, leaves that side open.
                 qrystr = "SELECT * FROM CALDANOR7171 " _
                     & " WHERE K7171_KSEL IN ('888', '009') " _
                     & " AND   K7171_KNAME like '%" & Replace(objSearch.Data, "'", "''") & "%' " _
+                    & " AND   (@SWORD = '' OR K7171_KNAME >= @SWORD) " _
+                    & " AND   (@EWORD = '' OR @EWORD < @SWORD OR K7171_KNAME < @EWORD) " _
                     & " ORDER BY K7171_KCODE "
 
-                DS01 = SqlDS(qrystr, cn)
+                Dim wCmd As New SqlClient.SqlCommand(qrystr, cn)
+                wCmd.Parameters.AddWithValue("@SWORD", SWORD)
+                wCmd.Parameters.AddWithValue("@EWORD", EWORD)
+                DS01 = New DataSet
+                Dim wDa As New SqlClient.SqlDataAdapter(wCmd)
+                wDa.Fill(DS01)
 
                 ' The grid was already cleared to one row above, so an empty result shows a blank
                 ' grid plus the message.
