@@ -209,6 +209,8 @@ Public Class H_JAKJINO : Inherits B_HELP2
                         ' Reached when neither wJAKJINO nor wSTNO is set.
                         MsgBox("[SEARCH] 오류")
                         Me.Close()
+                        vS1.ResumeLayout(True)
+                        Return False
                     End If
                     row = row + 1
                 Next objRow
