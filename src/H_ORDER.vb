@@ -274,6 +274,7 @@ Public Class H_ORDER
 
             DATA_SEARCH01 = True
         Catch ex As Exception
+            Call M_SPREAD.SPR_END(vS1)
             Call M_CTR.MsgLogBox(ex)
             DATA_SEARCH01 = False
         End Try
