@@ -139,17 +139,17 @@ Public Class H_PERSON : Inherits B_HELP2
         Else
             If sender.Equals(vS1) Then
                 If e.Row = -1 Then
+                    If e.Column = 2 Then
+                        W1_Head = 1
+                    Else
+                        W1_Head = 2
+                    End If
+
+                    DATA_SEARCH01(W1_Head)
+                    vS1.Focus()
                 Else
                     btnBR1.PerformClick()
                 End If
-                If e.Column = 2 Then
-                    W1_Head = 1
-                Else
-                    W1_Head = 2
-                End If
-
-                DATA_SEARCH01(W1_Head)
-                vS1.Focus()
             End If
         End If
     End Sub
