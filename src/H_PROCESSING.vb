@@ -92,7 +92,10 @@ Public Class H_PROCESSING
         Else
             If sender.Equals(vS1) Then
 
-                If e.Row <> -1 Then btnBR1.PerformClick()
+                If e.Row <> -1 Then
+                    btnBR1.PerformClick()
+                    Exit Sub
+                End If
 
                 ' In this branch column 2 selects head 1 and every other column selects head 2.
                 If e.Column = 2 Then
