@@ -86,7 +86,7 @@ Public Class H_PROCESSING_M
         Dim c As Integer = e.Column
 
         Dim I As Integer = 0
-        Dim J As Integer = 0
+        Dim J As Integer = -1
 
 
         If MultiSelect = True Then
@@ -108,14 +108,17 @@ Public Class H_PROCESSING_M
                             End If
 
                         Next I
-                        PROCESS_LIST.RemoveAt(J)
-                        PROC_COUNT -= 1
+                        If J >= 0 Then
+                            PROCESS_LIST.RemoveAt(J)
+                            PROC_COUNT -= 1
+                        End If
                     End If
                 Else
                     ' More than nine entries means ten are already chosen, so an eleventh pick is
                     ' refused.
                     If PROCESS_LIST.Count > 9 Then
                         MsgBox("공정은 10개까지 선택 가능합니다.")
+                        setData(vS1, 0, vS1.ActiveSheet.ActiveRow.Index, 0)
                         Exit Sub
                     End If
                     PROC(PROC_COUNT).CHK = 1
@@ -236,10 +239,26 @@ Public Class H_PROCESSING_M
 
                     Case System.Windows.Forms.Keys.Space
                         ' Space toggles the tick box of the active row directly.
-                        If getData(vS1, 0, SEL_R1) = True Then
-                            setData(vS1, 0, SEL_R1, False)
+                        If getData(vS1, 0, SEL_R1) <> 0 Then
+                            setData(vS1, 0, SEL_R1, 0)
+                            For I As Integer = 0 To PROCESS_LIST.Count - 1
+                                If PROCESS_LIST(I).PROCESSING_NAME = getData(vS1, 1, SEL_R1) Then
+                                    PROCESS_LIST.RemoveAt(I)
+                                    PROC_COUNT -= 1
+                                    Exit For
+                                End If
+                            Next
                         Else
-                            setData(vS1, 0, SEL_R1, True)
+                            If PROCESS_LIST.Count > 9 Then
+                                MsgBox("공정은 10개까지 선택 가능합니다.")
+                                Exit Sub
+                            End If
+                            setData(vS1, 0, SEL_R1, 1)
+                            PROC(PROC_COUNT).CHK = 1
+                            PROC(PROC_COUNT).PROCESSING_NAME = getData(vS1, 1, SEL_R1)
+                            PROC(PROC_COUNT).PROCESSING_NAME_KOR = getData(vS1, 2, SEL_R1)
+                            PROCESS_LIST.Add(PROC(PROC_COUNT))
+                            PROC_COUNT += 1
                         End If
 
                 End Select
