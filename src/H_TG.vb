@@ -93,7 +93,10 @@ Public Class H_TG
         Else
             If sender.Equals(vS1) = True Then
                 ' A double-click on a data row picks it, the same as Enter.
-                If e.Row <> -1 Then btnBR1.PerformClick()
+                If e.Row <> -1 Then
+                    btnBR1.PerformClick()
+                    Return
+                End If
                 If e.Column = 2 Then
                     W1_Head = 1
                 Else
