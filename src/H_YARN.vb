@@ -47,7 +47,7 @@ Public Class H_YARN
             For I_ROW = 0 To vS1.ActiveSheet.RowCount - 1
                 If getData(vS1, 0, I_ROW) = "1" And getData(vS1, 1, I_ROW) <> "" Then
                     S_Grp &= "[" & getData(vS1, 1, I_ROW) & "]" & getData(vS1, 2, I_ROW) & ";"
-                    key_ &= getData(vS1, 0, I_ROW) & ";"
+                    key_ &= getData(vS1, 1, I_ROW) & ";"
                     I_Cnt += 1
                 End If
             Next
@@ -94,9 +94,12 @@ Public Class H_YARN
             If sender.Equals(vS1) = True Then
                 ' Double-clicking a data row confirms it. Double-clicking the header re-queries
                 ' with a new sort order.
-                If (e.Row <> -1) Then btnBR1.PerformClick()
+                If (e.Row <> -1) Then
+                    btnBR1.PerformClick()
+                    Exit Sub
+                End If
 
-                If e.Column = 2 Then
+                If e.Column = 1 Then
                     W1_Head = 1
                 Else
                     W1_Head = 2
