@@ -34,7 +34,7 @@ Partial Public Class HAND_STAMP
             Dim d As New DataTable
 
 
-            Dim dt As DateTime = Convert.ToDateTime(19920606)
+            Dim dt As DateTime = New DateTime(1992, 6, 6)
 
 
             Dim Temp As String = ""
@@ -49,47 +49,47 @@ Partial Public Class HAND_STAMP
 
             ' One UNION branch per calendar year, with both date bounds inclusive. Each branch is
             ' an aggregate without GROUP BY, so it returns one row even when nothing matches, and
-            ' TR_QTY is NULL then. UNION drops rows that are equal in both columns, so the result
-            ' can hold fewer than 20 rows.
+            ' TR_QTY is NULL then. UNION ALL keeps every branch row, so the result
+            ' holds 20 rows.
             Sql = "
             select sysdate as SO_DATE, SUM(TR_QTY * TR_KG_RATE) as TR_QTY from SM0500 where tr_date >= '20020101' AND TR_DATE <='20021231' and EQ_CODE LIKE '%' + @EQ_CODE + '%' and tr_Type in ('NORMAL-S','NORMAL-P') and LOC_CODE like '%' + @LOC_CODE + '%' and UNIT = @UNIT 
-            UNION 
+            UNION ALL 
             select sysdate as SO_DATE, SUM(TR_QTY * TR_KG_RATE) as TR_QTY from SM0500 where tr_date >= '20030101' AND TR_DATE <='20031231' and EQ_CODE LIKE '%' + @EQ_CODE + '%' and tr_Type in ('NORMAL-S','NORMAL-P') and LOC_CODE like '%' + @LOC_CODE + '%' and UNIT = @UNIT 
-            UNION 
+            UNION ALL 
             select sysdate as SO_DATE, SUM(TR_QTY * TR_KG_RATE) as TR_QTY from SM0500 where tr_date >= '20040101' AND TR_DATE <='20041231' and EQ_CODE LIKE '%' + @EQ_CODE + '%' and tr_Type in ('NORMAL-S','NORMAL-P') and LOC_CODE like '%' + @LOC_CODE + '%' and UNIT = @UNIT 
-            UNION 
+            UNION ALL 
             select sysdate as SO_DATE, SUM(TR_QTY * TR_KG_RATE) as TR_QTY from SM0500 where tr_date >= '20050101' AND TR_DATE <='20051231' and EQ_CODE LIKE '%' + @EQ_CODE + '%' and tr_Type in ('NORMAL-S','NORMAL-P') and LOC_CODE like '%' + @LOC_CODE + '%' and UNIT = @UNIT 
-            UNION 
+            UNION ALL 
             select sysdate as SO_DATE, SUM(TR_QTY * TR_KG_RATE) as TR_QTY from SM0500 where tr_date >= '20060101' AND TR_DATE <='20061231' and EQ_CODE LIKE '%' + @EQ_CODE + '%' and tr_Type in ('NORMAL-S','NORMAL-P') and LOC_CODE like '%' + @LOC_CODE + '%' and UNIT = @UNIT 
-            UNION 
+            UNION ALL 
             select sysdate as SO_DATE, SUM(TR_QTY * TR_KG_RATE) as TR_QTY from SM0500 where tr_date >= '20070101' AND TR_DATE <='20071231' and EQ_CODE LIKE '%' + @EQ_CODE + '%' and tr_Type in ('NORMAL-S','NORMAL-P') and LOC_CODE like '%' + @LOC_CODE + '%' and UNIT = @UNIT 
-            UNION 
+            UNION ALL 
             select sysdate as SO_DATE, SUM(TR_QTY * TR_KG_RATE) as TR_QTY from SM0500 where tr_date >= '20080101' AND TR_DATE <='20081231' and EQ_CODE LIKE '%' + @EQ_CODE + '%' and tr_Type in ('NORMAL-S','NORMAL-P') and LOC_CODE like '%' + @LOC_CODE + '%' and UNIT = @UNIT 
-            UNION 
+            UNION ALL 
             select sysdate as SO_DATE, SUM(TR_QTY * TR_KG_RATE) as TR_QTY from SM0500 where tr_date >= '20090101' AND TR_DATE <='20091231' and EQ_CODE LIKE '%' + @EQ_CODE + '%' and tr_Type in ('NORMAL-S','NORMAL-P') and LOC_CODE like '%' + @LOC_CODE + '%' and UNIT = @UNIT 
-            UNION 
+            UNION ALL 
             select sysdate as SO_DATE, SUM(TR_QTY * TR_KG_RATE) as TR_QTY from SM0500 where tr_date >= '20100101' AND TR_DATE <='20101231' and EQ_CODE LIKE '%' + @EQ_CODE + '%' and tr_Type in ('NORMAL-S','NORMAL-P') and LOC_CODE like '%' + @LOC_CODE + '%' and UNIT = @UNIT 
-            UNION 
+            UNION ALL 
             select sysdate as SO_DATE, SUM(TR_QTY * TR_KG_RATE) as TR_QTY from SM0500 where tr_date >= '20110101' AND TR_DATE <='20111231' and EQ_CODE LIKE '%' + @EQ_CODE + '%' and tr_Type in ('NORMAL-S','NORMAL-P') and LOC_CODE like '%' + @LOC_CODE + '%' and UNIT = @UNIT 
-            UNION 
+            UNION ALL 
             select sysdate as SO_DATE, SUM(TR_QTY * TR_KG_RATE) as TR_QTY from SM0500 where tr_date >= '20120101' AND TR_DATE <='20121231' and EQ_CODE LIKE '%' + @EQ_CODE + '%' and tr_Type in ('NORMAL-S','NORMAL-P') and LOC_CODE like '%' + @LOC_CODE + '%' and UNIT = @UNIT 
-            UNION 
+            UNION ALL 
             select sysdate as SO_DATE, SUM(TR_QTY * TR_KG_RATE) as TR_QTY from SM0500 where tr_date >= '20130101' AND TR_DATE <='20131231' and EQ_CODE LIKE '%' + @EQ_CODE + '%' and tr_Type in ('NORMAL-S','NORMAL-P') and LOC_CODE like '%' + @LOC_CODE + '%' and UNIT = @UNIT 
-            UNION 
+            UNION ALL 
             select sysdate as SO_DATE, SUM(TR_QTY * TR_KG_RATE) as TR_QTY from SM0500 where tr_date >= '20140101' AND TR_DATE <='20141231' and EQ_CODE LIKE '%' + @EQ_CODE + '%' and tr_Type in ('NORMAL-S','NORMAL-P') and LOC_CODE like '%' + @LOC_CODE + '%' and UNIT = @UNIT 
-            UNION 
+            UNION ALL 
             select sysdate as SO_DATE, SUM(TR_QTY * TR_KG_RATE) as TR_QTY from SM0500 where tr_date >= '20150101' AND TR_DATE <='20151231' and EQ_CODE LIKE '%' + @EQ_CODE + '%' and tr_Type in ('NORMAL-S','NORMAL-P') and LOC_CODE like '%' + @LOC_CODE + '%' and UNIT = @UNIT 
-            UNION 
+            UNION ALL 
             select sysdate as SO_DATE, SUM(TR_QTY * TR_KG_RATE) as TR_QTY from SM0500 where tr_date >= '20160101' AND TR_DATE <='20161231' and EQ_CODE LIKE '%' + @EQ_CODE + '%' and tr_Type in ('NORMAL-S','NORMAL-P') and LOC_CODE like '%' + @LOC_CODE + '%' and UNIT = @UNIT 
-            UNION 
+            UNION ALL 
             select sysdate as SO_DATE, SUM(TR_QTY * TR_KG_RATE) as TR_QTY from SM0500 where tr_date >= '20170101' AND TR_DATE <='20171231' and EQ_CODE LIKE '%' + @EQ_CODE + '%' and tr_Type in ('NORMAL-S','NORMAL-P') and LOC_CODE like '%' + @LOC_CODE + '%' and UNIT = @UNIT 
-            UNION 
+            UNION ALL 
             select sysdate as SO_DATE, SUM(TR_QTY * TR_KG_RATE) as TR_QTY from SM0500 where tr_date >= '20180101' AND TR_DATE <='20181231' and EQ_CODE LIKE '%' + @EQ_CODE + '%' and tr_Type in ('NORMAL-S','NORMAL-P') and LOC_CODE like '%' + @LOC_CODE + '%' and UNIT = @UNIT 
-            UNION 
+            UNION ALL 
             select sysdate as SO_DATE, SUM(TR_QTY * TR_KG_RATE) as TR_QTY from SM0500 where tr_date >= '20190101' AND TR_DATE <='20191231' and EQ_CODE LIKE '%' + @EQ_CODE + '%' and tr_Type in ('NORMAL-S','NORMAL-P') and LOC_CODE like '%' + @LOC_CODE + '%' and UNIT = @UNIT 
-            UNION 
+            UNION ALL 
             select sysdate as SO_DATE, SUM(TR_QTY * TR_KG_RATE) as TR_QTY from SM0500 where tr_date >= '20200101' AND TR_DATE <='20201231' and EQ_CODE LIKE '%' + @EQ_CODE + '%' and tr_Type in ('NORMAL-S','NORMAL-P') and LOC_CODE like '%' + @LOC_CODE + '%' and UNIT = @UNIT 
-            UNION 
+            UNION ALL 
             select sysdate as SO_DATE, SUM(TR_QTY * TR_KG_RATE) as TR_QTY from SM0500 where tr_date >= '20210101' AND TR_DATE <='20211231' and EQ_CODE LIKE '%' + @EQ_CODE + '%' and tr_Type in ('NORMAL-S','NORMAL-P') and LOC_CODE like '%' + @LOC_CODE + '%' and UNIT = @UNIT 
             order by SO_DATE asc	"
 
@@ -105,7 +105,7 @@ Partial Public Class HAND_STAMP
             Adt.SelectCommand = Cmd
             Adt.Fill(d)
 
-            dt = Convert.ToDateTime(19920606)
+            dt = New DateTime(1992, 6, 6)
             Temp = ""
             Temp2 = 0
             Temp3 = 0
@@ -120,7 +120,7 @@ Partial Public Class HAND_STAMP
             Dim Data(0 To 19) As Double
 
             For i As Integer = 0 To d.Rows.Count - 1
-                Data(i) = d.Rows(i)("TR_QTY")
+                Data(i) = If(IsDBNull(d.Rows(i)("TR_QTY")), 0D, CDbl(d.Rows(i)("TR_QTY")))
 
             Next i
 
