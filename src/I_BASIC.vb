@@ -30,9 +30,9 @@ Public Class I_BASIC
             Case _JOB.insert
                 ' On insert, KSEL itself must exist as a code in group "000", the group of
                 ' headers. In every other mode, KSEL and KCODE must name an existing record.
-                If Not T_BASIC.SEARCH_BASIC(Pub.SAJ, "000", KSEL) Then MsgBoxEx("[인수]가 잘못되었습니다.", , Nothing, Nothing, Nothing, "", "", "") : Me.Close()
+                If Not T_BASIC.SEARCH_BASIC(Pub.SAJ, "000", Format(CInt(KSEL), "00#")) Then MsgBoxEx("[인수]가 잘못되었습니다.", , Nothing, Nothing, Nothing, "", "", "") : Me.Close()
             Case Else
-                If Not T_BASIC.SEARCH_BASIC(Pub.SAJ, KSEL, KCODE) Then MsgBoxEx("[인수]가 잘못되었습니다.", , Nothing, Nothing, Nothing, "", "", "") : Me.Close()
+                If Not T_BASIC.SEARCH_BASIC(Pub.SAJ, Format(CInt(KSEL), "00#"), Format(CInt(KCODE), IIf(Format(CInt(KSEL), "00#") = "301", "000#", "00#"))) Then MsgBoxEx("[인수]가 잘못되었습니다.", , Nothing, Nothing, Nothing, "", "", "") : Me.Close()
         End Select
 
         ' CInt throws if KSEL or KCODE is not numeric.
@@ -56,7 +56,7 @@ Public Class I_BASIC
             Case _JOB.insert
                 If T_BASIC.SEARCH_BASIC(Pub.SAJ, "000", L_BASIC.KSEL) Then
                     ' A new code takes its usage flag from its group header.
-                    objXCHK.SelectIndex = CInt(T_BASIC.D_BASIC.XCHK)
+                    If T_BASIC.D_BASIC.XCHK <> "" Then objXCHK.SelectIndex = CInt(T_BASIC.D_BASIC.XCHK)
                     objKSEL.Data = T_BASIC.D_BASIC.KNAME
                     KEY_COUNT()
                 End If
