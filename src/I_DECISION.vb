@@ -405,7 +405,7 @@ Public Class I_DECISION
             ' The key comes from L_DECISION as passed to the constructor, not from the screen
             ' fields.
             T_DECISION.DELETE_DECISION(L_DECISION)
-            T_DECISION.DELETE_DECISION(True, " WHERE SJCODE = '" & Replace(L_DECISION.SJCODE, "'", "''") & "' " & _
+            T_DECISIONBOM.DELETE_DECISIONBOM(True, " WHERE SJCODE = '" & Replace(L_DECISION.SJCODE, "'", "''") & "' " & _
                                              " AND SANO   = '" & Replace(L_DECISION.SANO, "'", "''") & "' " & _
                                              " AND DCODE  = '" & Replace(L_DECISION.DCODE, "'", "''") & "' ")
             Return True
