@@ -207,6 +207,7 @@ Public Class I_DEPRECIATION : Inherits B_ISUD0
             Row = 0
             Do While Row <= Row1
                 ReDim Preserve A_DEPRECIATION(Row)
+                A_DEPRECIATION(Row) = Nothing
                 ' This uses the same six-character month key as the search in DATA_SEARCH01.
                 A_DEPRECIATION(Row).JDATE = Mid(DATE2STR(objYEAR.cboText.Text), 1, 6)
                 ' Every row is written with the fixed code "40".
