@@ -388,7 +388,7 @@ Public Class I_FABRIC
             Call MsgLogBox(ex)
             DATA_SEARCH01 = False
         Finally
-            dr.Close()
+            If dr IsNot Nothing Then dr.Close()
         End Try
     End Function
 
@@ -535,6 +535,8 @@ Public Class I_FABRIC
                 End If
             Next lRowTotal
 
+            Return True
+
         Catch ex As Exception
             Call MsgLogBox(ex)
             Return False
@@ -561,8 +563,7 @@ Public Class I_FABRIC
             End If
 
             If INSERT_FABRIC_GARRORIX(W_FABRIC_GARRORIX) > 0 Then
-                DATA_MOVE_WRITE()
-                Return True
+                Return DATA_MOVE_WRITE()
             End If
 
         Catch ex As Exception
@@ -598,7 +599,7 @@ Public Class I_FABRIC
                 Return True
             End If
 
-            Return True
+            Return False
 
         Catch ex As Exception
             Call MsgLogBox(ex)
