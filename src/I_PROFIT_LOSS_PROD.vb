@@ -229,6 +229,7 @@ Public Class I_PROFIT_LOSS_PROD
             For i = 0 To vs1.Sheets(0).NonEmptyRowCount - 1
 
                 ReDim Preserve A_PROFIT_LOSS_PROD(j)
+                A_PROFIT_LOSS_PROD(j) = New T_PROFIT_LOSS_PROD.T_PROFIT_LOSS_PROD_AREA
 
                 A_PROFIT_LOSS_PROD(j).JDATE = Mid(M_G_CONV.DATE2STR(CDate(objYEAR.cboText.Text)), 1, 6)
                 ' Blank or non-numeric cells are skipped, so that field is not assigned for the
