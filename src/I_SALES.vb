@@ -577,7 +577,7 @@ Public Class I_SALES
 
             If Not Me.DATA_CHECK() Then Return False
 
-            Me.DATA_MOVE()
+            If Not Me.DATA_MOVE() Then Return False
 
             ' 전송파일 저장
             If Not IsNothing(Me.A_PROFIT_LOSS) Then
@@ -621,7 +621,7 @@ Public Class I_SALES
 
             If Not Me.DATA_CHECK() Then Return False
 
-            Me.DATA_MOVE()
+            If Not Me.DATA_MOVE() Then Return False
 
             ' 전송파일 저장
             If Not IsNothing(Me.A_PROFIT_LOSS) Then
