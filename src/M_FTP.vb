@@ -8,7 +8,7 @@ Module M_FTP
             ' The path is relative to the program folder; the trailing separator lets Dir list the
             ' folder's contents instead of matching the folder itself.
             Dim folderPath As String = Application.StartupPath & "\" & Folder & "\"
-            Dim fileName As String = Dir(folderPath, FileAttribute.Directory)
+            Dim fileName As String = Dir(folderPath, FileAttribute.Normal)
 
             ' Dir() with no arguments continues the listing begun above, and an empty string ends
             ' it.
