@@ -183,7 +183,7 @@ Module M_G_FILE
                     If InStr(LANGUAGE, "가작지") >= 1 Then LANGUAGE = Replace(LANGUAGE, "가작지", "dự kiến")
                     If InStr(LANGUAGE, "납기일") >= 1 Then LANGUAGE = Replace(LANGUAGE, "납기일", "Ngày đáo hạn")
                     If InStr(LANGUAGE, "담당자") >= 1 Then LANGUAGE = Replace(LANGUAGE, "담당자", "Người phụ trách")
-                    If InStr(LANGUAGE, "등록일") >= 1 Then LANGUAGE = Replace(LANGUAGE, "등록일", "Hotmelt")
+                    If InStr(LANGUAGE, "등록일") >= 1 Then LANGUAGE = Replace(LANGUAGE, "등록일", "Ngày đăng ký")
                     If InStr(LANGUAGE, "바이어") >= 1 Then LANGUAGE = Replace(LANGUAGE, "바이어", "Buyer")
                     If InStr(LANGUAGE, "본작업") >= 1 Then LANGUAGE = Replace(LANGUAGE, "본작업", "Hàng thường")
                     If InStr(LANGUAGE, "부가세") >= 1 Then LANGUAGE = Replace(LANGUAGE, "부가세", "VAT")
@@ -244,7 +244,7 @@ Module M_G_FILE
                     If InStr(LANGUAGE, "완료") >= 1 Then LANGUAGE = Replace(LANGUAGE, "완료", "Hoàn tất")
                     If InStr(LANGUAGE, "완성") >= 1 Then LANGUAGE = Replace(LANGUAGE, "완성", "Hoàn thành")
                     If InStr(LANGUAGE, "월별") >= 1 Then LANGUAGE = Replace(LANGUAGE, "월별", "Theo tháng")
-                    If InStr(LANGUAGE, "임원") >= 1 Then LANGUAGE = Replace(LANGUAGE, "임원", "Hotmelt")
+                    If InStr(LANGUAGE, "임원") >= 1 Then LANGUAGE = Replace(LANGUAGE, "임원", "Ban giám đốc")
                     If InStr(LANGUAGE, "작지") >= 1 Then LANGUAGE = Replace(LANGUAGE, "작지", "công việc")
                     If InStr(LANGUAGE, "잔량") >= 1 Then LANGUAGE = Replace(LANGUAGE, "잔량", "số lượng hàng còn lại")
                     If InStr(LANGUAGE, "전체") >= 1 Then LANGUAGE = Replace(LANGUAGE, "전체", "Toàn bộ")
@@ -415,12 +415,12 @@ Module M_G_FILE
                     If Replace(LANGUAGE, " ", "") = "계" Then WORDCONV_LAN = "Total"
                     If Replace(LANGUAGE, " ", "") = "소계" Then WORDCONV_LAN = "Sub Total"
                     If Replace(LANGUAGE, " ", "") = "합계" Then WORDCONV_LAN = "Sum Total"
-                    If Replace(LANGUAGE, " ", "") = "전체합계" Then WORDCONV_LAN = "Grand Total"
-                    If Replace(LANGUAGE, " ", "") = "일계" Then WORDCONV_LAN = "DayTotals"
-                    If Replace(LANGUAGE, " ", "") = "월계" Then WORDCONV_LAN = "MonthTotals"
+                    If Replace(LANGUAGE, " ", "") = "Toànbộ합계" Then WORDCONV_LAN = "Grand Total"
+                    If Replace(LANGUAGE, " ", "") = "ngày계" Then WORDCONV_LAN = "DayTotals"
+                    If Replace(LANGUAGE, " ", "") = "tháng계" Then WORDCONV_LAN = "MonthTotals"
                     If Replace(LANGUAGE, " ", "") = "년계" Then WORDCONV_LAN = "YearTotals"
                     If Replace(LANGUAGE, " ", "") = "누계" Then WORDCONV_LAN = "CumulativeTotals"
-                    If Replace(LANGUAGE, " ", "") = "주계" Then WORDCONV_LAN = "WeekTotals"
+                    If Replace(LANGUAGE, " ", "") = "Tuần계" Then WORDCONV_LAN = "WeekTotals"
                     If LANGUAGE = "수주량" Then WORDCONV_LAN = "Nhận đơn (SL)"
                     If LANGUAGE = "수주금" Then WORDCONV_LAN = "Nhận đơn (Tiền)"
                     If LANGUAGE = "전일작지량" Then WORDCONV_LAN = "Đơn hàng ngày hôm trước (SL)"
@@ -549,10 +549,10 @@ Module M_G_FILE
             Next
 
             Dim WhatNum As Integer = FreeFile()
-            ' Append mode creates the file if it is missing and writes after the existing
-            ' lines. Each successful call therefore adds the whole item list again: three
-            ' items saved twice leave six lines.
-            FileOpen(WhatNum, FileName, OpenMode.Append)
+            ' Output mode creates the file if it is missing and replaces its contents. Each
+            ' successful call therefore writes the whole item list once: three items saved
+            ' twice leave three lines.
+            FileOpen(WhatNum, FileName, OpenMode.Output)
 
             '-----------------------------------------------------------
             ' 파일 오픈
@@ -567,7 +567,7 @@ Module M_G_FILE
 
 
             ' An empty item list still returns True. The file is opened and closed with
-            ' nothing added, which creates it if it was absent.
+            ' nothing written, which leaves it empty and creates it if it was absent.
             WRITE_FROM_CBO = True
 
         Catch ex As Exception
@@ -598,9 +598,10 @@ Module M_G_FILE
             WhatNum = FreeFile()
             FileOpen(WhatNum, FileName, OpenMode.Input)
             While Not EOF(WhatNum)
-                ' LineInput returns each line as stored, without its line break. Quotes in the
-                ' file stay part of the item, and a blank line becomes an empty item.
-                cbo.Items.Add(LineInput(WhatNum))
+                ' LineInput returns each line as stored, without its line break. The quotes that
+                ' WRITE_FROM_CBO puts around an item are taken off, and a blank line becomes an
+                ' empty item.
+                cbo.Items.Add(LineInput(WhatNum).Trim(""""c))
             End While
             FileClose(WhatNum)
 
