@@ -202,7 +202,8 @@ Module M_G_DB
             xRet = xDate & xTime
             Return xRet
         Catch ex As Exception
-
+            MsgLogBox(ex)
+            Return Nothing
         End Try
     End Function
 
