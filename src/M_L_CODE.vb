@@ -356,8 +356,10 @@ Module M_L_CODE
             If p.RetValue <> "" Then
                 M_SPREAD.setData(spr, setCol, setRow, p.RetValue)
                 M_SPREAD.setCell(spr, setCol, setRow, p.RetKey)
+                Return True
             End If
         Catch exp As Exception
+            MsgLogBox(exp)
             Return False
         End Try
     End Function
@@ -558,13 +560,13 @@ Module M_L_CODE
         Dim xRow As String()
         Dim xCNT As Integer
         '------------------------------------
-        AC.SelectedCount = 0
-        ' This and the SelectedCount reset just above run before the result is checked. A cancel
-        ' therefore leaves SelectedCount at 0 while the combo keeps its old items and Data.
+        ' These run before the result is checked. SelectedCount is reset only after a pick, so a
+        ' cancel keeps the earlier items, Data and count together.
         AC.SqlCodeName = SqlCodeName
         AC.SqlPreName = SqlPreName
         '------------------------------------
         If p.RetValue <> "" Then
+            AC.SelectedCount = 0
             ' Example: "[000123]ABC;[000456]DEF;" splits into three pieces, the last one empty.
             ' UBound is 2, so the combo shows " 2건" followed by two items. A list not ended by ";"
             ' loses its last item, and a single item without ";" shows " X".
@@ -927,6 +929,7 @@ Module M_L_CODE
             If p.RetValue <> "" Then
                 M_SPREAD.setData(spr, setCol, setRow, STR2CODE(p.RetValue, 0, "]", "]"))
                 M_SPREAD.setCell(spr, setCol, setRow, STR2CODE(p.RetValue, 6, "[", "]"))
+                Return True
             End If
         Catch exp As Exception
             MsgLogBox(exp)
