@@ -100,7 +100,7 @@ Module M_L_VAR
     Public cOCCUR3 As String = "발생 유.무"
 
     Public cDTL1 As String = "단가 유"
-    Public cDTL2 As String = "단가 유.무"
+    Public cDTL2 As String = "단가 무"
     Public cDTL3 As String = "단가 유.무"
 
     Public cJSEL1 As String = "수출용1"
