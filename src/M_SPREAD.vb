@@ -49,7 +49,7 @@ Module M_SPREAD
 
         sv.GrayAreaBackColor = M_CTR.cSprGreyAreaBackColor
         sv.SelectionBackColor = M_CTR.cSprSelectionBackColor
-        sv.SelectionStyle = FarPoint.Win.Spread.SelectionStyles.SelectionRenderer
+        sv.SelectionStyle = FarPoint.Win.Spread.SelectionStyles.SelectionColors
 
         sv.RowHeader.AutoText = HeaderAutoText.Blank
         sv.ColumnHeader.DefaultStyle.HorizontalAlignment = CellHorizontalAlignment.Center
@@ -282,8 +282,8 @@ Public Class C_SprUnderLineBorder
     End Property
 
     ''' <summary>
-    ''' The bottom band is painted white first so the base border's own bottom edge does not show
-    ''' between the red lines; the base border is then painted over the rest of the cell.
+    ''' The base border is painted first; the bottom band is then painted white so the base
+    ''' border's own bottom edge does not show between the red lines.
     ''' </summary>
     Public Sub Paint(ByVal g As System.Drawing.Graphics, ByVal x As Integer, ByVal y As Integer, ByVal width As Integer, ByVal height As Integer) Implements FarPoint.Win.IBorder.Paint
         If width > 0 And height > 0 Then
@@ -293,11 +293,12 @@ Public Class C_SprUnderLineBorder
 
             Dim underlineStartX As Integer = x + (width - underlineWidth) / 2
             Dim underlineStartY As Object = y + height - underlineHeight
-            g.FillRectangle(Brushes.White, x, underlineStartY, width, underlineHeight)
 
             If Not IsNothing(baseBorder) Then
                 baseBorder.Paint(g, x, y, width, height)
             End If
+
+            g.FillRectangle(Brushes.White, x, underlineStartY, width, underlineHeight)
 
             'draw underlines
             While underlineHeight > 0
