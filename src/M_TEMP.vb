@@ -21,7 +21,7 @@ Module M_TEMP
             ' is empty.
             Cm.Parameters.AddWithValue("@SJCODE", If(SJCODE, ""))
             Cm.Parameters.AddWithValue("@ECODE", If(ECODE, ""))
-            Dim rd As SqlDataReader = Cm.ExecuteReader()
+            Using rd As SqlDataReader = Cm.ExecuteReader()
             ' Clearing on no match stops an earlier lookup's record from staying in the shared
             ' holder. After an exception the holder is left as it was.
             If rd.HasRows = False Then
@@ -36,6 +36,7 @@ Module M_TEMP
             ' multiple active result sets allows one open reader.
             rd.Close()
             Return True
+            End Using
         Catch ex As Exception
             MsgLogBox(ex)
             Return False
@@ -53,7 +54,7 @@ Module M_TEMP
             Dim Cm = New SqlCommand(SQL, cn)
             Cm.Parameters.AddWithValue("@SJCODE", If(SJCODE, ""))
             Cm.Parameters.AddWithValue("@ECODE", If(ECODE, ""))
-            Dim rd As SqlDataReader = Cm.ExecuteReader()
+            Using rd As SqlDataReader = Cm.ExecuteReader()
             If rd.HasRows = False Then
                 T_BUYER.CLEAR_BUYER()
                 rd.Close()
@@ -63,6 +64,7 @@ Module M_TEMP
             T_BUYER.MOVE_BUYER(rd)
             rd.Close()
             Return True
+            End Using
         Catch ex As Exception
             MsgLogBox(ex)
             Return False
@@ -80,7 +82,7 @@ Module M_TEMP
             Dim Cm = New SqlCommand(SQL, cn)
             Cm.Parameters.AddWithValue("@SJCODE", If(SJCODE, ""))
             Cm.Parameters.AddWithValue("@FNAME", If(FNAME, ""))
-            Dim rd As SqlDataReader = Cm.ExecuteReader()
+            Using rd As SqlDataReader = Cm.ExecuteReader()
             If rd.HasRows = False Then
                 T_FABRIC.CLEAR_FABRIC()
                 rd.Close()
@@ -90,6 +92,7 @@ Module M_TEMP
             T_FABRIC.MOVE_FABRIC(rd)
             rd.Close()
             Return True
+            End Using
         Catch ex As Exception
             MsgLogBox(ex)
             Return False
@@ -109,7 +112,7 @@ Module M_TEMP
             Cm.Parameters.AddWithValue("@SJCODE", If(SJCODE, ""))
             Cm.Parameters.AddWithValue("@KSEL", If(KSEL, ""))
             Cm.Parameters.AddWithValue("@KNAME", If(KNAME, ""))
-            Dim rd As SqlDataReader = Cm.ExecuteReader()
+            Using rd As SqlDataReader = Cm.ExecuteReader()
             If rd.HasRows = False Then
                 T_BASIC.CLEAR_BASIC()
                 rd.Close()
@@ -119,6 +122,7 @@ Module M_TEMP
             T_BASIC.MOVE_BASIC(rd)
             rd.Close()
             Return True
+            End Using
         Catch ex As Exception
             MsgLogBox(ex)
             Return False
@@ -136,7 +140,7 @@ Module M_TEMP
             Dim Cm = New SqlCommand(SQL, cn)
             Cm.Parameters.AddWithValue("@SJCODE", If(SJCODE, ""))
             Cm.Parameters.AddWithValue("@BNAME", If(BNAME, ""))
-            Dim rd As SqlDataReader = Cm.ExecuteReader()
+            Using rd As SqlDataReader = Cm.ExecuteReader()
             If rd.HasRows = False Then
                 T_BUYER.CLEAR_BUYER()
                 rd.Close()
@@ -146,6 +150,7 @@ Module M_TEMP
             T_BUYER.MOVE_BUYER(rd)
             rd.Close()
             Return True
+            End Using
         Catch ex As Exception
             MsgLogBox(ex)
             Return False
