@@ -35,7 +35,7 @@ Public Class NoneSelect
     <System.ComponentModel.Description("검색버튼의 [문자열]을 지정합니다.")>
     Public Overloads Property ButtonTitle() As String
         Get
-            ButtonTitle = m_ButtonTitle
+            ButtonTitle = btnTitle.Text
         End Get
         Set(ByVal Value As String)
             m_ButtonTitle = Value
@@ -43,7 +43,7 @@ Public Class NoneSelect
         End Set
     End Property
     Dim m_ButtonTitle As String
-    <System.ComponentModel.DefaultValue(True)>
+    <System.ComponentModel.DefaultValue(False)>
     <System.ComponentModel.Description("검색버튼의 [사용여부]를 지정합니다.")>
     Public Overloads Property ButtonEnabled() As Boolean
         Get
@@ -59,7 +59,7 @@ Public Class NoneSelect
             End If
         End Set
     End Property
-    Dim m_ButtonEnabled As Boolean = True
+    Dim m_ButtonEnabled As Boolean = False
     ''' <summary>
     ''' Both events hand the host btnTitle as sender with the original arguments, not this control.
     ''' </summary>
