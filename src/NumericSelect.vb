@@ -150,7 +150,7 @@ Public Class NumericSelect
         Set(ByVal Value As Boolean)
             m_NumberReadOnly = Value
             nudText.ReadOnly = Value
-            If Value = False Then
+            If Value = True Then
                 nudText.BackColor = M_CTR.cDisabledColor
             Else
                 nudText.BackColor = M_CTR.cEnabledColor
