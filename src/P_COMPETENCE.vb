@@ -411,6 +411,7 @@ Public Class P_COMPETENCE
             Return True
 
         Catch ex As Exception
+            vS1.Enabled = True
             MsgLogBox(ex)
             Return False
         End Try
