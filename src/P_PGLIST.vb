@@ -150,8 +150,13 @@ PROC_EXIT:
                 SORT2 = T_PGLIST.D_PGLIST.SORT
                 DATA_SEARCH01(NODE + 1, SORT1, SORT2)
                 ' An empty result has already cleared the grid, so the clicked row's own level is
-                ' redisplayed and NODE is stepped back to match.
+                ' redisplayed and NODE is stepped back to match. A top-level item has no level above
+                ' it, so the top-level list is reloaded instead.
                 If CHECK = True Then
+                    If NODE = "1" Then
+                        Call objGROUP_cboTextSelectedIndexChanged(sender, e)
+                        GoTo PROC_EXIT
+                    End If
                     DATA_SEARCH02(NODE + 1, SORT1)
                     NODE = NODE - 1
                     GoTo PROC_EXIT
@@ -159,6 +164,10 @@ PROC_EXIT:
             Else
                 DATA_SEARCH01(NODE + 1, SORT1, SORT2)
                 If CHECK = True Then
+                    If NODE = "1" Then
+                        Call objGROUP_cboTextSelectedIndexChanged(sender, e)
+                        GoTo PROC_EXIT
+                    End If
                     DATA_SEARCH02(NODE + 1, SORT1)
                     NODE = NODE - 1
                     GoTo PROC_EXIT
@@ -195,7 +204,7 @@ PROC_EXIT:
             End If
 
             If T_PGLIST.UPDATE_PGLIST(w_PGLIST) > 0 Then
-                bolUPDATE = True
+                If I01 = 0 Then bolUPDATE = True
             Else
                 bolUPDATE = False
             End If
@@ -315,10 +324,12 @@ PROC_EXIT:
 
             If M_L_VAR.DS01.Tables(0).Rows.Count <> 0 Then
                 For Each DR01 In M_L_VAR.DS01.Tables(0).Rows
-                    ' TOP 1 yields at most one row. When there is none, SORT3 keeps its earlier
-                    ' value.
+                    ' TOP 1 yields at most one row.
                     SORT3 = DR01("SORT")
                 Next
+            Else
+                ' With no earlier item at that level, the range starts at the beginning of the list.
+                SORT3 = ""
             End If
 
             M_L_VAR.SQL = " SELECT TOP 1 A.POTCD, A.TEAM, A.GRPCD_MENU, B.PRGTAG, "
@@ -346,7 +357,7 @@ PROC_EXIT:
 
 
             Call Me.DATA_SEARCH01(NODE - 1, SORT3, SORT4)
-            SORT2 = CDbl(SORT4) - 1
+            SORT2 = Format(CDbl(SORT4) - 1, StrDup(Len(SORT4), "0"))
 PROC_EXIT:
             Return True
         Catch ex As Exception
