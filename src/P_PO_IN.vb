@@ -114,24 +114,24 @@ Public Class P_PO_IN
                                                                                  objGCODE_SALES.txtTextKeyDown, _
                                                                                  objBUYER.txtTextKeyDown
 
-        Select Case e.KeyCode
-            Case Keys.Enter
-                If sender.Equals(objPERSON.txtText) Then
-                    obj_LostFocus(objPERSON, e)
-                End If
-                If sender.Equals(objGCODE_SALES.txtText) Then
-                    obj_LostFocus(objGCODE_SALES, e)
-                End If
-                If sender.Equals(objFCODE.txtText) Then
-                    obj_LostFocus(objFCODE, e)
-                End If
-                If sender.Equals(objBUYER.txtText) Then
-                    obj_LostFocus(objBUYER, e)
-                End If
-        End Select
         ' Any key marks the text as edited. obj_LostFocus runs a lookup only while this flag is
         ' set.
         focuscheck = True
+        Select Case e.KeyCode
+            Case Keys.Enter
+                If sender.Equals(objPERSON.txtText) Then
+                    obj_LostFocus(objPERSON.txtText, e)
+                End If
+                If sender.Equals(objGCODE_SALES.txtText) Then
+                    obj_LostFocus(objGCODE_SALES.txtText, e)
+                End If
+                If sender.Equals(objFCODE.txtText) Then
+                    obj_LostFocus(objFCODE.txtText, e)
+                End If
+                If sender.Equals(objBUYER.txtText) Then
+                    obj_LostFocus(objBUYER.txtText, e)
+                End If
+        End Select
     End Sub
     Private Sub obj_LostFocus(sender As Object, e As EventArgs) Handles objPERSON.txtTextLostFocus, _
                                                                                  objGCODE_SALES.txtTextLostFocus, _
@@ -323,6 +323,7 @@ Public Class P_PO_IN
             End If
 
         Catch ex As Exception
+            vS1.Visible = True
             MsgLogBox(ex)
             DATA_SEARCH01 = False
         End Try
