@@ -578,6 +578,7 @@ Public Class P_PROFIT_LOSS
 
             DATA_SEARCH01 = True : Exit Function
         Catch ex As Exception
+            vS1.Visible = True
             MsgLogBox(ex)
             Return False
         End Try
