@@ -135,7 +135,7 @@ Public Class P_REPORT_FORMAT
 
     '사업부
     Private Sub objPART_cboTextSelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles objPART.cboTextSelectedIndexChanged
-        If Me.objPART.cboText.SelectedIndex = 0 Then
+        If Me.objPART.cboText.SelectedIndex <= 0 Then
             Me.objTEAM.cboText.DataSource = Nothing
         Else
             Call KEY_COUNT_TEAM()
@@ -354,6 +354,13 @@ Public Class P_REPORT_FORMAT
             SPR_END(vS1)
             Return True
         Catch ex As Exception
+            Me.Cursor = Cursors.Arrow
+            Me.ProgressBar1.Visible = False
+            Me.PanelP11.Visible = False
+            Me.vS1.ResumeLayout(True)
+            Me.vS1.Enabled = True
+            Me.vS1.Visible = True
+            SPR_END(vS1)
             MsgLogBox(ex)
             Return False
         End Try
