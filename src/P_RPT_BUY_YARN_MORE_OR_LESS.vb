@@ -893,7 +893,7 @@ Public Class P_RPT_BUY_YARN_MORE_OR_LESS
         M_SPREAD.setData(vS1, 0, 4, M_G_FILE.WORDCONV_LAN("기준①") & " : " & M_L_VAR.cSALES2)
         M_SPREAD.setData(vS1, 0, 5, M_G_FILE.WORDCONV_LAN("기준②") & " : " & ZNATION)
         ' An empty SelectedValue (the 전체 row) prints cJSEL3 instead of the combo text.
-        M_SPREAD.setData(vS1, 0, 6, M_G_FILE.WORDCONV_LAN("기준③") & " : " & IIf(objJSEL.SelectedValue.ToString <> "", " " & M_G_FILE.WORDCONV_LAN(objJSEL.Text), M_L_VAR.cJSEL3))
+        M_SPREAD.setData(vS1, 0, 6, M_G_FILE.WORDCONV_LAN("기준③") & " : " & IIf(Convert.ToString(objJSEL.SelectedValue) <> "", " " & M_G_FILE.WORDCONV_LAN(objJSEL.Text), M_L_VAR.cJSEL3))
         M_SPREAD.setData(vS1, 0, 7, M_G_FILE.WORDCONV_LAN("기준④") & " : " & ZMODE)
 
         M_SPREAD.setData(vS1, 0, 8, M_G_FILE.WORDCONV_LAN("구분①") & " : " & M_G_FILE.WORDCONV_LAN(ZWORDER))
@@ -972,7 +972,7 @@ Public Class P_RPT_BUY_YARN_MORE_OR_LESS
             With pi
                 .ZoomFactor = 1
                 .FirstPageNumber = 1
-                .PrintType = PrintType.CurrentPage
+                .PrintType = PrintType.All
 
                 .PageOrder = FarPoint.Win.Spread.PrintPageOrder.OverThenDown
 
@@ -1036,6 +1036,7 @@ Public Class P_RPT_BUY_YARN_MORE_OR_LESS
 
 
         Catch ex As Exception
+            MsgLogBox(ex)
         End Try
 
     End Sub
