@@ -39,8 +39,8 @@ Partial Public Class P_RPT_NEW_STOCK2_MODIFY
             Dim PRC_BUSEO As String = Nothing
             Dim PRC_BUSEO_SPLIT As String() = Nothing
 
-            ' The grid stays disabled and the progress panel visible until one of the normal exits
-            ' below turns them back.
+            ' The grid stays disabled and the progress panel visible until one of the exits below
+            ' turns them back.
             vS1.Enabled = False
             ProgressBar1.Visible = True
             PanelP11.Visible = True
@@ -321,7 +321,7 @@ Partial Public Class P_RPT_NEW_STOCK2_MODIFY
                         '선택 하나씩 증가 반복시킬때 다시 복사 해줘야함
                         If I = 0 Then
                             '첫번째 열 날짜는 제외하고 밑의 열 날짜에서는 두번째 열부터 함 다중 붙여넣기
-                            If K > 0 And K = 1 And (InStr(Me.Text, "구매") >= 0) Then
+                            If K > 0 And K = 1 And (InStr(Me.Text, "구매") >= 1) Then
                             ElseIf K > 0 And K = 1 And (InStr(Me.Text, "나염") = 0) And (InStr(Me.Text, "공정") = 0) Then
                                 '다중열붙여넣기2
                                 vS1.ActiveSheet.CopyRange(pROW - 2, NUMCOL, pROW - 2, NUMCOL + 2, 3, 2, False)
@@ -467,7 +467,13 @@ Partial Public Class P_RPT_NEW_STOCK2_MODIFY
             K = 0
 
             J = pROW
+            Dim PRGCNT As Integer = 0
             For Each DR In DS01.Tables(1).Rows
+                If ProgressBar1.Maximum > PRGCNT Then
+                    PRGCNT += 1
+                    ProgressBar1.Value = PRGCNT
+                    PRG_VALUE(prg, PRGCNT)
+                End If
 
                 '------------------------------------------------------------------------------
                 ' SHEET 자료
@@ -481,7 +487,7 @@ Partial Public Class P_RPT_NEW_STOCK2_MODIFY
                 ' NUMBER advances only on a record whose field L1 + 1 differs from the previous
                 ' record's and whose SEL is 1. Repeats of the same value keep the number. S_FNO is
                 ' updated only after the record is written.
-                If J > pROW And (S_FNO <> Trim(DR(L1 + 1))) And DR("SEL") = 1 Then
+                If J > pROW And (S_FNO <> Trim(DR(L1 + 1))) And DR("SEL") = "1" Then
                     NUMBER += 1
                 End If
 
@@ -571,9 +577,11 @@ Partial Public Class P_RPT_NEW_STOCK2_MODIFY
                             If K = NUMCOL Then
                                 DCOL = L1 + K
                             End If
-                            setData(vS1, K, J, DR(DCOL + 3 * (K - NUMCOL) - 2), "", False)
-                            setData(vS1, K, J + 1, DR(DCOL + 3 * (K - NUMCOL) - 2 + 1), "", False)
-                            setData(vS1, K, J + 2, DR(DCOL + 3 * (K - NUMCOL) - 2 + 2), "", False)
+                            If DCOL + 3 * (K - NUMCOL) < DS01.Tables(1).Columns.Count Then
+                                setData(vS1, K, J, DR(DCOL + 3 * (K - NUMCOL) - 2), "", False)
+                                setData(vS1, K, J + 1, DR(DCOL + 3 * (K - NUMCOL) - 2 + 1), "", False)
+                                setData(vS1, K, J + 2, DR(DCOL + 3 * (K - NUMCOL) - 2 + 2), "", False)
+                            End If
                         ElseIf Trim(DR(L1 + K)) = "" Then
                             setData(vS1, K, J, "   ", "", False)
                             setData(vS1, K, J + 1, "   ", "", False)
@@ -622,8 +630,10 @@ Partial Public Class P_RPT_NEW_STOCK2_MODIFY
                             If K = NUMCOL Then
                                 DCOL = L1 + K
                             End If
-                            setData(vS1, K, J, DR(DCOL + 2 * (K - NUMCOL) - 2), "", False)
-                            setData(vS1, K, J + 1, DR(DCOL + 2 * (K - NUMCOL) - 2 + 1), "", False)
+                            If DCOL + 2 * (K - NUMCOL) - 1 < DS01.Tables(1).Columns.Count Then
+                                setData(vS1, K, J, DR(DCOL + 2 * (K - NUMCOL) - 2), "", False)
+                                setData(vS1, K, J + 1, DR(DCOL + 2 * (K - NUMCOL) - 2 + 1), "", False)
+                            End If
                         ElseIf Trim(DR(L1 + K)) = "" Then
                             setData(vS1, K, J, "   ", "", False)
                             setData(vS1, K, J + 1, "   ", "", False)
@@ -971,6 +981,7 @@ Partial Public Class P_RPT_NEW_STOCK2_MODIFY
                         setData(vS1, 3, J + sr_index, "   ", "", False)
                     End If
                 Next
+                J += IIf(InStr(Me.Text, "처리") > 0 And xREPORT_GUBUN <> "AMT", IIf(xREPORT_GUBUN = "QTYAMT", 2, 1), 0)
 
                 ' This value is kept for the NUMBER test on the next record.
                 S_FNO = Trim(DR(L1 + 1))
@@ -1066,6 +1077,12 @@ Partial Public Class P_RPT_NEW_STOCK2_MODIFY
             Return True
         Catch ex As Exception
             ' Any exception is logged and reported as False.
+            Cursor = Cursors.Arrow
+            ProgressBar1.Visible = False
+            PanelP11.Visible = False
+            vS1.ResumeLayout(True)
+            vS1.Enabled = True
+            vS1.Visible = True
             MsgLogBox(ex)
             Return False
         End Try
