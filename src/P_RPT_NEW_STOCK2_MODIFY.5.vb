@@ -448,6 +448,7 @@ Partial Public Class P_RPT_NEW_STOCK2_MODIFY
 
         Catch ex As Exception
             ' Query errors are shown under the caption "CHECK_STYLE" and treated as not found.
+            If Dr IsNot Nothing AndAlso Not Dr.IsClosed Then Dr.Close()
             MsgBox(ex.Message, , "CHECK_STYLE")
             Return False
         End Try
