@@ -33,7 +33,7 @@ Partial Public Class P_RPT_NEW_STOCK2_MODIFY
         Try
             Dim STRSQL As String
 
-            STRSQL = " SELECT DISTINCT ISNULL(BUY_NAME,'''')	AS BUYER_NAME, ISNULL(BUY_CODE,'''')	AS BUYER_CODE "
+            STRSQL = " SELECT DISTINCT ISNULL(BUY_NAME,'')	AS BUYER_NAME, ISNULL(BUY_CODE,'')	AS BUYER_CODE "
             STRSQL += " FROM MELNEVAN_VIET.DBO.MK_BUYER  "
             STRSQL = STRSQL & " WHERE BUY_NAME = @BUY_NAME "
             Dim CMD As New SqlClient.SqlCommand(STRSQL, M_L_VAR.cn)
@@ -50,6 +50,7 @@ Partial Public Class P_RPT_NEW_STOCK2_MODIFY
             objBUYER.Code = DR.Item("BUYER_CODE")
             DR.Close()
         Catch ex As Exception
+            MsgLogBox(ex)
 
         End Try
     End Sub
@@ -77,6 +78,7 @@ Partial Public Class P_RPT_NEW_STOCK2_MODIFY
 
             Return xGCODE
         Catch ex As Exception
+            MsgLogBox(ex)
 
         End Try
     End Function
