@@ -278,6 +278,7 @@ Public Class P_RPT_ORDER_PROGRESS_OR_NOT
         HEADER_SETTING()
 
         If Not IsNothing(vS1.ActiveSheet.GetShape("rectangle1")) Then
+            Dim oldPicture As Image = CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Picture
             If Pub.NAT = "3" Then
                 CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Picture = Image.FromFile(Application.StartupPath + "/SIGN_VIET.PNG")
                 CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Top = SignBoxTopMargin
@@ -285,6 +286,7 @@ Public Class P_RPT_ORDER_PROGRESS_OR_NOT
                 CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Picture = Image.FromFile(Application.StartupPath + "/SIGN.PNG")
                 CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Top = SignBoxTopMargin
             End If
+            If oldPicture IsNot Nothing Then oldPicture.Dispose()
         End If
     End Sub
 
@@ -575,6 +577,11 @@ Public Class P_RPT_ORDER_PROGRESS_OR_NOT
             Call SPR_END(vS1)
             Return True
         Catch ex As Exception
+            ProgressBar1.Visible = False
+            PanelP11.Visible = False 'progressbar
+            vS1.Enabled = True : vS1.Visible = True
+            vS1.ResumeLayout(True)
+            Me.Cursor = Cursors.Arrow
             MsgLogBox(ex)
             Return False
         End Try
