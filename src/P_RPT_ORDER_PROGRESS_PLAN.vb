@@ -644,6 +644,11 @@ Public Class P_RPT_ORDER_PROGRESS_PLAN
 
             Return True
         Catch ex As Exception
+            ProgressBar1.Visible = False : PanelP11.Visible = False
+            vS1.Enabled = True
+            vS1.Visible = True
+            vS1.ResumeLayout(True)
+            Me.Cursor = Cursors.Arrow
             MsgLogBox(ex)
             Return False
         End Try
@@ -688,7 +693,7 @@ Public Class P_RPT_ORDER_PROGRESS_PLAN
             week_st = "전체"
         End If
 
-        STR = IIf(week_st = "", "", week_st) & "체크"
+        STR = ""
 
         Dim ROW_NO_D As Integer = 12
         Dim COL_NO_D As Integer = 3
@@ -743,7 +748,7 @@ Public Class P_RPT_ORDER_PROGRESS_PLAN
             TEAM_TEXT = IIf(Trim(objTEAM.cboText.SelectedItem("TEAM_NAME")) <> "", " " & Trim(objTEAM.cboText.SelectedItem("TEAM_NAME")), "")
         End If
 
-        xCOL_TEXT = DEPT_TEXT & GCODE_TEXT & PART_TEXT & TEAM_TEXT & IIf(PERSON_TEXT <> "", " " & PERSON_TEXT, "")
+        xCOL_TEXT = DEPT_TEXT & GCODE_TEXT & PART_TEXT & TEAM_TEXT & IIf(person_str <> "", " " & person_str, "")
 
         If xCOL_TEXT <> "" Then xCOL_TEXT = " " & xCOL_TEXT
 
@@ -966,7 +971,7 @@ Public Class P_RPT_ORDER_PROGRESS_PLAN
             End With
             vS1.Sheets(vS1.ActiveSheetIndex).PrintInfo = pi
         Catch ex As Exception
-
+            MsgLogBox(ex)
         End Try
     End Sub
 
