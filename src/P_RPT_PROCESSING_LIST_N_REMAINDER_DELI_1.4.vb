@@ -775,7 +775,7 @@ Partial Public Class P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2
             ' Uses a fixed step of 50 rows. Column 2 of the previous row gives the way back to the
             ' first row of that week, which gets a plain gray border.
             For cnt_1 = pROW + 1 To vS1.ActiveSheet.NonEmptyRowCount - 2
-                If (cnt_1 - pROW) Mod 50 = 0 Then
+                If InStr(xSUB_GUBUN, "PRC") > 0 AndAlso (cnt_1 - pROW) Mod 50 = 0 Then
                     vS1.Sheets(vS1.ActiveSheetIndex).Cells(cnt_1 - M_SPREAD.getData(vS1, 2, cnt_1 - 1), 1, cnt_1 - M_SPREAD.getData(vS1, 2, cnt_1 - 1), 1).Border = bordS41
                 End If
             Next
@@ -850,6 +850,12 @@ Partial Public Class P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2
             Return True
 
         Catch ex As Exception
+            Me.Cursor = System.Windows.Forms.Cursors.Arrow
+            ProgressBar1.Visible = False
+            PanelP11.Visible = False
+            vS1.Enabled = True
+            vS1.Visible = True
+            vS1.ResumeLayout(True)
             M_CTR.MsgLogBox(ex)
             Return False
         End Try
