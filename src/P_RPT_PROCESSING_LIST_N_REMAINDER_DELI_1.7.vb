@@ -294,7 +294,7 @@ Partial Public Class P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2
             With pi
                 .ZoomFactor = 1.0F
                 .FirstPageNumber = 1
-                .PrintType = FarPoint.Win.Spread.PrintType.CurrentPage
+                .PrintType = FarPoint.Win.Spread.PrintType.All
                 .PageOrder = FarPoint.Win.Spread.PrintPageOrder.Auto
                 .BestFitCols = False
                 .BestFitRows = False
@@ -344,7 +344,7 @@ Partial Public Class P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2
             vS1.Sheets(vS1.ActiveSheetIndex).PrintInfo = pi
 
         Catch ex As Exception
-
+            M_CTR.MsgLogBox(ex)
         End Try
 
     End Sub
