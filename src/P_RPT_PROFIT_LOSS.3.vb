@@ -122,11 +122,11 @@ Partial Public Class P_RPT_PROFIT_LOSS
             For Each DR1 In DS01.Tables(0).Rows
 
 
-                PRG_VALUE(prg, J + 1)
-                ' Value may not exceed Maximum. Maximum is rows + 1, but J starts at pROW and not
-                ' 0, so without this check J + 1 would overrun it once J reaches Maximum.
-                If Me.ProgressBar1.Maximum > J Then
-                    Me.ProgressBar1.Value = J + 1
+                PRG_VALUE(prg, J - pROW + 1)
+                ' Value may not exceed Maximum. Maximum is rows + 1 and J starts at pROW, so the
+                ' record index J - pROW is used and the check keeps Value within Maximum.
+                If Me.ProgressBar1.Maximum > J - pROW Then
+                    Me.ProgressBar1.Value = J - pROW + 1
                 End If
 
                 ' The first data row reuses the template row pROW. Each later row is inserted and
@@ -283,9 +283,9 @@ Partial Public Class P_RPT_PROFIT_LOSS
             vS1.Sheets(vS1.ActiveSheetIndex).Cells(Me.vS1.ActiveSheet.RowCount - 1, 32, vS1.ActiveSheet.RowCount - 1, 32).Border = borderTop
             vS1.Sheets(vS1.ActiveSheetIndex).Cells(Me.vS1.ActiveSheet.RowCount - 1, 33, vS1.ActiveSheet.RowCount - 1, 33).Border = borderTopBottom
 
-            ' The block is padded with filler rows up to 59 rows from pROW. For example, 40 data
-            ' rows get 19 filler rows, inserted at J.
-            Me.vS1.ActiveSheet.AddRows(J, 59 - (J - pROW))
+            ' The last block is padded with filler rows up to the end of its 59 rows. For example,
+            ' 40 data rows get 19 filler rows, inserted at J.
+            Me.vS1.ActiveSheet.AddRows(J, (59 - ((J - pROW) Mod 59)) Mod 59)
 
             Dim COL1 As Integer
 
@@ -652,7 +652,7 @@ Partial Public Class P_RPT_PROFIT_LOSS
             vS1.ActiveSheet.Cells(J, 1, J, 1).HorizontalAlignment = CellHorizontalAlignment.Center
             vS1.ActiveSheet.Cells(J, 1, J, 1).VerticalAlignment = CellVerticalAlignment.Center
             ' The label spans all filler rows, the same count passed to AddRows above.
-            vS1.ActiveSheet.Cells(J, 1).RowSpan = 59 - (J - pROW)
+            vS1.ActiveSheet.Cells(J, 1).RowSpan = (59 - ((J - pROW) Mod 59)) Mod 59
 
             vS1.Sheets(vS1.ActiveSheetIndex).Cells(J, 1, J, 1).Border = borderAll
 
@@ -671,6 +671,9 @@ Partial Public Class P_RPT_PROFIT_LOSS
             Return True
 
         Catch ex As Exception
+            ProgressBar1.Visible = False
+            PanelP11.Visible = False
+            vS1.ResumeLayout(True)
             MsgLogBox(ex)
             Return False
         End Try
