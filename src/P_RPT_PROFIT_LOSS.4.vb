@@ -23,8 +23,8 @@ Partial Public Class P_RPT_PROFIT_LOSS : Inherits B_PFP1
             Dim iRow As Integer = 0
             Dim iLine As Integer = 0
 
-            ' Layout stays suspended while rows are inserted and filled. The success path and the
-            ' empty-result path both resume it.
+            ' Layout stays suspended while rows are inserted and filled. The success path, the
+            ' empty-result path and the error path all resume it.
             vS1.SuspendLayout()
             ProgressBar1.Visible = True : PanelP11.Visible = True
 
@@ -255,7 +255,7 @@ Partial Public Class P_RPT_PROFIT_LOSS : Inherits B_PFP1
 
             ' Pads the sheet to a full 59-row block after the data. For example, 40 data rows give
             ' iRow - pROW = 40, so 19 rows are added; exactly 59 data rows add none.
-            vS1.ActiveSheet.AddRows(iRow, (59 - (iRow - pROW)))
+            vS1.ActiveSheet.AddRows(iRow, (59 - ((iRow - pROW) Mod 59)) Mod 59)
 
             ''++*A 감가상각비 표시
             Dim G_iCol1 As Integer = 24
@@ -281,11 +281,11 @@ Partial Public Class P_RPT_PROFIT_LOSS : Inherits B_PFP1
                 '' 행에서 더하기 4줄을 더한다.
                 iRow += 4    '' 감가상각 및 증설비 및 계정별 잔액 표시
             ElseIf OBJPSEL_CHK(0) = True And OBJPSEL_CHK(1) = True Then   ''사원 합계 
-                ' iRow moves by 4 in every branch, with two exceptions: it stays put when both
-                ' options are checked and Tables(1) is empty, and it moves 4 per row when
+                ' iRow moves by 4 in every branch, with one exception: it moves 4 per row when
                 ' Tables(1) has several rows, which stacks the blocks.
                 If M_L_VAR.DS01.Tables(1).Rows.Count = 0 Then        ''감가상각 데이터가 없을 경우.
                     '' 다음에 나올 감가상각은 출력 하지 않는다.
+                    iRow += 4
                 Else
                     ' Copies row iRow's formatting and data onto row iRow + 4 once, before the
                     ' loop, so the row below the first block matches its look.
@@ -724,7 +724,7 @@ Partial Public Class P_RPT_PROFIT_LOSS : Inherits B_PFP1
             vS1.ActiveSheet.Cells(iRow - 4, 1, iRow - 4, 1).Font = New Font("굴림", 7)
             vS1.ActiveSheet.Cells(iRow - 4, 1, iRow - 4, 1).HorizontalAlignment = CellHorizontalAlignment.Center
             vS1.ActiveSheet.Cells(iRow - 4, 1, iRow - 4, 1).VerticalAlignment = CellVerticalAlignment.Center
-            vS1.ActiveSheet.Cells(iRow - 4, 1).RowSpan = 59 - ((iRow - 4) - pROW)
+            vS1.ActiveSheet.Cells(iRow - 4, 1).RowSpan = (59 - (((iRow - 4) - pROW) Mod 59)) Mod 59
             vS1.Sheets(vS1.ActiveSheetIndex).Cells(iRow - 4, 1, iRow - 4, 1).Border = BB6
 
             ' The padding rows were added without a height, so every row from pROW is reset to
@@ -743,6 +743,8 @@ Partial Public Class P_RPT_PROFIT_LOSS : Inherits B_PFP1
         Catch ex As Exception
             ' Any exception, including a cast of an unexpected column value, is logged and
             ' reported as False.
+            ProgressBar1.Visible = False : PanelP11.Visible = False
+            vS1.ResumeLayout(True)
             Call M_CTR.MsgLogBox(ex)
             Return False
         End Try
