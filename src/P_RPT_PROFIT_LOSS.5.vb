@@ -308,7 +308,7 @@ Partial Public Class P_RPT_PROFIT_LOSS
 
 
         Catch ex As Exception
-
+            MsgLogBox(ex)
         End Try
 
     End Sub
