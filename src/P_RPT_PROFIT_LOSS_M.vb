@@ -700,13 +700,14 @@ Public Class P_RPT_PROFIT_LOSS_M
             End If
 
 
-            ' This pads the sheet below the data to 50 rows in total, or 100 once there are more
-            ' than 50 data rows. The first padding row is DSR01, and it carries the notes label
-            ' spanning all of the padding. Example: 30 data rows add 20 rows; 70 data rows add 30.
+            ' This pads the sheet below the data up to the next multiple of 50 rows, adding a full
+            ' 50 when the data already ends on a multiple of 50. The first padding row is DSR01,
+            ' and it carries the notes label spanning all of the padding. Example: 30 data rows
+            ' add 20 rows; 70 data rows add 30.
             If DSR01 - pROW > 50 Then
-                vS1.ActiveSheet.AddRows(DSR01, 100 - (DSR01 - pROW))
+                vS1.ActiveSheet.AddRows(DSR01, 50 - ((DSR01 - pROW) Mod 50))
             Else
-                vS1.ActiveSheet.AddRows(DSR01, 50 - (DSR01 - pROW))
+                vS1.ActiveSheet.AddRows(DSR01, 50 - ((DSR01 - pROW) Mod 50))
             End If
 
             ' These borders outline the notes area: a left edge at PuLG below the first padding
@@ -731,9 +732,9 @@ Public Class P_RPT_PROFIT_LOSS_M
             ' The span must use the same count as the AddRows call above, so the label covers
             ' exactly the padding rows.
             If DSR01 - pROW > 50 Then
-                vS1.ActiveSheet.Cells(DSR01, 1).RowSpan = 100 - (DSR01 - pROW)
+                vS1.ActiveSheet.Cells(DSR01, 1).RowSpan = 50 - ((DSR01 - pROW) Mod 50)
             Else
-                vS1.ActiveSheet.Cells(DSR01, 1).RowSpan = 50 - (DSR01 - pROW)
+                vS1.ActiveSheet.Cells(DSR01, 1).RowSpan = 50 - ((DSR01 - pROW) Mod 50)
             End If
             vS1.Sheets(vS1.ActiveSheetIndex).Cells(DSR01, 1, DSR01, 1).Border = customBorder_All
 
@@ -778,6 +779,9 @@ Public Class P_RPT_PROFIT_LOSS_M
             If (GUBUN1.SelectIndex = 2 Or GUBUN1.SelectIndex = 4) And xGUBUN_CD = 1 Then
                 If vS1.ActiveSheetIndex = 0 And objAREAchk.SelectIndex <> 1 Or vS1.ActiveSheetIndex <> 0 Then
                     If DS01.Tables(1).Rows.Count <> 0 Then
+                        If vS1.ActiveSheet.RowCount < DSR01 + 13 Then
+                            vS1.ActiveSheet.RowCount = DSR01 + 13
+                        End If
                         ' Every row of the second table writes to the same 13 cells, so when
                         ' several rows come back only the last one remains. A zero amount leaves
                         ' its value cell blank because it is neither above nor below zero. The box
@@ -934,6 +938,9 @@ Public Class P_RPT_PROFIT_LOSS_M
 
                 Else
                     If DS01.Tables(1).Rows.Count <> 0 Then
+                        If vS1.ActiveSheet.RowCount < DSR01 + 13 Then
+                            vS1.ActiveSheet.RowCount = DSR01 + 13
+                        End If
                         For Each DR01 In DS01.Tables(1).Rows
                             setData(vS1, PuLG - 4, DSR01, "기계증설비")
                             setData(vS1, PuLG - 4, DSR01 + 1, "설비증설비")
@@ -1100,6 +1107,9 @@ Public Class P_RPT_PROFIT_LOSS_M
             Call SPR_END(vS1)
             DATA_SEARCH01 = True
         Catch ex As Exception
+            ProgressBar1.Visible = False
+            PanelP11.Visible = False
+            vS1.ResumeLayout(True)
             MsgLogBox(ex)
             DATA_SEARCH01 = False
         End Try
