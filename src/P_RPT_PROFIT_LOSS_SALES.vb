@@ -349,6 +349,8 @@ Public Class P_RPT_PROFIT_LOSS_SALES
             Return True
 
         Catch ex As Exception
+            ProgressBar1.Visible = False : PanelP11.Visible = False
+            vS1.ResumeLayout(True)
             MsgLogBox(ex)
             Return False
         End Try
