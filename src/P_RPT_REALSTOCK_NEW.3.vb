@@ -14,7 +14,7 @@ Partial Public Class P_RPT_REALSTOCK_NEW
     ' folder, every list on the form stays empty.
     If Directory.Exists(Application.StartupPath & "\REPORT_XML\") Then
       kST = System.Windows.Forms.Application.StartupPath & "\REPORT_XML\" & xREPORT_NAME
-      If kST = "" Then MsgBox("레포트가 없습니다.  확인 바랍니다.") : Exit Sub
+      If xREPORT_NAME = "" Then MsgBox("레포트가 없습니다.  확인 바랍니다.") : Exit Sub
       kST = kST & ".xml"
       Call OpenSpreadFile(kST)
       vS1.ActiveSheet.ClearRange(pROW, 0, 1, vS1.ActiveSheet.ColumnCount, True)
@@ -287,8 +287,8 @@ Partial Public Class P_RPT_REALSTOCK_NEW
 
   Private Sub objPART_cboTextSelectedIndexChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles objPART.cboTextSelectedIndexChanged, OBJTMS_PART.cboTextSelectedIndexChanged
 
-    ' "001" is turned into the integer 1, so this compares against the second entry. The objPART
-    ' check further down runs in every case and decides the final team list.
+    ' "001" is turned into the integer 1, so this compares against the second entry, as
+    ' KEY_COUNT_TEAM does.
     If objLOC.cboText.SelectedIndex = "001" Then
       If OBJTMS_PART.cboText.SelectedIndex = 0 Then
         objTEAM.cboText.DataSource = Nothing
@@ -301,12 +301,6 @@ Partial Public Class P_RPT_REALSTOCK_NEW
       Else
         KEY_COUNT_TEAM()
       End If
-    End If
-
-    If objPART.cboText.SelectedIndex = 0 Then
-      objTEAM.cboText.DataSource = Nothing
-    Else
-      KEY_COUNT_TEAM()
     End If
   End Sub
 
