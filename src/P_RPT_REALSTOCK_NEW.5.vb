@@ -376,7 +376,7 @@ Partial Public Class P_RPT_REALSTOCK_NEW
                     ' Negative numbers show red and other numbers black. An empty non-numeric cell
                     ' gets a single space.
                     If IsNumeric(getData(vS1, COLPOINT1, ROWPOINT1)) Or Mid(getData(vS1, COLPOINT1, ROWPOINT1), 1, 1) = "^" Then
-                        If CDbl(getData(vS1, COLPOINT1, ROWPOINT1)) < 0 Then
+                        If IsNumeric(getData(vS1, COLPOINT1, ROWPOINT1)) AndAlso CDbl(getData(vS1, COLPOINT1, ROWPOINT1)) < 0 Then
                             vS1.ActiveSheet.Cells(ROWPOINT1, COLPOINT1).ForeColor = Color.Red
                         Else
                             vS1.ActiveSheet.Cells(ROWPOINT1, COLPOINT1).ForeColor = Color.Black
@@ -608,7 +608,7 @@ Partial Public Class P_RPT_REALSTOCK_NEW
                 If TFLAG Mod 2 = 0 Then
                     HEIGHTCHK = " "
                     For I_TC = OROW To COLPOINT1 - 1
-                        Call setData(vS1, 0, I_TC, getData(vS1, 0, I_TC) & HEIGHTCHK)
+                        Call setData(vS1, 1, I_TC, getData(vS1, 1, I_TC) & HEIGHTCHK)
                     Next
                 Else
                     For I_TC = OROW To COLPOINT1 - 1
@@ -640,7 +640,12 @@ Partial Public Class P_RPT_REALSTOCK_NEW
 
             Return True
         Catch ex As Exception
+            Me.ProgressBar1.Visible = False
+            Me.PanelP11.Visible = False
+            vS1.ResumeLayout(True)
             vS1.Enabled = True
+            vS1.Visible = True
+            SPR_END(vS1)
             Call MsgLogBox(ex)
             Return False
         End Try
