@@ -407,9 +407,9 @@ Partial Public Class P_RPT_REALSTOCK_NEW
 
         ElseIf objLOC.cboText.SelectedIndex = "013" Then
 
-            ' For this location the person name is put in twice, once before the department text
-            ' and again after the style text.
-            xTITLE = IIf(objPERSON.Data <> "", " " & objPERSON.Data, "") & " 검사부 QC대기검사" & IIf(Trim(OBJBUSEO.Data) <> "", " " & Trim(OBJBUSEO.Data), " " & BU_STR) & IIf(Trim(objTEAM_combo.SelectedItem) = "전체" Or Trim(objTEAM_combo.SelectedItem) = "", "", " " & Trim(objTEAM_combo.SelectedItem)) & IIf(Trim(OBJSALESDIVISION_COMBO.SelectedItem) = "전체" Or Trim(OBJSALESDIVISION_COMBO.SelectedItem) = "", "", " " & Trim(OBJSALESDIVISION_COMBO.SelectedItem)) & IIf(Trim(objSTNO.Data) <> "", Trim(objSTNO.Data), "") & IIf(objPERSON.Data <> "", " " & objPERSON.Data, "") & " " & xSTRING & " 실물재고" & " 전체체크"
+            ' For this location the person name is put in once, after the style text, as in the
+            ' other locations.
+            xTITLE = " 검사부 QC대기검사" & IIf(Trim(OBJBUSEO.Data) <> "", " " & Trim(OBJBUSEO.Data), " " & BU_STR) & IIf(Trim(objTEAM_combo.SelectedItem) = "전체" Or Trim(objTEAM_combo.SelectedItem) = "", "", " " & Trim(objTEAM_combo.SelectedItem)) & IIf(Trim(OBJSALESDIVISION_COMBO.SelectedItem) = "전체" Or Trim(OBJSALESDIVISION_COMBO.SelectedItem) = "", "", " " & Trim(OBJSALESDIVISION_COMBO.SelectedItem)) & IIf(Trim(objSTNO.Data) <> "", Trim(objSTNO.Data), "") & IIf(objPERSON.Data <> "", " " & objPERSON.Data, "") & " " & xSTRING & " 실물재고" & " 전체체크"
 
             If InStr(Me.Text, "공정") >= 1 Then
                 MCOL = 2
