@@ -306,7 +306,7 @@ Partial Public Class P_RPT_REALSTOCK_NEW
                     Dim COUNT1 As Integer = 1
                     ' COUNT1 counts rows in table order, with the added row last, starting from 1.
                     For Each ROW In DS01.Tables(0).Rows
-                        If ROW("K7171_KCODE") = KCODE Then
+                        If Not IsDBNull(ROW("K7171_KCODE")) AndAlso ROW("K7171_KCODE") = KCODE Then
                             objLOC.cboText.SelectedIndex = COUNT1
                             Exit For
                         End If
