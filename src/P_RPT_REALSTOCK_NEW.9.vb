@@ -36,7 +36,7 @@ Partial Public Class P_RPT_REALSTOCK_NEW
 
                 .FirstPageNumber = 1
                
-                .PrintType = FarPoint.Win.Spread.PrintType.CurrentPage
+                .PrintType = FarPoint.Win.Spread.PrintType.All
                 .PageOrder = PrintPageOrder.OverThenDown
 
                 .BestFitCols = False
