@@ -81,7 +81,7 @@ Partial Class P_RPT_SALES_BUYING
                 objGUBUN5.SelectIndex = 13
             ElseIf InStr(Me.Text, "처리") <> 0 Then
                 objGUBUN5.SelectIndex = 12
-            ElseIf InStr(Me.Text, "생산") <> 0 Then
+            ElseIf InStr(Me.Text.Replace("생산부", "").Replace("생산팀", ""), "생산") <> 0 Then
                 objGUBUN5.SelectIndex = 4
             ElseIf InStr(Me.Text, "출고") <> 0 Then
                 objGUBUN5.SelectIndex = 5
@@ -226,7 +226,7 @@ Partial Class P_RPT_SALES_BUYING
     ''' <summary>
     ''' The same handler serves several fields, and sender decides which lookup runs.
     ''' </summary>
-    Private Sub OBJbtn_txtTextKeyDown(sender As Object, e As System.EventArgs) Handles objGCODE.txtTextKeyDown, objSTYLE.txtTextKeyDown, objOGcode.txtTextKeyDown, objBUYER.txtTextKeyDown, objPROCESSING.txtTextKeyDown, objPERSON.txtTextKeyDown
+    Private Sub OBJbtn_txtTextKeyDown(sender As Object, e As System.EventArgs) Handles objGCODE.txtTextKeyDown, objSTYLE.txtTextKeyDown, objOGcode.txtTextKeyDown, objBUYER.txtTextKeyDown, objPROCESSING.txtTextKeyDown, objPERSON.txtTextKeyDown, objOUTGCODE.txtTextKeyDown
         If sender.Equals(objGCODE.txtText) Then
             If OBJ_GCODE(objGCODE, Windows.Forms.Keys.F1, "A", "SELL") = True Then
                 objDEPT.cboText.DataSource = Nothing
