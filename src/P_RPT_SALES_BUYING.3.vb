@@ -1123,8 +1123,9 @@ Partial Public Class P_RPT_SALES_BUYING
                 Return True
             End If
         Catch ex As Exception
-            ' Any exception is logged and returns False. The grid then keeps the hidden,
-            ' layout-suspended state set before the fill.
+            ' Any exception is logged and returns False. The progress panel is hidden and
+            ' the grid is shown again with its layout resumed.
+            Me.ProgressBar1.Visible = False : Me.PanelP11.Visible = False : vS1.ResumeLayout(True) : vS1.Enabled = True : vS1.Visible = True : Call M_SPREAD.SPR_END(vS1)
             Call M_CTR.MsgLogBox(ex) : Return False
         End Try
     End Function
