@@ -47,7 +47,7 @@ Partial Public Class P_RPT_SALES_BUYING
                     Exit For
                 End If
             Next
-            If Trim(M_SPREAD.getData(vS1, i, J)) <> "" Then Exit For
+            If mExcelRow <> 0 Then Exit For
         Next
         ' Sample is added before main work, so with both boxes ticked the title begins "샘플.본작업".
         If objPSEL(1) = True Then
@@ -422,7 +422,7 @@ Partial Public Class P_RPT_SALES_BUYING
         vS1.Sheets(vS1.ActiveSheetIndex).AddSpanCell(6, 0, 1, 5)
         vS1.Sheets(vS1.ActiveSheetIndex).AddSpanCell(7, 0, 1, 5)
 
-        vS1.Sheets(vS1.ActiveSheetIndex).AddSpanCell(7, 0, 1, 2)
+        vS1.Sheets(vS1.ActiveSheetIndex).AddSpanCell(7, 0, 1, 5)
         vS1.Sheets(vS1.ActiveSheetIndex).AddSpanCell(8, 0, 1, 2)
         vS1.Sheets(vS1.ActiveSheetIndex).AddSpanCell(9, 0, 1, 2)
         vS1.Sheets(vS1.ActiveSheetIndex).AddSpanCell(10, 0, 1, 2)
