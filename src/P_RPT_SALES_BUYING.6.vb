@@ -52,6 +52,9 @@ Partial Public Class P_RPT_SALES_BUYING
                 objPART.cboText.DisplayMember = "PART_NAME"
                 objPART.cboText.ValueMember = "PART_CODE"
                 objPART.cboText.SelectedIndex = 0
+            Else
+                objPART.cboText.DataSource = Nothing
+                objTEAM.cboText.DataSource = Nothing
             End If
 
 
@@ -178,7 +181,7 @@ Partial Public Class P_RPT_SALES_BUYING
             'XML Load
             If System.IO.Directory.Exists(System.Windows.Forms.Application.StartupPath & "\REPORT_XML\") = True Then
                 FPATH = Application.StartupPath & "\REPORT_XML\" & xREPORT_NAME
-                If FPATH = "" Then
+                If xREPORT_NAME = "" Then
                     MsgBox("레포트가 없습니다.  확인 바랍니다.")
                     Exit Sub
 
@@ -209,12 +212,14 @@ Partial Public Class P_RPT_SALES_BUYING
         End If
 
         vS1.Sheets(vS1.ActiveSheetIndex).Cells(0, 0, 10, 0).Font = New System.Drawing.Font("굴림", 4)
-        CType(vS1.ActiveSheet.GetShape("rectangle1"),
-              FarPoint.Win.Spread.DrawingSpace.PSObject).Width = 276
-        CType(vS1.ActiveSheet.GetShape("rectangle1"),
-              FarPoint.Win.Spread.DrawingSpace.PSObject).Height = 63
-        CType(vS1.ActiveSheet.GetShape("rectangle1"),
-              FarPoint.Win.Spread.DrawingSpace.PSObject).Location = New Point(851, 26)
+        If Not IsNothing(vS1.ActiveSheet.GetShape("rectangle1")) Then
+            CType(vS1.ActiveSheet.GetShape("rectangle1"),
+                  FarPoint.Win.Spread.DrawingSpace.PSObject).Width = 276
+            CType(vS1.ActiveSheet.GetShape("rectangle1"),
+                  FarPoint.Win.Spread.DrawingSpace.PSObject).Height = 63
+            CType(vS1.ActiveSheet.GetShape("rectangle1"),
+                  FarPoint.Win.Spread.DrawingSpace.PSObject).Location = New Point(851, 26)
+        End If
     End Sub
 #End Region
 
