@@ -367,6 +367,11 @@ Public Class P_RPT_STOCK_DIFFERENCE
             End If
 
         Catch ex As Exception
+            Me.Cursor = Cursors.Arrow
+            ProgressBar1.Visible = False : PanelP11.Visible = False
+            vS1.ResumeLayout(True)
+            vS1.Enabled = True
+            vS1.Visible = True
             MsgLogBox(ex)
             Return False
         End Try
@@ -665,7 +670,7 @@ Public Class P_RPT_STOCK_DIFFERENCE
             With pi
                 .ZoomFactor = 1.0F
                 .FirstPageNumber = 1
-                .PrintType = FarPoint.Win.Spread.PrintType.CurrentPage
+                .PrintType = FarPoint.Win.Spread.PrintType.All
                 .PageOrder = FarPoint.Win.Spread.PrintPageOrder.OverThenDown
                 .BestFitCols = False
                 .BestFitRows = False
@@ -713,7 +718,7 @@ Public Class P_RPT_STOCK_DIFFERENCE
 
 
         Catch ex As Exception
-
+            MsgLogBox(ex)
         End Try
     End Sub
     '========================================================================================================================================================================================================================
