@@ -161,7 +161,9 @@ Public Property SelectIndex() As Integer
             ' controls down. The loop runs once per original control, so btnTitle stays at index
             ' 0.
             If tlpMain.Controls(Idx2).GetType.Name.ToString = "RadioButtonP1" Then
+                Dim rCtrl As Windows.Forms.Control = tlpMain.Controls(Idx2)
                 tlpMain.Controls.RemoveAt(Idx2)
+                rCtrl.Dispose()
                 Count -= 1
             Else Idx2 += 1
             End If
@@ -182,7 +184,7 @@ Public Property SelectIndex() As Integer
             ' Controls.Item(Idx + 1) assumes btnTitle is at index 0 and the radio buttons follow
             ' in order. Data calls RemoveAll first to make that hold.
             AddHandler tlpMain.Controls.Item(Idx + 1).KeyDown, AddressOf rdoMain_Keydown
-            AddHandler tlpMain.Controls.Item(Idx + 1).Click, AddressOf rdoMain_CLICK
+            AddHandler tlpMain.Controls.Item(Idx + 1).Click, AddressOf rdoMain_ClickRelay
 
 
             ' The panel starts with two columns, title and first choice, so only later items add a
@@ -272,8 +274,14 @@ Public Property SelectIndex() As Integer
 
     Public Overridable Sub rdoMain_Keydown(ByVal sender As Object, ByVal e As KeyEventArgs)
 
-        M_CTR.SendTab(e.KeyCode)
+        If m_SendTab Then M_CTR.SendTab(e.KeyCode)
 
+    End Sub
+
+    Private Sub rdoMain_ClickRelay(ByVal sender As Object, ByVal e As EventArgs)
+        Dim mArgs As MouseEventArgs = TryCast(e, MouseEventArgs)
+        If mArgs Is Nothing Then mArgs = New MouseEventArgs(MouseButtons.None, 0, 0, 0, 0)
+        rdoMain_CLICK(sender, mArgs)
     End Sub
 
     Public Overridable Sub rdoMain_CLICK(ByVal sender As Object, ByVal e As MouseEventArgs)
