@@ -211,19 +211,23 @@ Module TCF011
             D_TCF011.CLASS_CODE = ""
             D_TCF011.CLASS_NAME = ""
             D_TCF011.CLASS_NAME1 = ""
+            D_TCF011.INS_DATE = ""
+            D_TCF011.INS_SCODE = ""
+            D_TCF011.UP_DATE = ""
+            D_TCF011.UP_SCODE = ""
 
         Catch Ex As Exception
             MsgBox(Ex.Message,, "CLEAR_TCF011")
         End Try
     End Sub
 
-    Private Sub NULL_ZERO(ByVal xTCF011 As TCF011_AREA)
+    Private Sub NULL_ZERO(ByRef xTCF011 As TCF011_AREA)
         Try
-            xTCF011.UPMUGU_CODE = ("" = Trim(xTCF011.UPMUGU_CODE))
-            xTCF011.BULRU_CODE = ("" = Trim(xTCF011.BULRU_CODE))
-            xTCF011.CLASS_CODE = ("" = Trim(xTCF011.CLASS_CODE))
-            xTCF011.CLASS_NAME = ("" = Trim(xTCF011.CLASS_NAME))
-            xTCF011.CLASS_NAME1 = ("" = Trim(xTCF011.CLASS_NAME1))
+            xTCF011.UPMUGU_CODE = Trim(xTCF011.UPMUGU_CODE)
+            xTCF011.BULRU_CODE = Trim(xTCF011.BULRU_CODE)
+            xTCF011.CLASS_CODE = Trim(xTCF011.CLASS_CODE)
+            xTCF011.CLASS_NAME = Trim(xTCF011.CLASS_NAME)
+            xTCF011.CLASS_NAME1 = Trim(xTCF011.CLASS_NAME1)
 
             If ("" = Trim(xTCF011.UPMUGU_CODE)) Then xTCF011.UPMUGU_CODE = Space(1)
             If ("" = Trim(xTCF011.BULRU_CODE)) Then xTCF011.BULRU_CODE = Space(1)
