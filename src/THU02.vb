@@ -245,6 +245,10 @@ Module THU02
             D_THU02.BUSEO_OWNER = ""
             D_THU02.USE_GUBN = ""
             D_THU02.FT_CODE = ""
+            D_THU02.INS_SCODE = ""
+            D_THU02.INS_DATE = ""
+            D_THU02.UP_SCODE = ""
+            D_THU02.UP_DATE = ""
 
         Catch ex As Exception
             MsgBox(ex.Message, , "CLEAR_THU02")
@@ -254,16 +258,16 @@ Module THU02
     Private Sub NULL_ZERO(ByVal xTHU02 As THU02_AREA)
         Try
 
-            xTHU02.BUSEO_UPMUGU = "" = Trim(xTHU02.BUSEO_UPMUGU)
-            xTHU02.BUSEO_BULRU = "" = Trim(xTHU02.BUSEO_BULRU)
-            xTHU02.BUSEO_CODE = "" = Trim(xTHU02.BUSEO_CODE)
-            xTHU02.TEAM_CODE = "" = Trim(xTHU02.TEAM_CODE)
-            xTHU02.TEAM_NAME = "" = Trim(xTHU02.TEAM_NAME)
-            xTHU02.BUSEO_LEVEL = "" = Trim(xTHU02.BUSEO_LEVEL)
-            xTHU02.SEBU_GU = "" = Trim(xTHU02.SEBU_GU)
-            xTHU02.BUSEO_OWNER = "" = Trim(xTHU02.BUSEO_OWNER)
-            xTHU02.USE_GUBN = "" = Trim(xTHU02.USE_GUBN)
-            xTHU02.FT_CODE = "" = Trim(xTHU02.FT_CODE)
+            xTHU02.BUSEO_UPMUGU = Trim(xTHU02.BUSEO_UPMUGU)
+            xTHU02.BUSEO_BULRU = Trim(xTHU02.BUSEO_BULRU)
+            xTHU02.BUSEO_CODE = Trim(xTHU02.BUSEO_CODE)
+            xTHU02.TEAM_CODE = Trim(xTHU02.TEAM_CODE)
+            xTHU02.TEAM_NAME = Trim(xTHU02.TEAM_NAME)
+            xTHU02.BUSEO_LEVEL = Trim(xTHU02.BUSEO_LEVEL)
+            xTHU02.SEBU_GU = Trim(xTHU02.SEBU_GU)
+            xTHU02.BUSEO_OWNER = Trim(xTHU02.BUSEO_OWNER)
+            xTHU02.USE_GUBN = Trim(xTHU02.USE_GUBN)
+            xTHU02.FT_CODE = Trim(xTHU02.FT_CODE)
             With xTHU02
 
                 If Trim(.BUSEO_UPMUGU) = "" Then
