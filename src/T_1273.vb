@@ -201,7 +201,7 @@ Module T_1273
             Return (True)
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.OkOnly, "INSERT_CALDANOR1273")
-            Return (True)
+            Return (False)
         End Try
 
     End Function
@@ -281,7 +281,7 @@ Module T_1273
             Return (True)
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.OkOnly, "UPDATE_CALDANOR1273")
-            Return (True)
+            Return (False)
         End Try
 
     End Function
@@ -311,7 +311,7 @@ Module T_1273
             Return (True)
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.OkOnly, "DELETE_CALDANOR1273")
-            Return (True)
+            Return (False)
         End Try
 
     End Function
@@ -363,7 +363,7 @@ Module T_1273
             x1273.JDATE = Trim(x1273.JDATE)
             x1273.JSEQ = Trim(x1273.JSEQ)
             x1273.JCODE = Trim(x1273.JCODE)
-            x1273.OGCODE = Trim(x1273.IGCODE)
+            x1273.IGCODE = Trim(x1273.IGCODE)
             x1273.OGCODE = Trim(x1273.OGCODE)
             x1273.JCHCD = Trim(x1273.JCHCD)
             x1273.EXCHANGE = Trim(x1273.EXCHANGE)
@@ -371,9 +371,9 @@ Module T_1273
             x1273.PRI = Trim(CStr(x1273.PRI))
             x1273.AMT = Trim(CStr(x1273.AMT))
             x1273.VAT = Trim(CStr(x1273.VAT))
-            x1273.PRI = Trim(CStr(x1273.VNDPRI))
-            x1273.AMT = Trim(CStr(x1273.VNDAMT))
-            x1273.VAT = Trim(CStr(x1273.VNDVAT))
+            x1273.VNDPRI = Trim(CStr(x1273.VNDPRI))
+            x1273.VNDAMT = Trim(CStr(x1273.VNDAMT))
+            x1273.VNDVAT = Trim(CStr(x1273.VNDVAT))
             x1273.SECD = Trim(x1273.SECD)
             x1273.GCHK = Trim(x1273.GCHK)
             x1273.REMK = Trim(x1273.REMK)
@@ -579,6 +579,7 @@ Module T_1273
     '=========================================================================================================
     Public Sub KEY_COUNT_CALDANOR1273(ByVal JDATE As String)
 
+        Dim DR As SqlClient.SqlDataReader = Nothing
         Try
             ' The number is only read here, not reserved. Two callers asking for the same date
             ' before either inserts receive the same JSEQ. READ UNCOMMITTED also counts other
@@ -594,7 +595,6 @@ Module T_1273
             Dim CMD As New SqlClient.SqlCommand(M_L_VAR.SQL, cn)
             ' A Nothing date is sent as an empty string.
             CMD.Parameters.AddWithValue("@JDATE", If(JDATE, ""))
-            Dim DR As SqlClient.SqlDataReader
             DR = CMD.ExecuteReader
             If DR.HasRows Then
                 DR.Read()
@@ -608,6 +608,7 @@ Module T_1273
             ' The reader is closed before leaving, so cn is free for the next command.
             DR.Close()
         Catch ex As Exception
+            If DR IsNot Nothing AndAlso Not DR.IsClosed Then DR.Close()
             MsgBox(ex.Message, MsgBoxStyle.OkOnly, "KEY_COUNT_CALDANOR1273")
             ' "000" is the value callers see when the next number could not be read. The error has
             ' already been shown to the user.
