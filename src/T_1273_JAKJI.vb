@@ -213,7 +213,7 @@ Module T_1273_JAKJI
             INSERT_CALDANOR1273_JAKJI = IIf(Cmd.ExecuteNonQuery = 0, False, True)
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.OkOnly, "INSERT_CALDANOR1273_JAKJI")
-            INSERT_CALDANOR1273_JAKJI = True
+            INSERT_CALDANOR1273_JAKJI = False
         End Try
     End Function
     Public Function UPDATE_CALDANOR1273_JAKJI(ByVal Z1273_JAKJI As T1273_JAKJI_AREA) As Boolean
@@ -287,7 +287,7 @@ Module T_1273_JAKJI
             UPDATE_CALDANOR1273_JAKJI = IIf(Cmd.ExecuteNonQuery = 0, False, True)
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.OkOnly, "UPDATE_CALDANOR1273_JAKJI")
-            UPDATE_CALDANOR1273_JAKJI = True
+            UPDATE_CALDANOR1273_JAKJI = False
         End Try
     End Function
     ''' <summary>
@@ -308,7 +308,7 @@ Module T_1273_JAKJI
             DELETE_CALDANOR1273_JAKJI = IIf(Cmd.ExecuteNonQuery = 0, False, True)
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.OkOnly, "DELETE_CALDANOR1273_JAKJI")
-            DELETE_CALDANOR1273_JAKJI = True
+            DELETE_CALDANOR1273_JAKJI = False
         End Try
     End Function
     ''' <summary>
@@ -351,7 +351,7 @@ Module T_1273_JAKJI
     ''' Trims each text field of x1273 and puts a single space where one is empty. Trim of Nothing
     ''' gives "", so Nothing is caught by the same test.
     ''' </summary>
-    Private Sub NULL_ZERO(ByVal x1273 As T1273_JAKJI_AREA)
+    Private Sub NULL_ZERO(ByRef x1273 As T1273_JAKJI_AREA)
         Try
             x1273.JDATE = Trim(x1273.JDATE)
             x1273.JSEQ = Trim(x1273.JSEQ)
@@ -364,9 +364,9 @@ Module T_1273_JAKJI
             x1273.PRI = Trim(CStr(x1273.PRI)) '단가
             x1273.AMT = Trim(CStr(x1273.AMT)) '금액
             x1273.VAT = Trim(CStr(x1273.VAT)) '부가세
-            x1273.PRI = Trim(CStr(x1273.VNDPRI)) '단가
-            x1273.AMT = Trim(CStr(x1273.VNDAMT)) '금액
-            x1273.VAT = Trim(CStr(x1273.VNDVAT)) '부가세
+            x1273.VNDPRI = Trim(CStr(x1273.VNDPRI)) '단가
+            x1273.VNDAMT = Trim(CStr(x1273.VNDAMT)) '금액
+            x1273.VNDVAT = Trim(CStr(x1273.VNDVAT)) '부가세
             x1273.SECD = Trim(x1273.SECD)
             x1273.GCHK = Trim(x1273.GCHK)
             x1273.REMK = Trim(x1273.REMK)
@@ -515,8 +515,8 @@ Module T_1273_JAKJI
     ''' other fields of the record are left as they are.
     ''' </summary>
     Public Sub KEY_COUNT_CALDANOR1273_JAKJI(JDATE As String)
+        Dim MyReader As SqlClient.SqlDataReader = Nothing
         Try
-            Dim MyReader As SqlClient.SqlDataReader
             ' SET TRANSACTION ISOLATION LEVEL lasts for the whole session, so later commands on cn
             ' also read uncommitted data until another level is set. The number worked out here is
             ' only read, not reserved. Two callers for the same date can get the same JSEQ before
@@ -542,6 +542,7 @@ Module T_1273_JAKJI
             End If
             MyReader.Close()
         Catch ex As Exception
+            If MyReader IsNot Nothing AndAlso Not MyReader.IsClosed Then MyReader.Close()
             MsgBox(ex.Message, MsgBoxStyle.OkOnly, "KEY_COUNT_CALDANOR1273_JAKJI")
             ' With ordinary non-negative sequences a successful read yields at least 001, so
             ' callers can tell this failure value apart.
