@@ -90,7 +90,7 @@ Module T_1280
             INSERT_CALDANOR1280 = sc.ExecuteNonQuery
         Catch ex As Exception
             MsgBox(ex.Message, , "INSERT_CALDANOR1280")
-            INSERT_CALDANOR1280 = True
+            INSERT_CALDANOR1280 = False
         End Try
     End Function
 
@@ -115,7 +115,7 @@ Module T_1280
             UPDATE_CALDANOR1280 = sc.ExecuteNonQuery
         Catch ex As Exception
             MsgBox(ex.Message, , "UPDATE_CALDANOR1280")
-            UPDATE_CALDANOR1280 = True
+            UPDATE_CALDANOR1280 = False
         End Try
     End Function
 
@@ -142,7 +142,7 @@ Module T_1280
             DELETE_CALDANOR1280 = sc.ExecuteNonQuery()
         Catch ex As Exception
             MsgBox(ex.Message, , "DELETE_CALDANOR1280")
-            DELETE_CALDANOR1280 = True
+            DELETE_CALDANOR1280 = False
         End Try
     End Function
 
