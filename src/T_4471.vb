@@ -62,6 +62,7 @@ Module T_4471
     End Structure
 
     Public D_4471 As T_4471_AREA
+    Private MOVE_4471_FAILED As Boolean
 
     Public Function SEARCH_4471(ByVal KSEL As String, ByVal KCODE As String) As Boolean
         Try
@@ -81,6 +82,10 @@ Module T_4471
             DR.Read()
             MOVE_4471(DR)
             DR.Close()
+            If MOVE_4471_FAILED Then
+                CLEAR_4471()
+                Return False
+            End If
             Return True
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.OkOnly, "SEARCH_4471")
@@ -106,6 +111,10 @@ Module T_4471
             DR.Read()
             MOVE_4471(DR)
             DR.Close()
+            If MOVE_4471_FAILED Then
+                CLEAR_4471()
+                Return False
+            End If
             Return True
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.OkOnly, "SEARCH_4471")
@@ -281,7 +290,7 @@ Module T_4471
         End Try
     End Sub
 
-    Private Sub NULL_ZERO(ByVal x4471 As T_4471_AREA)
+    Private Sub NULL_ZERO(ByRef x4471 As T_4471_AREA)
         Try
             x4471.K4471_SEL = Trim(x4471.K4471_SEL)
             x4471.K4471_CODE = Trim(x4471.K4471_CODE)
@@ -327,6 +336,7 @@ Module T_4471
     End Sub
 
     Public Sub MOVE_4471(ByVal dr4471 As SqlClient.SqlDataReader)
+        MOVE_4471_FAILED = False
         Try
             Call CLEAR_4471()
             If Not IsDBNull(dr4471.Item("K4471_SEL")) Then D_4471.K4471_SEL = Trim(CStr(dr4471.Item("K4471_SEL")))
@@ -349,6 +359,7 @@ Module T_4471
             If Not IsDBNull(dr4471.Item("K4471_TNAME")) Then D_4471.K4471_TNAME = Trim(CStr(dr4471.Item("K4471_TNAME")))
             If Not IsDBNull(dr4471.Item("K4471_TBNO")) Then D_4471.K4471_TBNO = Trim(CStr(dr4471.Item("K4471_TBNO")))
         Catch ex As Exception
+            MOVE_4471_FAILED = True
             MsgBox(ex.Message)
         End Try
     End Sub
