@@ -103,7 +103,7 @@ Module T_9955
 
         Catch ex As Exception
             MsgBox(ex.Message, , "INSERT_CALDANOR9955")
-            Return True
+            Return False
         End Try
     End Function
 
@@ -144,7 +144,7 @@ Module T_9955
             Return cmd.ExecuteNonQuery
         Catch ex As Exception
             MsgBox(ex.Message, , "UPDATE_CALDANOR9955")
-            Return True
+            Return False
         End Try
     End Function
 
@@ -162,7 +162,7 @@ Module T_9955
             Return cmd.ExecuteNonQuery
         Catch ex As Exception
             MsgBox(ex.Message, , "DELETE_CALDANOR9955")
-            Return True
+            Return False
         End Try
     End Function
 
