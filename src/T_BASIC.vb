@@ -36,8 +36,7 @@ Module T_BASIC
             cmd.Parameters.AddWithValue("@KSEL", If(KSEL, ""))
             cmd.Parameters.AddWithValue("@KCODE", If(KCODE, ""))
             'DataReader
-            Dim dr As SqlDataReader
-            dr = cmd.ExecuteReader()
+            Using dr As SqlDataReader = cmd.ExecuteReader()
 
             If dr.HasRows = False Then
                 Call CLEAR_BASIC()
@@ -51,6 +50,7 @@ Module T_BASIC
             dr.Close()
 
             Return True
+            End Using
         Catch ex As Exception
             MsgBox(ex.Message, 0, "SEARCH_BASIC")
             Return False
@@ -463,7 +463,7 @@ Module T_BASIC
             Return cnMax.ExecuteScalar()
         Catch ex As Exception
             MsgBox(ex.Message, 0, "MAX_BASIC")
-            Return "0"
+            Throw
         End Try
     End Function
 
