@@ -208,7 +208,7 @@ Module T_BUYER
 		End Try
 	End Sub
 	
-	Private Sub NULL_ZERO(ByVal xBUYER As T_BUYER_AREA)	
+	Private Sub NULL_ZERO(ByRef xBUYER As T_BUYER_AREA)	
 		Try
 			xBUYER.SJCODE = Trim(xBUYER.SJCODE)
 			xBUYER.BUYER = Trim(xBUYER.BUYER)
