@@ -213,7 +213,7 @@ Module T_BUYERBOM
         End Try
     End Sub
 
-    Private Sub NULL_ZERO(ByVal xBUYERBOM As T_BUYERBOM_AREA)
+    Private Sub NULL_ZERO(ByRef xBUYERBOM As T_BUYERBOM_AREA)
         Try
             xBUYERBOM.SJCODE = Trim(xBUYERBOM.SJCODE)
             xBUYERBOM.BUYER = Trim(xBUYERBOM.BUYER)
