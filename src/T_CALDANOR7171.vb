@@ -81,8 +81,8 @@ Module T_CALDANOR7171
                                    ByVal KCODE As String) As Boolean
         Try
             Dim SQL As String = " SELECT * FROM T_CALDANOR7171 "
-            SQL = SQL & "   WHERE KSEL		 = '" & QuoteText(KSEL) & "' "
-            SQL = SQL & "   AND KCODE		 = '" & QuoteText(KCODE) & "' "
+            SQL = SQL & "   WHERE K7171_KSEL		 = '" & QuoteText(KSEL) & "' "
+            SQL = SQL & "   AND K7171_KCODE		 = '" & QuoteText(KCODE) & "' "
 
             Dim SQLCMD As New SqlClient.SqlCommand(SQL, cn)
             Dim SQLREADER As SqlClient.SqlDataReader = SQLCMD.ExecuteReader
@@ -376,8 +376,8 @@ Module T_CALDANOR7171
         Try
 
             Dim SQL As String = " DELETE FROM T_CALDANOR7171 "
-            SQL = SQL & "   WHERE KSEL		 = '" & QuoteText(zCALDANOR7171.K7171_KSEL) & "' "
-            SQL = SQL & "   AND KCODE		 = '" & QuoteText(zCALDANOR7171.K7171_KCODE) & "' "
+            SQL = SQL & "   WHERE K7171_KSEL		 = '" & QuoteText(zCALDANOR7171.K7171_KSEL) & "' "
+            SQL = SQL & "   AND K7171_KCODE		 = '" & QuoteText(zCALDANOR7171.K7171_KCODE) & "' "
 
             Dim SQLCMD As New SqlClient.SqlCommand(SQL, cn)
 
@@ -487,7 +487,7 @@ Module T_CALDANOR7171
         End Try
     End Sub
 
-    Private Sub NULL_ZERO(ByVal xCALDANOR7171 As T_CALDANOR7171_AREA)
+    Private Sub NULL_ZERO(ByRef xCALDANOR7171 As T_CALDANOR7171_AREA)
         Try
 
             xCALDANOR7171.K7171_KSEL = Trim(xCALDANOR7171.K7171_KSEL)
