@@ -92,6 +92,7 @@ Module T_CALDANOR9000
 
             Return True
         Catch ex As Exception
+            CLEAR_CALDANOR9000()
             MsgBox(ex.Message, , "SEARCH_CALDANOR9000")
             Return False
         End Try
@@ -364,7 +365,7 @@ Module T_CALDANOR9000
             MsgBox(ex.Message, , "CLEAR_CALDANOR9000")
         End Try
     End Sub
-    Private Sub NULL_ZERO(xCALDANOR9000 As T_CALDANOR9000_AREA)
+    Private Sub NULL_ZERO(ByRef xCALDANOR9000 As T_CALDANOR9000_AREA)
         Try
             xCALDANOR9000.STD_DATE = Trim(xCALDANOR9000.STD_DATE)
             xCALDANOR9000.K9000_LOC = Trim(xCALDANOR9000.K9000_LOC)
