@@ -155,7 +155,7 @@ Module T_CLAIM
             MsgBox(ex.Message, , "CLEAR_CLAIM")
         End Try
     End Sub
-    Private Sub NULL_ZERO(ByVal xCLAIM As T_CLAIM_AREA)
+    Private Sub NULL_ZERO(ByRef xCLAIM As T_CLAIM_AREA)
         Try
             xCLAIM.JDATE = Trim$(xCLAIM.JDATE)
             xCLAIM.POTCD = Trim$(xCLAIM.POTCD)
