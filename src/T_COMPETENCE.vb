@@ -253,7 +253,7 @@ Module T_COMPETENCE
             MsgBox(ex.Message, , "CLEAR_COMPETENCE")
         End Try
     End Sub
-    Private Sub NULL_ZERO(xCOMPETENCE As T_COMPETENCE_AREA)
+    Private Sub NULL_ZERO(ByRef xCOMPETENCE As T_COMPETENCE_AREA)
         Try
             xCOMPETENCE.SANO = Trim(xCOMPETENCE.SANO)
             xCOMPETENCE.ID = Trim(xCOMPETENCE.ID)
