@@ -491,7 +491,7 @@ Module T_CUSTOMER_TMS
         End Try
     End Sub
 
-    Private Sub NULL_ZERO(ByVal xCUSTOMER As T_CUSTOMER_TMS_AREA)
+    Private Sub NULL_ZERO(ByRef xCUSTOMER As T_CUSTOMER_TMS_AREA)
         Try
             xCUSTOMER.SJCODE = Trim(xCUSTOMER.SJCODE)
             xCUSTOMER.GCODE = Trim(xCUSTOMER.GCODE)
