@@ -121,6 +121,7 @@ Module T_DECISION
             SQL += "    REMK      = @REMK  "
 
             SQL += " WHERE SJCODE		 = @SJCODE "
+            SQL += "   AND SANO		 = @SANO "
             SQL += "   AND DCODE		 = @DCODE "
 
             Dim cmdDECISION As New SqlClient.SqlCommand(SQL, cn)
@@ -128,6 +129,7 @@ Module T_DECISION
             cmdDECISION.Parameters.AddWithValue("@XCHK", If(zDECISION.XCHK, ""))
             cmdDECISION.Parameters.AddWithValue("@REMK", If(zDECISION.REMK, ""))
             cmdDECISION.Parameters.AddWithValue("@SJCODE", If(zDECISION.SJCODE, ""))
+            cmdDECISION.Parameters.AddWithValue("@SANO", If(zDECISION.SANO, ""))
             cmdDECISION.Parameters.AddWithValue("@DCODE", If(zDECISION.DCODE, ""))
 
             Return cmdDECISION.ExecuteNonQuery
