@@ -246,7 +246,7 @@ Module T_DECISIONBOM
 
     End Sub
 
-    Private Sub NULL_ZERO(ByVal xDECISIONBOM As T_DECISIONBOM_AREA)
+    Private Sub NULL_ZERO(ByRef xDECISIONBOM As T_DECISIONBOM_AREA)
 
         Try
 
