@@ -42,6 +42,7 @@ Module T_FABRIC
   End Structure
 
   Public D_FABRIC As T_FABRIC_AREA
+  Private MOVE_FABRIC_OK As Boolean
 #End Region
 
 #Region "Data Base Control"
@@ -62,7 +63,7 @@ Module T_FABRIC
         R_READER.Read()
         MOVE_FABRIC(R_READER)
         R_READER.Close()
-        SEARCH_FABRIC = True
+        SEARCH_FABRIC = MOVE_FABRIC_OK
       End If
     Catch ex As Exception
       MsgBox(ex.Message, MsgBoxStyle.OkOnly, "SEARCH_FABRIC")
@@ -89,7 +90,7 @@ Module T_FABRIC
         R_READER.Read()
         MOVE_FABRIC(R_READER)
         R_READER.Close()
-        SEARCH_FABRIC = True
+        SEARCH_FABRIC = MOVE_FABRIC_OK
       End If
     Catch ex As Exception
       MsgBox(ex.Message, MsgBoxStyle.OkOnly, "SEARCH_FABRIC")
@@ -200,7 +201,7 @@ Module T_FABRIC
     End Try
   End Sub
 
-  Private Sub NULL_ZERO(ByVal xFABRIC As T_FABRIC_AREA)
+  Private Sub NULL_ZERO(ByRef xFABRIC As T_FABRIC_AREA)
     Try
       xFABRIC.FSEL = Trim(xFABRIC.FSEL)
       xFABRIC.FCODE = Trim(xFABRIC.FCODE)
@@ -286,6 +287,7 @@ Module T_FABRIC
   Public Sub MOVE_FABRIC(ByVal drFABRIC As SqlClient.SqlDataReader)
     Try
       CLEAR_FABRIC()
+      MOVE_FABRIC_OK = True
       If IsDBNull(drFABRIC.Item("K7111_FSEL")) = False Then D_FABRIC.FSEL = Trim(drFABRIC.Item("K7111_FSEL"))
       If IsDBNull(drFABRIC.Item("K7111_FCODE")) = False Then D_FABRIC.FCODE = Trim(drFABRIC.Item("K7111_FCODE"))
       If IsDBNull(drFABRIC.Item("K7111_DEV")) = False Then D_FABRIC.DEV = Trim(drFABRIC.Item("K7111_DEV"))
@@ -325,6 +327,8 @@ Module T_FABRIC
       If IsDBNull(drFABRIC.Item("K7111_MOUNQTY")) = False Then D_FABRIC.MOUNQTY = Trim(drFABRIC.Item("K7111_MOUNQTY"))
     Catch ex As Exception
       MsgBox(ex.Message)
+      CLEAR_FABRIC()
+      MOVE_FABRIC_OK = False
     End Try
   End Sub
 
