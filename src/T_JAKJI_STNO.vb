@@ -172,7 +172,7 @@ Module T_JAKJI_STNO
 
                             Else
                                 ' Same acceptance rule as the CALDANOR1146_B check above.
-                                SQL = " SELECT MAX(ISNULL(K5146_B_OUT_DATE,'')) MAX_5146_B_OUT_DATE,MIN(ISNULL(K5146_B_OUT_DATE,'')) MIN_5146_B_OUT_DATE "
+                                SQL = " SELECT ISNULL(MAX(K5146_B_OUT_DATE),'') MAX_5146_B_OUT_DATE,ISNULL(MIN(K5146_B_OUT_DATE),'') MIN_5146_B_OUT_DATE "
                                 SQL = SQL & "  FROM CALDANOR5146_B  "
                                 SQL = SQL & "  WHERE K5146_B_JAKJI = '" & qJAKJINO & "' "
                                 CMD = New SqlClient.SqlCommand(SQL, M_L_VAR.cn)
@@ -443,6 +443,7 @@ Module T_JAKJI_STNO
             Exit Function
         Catch ex As Exception
             ' Any database or conversion error is shown in a message box and reported as False.
+            If dr IsNot Nothing AndAlso Not dr.IsClosed Then dr.Close()
             MsgBox(ex.Message, MsgBoxStyle.OkOnly, "SEARCH_JAKJI_STNO")
             SEARCH_JAKJI_STNO = False
             Exit Function
@@ -557,7 +558,7 @@ Module T_JAKJI_STNO
             xJAKJI_STNO.CNAME = Trim(xJAKJI_STNO.CNAME)
             xJAKJI_STNO.YLOT = Trim(xJAKJI_STNO.YLOT)
             xJAKJI_STNO.FLOT = Trim(xJAKJI_STNO.FLOT)
-            xJAKJI_STNO.FBNO = Trim(xJAKJI_STNO.FLOT)
+            xJAKJI_STNO.FBNO = Trim(xJAKJI_STNO.FBNO)
             xJAKJI_STNO.CBNO = Trim(xJAKJI_STNO.CBNO)
             xJAKJI_STNO.JUL = Trim(xJAKJI_STNO.JUL)
             xJAKJI_STNO.KG = Trim(xJAKJI_STNO.KG)
