@@ -618,6 +618,9 @@ Module T_ORDER
             D_ORDER.UP_CODE = ""
             D_ORDER.UP_DATE = ""
             D_ORDER.SAMPLE_GU = ""
+            D_ORDER.DELI_1 = ""
+            D_ORDER.DELI_2 = ""
+            D_ORDER.DAY_QTY = 0
         Catch ex As Exception
             MsgBox(ex.Message, 0, "CLEAR_ORDER")
         End Try
