@@ -114,7 +114,7 @@ Module T_PERSON
         End Try
     End Sub
 
-    Private Sub NULL_ZERO(ByVal xPERSON As T_PERSON_AREA)
+    Private Sub NULL_ZERO(ByRef xPERSON As T_PERSON_AREA)
         Try
             xPERSON.SANO = Trim(xPERSON.SANO)
             xPERSON.SNAME = Trim(xPERSON.SNAME)
