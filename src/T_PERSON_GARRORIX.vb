@@ -37,7 +37,7 @@ Module T_PERSON_GARRORIX
             If POTCD <> "" Then
                 cmdT.Parameters.AddWithValue("@POTCD", POTCD)
             End If
-            Dim drPERSON_GARRORIX = cmdT.ExecuteReader()
+            Using drPERSON_GARRORIX = cmdT.ExecuteReader()
             If Not drPERSON_GARRORIX.HasRows Then
                 CLEAR_PERSON_GARRORIX()
                 drPERSON_GARRORIX.Close()
@@ -47,6 +47,7 @@ Module T_PERSON_GARRORIX
             MOVE_PERSON_GARRORIX(drPERSON_GARRORIX)
             drPERSON_GARRORIX.Close()
             Return True
+            End Using
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.OkOnly, "SEARCH_PERSON_GARRORIX")
             Return False
