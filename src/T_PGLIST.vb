@@ -232,7 +232,7 @@ Module T_PGLIST
     '****************************************************************************************
     '   Null -> Blank
     '****************************************************************************************
-    Private Sub NULL_ZERO(ByVal xPGLIST As T_PGLIST_AREA)
+    Private Sub NULL_ZERO(ByRef xPGLIST As T_PGLIST_AREA)
         Try
             xPGLIST.POTCD = Trim(xPGLIST.POTCD)
             xPGLIST.TEAM = Trim(xPGLIST.TEAM)
