@@ -308,7 +308,7 @@ As Boolean
     ''' Trims each field, then turns any empty result into one space. For example, "  " becomes ""
     ''' and then " ".
     ''' </summary>
-    Private Sub NULL_ZERO(ByVal xPO_IN As T_PO_IN_AREA)
+    Private Sub NULL_ZERO(ByRef xPO_IN As T_PO_IN_AREA)
         Try
             xPO_IN.IDATE = Trim(xPO_IN.IDATE)
             xPO_IN.SEQ = Trim(xPO_IN.SEQ)
@@ -680,7 +680,7 @@ As Boolean
             Return (tmp)
         Catch ex As Exception
             MsgBox(ex.Message)
-            Return (False)
+            Return (Nothing)
         End Try
     End Function
 
