@@ -230,7 +230,7 @@ Module T_PO_IN_F
         End Try
     End Sub
 
-    Private Sub NULL_ZERO(ByVal xPO_IN_F As T_PO_IN_F_AREA)
+    Private Sub NULL_ZERO(ByRef xPO_IN_F As T_PO_IN_F_AREA)
         Try
             '前後の空白を取る
             xPO_IN_F.IDATE = Trim(xPO_IN_F.IDATE)
