@@ -232,7 +232,7 @@ Module T_PO_IN_F_KNIT
         End Try
 
     End Sub
-    Private Sub NULL_ZERO(ByVal xPO_IN_F_KNIT As T_PO_IN_F_KNIT_AREA)
+    Private Sub NULL_ZERO(ByRef xPO_IN_F_KNIT As T_PO_IN_F_KNIT_AREA)
         Try
             xPO_IN_F_KNIT.IDATE = Trim(xPO_IN_F_KNIT.IDATE)
             xPO_IN_F_KNIT.SEQ = Trim(xPO_IN_F_KNIT.SEQ)
