@@ -283,7 +283,7 @@ Module T_PO_IN_KNIT
     ' </summary>
     ' <param name="xPO_IN_KNIT"></param>
     ' <remarks></remarks>
-    Private Sub NULL_ZERO(ByVal xPO_IN_KNIT As T_PO_IN_KNIT_AREA)
+    Private Sub NULL_ZERO(ByRef xPO_IN_KNIT As T_PO_IN_KNIT_AREA)
 
         Try
             xPO_IN_KNIT.IDATE = Trim(xPO_IN_KNIT.IDATE)
