@@ -367,7 +367,7 @@ Module T_PROFIT_LOSS
     '***  FUNCTION IS FOR TABLE DATA EDIT,VALIDITY CHECK
     '*************************************************************************************
 
-    Private Sub NULL_ZERO(ByVal xPROFIT_LOSS As T_PROFIT_LOSS_AREA)
+    Private Sub NULL_ZERO(ByRef xPROFIT_LOSS As T_PROFIT_LOSS_AREA)
         '************************************************************************
         '***  FILE명    :  NULL_ZERO
         '***  TABLE명   :  PROFIT_LOSS
