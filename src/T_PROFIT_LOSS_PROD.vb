@@ -346,7 +346,7 @@ Module T_PROFIT_LOSS_PROD
     ''' 스트럭쳐 값에 널 값이 들어왔을 경우 스페이스나 0으로 바꾸어준다.
     ''' </summary>
     ''' <param name="xPROFIT_LOSS_PROD"></param>
-    Private Sub NULL_ZERO(ByVal xPROFIT_LOSS_PROD As T_PROFIT_LOSS_PROD_AREA)
+    Private Sub NULL_ZERO(ByRef xPROFIT_LOSS_PROD As T_PROFIT_LOSS_PROD_AREA)
         Try
 
 
