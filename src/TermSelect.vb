@@ -29,7 +29,7 @@ Public Class TermSelect
     Private m_SendTab As Boolean = True
     Private m_CellBorderStyle As TableLayoutPanelCellBorderStyle = TableLayoutPanelCellBorderStyle.Single
     Private m_ButtonTitle As String
-    Private m_ButtonEnabled As Boolean = False
+    Private m_ButtonEnabled As Boolean = True
 
     <Description("[Enter] 시 다음 컨트롤로 이동 여부를 선택합니다."), DefaultValue(True)> _
     Public Property UseSendTab() As Boolean
@@ -126,8 +126,9 @@ Public Class TermSelect
     Private Sub btnTitle_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles btnTitle.Click
         ' The dialog is modal, so btnTitleClick is raised only after it closes. The dates reach it
         ' as strings converted by CStr.
-        Dim Qf As New Cal_DB(New C_Pipe(1), CStr(Me.dtpSDate.Value), CStr(Me.dtpEDate.Value))
-        Qf.ShowDialog()
+        Using Qf As New Cal_DB(New C_Pipe(1), CStr(Me.dtpSDate.Value), CStr(Me.dtpEDate.Value))
+            Qf.ShowDialog()
+        End Using
         RaiseEvent btnTitleClick(sender, e)
     End Sub
 
