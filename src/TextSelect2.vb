@@ -328,8 +328,8 @@ Public Class TextSelect2
                     txtText.AutoCompleteCustomSource.AddRange(s)
                 End If
             Else
-                ' The query runs against M_L_VAR.cn.
-                dbRs = M_G_DB.SqlDS(Me.SQL, M_L_VAR.cn)
+                ' The query runs against the assigned connection, or M_L_VAR.cn when none is set.
+                dbRs = M_G_DB.SqlDS(Me.SQL, If(Me.conn, M_L_VAR.cn))
                 If dbRs.Tables.Item(0).Rows.Count > 0 Then
                     Me.txtText.AutoCompleteMode = AutoCompleteMode.SuggestAppend
                     Me.txtText.AutoCompleteSource = AutoCompleteSource.CustomSource
