@@ -125,6 +125,15 @@ Public Class ucIntellisenseClient
 
     End Sub
 
+    Private Sub ucIntellisenseClient_Leave(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Leave
+        ' Focus has left the whole control, so an open list is closed and text without a code is
+        ' discarded unless ClearTitle is set.
+        If Me.lstSearchList.Visible Then
+            SearchListVisible(False)
+            If ttpCode.ToolTipTitle = "" And _clearTitle = False Then txtCodeName.Text = ""
+        End If
+    End Sub
+
     Private Sub lstSearchList_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles lstSearchList.Click
         Dim Search_Text As String = ""
         Dim Search_TextCode As String = ""
