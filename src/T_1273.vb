@@ -357,7 +357,7 @@ Module T_1273
     '=========================================================================================================
     ' [CALDANOR1273] Table Fields Null / Zero Change
     '=========================================================================================================
-    Private Sub NULL_ZERO(ByVal x1273 As T1273_AREA)
+    Private Sub NULL_ZERO(ByRef x1273 As T1273_AREA)
 
         Try
             x1273.JDATE = Trim(x1273.JDATE)
