@@ -55,7 +55,7 @@ Module T_9955
     End Function
 
     ''' <summary>
-    ''' Writes all ten fields as a new row. Nothing fields are sent as empty strings.
+    ''' Writes all ten fields as a new row.
     ''' </summary>
     Public Function INSERT_CALDANOR9955(ByVal z9955 As T9955_AREA) As Boolean
         Try
@@ -189,7 +189,7 @@ Module T_9955
     ''' Trims each field, then turns any field that ends up empty into a single space. For example,
     ''' "  " becomes "" and then " ".
     ''' </summary>
-    Private Sub NULL_ZERO(ByVal x9955 As T9955_AREA)
+    Private Sub NULL_ZERO(ByRef x9955 As T9955_AREA)
         Try
             x9955.KEYNO = Trim(x9955.KEYNO)
             x9955.ISUD = Trim(x9955.ISUD)
