@@ -181,7 +181,7 @@ Module T_REPORT
         End Try
     End Sub
 
-    Private Sub NULL_ZERO(ByVal xREPORT As T_REPORT_AREA)
+    Private Sub NULL_ZERO(ByRef xREPORT As T_REPORT_AREA)
         Try
             xREPORT.AUTOKEY = Trim(xREPORT.AUTOKEY)
             xREPORT.REPORT_NAME = Trim(xREPORT.REPORT_NAME)
