@@ -69,8 +69,7 @@ Module T_BASIC
             'Command
             Dim cmd As New SqlCommand(strSQL, cn)
             'DataReader
-            Dim dr As SqlDataReader
-            dr = cmd.ExecuteReader()
+            Using dr As SqlDataReader = cmd.ExecuteReader()
 
             If dr.HasRows = False Then
                 Call CLEAR_BASIC()
@@ -84,6 +83,7 @@ Module T_BASIC
             dr.Close()
 
             Return True
+            End Using
         Catch ex As Exception
             MsgBox(ex.Message, 0, "SEARCH_BASIC")
             Return False
