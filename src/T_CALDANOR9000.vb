@@ -121,6 +121,7 @@ Module T_CALDANOR9000
 
             Return True
         Catch ex As Exception
+            CLEAR_CALDANOR9000()
             MsgBox(ex.Message, , "SEARCH_CALDANOR9000")
             Return False
         End Try
