@@ -80,7 +80,9 @@ Module T_COMPANY
             SEARCH_COMPANY = True   ' 해당화일에 해당키 번호 있음
         Catch Excpt As Exception
             MsgBox(Excpt.Message, MsgBoxStyle.OkOnly, "SEARCH_COMPANY")
-            SEARCH_COMPANY = False
+            Throw
+        Finally
+            If dr IsNot Nothing AndAlso Not dr.IsClosed Then dr.Close()
         End Try
     End Function
     '***********************************************************************
