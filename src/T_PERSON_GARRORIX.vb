@@ -63,7 +63,7 @@ Module T_PERSON_GARRORIX
                 SQLc = " SELECT * FROM LANDENIX.GALVORIA.DBO.T_PERSON "
             End If
             Dim cmdT = New SqlCommand(SQLc, cn)
-            Dim drPERSON_GARRORIX = cmdT.ExecuteReader()
+            Using drPERSON_GARRORIX = cmdT.ExecuteReader()
             If Not drPERSON_GARRORIX.HasRows Then
                 CLEAR_PERSON_GARRORIX()
                 drPERSON_GARRORIX.Close()
@@ -73,6 +73,7 @@ Module T_PERSON_GARRORIX
             MOVE_PERSON_GARRORIX(drPERSON_GARRORIX)
             drPERSON_GARRORIX.Close()
             Return True
+            End Using
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.OkOnly, "SEARCH_PERSON_GARRORIX")
             Return False
