@@ -500,7 +500,7 @@ Module T_PO_IN_KNIT
 
             MsgBox(ex.Message)
 
-            Return CStr(False)
+            Return Nothing
 
         End Try
     End Function
