@@ -189,7 +189,7 @@ Module T_DECISION
         End Try
     End Sub
 
-    Private Sub NULL_ZERO(ByVal xDECISION As T_DECISION_AREA)
+    Private Sub NULL_ZERO(ByRef xDECISION As T_DECISION_AREA)
         Try
             xDECISION.SJCODE = Trim(xDECISION.SJCODE)
             xDECISION.SANO = Trim(xDECISION.SANO)
