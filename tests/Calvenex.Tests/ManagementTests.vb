@@ -182,6 +182,30 @@ Public Class ManagementTests
     End Sub
 
     <Fact>
+    Public Sub PoIntakeStyleTypedWithABlankKeepsItsDegreeCount()
+        Dim main = LoginTests.StartMain("admin", "admin")
+        Try
+            Dim f = SearchPoIntake(main, New Date(2024, 3, 1), New Date(2024, 3, 31))
+            ' one style received on two days, the first time typed with a leading blank: degrees 1 and 2
+            For Each entry In {Tuple.Create(5, " ST-9"), Tuple.Create(6, "ST-9")}
+                WhenShown(Of I_PO_IN)(Sub(d)
+                                          d.objIDATE.SDATE = New Date(2024, 3, entry.Item1)
+                                          d.objGCODE_SALES.Code = "C1" : d.objGCODE_SALES.Data = "C1"
+                                          d.objSTYLE.Data = entry.Item2
+                                          M_SPREAD.setData(d.vS1, 0, 0, "면 30수", "", False)
+                                          M_SPREAD.setData(d.vS1, 2, 0, 20, "", False)
+                                          d.btnBR1.PerformClick()
+                                      End Sub)
+                OnUi(Sub() f.tsbMain1.PerformButtonClick())
+            Next
+            Dim t = Sql("SELECT STNO, DEGREE FROM T_PO_IN ORDER BY IDATE")
+            Assert.Equal({"ST-9|1", "ST-9|2"}, t.Rows.Cast(Of DataRow).Select(Function(r) CStr(r("STNO")) & "|" & CStr(r("DEGREE"))).ToArray())
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub RightsListAndMenuGroupPickedShowAtTheNextLogin()
         Sql("INSERT INTO TCFUSER (emp_code, password, emp_kname, team_code, GRPCD, use_ox, Grade, TEAM) VALUES ('u1', 'pw', N'홍길동', '01', '000', '0', '1', '01')")
         Sql("INSERT INTO T_COMPETENCE (SANO, ID, PW, GRPCD_MENU) VALUES ('u1', 'u1', 'pw', '000')")
