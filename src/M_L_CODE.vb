@@ -685,11 +685,11 @@ Module M_L_CODE
         Dim xRow As String()
         Dim xCNT As Integer
         '------------------------------------
-        AC.SelectedCount = 0
         AC.SqlCodeName = SqlCodeName
         AC.SqlPreName = SqlPreName
         '------------------------------------
         If p.RetValue <> "" Then
+            AC.SelectedCount = 0
             xRow = Split(p.RetValue, ";")
             AC.cboText.Items.Clear()
             Select Case UBound(xRow)
@@ -1381,11 +1381,11 @@ Module M_L_CODE
         Dim xRow As String()
         Dim xCNT As Integer
         '------------------------------------
-        AC.SelectedCount = 0
         AC.SqlCodeName = SqlCodeName
         AC.SqlPreName = SqlPreName
         '------------------------------------
         If p.RetValue <> "" Then
+            AC.SelectedCount = 0
             xRow = Split(p.RetValue, ";")
             AC.cboText.Items.Clear()
             Select Case UBound(xRow)
@@ -1420,11 +1420,11 @@ Module M_L_CODE
         Dim xRow As String()
         Dim xCNT As Integer
         '------------------------------------
-        AC.SelectedCount = 0
         AC.SqlCodeName = SqlCodeName
         AC.SqlPreName = SqlPreName
         '------------------------------------
         If p.RetValue <> "" Then
+            AC.SelectedCount = 0
             xRow = Split(p.RetValue, ";")
             AC.cboText.Items.Clear()
             Select Case UBound(xRow)
@@ -1459,11 +1459,11 @@ Module M_L_CODE
         Dim xRow As String()
         Dim xCNT As Integer
         '------------------------------------
-        AC.SelectedCount = 0
         AC.SqlCodeName = SqlCodeName
         AC.SqlPreName = SqlPreName
         '------------------------------------
         If p.RetValue <> "" Then
+            AC.SelectedCount = 0
             xRow = Split(p.RetValue, ";")
             AC.cboText.Items.Clear()
             Select Case UBound(xRow)
