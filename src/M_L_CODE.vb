@@ -1008,6 +1008,7 @@ Module M_L_CODE
             If p.RetValue <> "" Then
                 M_SPREAD.setData(spr, setCol, setRow, STR2CODE(p.RetValue, 0, "]", "]"))
                 M_SPREAD.setCell(spr, setCol, setRow, STR2CODE(p.RetValue, 6, "[", "]"))
+                Return True
             End If
         Catch exp As Exception
             MsgLogBox(exp)
@@ -1088,6 +1089,7 @@ Module M_L_CODE
             If p.RetValue <> "" Then
                 M_SPREAD.setData(spr, setCol, setRow, STR2CODE(p.RetValue, 0, "]", "]"))
                 M_SPREAD.setCell(spr, setCol, setRow, STR2CODE(p.RetValue, 6, "[", "]"))
+                Return True
             End If
         Catch exp As Exception
             MsgLogBox(exp)
