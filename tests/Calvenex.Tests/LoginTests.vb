@@ -39,7 +39,7 @@ Public Class LoginTests
                      Assert.Contains("127.0.0.1," & Port, main.Text)
                      Assert.Equal("1. 작지접수(1)", main.NODE3_RPTNO_0001.Text)
                  End Sub)
-            Assert.Equal({"""admin""", """admin"""}, IO.File.ReadAllLines("ID.DAT"))
+            Assert.Equal({"""admin""", """"""}, IO.File.ReadAllLines("ID.DAT"))     ' the ID is kept for the next login, the password is not
             Assert.Empty(Messages)
         Finally
             OnUi(Sub() main.Dispose())
