@@ -469,17 +469,18 @@ Public Class Cal_DB
         Dim wc As Integer = vS1.ActiveSheet.ActiveColumnIndex
 
         If wr >= 0 Then
-            ' This repaints the active cell on leave: yellow when its date equals tmpTCal, white
+            ' This repaints the active cell on leave: yellow when its date equals Pub.DAT, white
             ' otherwise.
-            If getCell(vS1, wc, wr) = tmpTCal Then
+            If getCell(vS1, wc, wr) = Pub.DAT Then
                 vS1.Sheets(0).Cells(wr, wc, wr, wc).BackColor = Color.Yellow
             Else
                 vS1.Sheets(0).Cells(wr, wc, wr, wc).BackColor = Color.White
             End If
 
 
-            ' When the event reports a negative row or column, the cell keeps the selected colour.
-            If e.Column < 0 Or e.Row < 0 Then
+            ' When the event reports a negative new row or column, the cell keeps the selected
+            ' colour.
+            If e.NewColumn < 0 Or e.NewRow < 0 Then
                 vS1.Sheets(0).Cells(wr, wc, wr, wc).BackColor = Color.YellowGreen
             End If
         End If
@@ -490,13 +491,13 @@ Public Class Cal_DB
         Dim wc_DB As Integer = vS2.ActiveSheet.ActiveColumnIndex
 
         If wr_DB >= 0 Then
-            If getCell(vS2, wc_DB, wr_DB) = tmpTCal Then
+            If getCell(vS2, wc_DB, wr_DB) = Pub.DAT Then
                 vS2.Sheets(0).Cells(wr_DB, wc_DB, wr_DB, wc_DB).BackColor = Color.Yellow
             Else
                 vS2.Sheets(0).Cells(wr_DB, wc_DB, wr_DB, wc_DB).BackColor = Color.White
             End If
 
-            If e.Column < 0 Or e.Row < 0 Then
+            If e.NewColumn < 0 Or e.NewRow < 0 Then
                 vS2.Sheets(0).Cells(wr_DB, wc_DB, wr_DB, wc_DB).BackColor = Color.YellowGreen
             End If
         End If
