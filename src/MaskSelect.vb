@@ -45,7 +45,7 @@ Public Class MaskSelect     '데이터 입력을 위한 특수한 기능의 컨�
     <Description("검색버튼의 [문자열]을 지정합니다.")> _
     Public Property ButtonTitle() As String
         Get
-            Return m_ButtonTitle
+            Return btnTitle.Text
         End Get
         Set(ByVal Value As String)
             m_ButtonTitle = Value
