@@ -55,7 +55,7 @@ Public Class MultiSelect
     <System.ComponentModel.Description("제목버튼의 [문자열]을 지정합니다.")> _
     Public Property ButtonTitle() As String
         Get
-            Return m_ButtonTitle
+            Return btnTitle.Text
         End Get
         Set(ByVal Value As String)
             m_ButtonTitle = Value
