@@ -67,17 +67,13 @@ Public Class NumericSelect
      System.ComponentModel.DefaultValue("Title")>
     Public Property ButtonTitle() As String
         Get
-            Return m_ButtonTitle
+            Return btnTitle.Text
         End Get
         Set(ByVal Value As String)
             m_ButtonTitle = Value
             btnTitle.Text = Value
         End Set
     End Property
-    ''' <summary>
-    ''' This starts as Nothing, so the getter returns Nothing until the setter runs, even though the
-    ''' button shows its designer text "Title".
-    ''' </summary>
     Private m_ButtonTitle As String
     ''' <summary>
     ''' 검색 버튼 사용
