@@ -55,7 +55,7 @@ Public Class TermSelect
     <Description("검색버튼의 [문자열]을 지정합니다."), DefaultValue("Title")> _
     Public Property ButtonTitle() As String
         Get
-            Return Me.m_ButtonTitle
+            Return Me.btnTitle.Text
         End Get
         Set(ByVal value As String)
             Me.m_ButtonTitle = value
