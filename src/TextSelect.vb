@@ -105,7 +105,7 @@ Public Class TextSelect
     <DefaultValue("Title"), Description("검색버튼의 [문자열]을 지정합니다.")>
     Public Property ButtonTitle() As String
         Get
-            Return m_ButtonTitle
+            Return btnTitle.Text
         End Get
         Set(ByVal value As String)
             m_ButtonTitle = value
