@@ -104,7 +104,7 @@ Public Class TextSelect2
     <ComponentModel.DefaultValue("Title"), ComponentModel.Description("검색버튼의 [문자열]을 지정합니다.")> _
     Public Property ButtonTitle() As String
         Get
-            Return m_ButtonTitle
+            Return btnTitle.Text
         End Get
         Set(ByVal Value As String)
             m_ButtonTitle = Value
