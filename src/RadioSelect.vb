@@ -6,7 +6,7 @@ Public Class RadioSelect
     Private m_SendTab As Boolean = True
     Private m_CellBorderStyle As TableLayoutPanelCellBorderStyle = TableLayoutPanelCellBorderStyle.[Single]
     Private m_ButtonTitle As String
-    Private m_ButtonEnabled As Boolean = True
+    Private m_ButtonEnabled As Boolean = False
 
     Public Event btnTitleClick(ByVal sender As Object, ByVal e As System.EventArgs)
     Public Event btnTitleKeyDown As System.Windows.Forms.KeyEventHandler
@@ -57,7 +57,7 @@ Public Class RadioSelect
         End Set
     End Property
 
-    <System.ComponentModel.DefaultValue(True)> _
+    <System.ComponentModel.DefaultValue(False)> _
 <System.ComponentModel.Description("검색버튼의 [사용여부]를 지정합니다.")> _
     Public Property ButtonEnabled() As Boolean
         Get
