@@ -77,6 +77,29 @@ Public Class SalesDetailTests
         End Try
     End Sub
 
+    ''' <summary>Issue 40: a 구분 chosen with the keyboard (Space on the choice) lays the grid out as a mouse click does.</summary>
+    <Fact>
+    Public Sub AKindChosenByKeyboardLaysTheGridOutForIt()
+        Move("1", "IN", "F1", "C1", 120, 300)
+        Move("1", "OUT", "F1", "C1", 50, 100)
+        Dim main = LoginTests.StartMain("admin", "admin")
+        Try
+            Dim f = Search(main, main.RPTNO_0298_SALES_BUYER_KNIT_ALL_STORAGEINPUT_DETAIL)
+            OnUi(Sub()
+                     Dim rb = f.objGUBUN5.Controls(0).Controls.OfType(Of RadioButton)().First(Function(b) b.Text = "출고")
+                     rb.Focus()
+                     For Each m In {"OnKeyDown", "OnKeyUp"}
+                         GetType(RadioButton).GetMethod(m, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(rb, {New KeyEventArgs(Keys.Space)})
+                     Next
+                 End Sub)
+            Assert.Equal({"필요량", "출고량", "출고금"}, Cells(f, 16, 9, 15, 16))
+            Assert.EndsWith("출고 내역", Cells(f, 9, 5)(0))
+            Assert.Empty(Messages)
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+
     ''' <summary>Issue 26.3: each breakdown groups by its own key: the sale by the order's buyer, the purchase by the order's customer (매출업체) or by the supplier (매입업체).</summary>
     <Fact>
     Public Sub EachBreakdownGroupsByItsOwnKey()
