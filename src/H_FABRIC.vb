@@ -103,9 +103,12 @@ Public Class H_FABRIC
             End If
         Else
             If sender.Equals(vS1) Then
-                ' After a pick, the list is still searched again, using column 2 for head 1 and
-                ' any other column for head 2.
-                If e.Row <> -1 Then btnBR1.PerformClick()
+                ' A data row is picked. A header double-click searches again, using column 2 for
+                ' head 1 and any other column for head 2.
+                If e.Row <> -1 Then
+                    btnBR1.PerformClick()
+                    Exit Sub
+                End If
                 If e.Column = 2 Then W1_Head = 1 Else W1_Head = 2
                 DATA_SEARCH01(W1_Head)
                 vS1.Focus()
