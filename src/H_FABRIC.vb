@@ -103,13 +103,13 @@ Public Class H_FABRIC
             End If
         Else
             If sender.Equals(vS1) Then
-                ' A data row is picked. A header double-click searches again, using column 2 for
-                ' head 1 and any other column for head 2.
+                ' A data row is picked. A header double-click searches again, using column 1 (the
+                ' name) for head 1 and any other column for head 2.
                 If e.Row <> -1 Then
                     btnBR1.PerformClick()
                     Exit Sub
                 End If
-                If e.Column = 2 Then W1_Head = 1 Else W1_Head = 2
+                If e.Column = 1 Then W1_Head = 1 Else W1_Head = 2
                 DATA_SEARCH01(W1_Head)
                 vS1.Focus()
             End If
