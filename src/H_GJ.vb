@@ -140,6 +140,7 @@ Public Class H_GJ
             If sender.Equals(vS1) Then
                 If e.Row <> -1 Then
                     btnBR1.PerformClick()
+                    Exit Sub
                 End If
 
                 If e.Column = 2 Then
