@@ -115,7 +115,10 @@ Public Class H_BUYER
             Exit Sub
         End If
         If sender.Equals(Me.vS1) Then
-            If e.Row <> -1 Then btnBR1.PerformClick()
+            If e.Row <> -1 Then
+                btnBR1.PerformClick()
+                Exit Sub
+            End If
             ' Column 2 selects head 1; any other column selects head 2.
             If e.Column = 2 Then Me.W1_Head = 1 Else Me.W1_Head = 2
             DATA_SEARCH01(W1_Head)
