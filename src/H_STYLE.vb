@@ -110,6 +110,7 @@ Partial Public Class H_STYLE
                 ' changes the head and searches again.
                 If e.Row <> -1 Then
                     Me.btnBR1.PerformClick()
+                    Exit Sub
                 End If
 
                 ' Column 2 selects head 1, and any other column selects head 2.
