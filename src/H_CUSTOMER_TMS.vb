@@ -91,6 +91,7 @@ Public Class H_CUSTOMER_TMS
             If sender.Equals(vS1) Then
                 If e.Row <> -1 Then
                     btnBR1.PerformClick()
+                    Exit Sub
                 End If
 
                 If e.Column = 2 Then                                '//(변경6)
