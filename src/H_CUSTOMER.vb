@@ -100,9 +100,9 @@ Public Class H_CUSTOMER
                     Exit Sub
                 End If
 
-                ' A double-click on column 2 searches with head 1, and any other column searches
-                ' with head 2.
-                If e.Column = 2 Then
+                ' A double-click on column 1 (the name) searches with head 1, and any other column
+                ' searches with head 2.
+                If e.Column = 1 Then
                     W1_Head = 1
                 Else
                     W1_Head = 2
