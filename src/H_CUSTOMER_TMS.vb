@@ -94,7 +94,7 @@ Public Class H_CUSTOMER_TMS
                     Exit Sub
                 End If
 
-                If e.Column = 2 Then                                '//(변경6)
+                If e.Column = 1 Then                                '//(변경6)
                     W1_Head = 1
                 Else
                     W1_Head = 2
