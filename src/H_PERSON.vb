@@ -139,7 +139,7 @@ Public Class H_PERSON : Inherits B_HELP2
         Else
             If sender.Equals(vS1) Then
                 If e.Row = -1 Then
-                    If e.Column = 2 Then
+                    If e.Column = 1 Then
                         W1_Head = 1
                     Else
                         W1_Head = 2
