@@ -50,6 +50,14 @@ Public Class LookupTests
             .Invoke(vS1, {New CellClickEventArgs(row, col, MouseButtons.Left, 0, 0)})
     End Sub
 
+    ''' <summary>Presses Space on a row of the dialog's list (on its name cell), as the user ticks or unticks it.</summary>
+    Private Shared Sub PressSpace(f As Form, row As Integer)
+        Dim vS1 = CType(f.Controls.Find("vS1", True)(0), FpSpread)
+        vS1.ActiveSheet.SetActiveCell(row, 1)
+        GetType(FpSpread).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance) _
+            .Invoke(vS1, {New KeyEventArgs(Keys.Space)})
+    End Sub
+
     <Fact>
     Public Sub CustomerPickFillsTheFieldAndTheDepartmentPartTeamLists()
         Sql("INSERT INTO TSL15 (CODE, KNAME, SNAME) VALUES ('0012', N'가나상사 주식회사', N'가나상사'), ('0034', N'다라무역 주식회사', N'다라무역'), ('0056', N'ABC 무역', N'ABC')")
@@ -300,6 +308,27 @@ Public Class LookupTests
             OnUi(Sub() Title(f, f.objPROCESSING))
             Assert.Equal({"KNIT|편직,DYE|염색,FINISH|가공", "DYE|염색"}, listed)
             Assert.Equal("KNIT,DYE", OnUi(Function() f.objPROCESSING.Data))
+            Assert.Empty(Messages)
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub ProcessDialogReturnsTheProcessesTickedWithSpace()
+        Sql("INSERT INTO CALDANOR7171 (K7171_KSEL, K7171_KCODE, K7171_KNAME, K7171_PROCESS) VALUES ('009', '01', N'편직', 'KNIT'), ('009', '02', N'염색', 'DYE'), ('009', '03', N'가공', 'FINISH')")
+        Dim main = LoginTests.StartMain("admin", "admin")
+        Try
+            Dim f = Open(Of P_RPT_SALES_BUYING)(main, Function(m) m.NODE5_RPTNO_0390_KNIT_BUYER)
+            WhenShown(Of H_PROCESSING_M)(Sub(h)
+                                             PressSpace(h, 0)          ' tick 편직
+                                             DoubleClick(h, 1)         ' tick 염색
+                                             PressSpace(h, 1)          ' and untick it
+                                             PressSpace(h, 2)          ' tick 가공
+                                             h.btnBR1.PerformClick()
+                                         End Sub)
+            OnUi(Sub() Title(f, f.objPROCESSING))
+            Assert.Equal("KNIT,FINISH", OnUi(Function() f.objPROCESSING.Data))
             Assert.Empty(Messages)
         Finally
             OnUi(Sub() main.Dispose())
