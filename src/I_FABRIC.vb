@@ -595,8 +595,7 @@ Public Class I_FABRIC
             End If
 
             If UPDATE_FABRIC_GARRORIX(W_FABRIC_GARRORIX) > 0 Then
-                Call DATA_MOVE_WRITE()
-                Return True
+                Return DATA_MOVE_WRITE()
             End If
 
             Return False
