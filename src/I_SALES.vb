@@ -662,7 +662,7 @@ Public Class I_SALES
 
             If Not Me.DATA_CHECK() Then Return False
 
-            Me.DATA_MOVE_DELETE()
+            If Not Me.DATA_MOVE_DELETE() Then Return False
 
             If Not IsNothing(Me.A_PROFIT_LOSS) Then
 
