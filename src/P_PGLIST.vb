@@ -289,6 +289,7 @@ PROC_EXIT:
 PROC_EXIT:
             Return True
         Catch ex As Exception
+            vS1.Enabled = True
             Call M_CTR.MsgLogBox(ex)
             Return False
         End Try
@@ -361,6 +362,7 @@ PROC_EXIT:
 PROC_EXIT:
             Return True
         Catch ex As Exception
+            vS1.Enabled = True
             Call M_CTR.MsgLogBox(ex)
             Return False
         End Try
