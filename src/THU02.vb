@@ -255,7 +255,7 @@ Module THU02
         End Try
     End Sub
 
-    Private Sub NULL_ZERO(ByVal xTHU02 As THU02_AREA)
+    Private Sub NULL_ZERO(ByRef xTHU02 As THU02_AREA)
         Try
 
             xTHU02.BUSEO_UPMUGU = Trim(xTHU02.BUSEO_UPMUGU)
