@@ -289,6 +289,28 @@ Public Class ProfitLossTests
     End Sub
 
     <Fact>
+    Public Sub DepreciationTakenBackAfterASaveIsSavedAsZero()     ' J09: save, clear the amount, save again
+        Dim main = LoginTests.StartMain("admin", "admin")
+        Try
+            Dim p = OpenWindow(main)
+            OnUi(Sub() p.objYEAR.cboText.Text = ThisMonth)
+            Shown(Of I_DEPRECIATION)(Sub(f)
+                                             f.vS1.ActiveSheet.Cells(0, 0).Value = 70
+                                             f.vS1.ActiveSheet.Cells(0, 1).Value = 30
+                                             f.btnBR1.PerformClick()
+                                             f.vS1.ActiveSheet.Cells(0, 0).Value = Nothing
+                                             f.btnBR1.PerformClick()
+                                             f.Close()
+                                         End Sub)
+            OnUi(Sub() p.INSERT_DEPRECIATION.PerformClick())
+            Dim dep = Sql("SELECT POTCD_DEPRECIATION, PUBLIC_DEPRECIATION FROM T_DEPRECIATION WHERE JDATE = @p0", ThisMonth.Replace("-", ""))
+            Assert.Equal({0.0, 30.0}, {CDbl(dep.Rows(0)(0)), CDbl(dep.Rows(0)(1))})
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ProductionCostsAreSavedAndDeleted()     ' J11
         Dim main = LoginTests.StartMain("admin", "admin")
         Try
