@@ -334,4 +334,25 @@ Public Class ManagementTests
             OnUi(Sub() again.Dispose())
         End Try
     End Sub
+
+    <Fact>
+    Public Sub MenuItemWithoutItemsUnderItKeepsTheTopLevelList()
+        Sql("INSERT INTO T_PGLIST_RPT_BASIC (PRGTAG, PRGNAME, PRGNODE, SORT) VALUES ('NODE1_EMPTY', N'빈 메뉴', '1', 700)")
+        Sql("INSERT INTO T_PGLIST (GRPCD_MENU, PRGTAG, PRGNODE, SORT, XCHK) VALUES ('000', 'NODE1_EMPTY', '1', 700, '1')")
+        Dim main = LoginTests.StartMain("admin", "admin")
+        Try
+            OnUi(Sub() main.PGLIST_MANAGE.PerformClick())
+            Dim f = Child(Of P_PGLIST)(main)
+            OnUi(Sub()
+                     f.objMGROUP.cboText.SelectedIndex = f.objMGROUP.cboText.FindString("[000]")
+                     Dim s = f.vS1.ActiveSheet
+                     s.SetActiveCell(2, 1)
+                     Raise(f.vS1, "OnCellDoubleClick", New CellClickEventArgs(2, 1, MouseButtons.Left, 0, 0))
+                     Assert.Equal({"NODE1_REPORT", "NODE1_MANAGE", "NODE1_EMPTY"}, Enumerable.Range(0, s.RowCount).Select(Function(i) s.Cells(i, 2).Text).ToArray())
+                 End Sub)
+            Assert.Equal(1, Messages.Count)         ' 조회된 자료가 없습니다.
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
 End Class
