@@ -301,26 +301,26 @@ Module TCFUSER
         End Try
     End Sub
 
-    Private Sub NULL_ZERO(ByVal xTCFUSER As TCFUSER_AREA)
+    Private Sub NULL_ZERO(ByRef xTCFUSER As TCFUSER_AREA)
         Try
-            xTCFUSER.emp_code = Trim(xTCFUSER.emp_code) = ""
-            xTCFUSER.password = Trim(xTCFUSER.password) = ""
-            xTCFUSER.emp_kname = Trim(xTCFUSER.emp_kname) = ""
-            xTCFUSER.team_code = Trim(xTCFUSER.team_code) = ""
-            xTCFUSER.GRPCD = Trim(xTCFUSER.GRPCD) = ""
-            xTCFUSER.use_ox = Trim(xTCFUSER.use_ox) = ""
-            xTCFUSER.TEL_NO = Trim(xTCFUSER.TEL_NO) = ""
-            xTCFUSER.Day_gubun = Trim(xTCFUSER.Day_gubun) = ""
-            xTCFUSER.work_gubn = Trim(xTCFUSER.work_gubn) = ""
-            xTCFUSER.out_date = Trim(xTCFUSER.out_date) = ""
-            xTCFUSER.Grade = Trim(xTCFUSER.Grade) = ""
-            xTCFUSER.UP_PRIV = Trim(xTCFUSER.UP_PRIV) = ""
-            xTCFUSER.Lang_Chk = Trim(xTCFUSER.Lang_Chk) = ""
-            xTCFUSER.TEAM = Trim(xTCFUSER.TEAM) = ""
-            xTCFUSER.ins_scode = Trim(xTCFUSER.ins_scode) = ""
-            xTCFUSER.ins_date = Trim(xTCFUSER.ins_date) = ""
-            xTCFUSER.up_scode = Trim(xTCFUSER.up_scode) = ""
-            xTCFUSER.up_date = Trim(xTCFUSER.up_date) = ""
+            xTCFUSER.emp_code = Trim(xTCFUSER.emp_code)
+            xTCFUSER.password = Trim(xTCFUSER.password)
+            xTCFUSER.emp_kname = Trim(xTCFUSER.emp_kname)
+            xTCFUSER.team_code = Trim(xTCFUSER.team_code)
+            xTCFUSER.GRPCD = Trim(xTCFUSER.GRPCD)
+            xTCFUSER.use_ox = Trim(xTCFUSER.use_ox)
+            xTCFUSER.TEL_NO = Trim(xTCFUSER.TEL_NO)
+            xTCFUSER.Day_gubun = Trim(xTCFUSER.Day_gubun)
+            xTCFUSER.work_gubn = Trim(xTCFUSER.work_gubn)
+            xTCFUSER.out_date = Trim(xTCFUSER.out_date)
+            xTCFUSER.Grade = Trim(xTCFUSER.Grade)
+            xTCFUSER.UP_PRIV = Trim(xTCFUSER.UP_PRIV)
+            xTCFUSER.Lang_Chk = Trim(xTCFUSER.Lang_Chk)
+            xTCFUSER.TEAM = Trim(xTCFUSER.TEAM)
+            xTCFUSER.ins_scode = Trim(xTCFUSER.ins_scode)
+            xTCFUSER.ins_date = Trim(xTCFUSER.ins_date)
+            xTCFUSER.up_scode = Trim(xTCFUSER.up_scode)
+            xTCFUSER.up_date = Trim(xTCFUSER.up_date)
 
             If Trim(xTCFUSER.emp_code) = "" Then xTCFUSER.emp_code = Space(1)
             If Trim(xTCFUSER.password) = "" Then xTCFUSER.password = Space(1)
