@@ -18,7 +18,6 @@ Module DEPT_SUB_VIEW
     Function SEARCH_DEPT_SUB_VIEW(ByVal CUST As String, ByVal DEPT As String, ByVal PART As String, ByVal TEAM As String) As Boolean
         Dim sSql As String
         Dim cmd As SqlCommand
-        Dim dr As SqlDataReader
         
         Try
             sSql = " SELECT * FROM DEPT_SUB_VIEW "
@@ -32,7 +31,7 @@ Module DEPT_SUB_VIEW
             cmd.Parameters.AddWithValue("@DEPT_CODE", If(DEPT, ""))
             cmd.Parameters.AddWithValue("@PART_CODE", If(PART, ""))
             cmd.Parameters.AddWithValue("@TEAM_CODE", If(TEAM, ""))
-            dr = cmd.ExecuteReader()
+            Using dr As SqlDataReader = cmd.ExecuteReader()
 
             If dr.HasRows = False Then
                 CLEAR_DEPT_SUB_VIEW()
@@ -47,6 +46,7 @@ Module DEPT_SUB_VIEW
             dr.Close()
 
             SEARCH_DEPT_SUB_VIEW = True
+            End Using
             
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.OkOnly, "SEARCH_DEPT_SUB_VIEW")
@@ -57,7 +57,6 @@ Module DEPT_SUB_VIEW
     Function SEARCH_DEPT_SUB_VIEW(ByVal CondUse As Boolean, Optional ByVal Condition As String = "") As Boolean
         Dim sSql As String
         Dim cmd As SqlCommand
-        Dim dr As SqlDataReader
 
         Try
             If CondUse = True Then
@@ -67,7 +66,7 @@ Module DEPT_SUB_VIEW
             End If
 
             cmd = New SqlCommand(sSql, cn)
-            dr = cmd.ExecuteReader()
+            Using dr As SqlDataReader = cmd.ExecuteReader()
 
             If dr.HasRows = False Then
                 CLEAR_DEPT_SUB_VIEW()
@@ -82,6 +81,7 @@ Module DEPT_SUB_VIEW
             dr.Close()
 
             SEARCH_DEPT_SUB_VIEW = True
+            End Using
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.OkOnly, "SEARCH_DEPT_SUB_VIEW")
@@ -267,7 +267,7 @@ Module DEPT_SUB_VIEW
 
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.OkOnly, "MAX_DEPT_SUB_VIEW")
-            MAX_DEPT_SUB_VIEW = "0"
+            Throw
         End Try
     End Function
 
