@@ -93,6 +93,7 @@ Public Class H_BASIC
 
         MyForm = New I_BASIC(B_ISUD0._JOB.insert, p_Pipe, W_BASIC.KSEL, "000")
         MyForm.ShowDialog(Me)
+        MyForm.Dispose()
 
         ' The entry form sets "1" only when a code was added, so the list is reloaded only then.
         If p_Pipe.RetValue = "1" Then
