@@ -90,6 +90,7 @@ Public Class H_BUYER_M
         '
         Dim HF01 As New I_BUYER(B_ISUD0._JOB.insert, W_Pipe, "000000")
         Call HF01.ShowDialog(Me)
+        Call HF01.Dispose()
         ' Reloads only when the entry form reports "1". If the reload fails, focus goes back to
         ' the search box.
         If W_Pipe.RetValue = "1" Then
