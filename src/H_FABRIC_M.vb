@@ -70,6 +70,7 @@ Public Class H_FABRIC_M
 
         Dim FRM As New I_FABRIC(B_ISUD0._JOB.insert, Pipe, "000000")
         FRM.ShowDialog(Me)
+        FRM.Dispose()
 
         ' The list is reloaded only when the dialog sets RetValue to "1".
         If Pipe.RetValue = "1" Then
