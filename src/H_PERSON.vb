@@ -99,6 +99,7 @@ Public Class H_PERSON : Inherits B_HELP2
         Dim NewForm As New I_DECISION(B_ISUD0._JOB.insert, P1, "000000")
 
         NewForm.ShowDialog(Me)
+        NewForm.Dispose()
         ' "1" means the registration form saved. The list is then reloaded, and the search box
         ' gets focus when nothing matches.
         If P1.RetValue = "1" Then        '만약 저장이 제대로 되었다면.. 
