@@ -152,11 +152,13 @@ Public Class I_PO_IN
             If wSelectIndex = 1 Then
                 Dim f As New I_PO_IN_KNIT(vS1, colVS1.FCODE, e.Row)
                 f.ShowDialog(Me)
+                f.Dispose()
                 Call SET_FABRIC(CStr(M_SPREAD.getData(vS1, colVS1.FCODE, e.Row)), "")
             Else
                 Dim p As New C_Pipe(1)
                 Dim f As New H_FABRIC(p, "ELSE")
                 f.ShowDialog(Me)
+                f.Dispose()
                 If p.RetValue <> "" Then Call SET_FABRIC(p.RetValue, p.RetKey)
             End If
         End If
@@ -165,6 +167,7 @@ Public Class I_PO_IN
             Dim p As New C_Pipe(1)
             Dim f As New H_PRCCD(p, "", "1")
             f.ShowDialog(Me)
+            f.Dispose()
             If p.RetValue <> "" Then
                 M_SPREAD.setData(vS1, colVS1.PRCCD, e.Row, p.RetValue, "", False)
                 M_SPREAD.setCell(vS1, colVS1.PRCCD, e.Row, p.RetKey, "")
