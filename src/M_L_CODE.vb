@@ -182,6 +182,7 @@ Module M_L_CODE
         Dim p As New C_Pipe(1)
         Dim objFORM As New H_CALDANOR4471(p, SEL)
         objFORM.ShowDialog()
+        objFORM.Dispose()
         If p.RetValue <> "" Then
             AC.Data = p.RetValue
             AC.Code = p.RetKey
@@ -198,6 +199,7 @@ Module M_L_CODE
         Dim p As New C_Pipe(1)
         Dim objFORM As New H_STYLE(p, FLAG01)
         objFORM.ShowDialog()
+        objFORM.Dispose()
         If p.RetValue <> "" Then
             AC.Data = p.RetValue
             r = True
@@ -217,9 +219,11 @@ Module M_L_CODE
             ' argument.
             Dim objFORM As New H_STYLE(p, AC.Data & "^" & FLAG01)
             objFORM.ShowDialog()
+            objFORM.Dispose()
         Else
             Dim objFORM As New H_STYLE(p, FLAG01)
             objFORM.ShowDialog()
+            objFORM.Dispose()
         End If
 
         If p.RetValue <> "" Then
@@ -238,9 +242,11 @@ Module M_L_CODE
         If MULTI = True Then
             Dim objFORM As New H_PROCESSING_M(p)
             objFORM.ShowDialog()
+            objFORM.Dispose()
         Else
             Dim objFORM As New H_PROCESSING(p)
             objFORM.ShowDialog()
+            objFORM.Dispose()
         End If
         If p.RetValue <> "" Then
             AC.Data = p.RetValue
@@ -256,6 +262,7 @@ Module M_L_CODE
         Dim p As New C_Pipe(1)
         Dim objFORM As New H_BUYER(p, GCHK)
         objFORM.ShowDialog()
+        objFORM.Dispose()
         If p.RetValue <> "" Then
             AC.Data = p.RetValue
             AC.Code = p.RetKey
@@ -273,6 +280,7 @@ Module M_L_CODE
         Dim p As New C_Pipe(1)
         Dim objFORM As New H_RECIPE(p, LSORT, XDATE)
         objFORM.ShowDialog()
+        objFORM.Dispose()
         If p.RetValue <> "" Then
             AC.Data = p.RetValue
             AC.Code = p.RetKey
@@ -289,6 +297,7 @@ Module M_L_CODE
         Dim p As New C_Pipe(1)
         Dim objFORM As New H_DYESMACHINE(p, GCHK)
         objFORM.ShowDialog()
+        objFORM.Dispose()
         If p.RetValue <> "" Then
             AC.Data = p.RetValue
             AC.Code = p.RetKey
@@ -304,6 +313,7 @@ Module M_L_CODE
         Dim p As New C_Pipe(1)
         Dim objFORM As New H_BUSEO(p, GCHK, Bu)
         objFORM.ShowDialog()
+        objFORM.Dispose()
         If p.RetValue <> "" Then
             AC.Data = p.RetValue
             AC.Code = p.RetKey
@@ -319,6 +329,7 @@ Module M_L_CODE
         Dim p As New C_Pipe(1)
         Dim objFORM As New H_SANO(p, GCHK, CCODE)
         objFORM.ShowDialog()
+        objFORM.Dispose()
         If p.RetValue <> "" Then
             AC.Data = p.RetValue
             AC.Code = p.RetKey
@@ -334,6 +345,7 @@ Module M_L_CODE
         Dim p As New C_Pipe(1)
         Dim objFORM As New H_CALDANOR7171(p, SEL, TYPE, DGUBN)
         objFORM.ShowDialog()
+        objFORM.Dispose()
         If p.RetValue <> "" Then
             AC.Data = p.RetValue
             AC.Code = p.RetKey
@@ -353,6 +365,7 @@ Module M_L_CODE
             Dim p As New C_Pipe(1)
             Dim objFORM As New H_CALDANOR7171(p, SEL, "", "")
             objFORM.ShowDialog()
+            objFORM.Dispose()
             If p.RetValue <> "" Then
                 M_SPREAD.setData(spr, setCol, setRow, p.RetValue)
                 M_SPREAD.setCell(spr, setCol, setRow, p.RetKey)
@@ -372,9 +385,11 @@ Module M_L_CODE
         If FLAG = "APP" Then
             Dim objFORM As New H_NO(p, SEL, TYPE, , FLAG)
             objFORM.ShowDialog()
+            objFORM.Dispose()
         Else
             Dim objFORM As New H_NO(p, SEL, TYPE, "")
             objFORM.ShowDialog()
+            objFORM.Dispose()
         End If
         If p.RetValue <> "" Then
             AC.Data = p.RetValue
@@ -392,6 +407,7 @@ Module M_L_CODE
         Dim p As New C_Pipe(1)
         Dim objFORM As New H_NO(p, SEL, TYPE, NO_SEL)
         objFORM.ShowDialog()
+        objFORM.Dispose()
         If p.RetValue <> "" Then
             AC.Data = p.RetValue
             AC.Code = p.RetKey
@@ -407,6 +423,7 @@ Module M_L_CODE
         Dim p As New C_Pipe(1)
         Dim objFORM As New H_JAKJINO(p, BSEL, DGUBN, JAKJINO, STNO, Type)
         objFORM.ShowDialog()
+        objFORM.Dispose()
         If p.RetValue <> "" Then
             AC.Data = p.RetValue
             AC.Code = p.RetKey
@@ -422,6 +439,7 @@ Module M_L_CODE
         Dim p As New C_Pipe(1)
         Dim objFORM As New H_JAKJINO(p, BSEL, DGUBN, JAKJINO, STNO, Type)
         objFORM.ShowDialog()
+        objFORM.Dispose()
         If p.RetValue <> "" Then
             AC.Data = p.RetValue
             AC.Code = p.RetKey
@@ -437,6 +455,7 @@ Module M_L_CODE
         Dim p As New C_Pipe(1)
         Dim objFORM As New H_FABRIC(p, GCHK)
         objFORM.ShowDialog()
+        objFORM.Dispose()
         If p.RetValue <> "" Then
             AC.Data = p.RetValue
             AC.Code = p.RetKey
@@ -452,6 +471,7 @@ Module M_L_CODE
         Dim p As New C_Pipe(1)
         Dim objFORM As New H_YARN(p, GCHK, FLAG)
         objFORM.ShowDialog()
+        objFORM.Dispose()
         If p.RetValue <> "" Then
             AC.Data = p.RetValue
             AC.Code = p.RetKey
@@ -471,9 +491,11 @@ Module M_L_CODE
         If AC.Data <> "" Then
             Dim objFORM As New H_DESIGN(p, AC.Data & "^" & GCHK)
             objFORM.ShowDialog()
+            objFORM.Dispose()
         Else
             Dim objFORM As New H_DESIGN(p, GCHK)
             objFORM.ShowDialog()
+            objFORM.Dispose()
         End If
         If p.RetValue <> "" Then
             AC.Data = p.RetValue
@@ -490,6 +512,7 @@ Module M_L_CODE
         ' Uses the same buyer dialog as OBJ_BUYER.
         Dim objFORM As New H_BUYER(p, GCHK)
         objFORM.ShowDialog()
+        objFORM.Dispose()
         If p.RetValue <> "" Then
             AC.Data = p.RetValue
             AC.Code = p.RetKey
@@ -505,6 +528,7 @@ Module M_L_CODE
         Dim p As New C_Pipe(1)
         Dim objFORM As New H_GJ(p, GCHK)
         objFORM.ShowDialog()
+        objFORM.Dispose()
         If p.RetValue <> "" Then
             AC.Data = p.RetValue
             AC.Code = p.RetKey
@@ -520,6 +544,7 @@ Module M_L_CODE
         Dim p As New C_Pipe(1)
         Dim objFORM As New H_TG(p, GCHK)
         objFORM.ShowDialog()
+        objFORM.Dispose()
         If p.RetValue <> "" Then
             AC.Data = p.RetValue
             AC.Code = p.RetKey
@@ -535,6 +560,7 @@ Module M_L_CODE
             Dim p As New C_Pipe(1)
             Dim objFORM As New Calvenex.Cal(p, SDATE)
             objFORM.ShowDialog()
+            objFORM.Dispose()
         Catch exp As Exception
             MsgLogBox(exp)
             Return False
@@ -545,6 +571,7 @@ Module M_L_CODE
             Dim p As New C_Pipe(1)
             Dim objFORM As New Calvenex.Cal_DB(p, SDATE, EDATE)
             objFORM.ShowDialog()
+            objFORM.Dispose()
         Catch exp As Exception
             MsgLogBox(exp)
             Return False
@@ -557,6 +584,7 @@ Module M_L_CODE
         Dim p As New C_Pipe(1)
         Dim objFORM As New H_CUSTOMER_M(p, GCHK)
         objFORM.ShowDialog()
+        objFORM.Dispose()
         Dim xRow As String()
         Dim xCNT As Integer
         '------------------------------------
@@ -627,7 +655,7 @@ Module M_L_CODE
                         SQL = SQL & " AND K7101_GNAME  = @GNAME "
                         cmd = New SqlClient.SqlCommand(SQL, cn)
                         cmd.Parameters.AddWithValue("@GNAME", Trim(AC.Data))
-                        Dim DR As SqlClient.SqlDataReader = cmd.ExecuteReader()
+                        Using DR As SqlClient.SqlDataReader = cmd.ExecuteReader()
                         If DR.HasRows Then
                             DR.Read()
                             ' MOVE_CUSTOMER fills D_CUSTOMER, which the next lines read. The
@@ -642,6 +670,7 @@ Module M_L_CODE
                         Else
                             DR.Close()
                         End If
+                        End Using
                     End If
 
 
@@ -650,6 +679,7 @@ Module M_L_CODE
                     Dim p As New C_Pipe(1)
                     Dim objFORM As New H_CUSTOMER(p, GCHK)
                     objFORM.ShowDialog()
+                    objFORM.Dispose()
                     If p.RetValue <> "" Then
                         AC.Data = STR2CODE(p.RetValue, 0, "]", "]")
                         AC.Code = STR2CODE(p.RetValue, 6, "[", "]")
@@ -661,6 +691,7 @@ Module M_L_CODE
                     Dim p As New C_Pipe(1)
                     Dim objFORM As New H_CUSTOMER(p, GCHK)
                     objFORM.ShowDialog()
+                    objFORM.Dispose()
                     If p.RetValue <> "" Then
                         AC.Data = STR2CODE(p.RetValue, 0, "]", "]")
                         AC.Code = STR2CODE(p.RetValue, 6, "[", "]")
@@ -682,6 +713,7 @@ Module M_L_CODE
         Dim p As New C_Pipe(1)
         Dim objFORM As New H_CUSTOMER_M(p, GCHK)
         objFORM.ShowDialog()
+        objFORM.Dispose()
         Dim xRow As String()
         Dim xCNT As Integer
         '------------------------------------
@@ -737,7 +769,7 @@ Module M_L_CODE
                         SQL = SQL & " AND K7101_GNAME  = @GNAME "
                         cmd = New SqlClient.SqlCommand(SQL, cn)
                         cmd.Parameters.AddWithValue("@GNAME", Trim(AC.Data))
-                        Dim DR As SqlClient.SqlDataReader = cmd.ExecuteReader()
+                        Using DR As SqlClient.SqlDataReader = cmd.ExecuteReader()
                         If DR.HasRows Then
                             DR.Read()
                             MOVE_CUSTOMER(DR)
@@ -748,10 +780,12 @@ Module M_L_CODE
                         Else
                             DR.Close()
                         End If
+                        End Using
                     End If
                     Dim p As New C_Pipe(1)
                     Dim objFORM As New H_CUSTOMER(p, GCHK)
                     objFORM.ShowDialog()
+                    objFORM.Dispose()
                     If p.RetValue <> "" Then
                         AC.Data = STR2CODE(p.RetValue, 0, "]", "]")
                         AC.Code = STR2CODE(p.RetValue, 6, "[", "]")
@@ -765,6 +799,7 @@ Module M_L_CODE
                     Dim objFORM As New H_CUSTOMER(p, GCHK, SCHK, Trim(AC.Data)) 'MKT8 - TO-BE, 입력칸 제거
 
                     objFORM.ShowDialog()
+                    objFORM.Dispose()
 
                     If p.RetValue <> "" Then
                         AC.Data = STR2CODE(p.RetValue, 0, "]", "]")
@@ -796,7 +831,7 @@ Module M_L_CODE
                     SQL = SQL & " WHERE KNAME  = @KNAME "
                     cmd = New SqlClient.SqlCommand(SQL, cn)
                     cmd.Parameters.AddWithValue("@KNAME", Trim(AC.Data))
-                    Dim DR As SqlClient.SqlDataReader = cmd.ExecuteReader()
+                    Using DR As SqlClient.SqlDataReader = cmd.ExecuteReader()
                     If DR.HasRows Then
                         DR.Read()
                         MOVE_CUSTOMER(DR)
@@ -807,9 +842,11 @@ Module M_L_CODE
                     Else
                         DR.Close()
                     End If
+                    End Using
                     Dim p As New C_Pipe(1)
                     Dim objFORM As New H_CUSTOMER(p, GCHK)
                     objFORM.ShowDialog()
+                    objFORM.Dispose()
                     If p.RetValue <> "" Then
                         AC.Data = STR2CODE(p.RetValue, 0, "]", "]")
                         AC.Code = STR2CODE(p.RetValue, 4, "[", "]")
@@ -821,6 +858,7 @@ Module M_L_CODE
                     Dim p As New C_Pipe(1)
                     Dim objFORM As New H_CUSTOMER(p, GCHK)
                     objFORM.ShowDialog()
+                    objFORM.Dispose()
                     If p.RetValue <> "" Then
                         AC.Data = STR2CODE(p.RetValue, 0, "]", "]")
                         AC.Code = STR2CODE(p.RetValue, 4, "[", "]")
@@ -925,6 +963,7 @@ Module M_L_CODE
             Dim p As New C_Pipe(1)
             Dim objFORM As New H_CUSTOMER(p, GCHK)
             objFORM.ShowDialog()
+            objFORM.Dispose()
 
             If p.RetValue <> "" Then
                 M_SPREAD.setData(spr, setCol, setRow, STR2CODE(p.RetValue, 0, "]", "]"))
@@ -955,7 +994,7 @@ Module M_L_CODE
                         SQL = SQL & " AND K7101_GNAME  = @GNAME "
                         cmd = New SqlClient.SqlCommand(SQL, cn)
                         cmd.Parameters.AddWithValue("@GNAME", Trim(AC.Data))
-                        Dim DR As SqlClient.SqlDataReader = cmd.ExecuteReader()
+                        Using DR As SqlClient.SqlDataReader = cmd.ExecuteReader()
                         If DR.HasRows Then
                             DR.Read()
                             MOVE_CUSTOMER(DR)
@@ -966,10 +1005,12 @@ Module M_L_CODE
                         Else
                             DR.Close()
                         End If
+                        End Using
                     End If
                     Dim p As New C_Pipe(1)
                     Dim objFORM As New H_CUSTOMER(p, GCHK)
                     objFORM.ShowDialog()
+                    objFORM.Dispose()
                     If p.RetValue <> "" Then
                         AC.Data = STR2CODE(p.RetValue, 0, "]", "]")
                         AC.Code = STR2CODE(p.RetValue, 6, "[", "]")
@@ -981,6 +1022,7 @@ Module M_L_CODE
                     Dim p As New C_Pipe(1)
                     Dim objFORM As New H_CUSTOMER(p, GCHK)
                     objFORM.ShowDialog()
+                    objFORM.Dispose()
                     If p.RetValue <> "" Then
                         AC.Data = STR2CODE(p.RetValue, 0, "]", "]")
                         AC.Code = STR2CODE(p.RetValue, 6, "[", "]")
@@ -1004,6 +1046,7 @@ Module M_L_CODE
             Dim p As New C_Pipe(1)
             Dim objFORM As New H_CUSTOMER(p, GCHK)
             objFORM.ShowDialog()
+            objFORM.Dispose()
 
             If p.RetValue <> "" Then
                 M_SPREAD.setData(spr, setCol, setRow, STR2CODE(p.RetValue, 0, "]", "]"))
@@ -1038,7 +1081,7 @@ Module M_L_CODE
                         SQL = SQL & " WHERE K7111_FNAME  = @FNAME "
                         cmd = New SqlClient.SqlCommand(SQL, cn)
                         cmd.Parameters.AddWithValue("@FNAME", Trim(AC.Data))
-                        Dim DR As SqlClient.SqlDataReader = cmd.ExecuteReader()
+                        Using DR As SqlClient.SqlDataReader = cmd.ExecuteReader()
                         If DR.HasRows Then
                             DR.Read()
                             MOVE_FABRIC(DR)
@@ -1049,12 +1092,14 @@ Module M_L_CODE
                         Else
                             DR.Close()
                         End If
+                        End Using
                     End If
                     ' Reached when neither search matched. The typed text is not handed to the
                     ' dialog.
                     Dim p As New C_Pipe(1)
                     Dim objFORM As New H_FABRIC(p, GCHK)
                     objFORM.ShowDialog()
+                    objFORM.Dispose()
                     If p.RetValue <> "" Then
                         AC.Data = STR2CODE(p.RetValue, 0, "]", "]")
                         AC.Code = STR2CODE(p.RetValue, 6, "[", "]")
@@ -1066,6 +1111,7 @@ Module M_L_CODE
                     Dim p As New C_Pipe(1)
                     Dim objFORM As New H_FABRIC(p, GCHK)
                     objFORM.ShowDialog()
+                    objFORM.Dispose()
                     If p.RetValue <> "" Then
                         AC.Data = STR2CODE(p.RetValue, 0, "]", "]")
                         AC.Code = STR2CODE(p.RetValue, 6, "[", "]")
@@ -1085,6 +1131,7 @@ Module M_L_CODE
             Dim p As New C_Pipe(1)
             Dim objFORM As New H_FABRIC(p, GCHK)
             objFORM.ShowDialog()
+            objFORM.Dispose()
 
             If p.RetValue <> "" Then
                 M_SPREAD.setData(spr, setCol, setRow, STR2CODE(p.RetValue, 0, "]", "]"))
@@ -1110,6 +1157,7 @@ Module M_L_CODE
                     Dim p As New C_Pipe(1)
                     Dim objFORM As New H_FABRIC_KNIT(p, GCHK, , MK_TEXTILE_GROUP, MK_FORMATION, MK_TEXTILE_FORMATION)
                     objFORM.ShowDialog()
+                    objFORM.Dispose()
                     If p.RetValue <> "" Then
                         AC.Data = STR2CODE(p.RetValue, 0, "]", "]")
                         ' The key width read from the pick string depends on GCHK: 5 for
@@ -1177,6 +1225,7 @@ Module M_L_CODE
                 Dim p As New C_Pipe(1)
                 Dim objFORM As New H_PRCCD(p, GCHK)
                 objFORM.ShowDialog()
+                objFORM.Dispose()
 
                 If p.RetValue <> "" Then
 
@@ -1219,7 +1268,7 @@ Module M_L_CODE
                         SQL = SQL & "   AND SNAME  = @SNAME "
                         cmd = New SqlClient.SqlCommand(SQL, cn)
                         cmd.Parameters.AddWithValue("@SNAME", Trim(AC.Data))
-                        Dim DR As SqlClient.SqlDataReader = cmd.ExecuteReader()
+                        Using DR As SqlClient.SqlDataReader = cmd.ExecuteReader()
                         If DR.HasRows Then
                             DR.Read()
                             MOVE_PERSON(DR)
@@ -1230,12 +1279,14 @@ Module M_L_CODE
                         Else
                             DR.Close()
                         End If
+                        End Using
                     End If
                     Dim p As New C_Pipe(1)
                     ' This dialog gets DCHK only. POTCD reaches the dialog only from PageDown or
                     ' F1 when DCHK is "부서".
                     Dim objFORM As New H_PERSON(p, DCHK)
                     objFORM.ShowDialog()
+                    objFORM.Dispose()
                     If p.RetValue <> "" Then
                         AC.Data = STR2CODE(p.RetValue, 0, "]", "]")
                         AC.Code = STR2CODE(p.RetValue, 6, "[", "]")
@@ -1248,9 +1299,11 @@ Module M_L_CODE
                     If DCHK = "부서" Then
                         Dim objFORM As New H_PERSON(p, DCHK, POTCD)
                         objFORM.ShowDialog()
+                        objFORM.Dispose()
                     Else
                         Dim objFORM As New H_PERSON(p, DCHK)
                         objFORM.ShowDialog()
+                        objFORM.Dispose()
                     End If
 
                     If p.RetValue <> "" Then
@@ -1302,7 +1355,7 @@ Module M_L_CODE
                             cmd.Parameters.AddWithValue("@KCHK1", KCHK1)
                         End If
 
-                        Dim DR As SqlClient.SqlDataReader = cmd.ExecuteReader()
+                        Using DR As SqlClient.SqlDataReader = cmd.ExecuteReader()
                         If DR.HasRows Then
                             DR.Read()
                             MOVE_BASIC(DR)
@@ -1313,6 +1366,7 @@ Module M_L_CODE
                         Else
                             DR.Close()
                         End If
+                        End Using
                     End If
 
                     Dim p As New C_Pipe(1)
@@ -1321,9 +1375,11 @@ Module M_L_CODE
                     If FlagRpt = "RPT" Then
                         Dim objFORM As New H_BASIC(p, KSEL, KCHK1, "", "", "", "", "2")
                         objFORM.ShowDialog()
+                        objFORM.Dispose()
                     Else
                         Dim objFORM As New H_BASIC(p, KSEL, KCHK1)
                         objFORM.ShowDialog()
+                        objFORM.Dispose()
                     End If
                     If p.RetValue <> "" Then
                         AC.Data = STR2CODE(p.RetValue, 0, "]", "]")
@@ -1349,15 +1405,19 @@ Module M_L_CODE
                     If FlagRpt = "RPT" Then
                         Dim objFORM As New H_BASIC(p, KSEL, KCHK1, "", "", "", "", "2")
                         objFORM.ShowDialog()
+                        objFORM.Dispose()
                     ElseIf FlagRpt = "RPT2" Then
                         Dim objFORM As New H_BASIC(p, KSEL, KCHK1, "", "", XAREA, "", "1", XSABUN1)
                         objFORM.ShowDialog()
+                        objFORM.Dispose()
                     ElseIf FlagRpt = "RPT3" Then
                         Dim objFORM As New H_BASIC(p, KSEL, KCHK1, "", "", "", "", "", Nothing, XOH)
                         objFORM.ShowDialog()
+                        objFORM.Dispose()
                     Else
                         Dim objFORM As New H_BASIC(p, KSEL, KCHK1)
                         objFORM.ShowDialog()
+                        objFORM.Dispose()
                     End If
 
                     If p.RetValue <> "" Then
@@ -1380,6 +1440,7 @@ Module M_L_CODE
         Dim p As New C_Pipe(1)
         Dim objFORM As New H_BUYER_M(p)
         objFORM.ShowDialog()
+        objFORM.Dispose()
         Dim xRow As String()
         Dim xCNT As Integer
         '------------------------------------
@@ -1419,6 +1480,7 @@ Module M_L_CODE
         Dim p As New C_Pipe(1)
         Dim objFORM As New H_FABRIC_M(p)
         objFORM.ShowDialog()
+        objFORM.Dispose()
         Dim xRow As String()
         Dim xCNT As Integer
         '------------------------------------
@@ -1458,6 +1520,7 @@ Module M_L_CODE
         Dim p As New C_Pipe(1)
         Dim objFORM As New H_CUSTOMER_M(p, GCHK)
         objFORM.ShowDialog()
+        objFORM.Dispose()
         Dim xRow As String()
         Dim xCNT As Integer
         '------------------------------------
@@ -1519,7 +1582,7 @@ Module M_L_CODE
                             cmd.Parameters.AddWithValue("@KCHK1", KCHK1)
                         End If
 
-                        Dim DR As SqlClient.SqlDataReader = cmd.ExecuteReader()
+                        Using DR As SqlClient.SqlDataReader = cmd.ExecuteReader()
                         If DR.HasRows Then
                             DR.Read()
                             MOVE_BASIC(DR)
@@ -1530,15 +1593,18 @@ Module M_L_CODE
                         Else
                             DR.Close()
                         End If
+                        End Using
                     End If
 
                     Dim p As New C_Pipe(1)
                     If FlagRpt = "RPT" Then
                         Dim objFORM As New H_BASIC(p, KSEL, KCHK1, "", "", "", "", "2")
                         objFORM.ShowDialog()
+                        objFORM.Dispose()
                     Else
                         Dim objFORM As New H_BASIC(p, KSEL, KCHK1)
                         objFORM.ShowDialog()
+                        objFORM.Dispose()
                     End If
                     If p.RetValue <> "" Then
                         AC.Data = STR2CODE(p.RetValue, 0, "]", "]")
@@ -1552,9 +1618,11 @@ Module M_L_CODE
                     If FlagRpt = "RPT" Then
                         Dim objFORM As New H_BASIC(p, KSEL, KCHK1, "", "", "", "", "2")
                         objFORM.ShowDialog()
+                        objFORM.Dispose()
                     Else
                         Dim objFORM As New H_BASIC(p, KSEL, KCHK1)
                         objFORM.ShowDialog()
+                        objFORM.Dispose()
                     End If
                     If p.RetValue <> "" Then
                         AC.Data = STR2CODE(p.RetValue, 0, "]", "]")
@@ -1592,7 +1660,7 @@ Module M_L_CODE
                         SQL = SQL & "   AND GNAME  = @GNAME "
                         cmd = New SqlClient.SqlCommand(SQL, cn)
                         cmd.Parameters.AddWithValue("@GNAME", Trim(AC.Data))
-                        Dim DR As SqlClient.SqlDataReader = cmd.ExecuteReader()
+                        Using DR As SqlClient.SqlDataReader = cmd.ExecuteReader()
                         If DR.HasRows Then
                             DR.Read()
                             MOVE_CUSTOMER(DR)
@@ -1603,11 +1671,13 @@ Module M_L_CODE
                         Else
                             DR.Close()
                         End If
+                        End Using
                     End If
 
                     Dim p As New C_Pipe(1)
                     Dim objFORM As New H_CUSTOMER_TMS(p, GCHK)
                     objFORM.ShowDialog()
+                    objFORM.Dispose()
                     If p.RetValue <> "" Then
                         AC.Data = STR2CODE(p.RetValue, 0, "]", "]")
                         AC.Code = STR2CODE(p.RetValue, 6, "[", "]")
@@ -1619,6 +1689,7 @@ Module M_L_CODE
                     Dim p As New C_Pipe(1)
                     Dim objFORM As New H_CUSTOMER_TMS(p, GCHK)
                     objFORM.ShowDialog()
+                    objFORM.Dispose()
                     If p.RetValue <> "" Then
                         AC.Data = STR2CODE(p.RetValue, 0, "]", "]")
                         AC.Code = STR2CODE(p.RetValue, 6, "[", "]")
@@ -1679,6 +1750,7 @@ Module M_L_CODE
 
 
                         objFORM.ShowDialog()
+                        objFORM.Dispose()
                         If p.RetValue <> "" Then
                             ' The dialog returns the raw number. The field shows the dashed form,
                             ' and Code keeps the raw one.
@@ -1693,6 +1765,7 @@ Module M_L_CODE
                     Dim p As New C_Pipe(1)
                     Dim objFORM As New H_ORDER(p, CHK)
                     objFORM.ShowDialog()
+                    objFORM.Dispose()
                     If p.RetValue <> "" Then
                         AC.Data = MAKE_FILENO(p.RetValue)
                         AC.Code = p.RetValue
