@@ -364,6 +364,7 @@ Public Class P_PO_IN
             Dim CPipe As New C_Pipe(1)
             Dim fChild As New I_PO_IN(B_ISUD0._JOB.insert, CPipe, "", "", objPRCCDCHK.SelectIndex)
             fChild.ShowDialog(Me)
+            fChild.Dispose()
             ' Insert refreshes only on "1", while search and update refresh on anything but "0".
             If CPipe.RetValue = "1" Then DATA_SEARCH01()
         End If
@@ -372,6 +373,7 @@ Public Class P_PO_IN
             Dim CPipe As New C_Pipe(1)
             Dim fChild As New I_PO_IN(B_ISUD0._JOB.search, CPipe, sIDATE, iSEQ, objPRCCDCHK.SelectIndex)
             fChild.ShowDialog(Me)
+            fChild.Dispose()
             If CPipe.RetValue <> "0" Then DATA_SEARCH01()
         End If
 
@@ -379,6 +381,7 @@ Public Class P_PO_IN
             Dim CPipe As New C_Pipe(1)
             Dim fChild As New I_PO_IN(B_ISUD0._JOB.update, CPipe, sIDATE, iSEQ, objPRCCDCHK.SelectIndex)
             fChild.ShowDialog(Me)
+            fChild.Dispose()
             If CPipe.RetValue <> "0" Then DATA_SEARCH01()
         End If
     End Sub
