@@ -176,16 +176,19 @@ Public Class P_PROFIT_LOSS
         Dim xPipe As New C_Pipe(1)
         Dim ff As New I_BANK_ACCOUNT_BALANCE(B_ISUD0._JOB.insert, xPipe, objYEAR.cboText.Text)
         ff.ShowDialog(Me)
+        ff.Dispose()
     End Sub
     Private Sub OBJPRODEClick(ByVal sender As Object, ByVal e As EventArgs) Handles OBJPROD.Click
         Dim xPipe As New C_Pipe(1)
         Dim ff As New I_PROFIT_LOSS_PROD(B_ISUD0._JOB.insert, xPipe, objYEAR.cboText.Text)
         ff.ShowDialog(Me)
+        ff.Dispose()
     End Sub
     Private Sub INSERT_DEPRECIATIONClick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles INSERT_DEPRECIATION.Click
         Dim xPipe As New C_Pipe(1)
         Dim ff As New I_DEPRECIATION(B_ISUD0._JOB.insert, xPipe, objYEAR.cboText.Text)
         ff.ShowDialog(Me)
+        ff.Dispose()
     End Sub
     Private Sub SALES_MAGAM_CLICK(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles SALES_MAGAM.Click
 
@@ -214,6 +217,7 @@ Public Class P_PROFIT_LOSS
         Dim Xpipe As New C_Pipe(1)
         Dim ff As New I_CLAIM(B_ISUD0._JOB.insert, Xpipe, objYEAR.cboText.Text)
         ff.ShowDialog(Me)
+        ff.Dispose()
     End Sub
 #Region "VS1 EVENTS"
     Private Sub vS_CellClick(ByVal sender As Object, ByVal e As FarPoint.Win.Spread.CellClickEventArgs) Handles vS1.CellClick
@@ -637,6 +641,7 @@ Public Class P_PROFIT_LOSS
                 ' dialog does not start from the selected row.
                 Dim ff As New I_PROFIT_LOSS(B_ISUD0._JOB.insert, xPipe, PB1903, PB1904)
                 ff.ShowDialog(Me)
+                ff.Dispose()
             ElseIf CDbl(XSHEETINDEX) = 1 Then
                 PB1903 = PSTDATE
                 PB1904 = PPSEL
@@ -649,9 +654,11 @@ Public Class P_PROFIT_LOSS
                 End If
                 Dim ff As New I_SALES(B_ISUD0._JOB.update, xPipe, PB1903, PB1904)
                 ff.ShowDialog(Me)
+                ff.Dispose()
             ElseIf CDbl(XSHEETINDEX) = 2 Then
                 Dim ff As New I_PROFIT_LOSS_NON_BUSINESS(B_ISUD0._JOB.insert, xPipe, PB1903, "")
                 ff.ShowDialog(Me)
+                ff.Dispose()
             End If
             ' Insert always reloads the grid. Search and update reload only when the dialog
             ' returns something other than "0".
@@ -666,16 +673,19 @@ Public Class P_PROFIT_LOSS
 
                 Dim ff As New I_PROFIT_LOSS(B_ISUD0._JOB.search, xPipe, PB1903, PB1904)
                 ff.ShowDialog(Me)
+                ff.Dispose()
             ElseIf CDbl(XSHEETINDEX) = 1 Then
                 PB1903 = PSTDATE
                 PB1904 = PPSEL
 
                 Dim ff As New I_SALES(B_ISUD0._JOB.search, xPipe, PB1903, PB1904)
                 ff.ShowDialog(Me)
+                ff.Dispose()
             ElseIf CDbl(XSHEETINDEX) = 2 Then
                 PB1903 = PSTDATE
                 Dim ff As New I_PROFIT_LOSS_NON_BUSINESS(B_ISUD0._JOB.search, xPipe, PB1903, "")
                 ff.ShowDialog(Me)
+                ff.Dispose()
             End If
             If xPipe.RetValue <> "0" Then
                 Call DATA_SEARCH01()
@@ -717,16 +727,19 @@ Public Class P_PROFIT_LOSS
 
                 Dim ff As New I_PROFIT_LOSS(B_ISUD0._JOB.update, xPipe, PB1903, PB1904)
                 ff.ShowDialog(Me)
+                ff.Dispose()
             ElseIf CDbl(XSHEETINDEX) = 1 Then
                 PB1903 = PSTDATE
                 PB1904 = PPSEL
 
                 Dim ff As New I_SALES(B_ISUD0._JOB.update, xPipe, PB1903, PB1904)
                 ff.ShowDialog(Me)
+                ff.Dispose()
             ElseIf CDbl(XSHEETINDEX) = 2 Then
                 PB1903 = PSTDATE
                 Dim ff As New I_PROFIT_LOSS_NON_BUSINESS(B_ISUD0._JOB.update, xPipe, PB1903, "")
                 ff.ShowDialog(Me)
+                ff.Dispose()
             End If
             If xPipe.RetValue <> "0" Then
                 Call DATA_SEARCH01()
