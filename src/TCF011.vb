@@ -18,7 +18,6 @@ Module TCF011
     Public Function SEARCH_TCF011(ByVal UPMUGU_CODE As String, ByVal BULRU_CODE As String, ByVal CLASS_CODE As String) As Boolean
         Dim SQL As String
         Dim Cmd As SqlClient.SqlCommand
-        Dim Dr As SqlClient.SqlDataReader
         Try
             SQL = " SELECT * FROM TCF011 " & vbCrLf
             SQL = SQL & " WHERE UPMUGU_CODE		= @UPMUGU_CODE " & vbCrLf
@@ -29,7 +28,7 @@ Module TCF011
             Cmd.Parameters.AddWithValue("@UPMUGU_CODE", If(UPMUGU_CODE, ""))
             Cmd.Parameters.AddWithValue("@BULRU_CODE", If(BULRU_CODE, ""))
             Cmd.Parameters.AddWithValue("@CLASS_CODE", If(CLASS_CODE, ""))
-            Dr = Cmd.ExecuteReader
+            Using Dr As SqlClient.SqlDataReader = Cmd.ExecuteReader
 
             If Not (Dr.HasRows) Then
                 CLEAR_TCF011()
@@ -42,6 +41,7 @@ Module TCF011
             Dr.Close()
 
             Return True
+            End Using
 
         Catch Ex As Exception
             MsgBox(Ex.Message,, "SEARCH_TCF011")
@@ -52,7 +52,6 @@ Module TCF011
     Public Function SEARCH_TCF011(ByVal CondUse As Boolean, Optional ByVal Condition As String = "") As Boolean
         Dim SQL As String
         Dim Cmd As SqlClient.SqlCommand
-        Dim Dr As SqlClient.SqlDataReader
         Try
             If CondUse Then
                 SQL = " SELECT * FROM TCF011 " & Condition
@@ -61,7 +60,7 @@ Module TCF011
             End If
 
             Cmd = New SqlClient.SqlCommand(SQL, Cn)
-            Dr = Cmd.ExecuteReader
+            Using Dr As SqlClient.SqlDataReader = Cmd.ExecuteReader
 
             If Not (Dr.HasRows) Then
                 CLEAR_TCF011()
@@ -74,6 +73,7 @@ Module TCF011
             Dr.Close()
 
             Return True
+            End Using
 
         Catch Ex As Exception
             MsgBox(Ex.Message,, "SEARCH_TCF011")
@@ -314,7 +314,7 @@ Module TCF011
             Return Cmd.ExecuteScalar
         Catch Ex As Exception
             MsgBox(Ex.Message,, "MAX_TCF011")
-            Return "0"
+            Throw
         End Try
     End Function
 
