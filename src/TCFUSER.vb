@@ -39,7 +39,7 @@ Module TCFUSER
 
             Dim cmd As New SqlCommand(strSQL, cn)
             cmd.Parameters.AddWithValue("@emp_code", emp_code & "")
-            Dim rd As SqlDataReader = cmd.ExecuteReader()
+            Using rd As SqlDataReader = cmd.ExecuteReader()
 
             If rd.HasRows = False Then
                 Call CLEAR_TCFUSER()
@@ -57,6 +57,7 @@ Module TCFUSER
             rd.Close()
 
             SEARCH_TCFUSER = True
+            End Using
 
         Catch e As Exception
             Dim msg As String
@@ -73,7 +74,7 @@ Module TCFUSER
             If CondUse Then strSQL = " SELECT * FROM TCFUSER " & Condition Else strSQL = " SELECT * FROM TCFUSER "
 
             Dim cmd As New SqlCommand(strSQL, cn)
-            Dim rd As SqlDataReader = cmd.ExecuteReader()
+            Using rd As SqlDataReader = cmd.ExecuteReader()
 
             If rd.HasRows = False Then
                 Call CLEAR_TCFUSER()
@@ -91,6 +92,7 @@ Module TCFUSER
             rd.Close()
 
             SEARCH_TCFUSER = True
+            End Using
 
         Catch e As Exception
             Dim msg As String
@@ -447,7 +449,7 @@ Module TCFUSER
             Dim msg As String
             msg = e.Message
             MsgBox(msg, MsgBoxStyle.OkOnly, "MAX_TCFUSER")
-            MAX_TCFUSER = "0"
+            Throw
         End Try
     End Function
 
