@@ -26,7 +26,6 @@ Module THU02
             'THU02
 
             Dim cmDB As SqlClient.SqlCommand
-            Dim drTHU02 As SqlClient.SqlDataReader
             Dim strSQL As String
 
             strSQL = " SELECT * FROM THU02 " & vbNewLine
@@ -34,7 +33,7 @@ Module THU02
 
             cmDB = New SqlClient.SqlCommand(strSQL, cn)
             cmDB.Parameters.AddWithValue("@TEAM_CODE", If(TEAM_CODE, ""))
-            drTHU02 = cmDB.ExecuteReader
+            Using drTHU02 As SqlClient.SqlDataReader = cmDB.ExecuteReader
 
             If drTHU02.HasRows = False Then
                 CLEAR_THU02()
@@ -47,6 +46,7 @@ Module THU02
             MOVE_THU02(drTHU02)
             drTHU02.Close()
             SEARCH_THU02 = True
+            End Using
         Catch ex As Exception
             MsgBox(ex.Message, , "SEARCH_THU02")
             SEARCH_THU02 = False
@@ -58,7 +58,6 @@ Module THU02
             'THU02
 
             Dim cmDB As SqlClient.SqlCommand
-            Dim drTHU02 As SqlClient.SqlDataReader
             Dim strSQL As String
 
             If CondUse Then
@@ -68,7 +67,7 @@ Module THU02
             End If
 
             cmDB = New SqlClient.SqlCommand(strSQL, cn)
-            drTHU02 = cmDB.ExecuteReader
+            Using drTHU02 As SqlClient.SqlDataReader = cmDB.ExecuteReader
 
             If drTHU02.HasRows = False Then
                 CLEAR_THU02()
@@ -81,6 +80,7 @@ Module THU02
             MOVE_THU02(drTHU02)
             drTHU02.Close()
             SEARCH_THU02 = True
+            End Using
         Catch ex As Exception
             MsgBox(ex.Message, , "SEARCH_THU02")
             SEARCH_THU02 = False
@@ -451,7 +451,7 @@ Module THU02
             MAX_THU02 = cmDB.ExecuteScalar
         Catch ex As Exception
             MsgBox(ex.Message, , "MAX_THU02")
-            MAX_THU02 = "0"
+            Throw
         End Try
     End Function
 
