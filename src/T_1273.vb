@@ -70,8 +70,7 @@ Module T_1273
             ' A Nothing key is sent as an empty string, so the parameter always carries a value.
             READ_CMD.Parameters.AddWithValue("@JDATE", If(JDATE, ""))
             READ_CMD.Parameters.AddWithValue("@JSEQ", If(JSEQ, ""))
-            Dim READ_DR As SqlClient.SqlDataReader
-            READ_DR = READ_CMD.ExecuteReader
+            Using READ_DR As SqlClient.SqlDataReader = READ_CMD.ExecuteReader
             ' When no row matches, every non-key field is reset. JDATE and JSEQ in D1273 are left
             ' as they were, because CLEAR_CALDANOR1273 does not touch them.
             If READ_DR.HasRows = False Then
@@ -87,6 +86,7 @@ Module T_1273
             Call MOVE_CALDANOR1273(READ_DR)
             READ_DR.Close()
             Return (True)
+            End Using
         Catch ex As Exception
             ' An error returns False, the same result as not found. The message box is the only
             ' sign that the read failed.
