@@ -84,7 +84,7 @@ Module T_1273_JAKJI
             myCommand.Parameters.AddWithValue("@JSEQ", If(JSEQ, ""))
             ' While the reader is open, cn cannot run another command unless it allows multiple
             ' active result sets. That is why the reader is closed before each normal return.
-            Dim MyReader As SqlClient.SqlDataReader = myCommand.ExecuteReader()
+            Using MyReader As SqlClient.SqlDataReader = myCommand.ExecuteReader()
             If Not MyReader.HasRows Then
                 Call CLEAR_CALDANOR1273()
                 MyReader.Close()
@@ -96,6 +96,7 @@ Module T_1273_JAKJI
             MyReader.Close()
             SEARCH_CALDANOR1273_JAKJI = True
             Exit Function
+            End Using
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.OkOnly, "SEARCH_CALDANOR1273_JAKJI")
             SEARCH_CALDANOR1273_JAKJI = False
