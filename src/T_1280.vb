@@ -36,8 +36,7 @@ Module T_1280
             sc.Parameters.AddWithValue("@JDATE", If(JDATE, ""))
             sc.Parameters.AddWithValue("@JCODE", If(JCODE, ""))
             sc.Parameters.AddWithValue("@IDATE", If(IDATE, ""))
-            Dim dr As SqlClient.SqlDataReader
-            dr = sc.ExecuteReader
+            Using dr As SqlClient.SqlDataReader = sc.ExecuteReader
             If dr.HasRows = False Then
                 ' Only the two prices are zeroed. The date, code and EXCHANGE fields keep the
                 ' values of the last record found.
@@ -50,6 +49,7 @@ Module T_1280
             MOVE_CALDANOR1280(dr)
             dr.Close()
             SEARCH_CALDANOR1280 = True
+            End Using
         Catch ex As Exception
             MsgBox(ex.Message, , "SEARCH_CALDANOR1280")
             SEARCH_CALDANOR1280 = False
