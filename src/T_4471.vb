@@ -73,7 +73,7 @@ Module T_4471
             Dim SQLCMD = New SqlClient.SqlCommand(READSTR, cn)
             SQLCMD.Parameters.AddWithValue("@KSEL", If(KSEL, ""))
             SQLCMD.Parameters.AddWithValue("@KCODE", If(KCODE, ""))
-            Dim DR = SQLCMD.ExecuteReader
+            Using DR = SQLCMD.ExecuteReader
             If Not DR.HasRows Then
                 CLEAR_4471()
                 DR.Close()
@@ -87,6 +87,7 @@ Module T_4471
                 Return False
             End If
             Return True
+            End Using
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.OkOnly, "SEARCH_4471")
             Return False
@@ -102,7 +103,7 @@ Module T_4471
                 READSTR = " SELECT * FROM CALDANOR4471 "
             End If
             Dim SQLCMD = New SqlClient.SqlCommand(READSTR, cn)
-            Dim DR = SQLCMD.ExecuteReader
+            Using DR = SQLCMD.ExecuteReader
             If Not DR.HasRows Then
                 CLEAR_4471()
                 DR.Close()
@@ -116,6 +117,7 @@ Module T_4471
                 Return False
             End If
             Return True
+            End Using
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.OkOnly, "SEARCH_4471")
             Return False
@@ -423,7 +425,7 @@ Module T_4471
             End If
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.OkOnly, "MAX_4471")
-            Return "0"
+            Throw
         End Try
     End Function
 
