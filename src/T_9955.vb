@@ -34,7 +34,7 @@ Module T_9955
             ' spaces when comparing with =, so an empty key also matches a key stored as one
             ' space.
             cmd.Parameters.AddWithValue("@KEYNO", If(KEYNO, ""))
-            Dim rdr As SqlClient.SqlDataReader = cmd.ExecuteReader()
+            Using rdr As SqlClient.SqlDataReader = cmd.ExecuteReader()
             ' The reader has to be closed on both paths before another command can run on the
             ' shared connection cn.
             If rdr.HasRows = False Then
@@ -48,6 +48,7 @@ Module T_9955
             MOVE_CALDANOR9955(rdr)
             rdr.Close()
             Return True
+            End Using
         Catch ex As Exception
             MsgBox(ex.Message, , "SEARCH_CALDANOR9955")
             Return False
