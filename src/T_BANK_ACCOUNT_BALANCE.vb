@@ -29,7 +29,7 @@ Module T_BANK_ACCOUNT_BALANCE
             SQL = SQL & "   WHERE JDATE		 = @JDATE "
             Dim cmd As New SqlCommand(SQL, cn)
             cmd.Parameters.AddWithValue("@JDATE", If(JDATE, ""))
-            Dim dr As SqlDataReader = cmd.ExecuteReader
+            Using dr As SqlDataReader = cmd.ExecuteReader
             If Not dr.HasRows Then
                 CLEAR_BANK_ACCOUNT_BALANCE()
                 dr.Close()
@@ -40,6 +40,7 @@ Module T_BANK_ACCOUNT_BALANCE
             dr.Close()
 
             Return True
+            End Using
         Catch Ex As Exception
             MsgBox(Ex.Message, , "SEARCH_BANK_ACCOUNT_BALANCE")
             Return False
@@ -55,7 +56,7 @@ Module T_BANK_ACCOUNT_BALANCE
                 SQL = " SELECT * FROM T_BANK_ACCOUNT_BALANCE "
             End If
             Dim cmd As New SqlCommand(SQL, cn)
-            Dim dr As SqlDataReader = cmd.ExecuteReader
+            Using dr As SqlDataReader = cmd.ExecuteReader
             If Not dr.HasRows Then
                 CLEAR_BANK_ACCOUNT_BALANCE()
                 dr.Close()
@@ -66,6 +67,7 @@ Module T_BANK_ACCOUNT_BALANCE
             dr.Close()
 
             Return True
+            End Using
         Catch Ex As Exception
             MsgBox(Ex.Message, , "SEARCH_BANK_ACCOUNT_BALANCE")
             Return False
@@ -373,7 +375,7 @@ Module T_BANK_ACCOUNT_BALANCE
 			End If
 		Catch Ex As Exception
 			MsgBox(Ex.Message, , "MAX_BANK_ACCOUNT_BALANCE")
-			Return "0"
+			Throw
 		End Try
 	End Function
 	Public Function MIN_BANK_ACCOUNT_BALANCE(ByVal Field As String, Optional ByVal Condition As String = "") As Object
