@@ -30,7 +30,7 @@ Module T_BUYER
 			Dim cmd As New SqlClient.SqlCommand(strSQL, cn)
 			cmd.Parameters.AddWithValue("@SJCODE", If(SJCODE, ""))
 			cmd.Parameters.AddWithValue("@BUYER", If(BUYER, ""))
-			Dim dr As SqlClient.SqlDataReader = cmd.ExecuteReader
+			Using dr As SqlClient.SqlDataReader = cmd.ExecuteReader
 			
 			If (dr.HasRows = False) Then
 			    Call CLEAR_BUYER()
@@ -43,6 +43,7 @@ Module T_BUYER
 			dr.Close()
 			
 			Return True
+			End Using
 		Catch ex As Exception
 			MsgBox(ex.Message, , "SEARCH_BUYER")
 			Return False
@@ -60,7 +61,7 @@ Module T_BUYER
 			End If
 			
 			Dim cmd As New SqlClient.SqlCommand(strSQL, cn)
-			Dim dr As SqlClient.SqlDataReader = cmd.ExecuteReader
+			Using dr As SqlClient.SqlDataReader = cmd.ExecuteReader
 			
 			If (dr.HasRows = False) Then
 			    Call CLEAR_BUYER()
@@ -73,6 +74,7 @@ Module T_BUYER
 			dr.Close()
 			
 			Return True
+			End Using
 		Catch ex As Exception
 			MsgBox(ex.Message, , "SEARCH_BUYER")
 			Return False
@@ -308,7 +310,7 @@ Module T_BUYER
 			Return cmd.ExecuteScalar()
 		Catch ex As Exception
 			MsgBox(ex.Message, , "MAX_BUYER")
-			Return "0"
+			Throw
 		End Try
 	End Function
 	
