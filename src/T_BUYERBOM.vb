@@ -31,7 +31,7 @@ Module T_BUYERBOM
             W_Cmd.Parameters.AddWithValue("@SJCODE", SJCODE & "")
             W_Cmd.Parameters.AddWithValue("@BUYER", BUYER & "")
             W_Cmd.Parameters.AddWithValue("@BSEQ", BSEQ & "")
-            Dim W_dr As SqlDataReader = W_Cmd.ExecuteReader
+            Using W_dr As SqlDataReader = W_Cmd.ExecuteReader
 
             If W_dr.HasRows = False Then
                 CLEAR_BUYERBOM()
@@ -44,6 +44,7 @@ Module T_BUYERBOM
             W_dr.Close()
 
             Return True
+            End Using
 
         Catch ex As Exception
             MsgBox(ex.Message, , "SEARCH_BUYERBOM")
@@ -62,7 +63,7 @@ Module T_BUYERBOM
             End If
 
             Dim W_Cmd As New SqlCommand(W_SQL, cn)
-            Dim W_dr As SqlDataReader = W_Cmd.ExecuteReader
+            Using W_dr As SqlDataReader = W_Cmd.ExecuteReader
 
             If W_dr.HasRows = False Then
                 CLEAR_BUYERBOM()
@@ -75,6 +76,7 @@ Module T_BUYERBOM
             W_dr.Close()
 
             Return True
+            End Using
 
         Catch ex As Exception
             MsgBox(ex.Message, , "SEARCH_BUYERBOM")
@@ -330,7 +332,7 @@ Module T_BUYERBOM
 
         Catch ex As Exception
             MsgBox(ex.Message, , "MAX_BUYERBOM")
-            Return "0"
+            Throw
         End Try
     End Function
 
