@@ -85,7 +85,7 @@ Module T_CALDANOR7171
             SQL = SQL & "   AND K7171_KCODE		 = '" & QuoteText(KCODE) & "' "
 
             Dim SQLCMD As New SqlClient.SqlCommand(SQL, cn)
-            Dim SQLREADER As SqlClient.SqlDataReader = SQLCMD.ExecuteReader
+            Using SQLREADER As SqlClient.SqlDataReader = SQLCMD.ExecuteReader
             If SQLREADER.HasRows = False Then
                 CLEAR_CALDANOR7171()
                 SQLREADER.Close()
@@ -97,6 +97,7 @@ Module T_CALDANOR7171
 
             SQLREADER.Close()
             Return True
+            End Using
         Catch ex As Exception
             MsgBox(ex.Message, , "SEARCH_CALDANOR7171")
             Return False
@@ -114,7 +115,7 @@ Module T_CALDANOR7171
             End If
 
             Dim SQLCMD As New SqlClient.SqlCommand(SQL, cn)
-            Dim SQLREADER As SqlClient.SqlDataReader = SQLCMD.ExecuteReader
+            Using SQLREADER As SqlClient.SqlDataReader = SQLCMD.ExecuteReader
             If SQLREADER.HasRows = False Then
                 CLEAR_CALDANOR7171()
                 SQLREADER.Close()
@@ -126,6 +127,7 @@ Module T_CALDANOR7171
 
             SQLREADER.Close()
             Return True
+            End Using
         Catch ex As Exception
             MsgBox(ex.Message, , "SEARCH_CALDANOR7171")
             Return False
@@ -1230,7 +1232,7 @@ Module T_CALDANOR7171
             End If
         Catch ex As Exception
             MsgBox(ex.Message, , "MAX_CALDANOR7171")
-            Return "0"
+            Throw
         End Try
     End Function
 
