@@ -79,7 +79,7 @@ Module T_CALDANOR9000
             cmdCALDANOR9000.Parameters.AddWithValue("@K9000_FLOT", If(K9000_FLOT, ""))
             cmdCALDANOR9000.Parameters.AddWithValue("@K9000_STATUS", If(K9000_STATUS, ""))
             cmdCALDANOR9000.Parameters.AddWithValue("@K9000_STOCKGONGJUNG", If(K9000_STOCKGONGJUNG, ""))
-            Dim drCALDANOR9000 As SqlClient.SqlDataReader = cmdCALDANOR9000.ExecuteReader
+            Using drCALDANOR9000 As SqlClient.SqlDataReader = cmdCALDANOR9000.ExecuteReader
 
             If drCALDANOR9000.HasRows = False Then
                 CLEAR_CALDANOR9000()
@@ -91,6 +91,7 @@ Module T_CALDANOR9000
             drCALDANOR9000.Close()
 
             Return True
+            End Using
         Catch ex As Exception
             CLEAR_CALDANOR9000()
             MsgBox(ex.Message, , "SEARCH_CALDANOR9000")
@@ -108,7 +109,7 @@ Module T_CALDANOR9000
                 SQL = " SELECT * FROM CALDANOR9000 "
             End If
             Dim cmdCALDANOR9000 As New SqlClient.SqlCommand(SQL, cn)
-            Dim drCALDANOR9000 As SqlClient.SqlDataReader = cmdCALDANOR9000.ExecuteReader
+            Using drCALDANOR9000 As SqlClient.SqlDataReader = cmdCALDANOR9000.ExecuteReader
 
             If drCALDANOR9000.HasRows = False Then
                 CLEAR_CALDANOR9000()
@@ -120,6 +121,7 @@ Module T_CALDANOR9000
             drCALDANOR9000.Close()
 
             Return True
+            End Using
         Catch ex As Exception
             CLEAR_CALDANOR9000()
             MsgBox(ex.Message, , "SEARCH_CALDANOR9000")
@@ -656,7 +658,7 @@ Module T_CALDANOR9000
             End If
         Catch ex As Exception
             MsgBox(ex.Message, , "MAX_CALDANOR9000")
-            Return "0"
+            Throw
         End Try
     End Function
     Public Function MIN_CALDANOR9000(ByVal Field As String, Optional ByVal Condition As String = "") As Object
