@@ -23,8 +23,7 @@ Module T_CLAIM
             Dim sqlcom As New SqlCommand(sqlstat, cn)
             sqlcom.Parameters.AddWithValue("@JDATE", If(JDATE, ""))
             sqlcom.Parameters.AddWithValue("@POTCD", If(POTCD, ""))
-            Dim drCLAIM As SqlDataReader
-            drCLAIM = sqlcom.ExecuteReader()
+            Using drCLAIM As SqlDataReader = sqlcom.ExecuteReader()
             If Not drCLAIM.HasRows() Then
                 CLEAR_CLAIM()
                 drCLAIM.Close()
@@ -35,6 +34,7 @@ Module T_CLAIM
                 drCLAIM.Close()
                 Return True
             End If
+            End Using
         Catch ex As Exception
             MsgBox(ex.Message, , "SEARCH_CLAIM")
             SEARCH_CLAIM = False
@@ -49,8 +49,7 @@ Module T_CLAIM
                 sqlstat = " SELECT * FROM T_CLAIM "
             End If
             Dim sqlcom As New SqlCommand(sqlstat, cn)
-            Dim drCLAIM As SqlDataReader
-            drCLAIM = sqlcom.ExecuteReader()
+            Using drCLAIM As SqlDataReader = sqlcom.ExecuteReader()
             If Not drCLAIM.HasRows() Then
                 CLEAR_CLAIM()
                 drCLAIM.Close()
@@ -61,6 +60,7 @@ Module T_CLAIM
                 drCLAIM.Close()
                 Return True
             End If
+            End Using
         Catch ex As Exception
             MsgBox(ex.Message, , "SEARCH_CLAIM")
             SEARCH_CLAIM = False
@@ -232,7 +232,7 @@ Module T_CLAIM
             End If
         Catch ex As Exception
             MsgBox(ex.Message, , "MAX_CLAIM")
-            Return "0"
+            Throw
         End Try
     End Function
     Public Function MIN_CLAIM(ByVal Field As String, Optional ByVal Condition As String = "")
