@@ -517,7 +517,7 @@ Module T_COMPANY
             End If
         Catch Excpt As Exception
             MsgBox(Excpt.Message, MsgBoxStyle.OkOnly, "MAX_COMPANY")
-            Return "0"
+            Throw
         End Try
     End Function
     '***********************************************************************
