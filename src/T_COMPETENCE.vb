@@ -27,7 +27,7 @@ Module T_COMPETENCE
 
             Dim cmdSQL As New SqlClient.SqlCommand(strSQL, cn)
             cmdSQL.Parameters.AddWithValue("@SANO", If(SANO, ""))
-            Dim drCompetence As SqlClient.SqlDataReader = cmdSQL.ExecuteReader()
+            Using drCompetence As SqlClient.SqlDataReader = cmdSQL.ExecuteReader()
 
             If Not drCompetence.HasRows Then
                 Call CLEAR_COMPETENCE()
@@ -40,6 +40,7 @@ Module T_COMPETENCE
             Call MOVE_COMPETENCE(drCompetence)
             Call drCompetence.Close()
             Return True
+            End Using
         Catch ex As Exception
             MsgBox(ex.Message, , "SEARCH_COMPETENCE")
             Return False
@@ -55,7 +56,7 @@ Module T_COMPETENCE
                 strSQL = " SELECT '000000' AS SJCODE, K9992_SANO AS SANO, K4411_NAME AS ID, K9992_PW AS PW, K4411_BUSEO AS POTCD, K4411_TEAM AS TEAM  , K9992_GROUP AS GRPCD, 10 AS LVL, GRPCD_MENU FROM  CALDANOR9992 INNER JOIN CALDANOR4411 ON K4411_SANO = K9992_SANO and k4411_xchk <> '2' INNER JOIN T_COMPETENCE ON K9992_SANO = SANO"
             End If
             Dim cmdSQL As New SqlClient.SqlCommand(strSQL, cn)
-            Dim drT_COMPETENCE As SqlClient.SqlDataReader = cmdSQL.ExecuteReader()
+            Using drT_COMPETENCE As SqlClient.SqlDataReader = cmdSQL.ExecuteReader()
 
             If Not drT_COMPETENCE.HasRows Then
                 Call CLEAR_COMPETENCE()
@@ -67,6 +68,7 @@ Module T_COMPETENCE
             Call MOVE_COMPETENCE(drT_COMPETENCE)
             Call drT_COMPETENCE.Close()
             Return True
+            End Using
         Catch ex As Exception
             MsgBox(ex.Message, , "SEARCH_COMPETENCE")
             Return False
@@ -350,7 +352,7 @@ Module T_COMPETENCE
 
         Catch ex As Exception
             MsgBox(ex.Message, , "MAX_COMPETENCE")
-            Return "0"
+            Throw
         End Try
     End Function
     '필드중 가장 작은값을 반환
