@@ -53,14 +53,13 @@ Module T_CUSTOMER
 	Public Function SEARCH_CUSTOMER(ByVal SJCODE As String, ByVal GCODE As String) As Boolean
 		Try
 			Dim cmm As SqlCommand
-			Dim drR As SqlDataReader
             Dim SQL As String
 
 			SQL =  " SELECT * FROM CALDANOR7101 "
             SQL = SQL + " WHERE K7101_GCODE		 = @GCODE "
 			cmm = New SqlCommand(SQL, cn)
 			cmm.Parameters.AddWithValue("@GCODE", If(GCODE, ""))
-			drR = cmm.ExecuteReader
+			Using drR As SqlDataReader = cmm.ExecuteReader
 
 			If drR.HasRows = False Then
 				CLEAR_CUSTOMER()
@@ -73,6 +72,7 @@ Module T_CUSTOMER
 
 			drR.Close()
 			Return True
+			End Using
 
 		Catch ex As Exception
 			MsgBox(ex.Message, , "SEARCH_CUSTOMER")
@@ -83,7 +83,6 @@ Module T_CUSTOMER
     Public Function SEARCH_CUSTOMER(ByVal CondUse As Boolean, Optional ByVal Condition As String = "") As Boolean
         Try
             Dim cmm As SqlCommand
-            Dim drR As SqlDataReader
             Dim SQL As String
 
             If CondUse Then
@@ -92,7 +91,7 @@ Module T_CUSTOMER
                 SQL = " SELECT * FROM CALDANOR7101 "
             End If
             cmm = New SqlCommand(SQL, cn)
-            drR = cmm.ExecuteReader
+            Using drR As SqlDataReader = cmm.ExecuteReader
 
             If drR.HasRows = False Then
                 CLEAR_CUSTOMER()
@@ -105,6 +104,7 @@ Module T_CUSTOMER
 
             drR.Close()
             Return True
+            End Using
 
         Catch ex As Exception
             MsgBox(ex.Message, , "SEARCH_CUSTOMER")
@@ -686,7 +686,7 @@ Module T_CUSTOMER
 
 		Catch ex As Exception
 			MsgBox(ex.Message, , "MAX_CUSTOMER")
-			Return "0"
+			Throw
 		End Try
 	End Function
 	'-----------------------------------------------------------------------------------------------
