@@ -69,8 +69,7 @@ Module T_CUSTOMER_TMS
             strSQL = strSQL & "   AND GCODE		 = @GCODE "
             Dim cmd As New SqlCommand(strSQL, cn)
             SET_PARAM(cmd, "@GCODE", GCODE)
-            Dim dr As SqlDataReader
-            dr = cmd.ExecuteReader
+            Using dr As SqlDataReader = cmd.ExecuteReader
             If dr.HasRows Then
                 dr.Read()
                 MOVE_CUSTOMER(dr)
@@ -82,6 +81,7 @@ Module T_CUSTOMER_TMS
                 SEARCH_CUSTOMER_TMS = False
                 Exit Function
             End If
+            End Using
         Catch ex As Exception
             MsgBox(ex.Message, , "SEARCH_CUSTOMER_TMS")
             SEARCH_CUSTOMER_TMS = False
@@ -100,8 +100,7 @@ Module T_CUSTOMER_TMS
                 strSQL = " SELECT * FROM LANDENIX.GALVORIA.DBO.T_CUSTOMER "
             End If
             Dim cmd As New SqlCommand(strSQL, cn)
-            Dim dr As SqlDataReader
-            dr = cmd.ExecuteReader
+            Using dr As SqlDataReader = cmd.ExecuteReader
             If dr.HasRows Then
                 dr.Read()
                 MOVE_CUSTOMER(dr)
@@ -113,6 +112,7 @@ Module T_CUSTOMER_TMS
                 SEARCH_CUSTOMER_TMS = False
                 Exit Function
             End If
+            End Using
         Catch ex As Exception
             MsgBox(ex.Message, , "SEARCH_CUSTOMER_TMS")
             SEARCH_CUSTOMER_TMS = False
@@ -1042,7 +1042,7 @@ Module T_CUSTOMER_TMS
             End If
         Catch ex As Exception
             MsgBox(ex.Message, , "MAX_CUSTOMER")
-            MAX_CUSTOMER_TMS = "0"
+            Throw
         End Try
     End Function
 
