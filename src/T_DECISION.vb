@@ -23,7 +23,7 @@ Module T_DECISION
             cmdDECISION.Parameters.AddWithValue("@SJCODE", If(SJCODE, ""))
             cmdDECISION.Parameters.AddWithValue("@SANO", If(SANO, ""))
             cmdDECISION.Parameters.AddWithValue("@DCODE", If(DCODE, ""))
-            Dim drDECISION As SqlClient.SqlDataReader = cmdDECISION.ExecuteReader
+            Using drDECISION As SqlClient.SqlDataReader = cmdDECISION.ExecuteReader
 
             If Not drDECISION.HasRows Then       '해당하는 데이터 행이 없으면
                 Call T_DECISION.CLEAR_DECISION() '변수 클리어
@@ -37,6 +37,7 @@ Module T_DECISION
                 drDECISION.Close()                  '데이타 READER를 닫는다
                 Return True
             End If
+            End Using
         Catch ex As Exception
             MsgBox(ex.Message, , "SEARCH_DECISION")
             Return False
@@ -53,7 +54,7 @@ Module T_DECISION
             End If
 
             Dim cmdDECISION As New SqlClient.SqlCommand(SQL, cn)
-            Dim drDECISION As SqlClient.SqlDataReader = cmdDECISION.ExecuteReader
+            Using drDECISION As SqlClient.SqlDataReader = cmdDECISION.ExecuteReader
 
             If Not drDECISION.HasRows Then       '해당하는 데이터 행이 없으면
                 Call T_DECISION.CLEAR_DECISION() '변수 클리어
@@ -66,6 +67,7 @@ Module T_DECISION
                 drDECISION.Close()                  '데이타 READER를 닫는다
                 Return True
             End If
+            End Using
         Catch ex As Exception
             MsgBox(ex.Message, , "SEARCH_DECISION")
             Return False
@@ -316,7 +318,7 @@ Module T_DECISION
             End If
         Catch ex As Exception
             MsgBox(ex.Message, , "MAX_DECISION")
-            Return "0"
+            Throw
         End Try
     End Function
 
