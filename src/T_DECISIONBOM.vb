@@ -38,13 +38,12 @@ Module T_DECISIONBOM
                 "   AND DCODE		 = @DCODE " & _
                 "   AND DSEQ		 = @DSEQ "
 
-            Dim drDECISIONBOM As SqlDataReader
             Dim cmdDECISIONBOM As SqlCommand = New SqlCommand(NewSqlStr, cn)
             cmdDECISIONBOM.Parameters.AddWithValue("@SJCODE", If(SJCODE, ""))
             cmdDECISIONBOM.Parameters.AddWithValue("@SANO", If(SANO, ""))
             cmdDECISIONBOM.Parameters.AddWithValue("@DCODE", If(DCODE, ""))
             cmdDECISIONBOM.Parameters.AddWithValue("@DSEQ", If(DSEQ, ""))
-            drDECISIONBOM = cmdDECISIONBOM.ExecuteReader()
+            Using drDECISIONBOM As SqlDataReader = cmdDECISIONBOM.ExecuteReader()
 
             If drDECISIONBOM.HasRows = False Then
                 Call CLEAR_DECISIONBOM()
@@ -59,6 +58,7 @@ Module T_DECISIONBOM
             drDECISIONBOM.Close()
 
             Return True
+            End Using
 
         Catch ex As Exception
             MsgBox(ex.Message, , "SEARCH_DECISIONBOM")
@@ -79,9 +79,8 @@ Module T_DECISIONBOM
                 NewSqlStr = " SELECT * FROM T_DECISIONBOM "
             End If
 
-            Dim drDECISIONBOM As SqlDataReader
             Dim cmdDECISIONBOM As SqlCommand = New SqlCommand(NewSqlStr, cn)
-            drDECISIONBOM = cmdDECISIONBOM.ExecuteReader()
+            Using drDECISIONBOM As SqlDataReader = cmdDECISIONBOM.ExecuteReader()
 
             If drDECISIONBOM.HasRows = False Then
                 Call CLEAR_DECISIONBOM()
@@ -96,6 +95,7 @@ Module T_DECISIONBOM
             drDECISIONBOM.Close()
 
             Return True
+            End Using
 
         Catch ex As Exception
             MsgBox(ex.Message, , "SEARCH_DECISIONBOM")
@@ -350,7 +350,7 @@ Module T_DECISIONBOM
 
         Catch ex As Exception
             MsgBox(ex.Message, , "MAX_DECISIONBOM")
-            Return "0"
+            Throw
         End Try
 
     End Function
