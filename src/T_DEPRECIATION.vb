@@ -20,7 +20,6 @@ Module T_DEPRECIATION
     Public Function SEARCH_DEPRECIATION(ByVal JDATE As String, ByVal POTCD As String) As Boolean
         Dim sSql As String
         Dim cmd As SqlCommand
-        Dim dr As SqlDataReader
 
         Try
             sSql = " SELECT * FROM T_DEPRECIATION "
@@ -30,7 +29,7 @@ Module T_DEPRECIATION
             cmd = New SqlCommand(sSql, cn)
             cmd.Parameters.AddWithValue("@JDATE", If(JDATE, ""))
             cmd.Parameters.AddWithValue("@POTCD", If(POTCD, ""))
-            dr = cmd.ExecuteReader
+            Using dr As SqlDataReader = cmd.ExecuteReader
 
             If dr.HasRows = False Then
                 Call CLEAR_DEPRECIATION()
@@ -43,6 +42,7 @@ Module T_DEPRECIATION
             Call MOVE_DEPRECIATION(dr)
             dr.Close()
             SEARCH_DEPRECIATION = True
+            End Using
 
         Catch ex As Exception
             MsgBox(ex.Message, , "SEARCH_DEPRECIATION")
@@ -54,7 +54,6 @@ Module T_DEPRECIATION
     Public Function SEARCH_DEPRECIATION(ByVal CondUse As Boolean, Optional ByVal Condition As String = "") As Boolean
         Dim sSql As String
         Dim cmd As SqlCommand
-        Dim dr As SqlDataReader
 
         Try
             If CondUse = True Then
@@ -64,7 +63,7 @@ Module T_DEPRECIATION
             End If
 
             cmd = New SqlCommand(sSql, cn)
-            dr = cmd.ExecuteReader
+            Using dr As SqlDataReader = cmd.ExecuteReader
 
             If dr.HasRows = False Then
                 Call CLEAR_DEPRECIATION()
@@ -77,6 +76,7 @@ Module T_DEPRECIATION
             Call MOVE_DEPRECIATION(dr)
             dr.Close()
             SEARCH_DEPRECIATION = True
+            End Using
 
         Catch ex As Exception
             MsgBox(ex.Message, , "SEARCH_DEPRECIATION")
@@ -292,7 +292,7 @@ Module T_DEPRECIATION
 
         Catch ex As Exception
             MsgBox(ex.Message, , "MAX_DEPRECIATION")
-            MAX_DEPRECIATION = "0"
+            Throw
         End Try
 
     End Function
