@@ -53,8 +53,7 @@ Module T_FABRIC
 
       Dim R_DATA As New SqlClient.SqlCommand(USQL, cn)
       R_DATA.Parameters.AddWithValue("@FCODE", If(FCODE, ""))
-      Dim R_READER As SqlClient.SqlDataReader
-      R_READER = R_DATA.ExecuteReader
+      Using R_READER As SqlClient.SqlDataReader = R_DATA.ExecuteReader
       If R_READER.HasRows = False Then
         CLEAR_FABRIC()
         R_READER.Close()
@@ -65,6 +64,7 @@ Module T_FABRIC
         R_READER.Close()
         SEARCH_FABRIC = MOVE_FABRIC_OK
       End If
+      End Using
     Catch ex As Exception
       MsgBox(ex.Message, MsgBoxStyle.OkOnly, "SEARCH_FABRIC")
       SEARCH_FABRIC = False
@@ -80,8 +80,7 @@ Module T_FABRIC
         USQL = " SELECT * FROM CALDANOR7111 "
       End If
       Dim R_DATA As New SqlClient.SqlCommand(USQL, cn)
-      Dim R_READER As SqlClient.SqlDataReader
-      R_READER = R_DATA.ExecuteReader
+      Using R_READER As SqlClient.SqlDataReader = R_DATA.ExecuteReader
       If R_READER.HasRows = False Then
         CLEAR_FABRIC()
         R_READER.Close()
@@ -92,6 +91,7 @@ Module T_FABRIC
         R_READER.Close()
         SEARCH_FABRIC = MOVE_FABRIC_OK
       End If
+      End Using
     Catch ex As Exception
       MsgBox(ex.Message, MsgBoxStyle.OkOnly, "SEARCH_FABRIC")
       SEARCH_FABRIC = False
@@ -408,7 +408,7 @@ Module T_FABRIC
       End If
     Catch ex As Exception
       MsgBox(ex.Message, MsgBoxStyle.OkOnly, "MAX_FABRIC")
-      MAX_FABRIC = "0"
+      Throw
     End Try
   End Function
 
