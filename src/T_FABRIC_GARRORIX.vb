@@ -34,7 +34,7 @@ Module T_FABRIC_GARRORIX
 			Dim SearchCmd As SqlClient.SqlCommand = New SqlClient.SqlCommand(SqlStr, cn)
 			SearchCmd.Parameters.AddWithValue("@SJCODE", If(SJCODE, ""))
 			SearchCmd.Parameters.AddWithValue("@FCODE", If(FCODE, ""))
-			Dim drSearch As SqlClient.SqlDataReader = SearchCmd.ExecuteReader
+			Using drSearch As SqlClient.SqlDataReader = SearchCmd.ExecuteReader
 			
 			If drSearch.HasRows = False Then
 				CLEAR_FABRIC_GARRORIX()
@@ -47,6 +47,7 @@ Module T_FABRIC_GARRORIX
 			drSearch.Close()
 			
 			Return True
+			End Using
 		Catch ex As Exception
 			MsgBox(ex.Message, , "SEARCH_FABRIC_GARRORIX")
 			Return False
@@ -63,7 +64,7 @@ Module T_FABRIC_GARRORIX
                 SqlStr = " SELECT * FROM LANDENIX.GALVORIA.DBO.T_FABRIC "
             End If
             Dim SearchCmd As SqlClient.SqlCommand = New SqlClient.SqlCommand(SqlStr, cn)
-            Dim drSearch As SqlClient.SqlDataReader = SearchCmd.ExecuteReader
+            Using drSearch As SqlClient.SqlDataReader = SearchCmd.ExecuteReader
 
             If drSearch.HasRows = False Then
                 CLEAR_FABRIC_GARRORIX()
@@ -76,6 +77,7 @@ Module T_FABRIC_GARRORIX
             drSearch.Close()
 
             Return True
+            End Using
         Catch ex As Exception
             MsgBox(ex.Message, , "SEARCH_FABRIC_GARRORIX")
             Return False
@@ -404,7 +406,7 @@ Module T_FABRIC_GARRORIX
 			End If
 		Catch ex As Exception
 			MsgBox(ex.Message, , "MAX_FABRIC_GARRORIX")
-			MAX_FABRIC_GARRORIX = "0"
+			Throw
 		End Try
 	End Function
 	
