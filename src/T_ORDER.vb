@@ -95,10 +95,9 @@ Module T_ORDER
             SQL = SQL & " WHERE FILENO		 = @FILENO "
 
             Dim cmd As SqlCommand
-            Dim dr As SqlDataReader
             cmd = New SqlCommand(SQL, cn)
             cmd.Parameters.AddWithValue("@FILENO", If(FILENO, ""))
-            dr = cmd.ExecuteReader
+            Using dr As SqlDataReader = cmd.ExecuteReader
 
             If dr.HasRows = False Then
                 CLEAR_ORDER()
@@ -110,6 +109,7 @@ Module T_ORDER
             MOVE_ORDER(dr)
             dr.Close()
             Return True
+            End Using
         Catch ex As Exception
             MsgBox(ex.Message, 0, "SEARCH_ORDER")
             Return False
@@ -129,9 +129,8 @@ Module T_ORDER
             End If
 
             Dim cmd As SqlCommand
-            Dim dr As SqlDataReader
             cmd = New SqlCommand(SQL, cn)
-            dr = cmd.ExecuteReader
+            Using dr As SqlDataReader = cmd.ExecuteReader
 
             If dr.HasRows = False Then
                 CLEAR_ORDER()
@@ -143,6 +142,7 @@ Module T_ORDER
             MOVE_ORDER(dr)
             dr.Close()
             Return True
+            End Using
         Catch ex As Exception
             MsgBox(ex.Message, 0, "SEARCH_ORDER")
             Return False
@@ -945,7 +945,7 @@ Module T_ORDER
             End If
         Catch ex As Exception
             MsgBox(ex.Message, 0, "MAX_ORDER")
-            Return "0"
+            Throw
         End Try
 
     End Function
