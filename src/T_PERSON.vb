@@ -22,9 +22,8 @@ Module T_PERSON
 
             Dim dcm As New SqlClient.SqlCommand(strSel, cn)
             dcm.Parameters.AddWithValue("@SANO", If(SANO, ""))
-            Dim drPERSON As SqlClient.SqlDataReader
 
-            drPERSON = dcm.ExecuteReader
+            Using drPERSON As SqlClient.SqlDataReader = dcm.ExecuteReader
 
             If Not drPERSON.HasRows Then
                 CLEAR_PERSON()
@@ -38,6 +37,7 @@ Module T_PERSON
             drPERSON.Close()
 
             Return True
+            End Using
 
         Catch ex As Exception
             MsgBox(ex.Message, , "SEARCH_PERSON")
@@ -81,9 +81,8 @@ Module T_PERSON
             End If
 
             Dim dcm As New SqlClient.SqlCommand(strSel, cn)
-            Dim drPERSON As SqlClient.SqlDataReader
 
-            drPERSON = dcm.ExecuteReader
+            Using drPERSON As SqlClient.SqlDataReader = dcm.ExecuteReader
 
             If Not drPERSON.HasRows Then
                 CLEAR_PERSON()
@@ -97,6 +96,7 @@ Module T_PERSON
             drPERSON.Close()
 
             Return True
+            End Using
 
         Catch ex As Exception
             MsgBox(ex.Message, , "SEARCH_PERSON")
