@@ -466,7 +466,7 @@ Module T_PERSON_GARRORIX
             Return cmdT.ExecuteScalar
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.OkOnly, "MAX_PERSON_GARRORIX")
-            Return "0"
+            Throw
         End Try
     End Function
 
