@@ -25,7 +25,7 @@ Module T_PGLIST
             SQL = SQL & " ORDER BY SORT " & vbNewLine
             Dim cmdSQL As New SqlClient.SqlCommand(SQL, cn)
             cmdSQL.Parameters.AddWithValue("@GRPCD_MENU", If(GRPCD_MENU, ""))
-            Dim drSQL As SqlClient.SqlDataReader = cmdSQL.ExecuteReader()
+            Using drSQL As SqlClient.SqlDataReader = cmdSQL.ExecuteReader()
 
             If drSQL.HasRows = False Then
                 CLEAR_PGLIST()
@@ -37,6 +37,7 @@ Module T_PGLIST
             MOVE_PGLIST(drSQL)
             drSQL.Close()
             Return True
+            End Using
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.OkOnly, "SEARCH_PGLIST")
             Return False
@@ -56,7 +57,7 @@ Module T_PGLIST
 
 
             Dim cmdSQL As New SqlClient.SqlCommand(SQL, cn)
-            Dim drSQL As SqlClient.SqlDataReader = cmdSQL.ExecuteReader()
+            Using drSQL As SqlClient.SqlDataReader = cmdSQL.ExecuteReader()
 
             If drSQL.HasRows = False Then
                 CLEAR_PGLIST()
@@ -68,6 +69,7 @@ Module T_PGLIST
             MOVE_PGLIST(drSQL)
             drSQL.Close()
             Return True
+            End Using
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.OkOnly, "SEARCH_PGLIST")
             Return False
@@ -98,7 +100,7 @@ Module T_PGLIST
             cmdSQL.Parameters.AddWithValue("@PRGNODE", If(PRGNODE, ""))
             cmdSQL.Parameters.AddWithValue("@SORT1", If(SORT1, ""))
             cmdSQL.Parameters.AddWithValue("@SORT2", If(SORT2, ""))
-            Dim drSQL As SqlClient.SqlDataReader = cmdSQL.ExecuteReader()
+            Using drSQL As SqlClient.SqlDataReader = cmdSQL.ExecuteReader()
 
             If drSQL.HasRows = False Then
                 CLEAR_PGLIST()
@@ -110,6 +112,7 @@ Module T_PGLIST
             MOVE_PGLIST(drSQL)
             drSQL.Close()
             Return True
+            End Using
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.OkOnly, "SEARCH_PGLIST")
             Return False
@@ -402,7 +405,7 @@ Module T_PGLIST
             End If
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.OkOnly, "MAX_PGLIST")
-            Return "0"
+            Throw
         End Try
     End Function
 
