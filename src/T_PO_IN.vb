@@ -46,8 +46,7 @@ As Boolean
             ' as not supplied.
             cmd.Parameters.AddWithValue("@IDATE", If(IDATE, ""))
             cmd.Parameters.AddWithValue("@SEQ", If(SEQ, ""))
-            Dim dr As SqlClient.SqlDataReader
-            dr = cmd.ExecuteReader
+            Using dr As SqlClient.SqlDataReader = cmd.ExecuteReader
             ' With no matching row, the buffer is cleared, so fields left from a previous search
             ' do not look like this key's data.
             If Not dr.HasRows Then
@@ -62,6 +61,7 @@ As Boolean
             MOVE_PO_IN(dr)
             dr.Close()
             Return (True)
+            End Using
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.OkOnly, "SEARCH_PO_IN")
             Return (False)
@@ -84,8 +84,7 @@ As Boolean
                 sqlstring = " SELECT * FROM T_PO_IN "
             End If
             Dim cmd As New SqlClient.SqlCommand(sqlstring, Cn)
-            Dim dr As SqlClient.SqlDataReader
-            dr = cmd.ExecuteReader
+            Using dr As SqlClient.SqlDataReader = cmd.ExecuteReader
             If Not dr.HasRows Then
                 CLEAR_PO_IN()
                 dr.Close()
@@ -95,6 +94,7 @@ As Boolean
             MOVE_PO_IN(dr)
             dr.Close()
             Return (True)
+            End Using
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.OkOnly, "SEARCH_PO_IN")
             Return (False)
@@ -601,7 +601,7 @@ As Boolean
             End If
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.OkOnly, "MAX_PO_IN")
-            MAX_PO_IN = "0"
+            Throw
         End Try
     End Function
 
