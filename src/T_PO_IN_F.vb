@@ -41,8 +41,7 @@ Module T_PO_IN_F
             cmdSQL.Parameters.AddWithValue("@IDATE", If(IDATE, ""))
             cmdSQL.Parameters.AddWithValue("@SEQ", If(SEQ, ""))
             cmdSQL.Parameters.AddWithValue("@FCODE", If(FCODE, ""))
-            Dim drDR As SqlDataReader
-            drDR = cmdSQL.ExecuteReader()
+            Using drDR As SqlDataReader = cmdSQL.ExecuteReader()
 
             If drDR.HasRows = False Then
                 CLEAR_PO_IN_F()
@@ -56,6 +55,7 @@ Module T_PO_IN_F
             drDR.Close()
 
             Return True
+            End Using
         Catch ex As Exception
             MsgBox(ex.Message, 0, "SEARCH_PO_IN_F")
             SEARCH_PO_IN_F = False
@@ -71,8 +71,7 @@ Module T_PO_IN_F
                 strSQLc = " SELECT * FROM T_PO_IN_F "
             End If
             Dim cmdSQL As New SqlCommand(strSQLc, cn)
-            Dim drDR As SqlDataReader
-            drDR = cmdSQL.ExecuteReader()
+            Using drDR As SqlDataReader = cmdSQL.ExecuteReader()
 
             If drDR.HasRows = False Then
                 CLEAR_PO_IN_F()
@@ -86,6 +85,7 @@ Module T_PO_IN_F
             drDR.Close()
 
             Return True
+            End Using
         Catch ex As Exception
             MsgBox(ex.Message, 0, "SEARCH_PO_IN_F")
             SEARCH_PO_IN_F = False
@@ -404,7 +404,7 @@ Module T_PO_IN_F
 
         Catch ex As Exception
             MsgBox(ex.Message, 0, "MAX_PO_IN_F")
-            MAX_PO_IN_F = "0"
+            Throw
         End Try
     End Function
 
