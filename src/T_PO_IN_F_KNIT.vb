@@ -36,9 +36,7 @@ Module T_PO_IN_F_KNIT
             Cmd.Parameters.AddWithValue("@SEQ", If(SEQ, ""))
             Cmd.Parameters.AddWithValue("@FNAME", If(FNAME, ""))
 
-            Dim Dr As SqlDataReader
-
-            Dr = Cmd.ExecuteReader()
+            Using Dr As SqlDataReader = Cmd.ExecuteReader()
 
             If Dr.HasRows() = False Then
                 CLEAR_PO_IN_F_KNIT()
@@ -53,6 +51,7 @@ Module T_PO_IN_F_KNIT
             Dr.Close()
 
             Return True
+            End Using
 
         Catch Ex As Exception
             MsgBox(Ex.Message, , "SEARCH_PO_IN_F_KNIT")
@@ -72,9 +71,7 @@ Module T_PO_IN_F_KNIT
             End If
             Dim Cmd As New SqlCommand(Sql, cn)
 
-            Dim Dr As SqlDataReader
-
-            Dr = Cmd.ExecuteReader()
+            Using Dr As SqlDataReader = Cmd.ExecuteReader()
 
             If Dr.HasRows() = False Then
                 CLEAR_PO_IN_F_KNIT()
@@ -89,6 +86,7 @@ Module T_PO_IN_F_KNIT
             Dr.Close()
 
             Return True
+            End Using
 
         Catch Ex As Exception
             MsgBox(Ex.Message, , "SEARCH_PO_IN_F_KNIT")
@@ -411,7 +409,7 @@ Module T_PO_IN_F_KNIT
 
         Catch Ex As Exception
             MsgBox(Ex.Message, , "MAX_PO_IN_F_KNIT")
-            Return "0"
+            Throw
         End Try
 
     End Function
