@@ -40,8 +40,7 @@ Module T_PO_IN_KNIT
             Dim cmd As New SqlClient.SqlCommand(Sql, cn)
             cmd.Parameters.AddWithValue("@IDATE", If(IDATE, ""))
             cmd.Parameters.AddWithValue("@SEQ", If(SEQ, ""))
-            Dim dr As SqlClient.SqlDataReader
-            dr = cmd.ExecuteReader()
+            Using dr As SqlClient.SqlDataReader = cmd.ExecuteReader()
             If dr.HasRows = False Then
                 CLEAR_PO_IN_KNIT()
                 dr.Close()
@@ -51,6 +50,7 @@ Module T_PO_IN_KNIT
             MOVE_PO_IN_KNIT(dr)
             dr.Close()
             Return True
+            End Using
 
         Catch ex As Exception
             MsgBox(ex.Message, vbOKOnly, "SEARCH_PO_IN_KNIT")
@@ -68,8 +68,7 @@ Module T_PO_IN_KNIT
             End If
 
             Dim cmd As New SqlClient.SqlCommand(Sql, cn)
-            Dim dr As SqlClient.SqlDataReader
-            dr = cmd.ExecuteReader()
+            Using dr As SqlClient.SqlDataReader = cmd.ExecuteReader()
             If dr.HasRows = False Then
                 CLEAR_PO_IN_KNIT()
                 dr.Close()
@@ -79,6 +78,7 @@ Module T_PO_IN_KNIT
             MOVE_PO_IN_KNIT(dr)
             dr.Close()
             Return True
+            End Using
 
         Catch ex As Exception
             MsgBox(ex.Message, vbOKOnly, "SEARCH_PO_IN_KNIT")
@@ -438,7 +438,7 @@ Module T_PO_IN_KNIT
             Return cmd.ExecuteScalar
         Catch ex As Exception
             MsgBox(ex.Message, vbOKOnly, "MAX_PO_IN_KNIT")
-            Return "0"
+            Throw
         End Try
     End Function
     ' <summary>
