@@ -60,7 +60,7 @@ Module T_PROFIT_LOSS
             sqlComm.Parameters.AddWithValue("@GUBUN", If(GUBUN, ""))
             sqlComm.Parameters.AddWithValue("@JDATE", If(JDATE, ""))
             sqlComm.Parameters.AddWithValue("@PSEL", If(PSEL, ""))
-            Dim drPROFIT_LOSS As SqlClient.SqlDataReader = sqlComm.ExecuteReader()
+            Using drPROFIT_LOSS As SqlClient.SqlDataReader = sqlComm.ExecuteReader()
             If Not drPROFIT_LOSS.HasRows Then
                 CLEAR_PROFIT_LOSS()
                 drPROFIT_LOSS.Close()
@@ -71,6 +71,7 @@ Module T_PROFIT_LOSS
             MOVE_PROFIT_LOSS(drPROFIT_LOSS)
             drPROFIT_LOSS.Close()
             Return True
+            End Using
         Catch Err As Exception
             MsgBox(Err.Message, , "SEARCH_PROFIT_LOSS")
             Return False
@@ -86,7 +87,7 @@ Module T_PROFIT_LOSS
                 SQL_Stat = " SELECT * FROM T_PROFIT_LOSS "
             End If
             Dim sqlComm As SqlClient.SqlCommand = New SqlClient.SqlCommand(SQL_Stat, cn)
-            Dim drPROFIT_LOSS As SqlClient.SqlDataReader = sqlComm.ExecuteReader()
+            Using drPROFIT_LOSS As SqlClient.SqlDataReader = sqlComm.ExecuteReader()
             If Not drPROFIT_LOSS.HasRows Then
                 CLEAR_PROFIT_LOSS()
                 drPROFIT_LOSS.Close()
@@ -97,6 +98,7 @@ Module T_PROFIT_LOSS
             MOVE_PROFIT_LOSS(drPROFIT_LOSS)
             drPROFIT_LOSS.Close()
             Return True
+            End Using
 
 
         Catch Err As Exception
@@ -677,7 +679,7 @@ Module T_PROFIT_LOSS
             End If
         Catch Err As Exception
             MsgBox(Err.Message, , "MAX_PROFIT_LOSS")
-            Return "0"
+            Throw
         End Try
     End Function
 
