@@ -26,14 +26,13 @@ Module T_PROFIT_LOSS_NON_BUSINESS
 		Try
             Dim SqlString As String
             Dim cmd As SqlCommand
-            Dim dr As SqlDataReader
 
 			SqlString = " SELECT * FROM T_PROFIT_LOSS_NON_BUSINESS "
 			SqlString = SqlString & "   WHERE JDATE		 = @JDATE "
 
 			cmd = New SqlCommand(SqlString, cn)
 			cmd.Parameters.AddWithValue("@JDATE", If(JDATE, ""))
-			dr = cmd.ExecuteReader
+			Using dr As SqlDataReader = cmd.ExecuteReader
 
 			If dr.HasRows = False Then
 				CLEAR_PROFIT_LOSS_NON_BUSINESS()
@@ -45,6 +44,7 @@ Module T_PROFIT_LOSS_NON_BUSINESS
 				dr.Close()
 				Return True
 			End If
+			End Using
 
 		Catch Exp As Exception
 			MsgBox(Exp.Message, 0, "SEARCH_PROFIT_LOSS_NON_BUSINESS")
@@ -56,7 +56,6 @@ Module T_PROFIT_LOSS_NON_BUSINESS
 		Try
             Dim SqlString As String
             Dim cmd As SqlCommand
-            Dim dr As SqlDataReader
 
 			If CondUse = True Then
 				SqlString = " SELECT * FROM T_PROFIT_LOSS_NON_BUSINESS " & Condition
@@ -65,7 +64,7 @@ Module T_PROFIT_LOSS_NON_BUSINESS
 			End If
 
 			cmd = New SqlCommand(SqlString, cn)
-			dr = cmd.ExecuteReader
+			Using dr As SqlDataReader = cmd.ExecuteReader
 
 			If dr.HasRows = False Then
 				CLEAR_PROFIT_LOSS_NON_BUSINESS()
@@ -77,6 +76,7 @@ Module T_PROFIT_LOSS_NON_BUSINESS
 				dr.Close()
 				Return True
 			End If
+			End Using
 
 		Catch Exp As Exception
 			MsgBox(Exp.Message, 0, "SEARCH_PROFIT_LOSS_NON_BUSINESS")
@@ -463,7 +463,7 @@ Module T_PROFIT_LOSS_NON_BUSINESS
 
 		Catch Exp As Exception
 			MsgBox(Exp.Message, 0, "MAX_PROFIT_LOSS_NON_BUSINESS")
-			MAX_PROFIT_LOSS_NON_BUSINESS = "0"
+			Throw
 		End Try
 	End Function
 
