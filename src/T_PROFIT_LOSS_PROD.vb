@@ -50,7 +50,7 @@ Module T_PROFIT_LOSS_PROD
 
             Dim Command As New SqlCommand(mySql, cn)
             Command.Parameters.AddWithValue("@JDATE", If(JDATE, ""))
-            Dim myReader As SqlDataReader = Command.ExecuteReader
+            Using myReader As SqlDataReader = Command.ExecuteReader
 
             If myReader.HasRows = False Then
                 Call CLEAR_PROFIT_LOSS_PROD()
@@ -67,6 +67,7 @@ Module T_PROFIT_LOSS_PROD
                 Return True
 
             End If
+            End Using
 
         Catch ex As Exception
             MsgBox(ex.Message, , "SEARCH_PROFIT_LOSS_PROD")
@@ -91,7 +92,7 @@ Module T_PROFIT_LOSS_PROD
             End If
 
             Dim Command As New SqlCommand(mySql, cn)
-            Dim myReader As SqlDataReader = Command.ExecuteReader
+            Using myReader As SqlDataReader = Command.ExecuteReader
 
             If myReader.HasRows = False Then
                 Call CLEAR_PROFIT_LOSS_PROD()
@@ -108,6 +109,7 @@ Module T_PROFIT_LOSS_PROD
                 Return True
 
             End If
+            End Using
 
         Catch ex As Exception
             MsgBox(ex.Message, , "SEARCH_PROFIT_LOSS_PROD")
@@ -645,7 +647,7 @@ Module T_PROFIT_LOSS_PROD
             End If
         Catch ex As Exception
             MsgBox(ex.Message, , "MAX_PROFIT_LOSS_PROD")
-            Return "0"
+            Throw
         End Try
     End Function
 
