@@ -24,7 +24,7 @@ Module T_REPORT
             pSql = pSql & " WHERE AUTOKEY		 = @AUTOKEY "
             Dim command As SqlCommand = New SqlCommand(pSql, cn)
             command.Parameters.AddWithValue("@AUTOKEY", CStr(AUTOKEY))
-            Dim drREPORT As SqlDataReader = command.ExecuteReader()
+            Using drREPORT As SqlDataReader = command.ExecuteReader()
             If Not drREPORT.HasRows Then
                 CLEAR_REPORT()
                 drREPORT.Close()
@@ -35,6 +35,7 @@ Module T_REPORT
                 drREPORT.Close()
                 Return True
             End If
+            End Using
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.OkOnly, "SEARCH_REPORT")
             Return False
@@ -50,7 +51,7 @@ Module T_REPORT
                 pSql = " SELECT * FROM T_REPORT "
             End If
             Dim command As SqlCommand = New SqlCommand(pSql, cn)
-            Dim drREPORT As SqlDataReader = command.ExecuteReader()
+            Using drREPORT As SqlDataReader = command.ExecuteReader()
             If Not drREPORT.HasRows Then
                 CLEAR_REPORT()
                 drREPORT.Close()
@@ -61,6 +62,7 @@ Module T_REPORT
                 drREPORT.Close()
                 Return True
             End If
+            End Using
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.OkOnly, "SEARCH_REPORT")
             Return False
@@ -325,7 +327,7 @@ Module T_REPORT
             End If
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.OkOnly, "MAX_REPORT")
-            MAX_REPORT = "0"
+            Throw
         End Try
     End Function
 
