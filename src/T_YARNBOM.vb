@@ -25,7 +25,7 @@ Module T_YARNBOM
             SCMD1.Parameters.AddWithValue("@SJCODE", If(SJCODE, ""))
             SCMD1.Parameters.AddWithValue("@FCODE", If(FCODE, ""))
             SCMD1.Parameters.AddWithValue("@BSEQ", If(BSEQ, ""))
-            Dim SDR1 As SqlClient.SqlDataReader = SCMD1.ExecuteReader()
+            Using SDR1 As SqlClient.SqlDataReader = SCMD1.ExecuteReader()
 
             If Not SDR1.HasRows Then
                 CLEAR_YARNBOM()
@@ -39,6 +39,7 @@ Module T_YARNBOM
 
             SDR1.Close()
             Return True
+            End Using
 
         Catch ex As Exception
             MsgBox(ex.Message, , "SEARCH_YARNBOM")
@@ -56,7 +57,7 @@ Module T_YARNBOM
             End If
 
             Dim SCMD1 As SqlClient.SqlCommand = New SqlClient.SqlCommand(SRC1, cn)
-            Dim SDR1 As SqlClient.SqlDataReader = SCMD1.ExecuteReader()
+            Using SDR1 As SqlClient.SqlDataReader = SCMD1.ExecuteReader()
 
             If Not SDR1.HasRows Then
                 CLEAR_YARNBOM()
@@ -70,6 +71,7 @@ Module T_YARNBOM
 
             SDR1.Close()
             Return True
+            End Using
 
         Catch ex As Exception
             MsgBox(ex.Message, , "SEARCH_YARNBOM")
@@ -268,7 +270,7 @@ Module T_YARNBOM
 
         Catch ex As Exception
             MsgBox(ex.Message, , "MAX_YARNBOM")
-            Return "0"
+            Throw
         End Try
     End Function
 
