@@ -749,6 +749,8 @@ Public Class P_RPT_BUY_YARN_MORE_OR_LESS
             Return True
 
         Catch ex As Exception
+            ProgressBar1.Visible = False : PanelP11.Visible = False
+            vS1.ResumeLayout(True)
             MsgLogBox(ex)
             Return False
         End Try
