@@ -796,7 +796,7 @@ Public Class P_RPT_ORDER_PROGRESS_OR_NOT
     Private Sub form_print_setting_VS1()
         Try
             ' If the report lookup fails, nothing is set here, and tlbMain_Click still prints with
-            ' the sheet's current PrintInfo. Exceptions below are also swallowed.
+            ' the sheet's current PrintInfo. Exceptions below are shown.
             If SEARCH_REPORT(True, " WHERE REPORT_NAME = '" + xREPORT_NAME + "' ") = False Then
                 Exit Sub
             End If
@@ -857,6 +857,7 @@ Public Class P_RPT_ORDER_PROGRESS_OR_NOT
 
             vS1.Sheets(vS1.ActiveSheetIndex).PrintInfo = pi
         Catch ex As Exception
+            MsgLogBox(ex)
         End Try
     End Sub
 
