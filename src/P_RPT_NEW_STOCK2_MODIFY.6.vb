@@ -287,6 +287,7 @@ Partial Public Class P_RPT_NEW_STOCK2_MODIFY
             ' previous settings before assigning them to the current sheet.
             Me.vS1.Sheets(Me.vS1.ActiveSheetIndex).PrintInfo = pi
         Catch ex As Exception
+            MsgLogBox(ex)
 
         End Try
     End Sub
