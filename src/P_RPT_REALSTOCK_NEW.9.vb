@@ -10,8 +10,7 @@ Partial Public Class P_RPT_REALSTOCK_NEW
     Dim xREPORT_NAME As String = ""
 
     Private Sub form_print_setting_VS1()
-        ' Any exception is swallowed, so a failure keeps the old print settings and shows no
-        ' message.
+        ' Any exception is shown, and a failure keeps the old print settings.
         Try
             ''# 인쇄 환경 설정            
             ''-----------------------------------------
@@ -110,6 +109,7 @@ Partial Public Class P_RPT_REALSTOCK_NEW
             vS1.Sheets(vS1.ActiveSheetIndex).PrintInfo = pi
 
         Catch ex As Exception
+            MsgLogBox(ex)
 
         End Try
     End Sub
