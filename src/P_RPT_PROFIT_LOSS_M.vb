@@ -1444,6 +1444,7 @@ Public Class P_RPT_PROFIT_LOSS_M
             End With
             vS1.Sheets(vS1.ActiveSheetIndex).PrintInfo = pi
         Catch ex As Exception
+            MsgLogBox(ex)
 
         End Try
     End Sub
