@@ -571,6 +571,7 @@ Public Class P_RPT_PROFIT_LOSS_SALES
             End With
             vS1.Sheets(vS1.ActiveSheetIndex).PrintInfo = pi
         Catch ex As Exception
+            MsgLogBox(ex)
         End Try
     End Sub
 
