@@ -595,7 +595,7 @@ Public Class P_RPT_PROFIT_LOSS_PROD
             pr.Add(New FarPoint.Win.Spread.LandscapeRule(FarPoint.Win.Spread.ResetOption.All))
             pi.SmartPrintRules = pr
             With pi
-                .ZoomFactor = 1.0F : .FirstPageNumber = 1 : .PrintType = FarPoint.Win.Spread.PrintType.CurrentPage
+                .ZoomFactor = 1.0F : .FirstPageNumber = 1 : .PrintType = FarPoint.Win.Spread.PrintType.All
                 .PageOrder = FarPoint.Win.Spread.PrintPageOrder.Auto : .BestFitCols = False : .BestFitRows = False : .PageStart = -1 : .PageEnd = -1 : .Preview = True : .ShowBorder = False : .ShowGrid = False : .ShowColor = True : .ShowShadows = True
                 .ShowColumnHeader = FarPoint.Win.Spread.PrintHeader.Show : .ShowRowHeader = FarPoint.Win.Spread.PrintHeader.Show : .ShowColumnFooter = FarPoint.Win.Spread.PrintHeader.Hide : .ShowColumnFooterEachPage = True
                 .ShowTitle = FarPoint.Win.Spread.PrintTitle.ShowFloating : .ShowSubtitle = FarPoint.Win.Spread.PrintTitle.ShowFloating : .ShowPrintDialog = False : .UseMax = True
