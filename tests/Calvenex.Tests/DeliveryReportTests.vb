@@ -99,6 +99,23 @@ Public Class DeliveryReportTests
         End Try
     End Sub
 
+    ''' <summary>0034: the title begins with the work kind and names the person picked in 담당자 (H_SANO) once.</summary>
+    <Fact>
+    Public Sub ProgressPlanTitleNamesThePickedPersonOnce()
+        PutOrders()
+        Dim main = LoginTests.StartMain("admin", "admin")
+        Try
+            Dim f = Open(Of P_RPT_ORDER_PROGRESS_PLAN)(main, main.RPTNO_0034_PRCCD)
+            WhenShown(Of H_SANO)(Sub(h) LookupTests.DoubleClick(h, 1))
+            OnUi(Sub() LookupTests.Title(f, f.objPERSON))
+            OnUi(Sub() f.btnSearch.PerformClick())
+            Assert.Empty(Messages)
+            Assert.Equal("본작업  김영업 제직 작지오더 진행계획 전체체크", Cell(f.vS1, 12, 3))
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+
     ''' <summary>0036: the first column under 오더잔량 holds what remains to ship, signed; 오더수량 and the rest follow their headings,
     ''' 출고금액 filled. The 담당자 title button and Enter in 담당자 open the persons (H_SANO).</summary>
     <Fact>
