@@ -162,6 +162,28 @@ Public Class PerformanceReportTests
         End Try
     End Sub
 
+    ''' <summary>J37 with 30 departments: 61 rows run onto a second 59-row page, whose rest is padded and carries the 특이사항 notes.</summary>
+    <Fact>
+    Public Sub J37_ProfitAndLossOverTwoPagesPadsTheSecond()
+        For d = 1 To 30
+            ProfitLoss(d.ToString("D2"), "202503", "1", 100, 40)
+        Next
+        Dim main = LoginTests.StartMain("admin", "admin")
+        Try
+            Dim f = Open(Of P_RPT_PROFIT_LOSS)(main, Function(m) m.NODE4_RPTNO_0249)
+            OnUi(Sub()
+                     f.objYEAR.cboText.Text = "2025-03"
+                     f.btnSearch.PerformClick()
+                 End Sub)
+            Assert.Empty(Messages)
+            Assert.Equal({"30|30계||100|40|0|60|0|60|0|60", "합계|||3,000|1,200|0|1,800|0|1,800|0|1,800"}, Rows(f.vS1, 77, 78, 1, 11))
+            ' rows 79 to 135 fill the second page (18 + 2 x 59 = 136); the notes span them
+            Assert.Equal({"특", "57"}, OnUi(Function() {f.vS1.ActiveSheet.Cells(79, 1).Text.Substring(0, 1), f.vS1.ActiveSheet.Cells(79, 1).RowSpan.ToString()}))
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+
     ''' <summary>Equipment of one process in 2024-03, 2025-02 and 2025-03, and an order (본작업) of 2025-03.</summary>
     Private Shared Sub Equipment()
         For Each r In {New Object() {"202403", 100, 60, 90, 8000}, New Object() {"202502", 100, 70, 90, 9000}, New Object() {"202503", 100, 80, 90, 9000}}
