@@ -424,7 +424,11 @@ Public Class P_PE_FINISH_REPORT
             End If
 
         Catch ex As Exception
+            Me.ProgressBar1.Visible = False
+            Me.PanelP11.Visible = False
+            Me.vS1.ResumeLayout(True)
             Me.vS1.Enabled = True
+            Me.vS1.Visible = True
             MsgLogBox(ex)
             Return False
         End Try
@@ -591,6 +595,7 @@ Public Class P_PE_FINISH_REPORT
             End With
             vS1.Sheets(vS1.ActiveSheetIndex).PrintInfo = pi
         Catch ex As Exception
+            MsgLogBox(ex)
         End Try
     End Sub
 
