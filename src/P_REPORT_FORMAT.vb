@@ -671,7 +671,7 @@ Public Class P_REPORT_FORMAT
             End With
             Me.vS1.Sheets(Me.vS1.ActiveSheetIndex).PrintInfo = pi
         Catch ex As Exception
-
+            MsgLogBox(ex)
         End Try
 
     End Sub
