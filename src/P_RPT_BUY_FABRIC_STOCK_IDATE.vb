@@ -640,6 +640,9 @@ Public Class P_RPT_BUY_FABRIC_STOCK_IDATE
             Call SPR_END(vS1)
             Return True
         Catch ex As Exception
+            ProgressBar1.Visible = False
+            PanelP11.Visible = False
+            vS1.ResumeLayout(True)
             Call MsgLogBox(ex)
             Return False
         End Try
@@ -916,6 +919,7 @@ Public Class P_RPT_BUY_FABRIC_STOCK_IDATE
 
             vS1.Sheets(vS1.ActiveSheetIndex).PrintInfo = pi
         Catch ex As Exception
+            Call MsgLogBox(ex)
         End Try
     End Sub
 
