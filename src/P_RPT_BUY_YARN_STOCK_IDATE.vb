@@ -555,6 +555,9 @@ Public Class P_RPT_BUY_YARN_STOCK_IDATE
             Exit Function
 
         Catch ex As Exception
+            ProgressBar1.Visible = False
+            PanelP11.Visible = False
+            vS1.ResumeLayout(True)
             MsgLogBox(ex)
             DATA_SEARCH01 = False
         End Try
@@ -910,7 +913,7 @@ Public Class P_RPT_BUY_YARN_STOCK_IDATE
             vS1.Sheets(vS1.ActiveSheetIndex).PrintInfo = pi
 
         Catch ex As Exception
-
+            MsgLogBox(ex)
         End Try
 
     End Sub
