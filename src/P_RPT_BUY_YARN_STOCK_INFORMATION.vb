@@ -704,6 +704,9 @@ Public Class P_RPT_BUY_YARN_STOCK_INFORMATION
             SPR_END(vS1)
             Return True
         Catch ex As Exception
+            Me.ProgressBar1.Visible = False
+            Me.PanelP11.Visible = False
+            Me.vS1.ResumeLayout(True)
             MsgLogBox(ex)
             Return False
         End Try
@@ -915,7 +918,7 @@ Public Class P_RPT_BUY_YARN_STOCK_INFORMATION
     Private Sub form_print_setting_VS1()
         Try
             ' Printing continues with the previous PrintInfo when no settings row exists for this
-            ' report. Errors below are swallowed the same way.
+            ' report. Errors below are shown.
             If SEARCH_REPORT(True, " WHERE REPORT_NAME = '" & xREPORT_NAME & "' ") = False Then Exit Sub
 
             Dim newRules As New FarPoint.Win.Spread.SmartPrintRulesCollection
@@ -982,7 +985,7 @@ Public Class P_RPT_BUY_YARN_STOCK_INFORMATION
             Me.vS1.Sheets(Me.vS1.ActiveSheetIndex).PrintInfo = pi
 
         Catch ex As Exception
-
+            MsgLogBox(ex)
         End Try
     End Sub
 
