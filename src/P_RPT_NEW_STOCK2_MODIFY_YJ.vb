@@ -491,7 +491,7 @@ Public Class P_RPT_NEW_STOCK2_MODIFY_YJ
             Dim ZSTG_NO As String = Nothing
             Dim xSELCOL As Integer = 0
 
-            ' The grid stays disabled and the progress panel visible until the fill finishes.
+            ' The grid stays disabled and the progress panel visible until the fill finishes or fails.
             vS1.Enabled = False
             ProgressBar1.Visible = True
             PanelP11.Visible = True
@@ -1057,6 +1057,12 @@ Public Class P_RPT_NEW_STOCK2_MODIFY_YJ
 
             Return True
         Catch ex As Exception
+            Me.Cursor = Cursors.Arrow
+            ProgressBar1.Visible = False
+            PanelP11.Visible = False
+            vS1.ResumeLayout(True)
+            vS1.Enabled = True
+            vS1.Visible = True
             MsgLogBox(ex)
             Return False
         End Try
@@ -1501,6 +1507,7 @@ Public Class P_RPT_NEW_STOCK2_MODIFY_YJ
 
             vS1.Sheets(vS1.ActiveSheetIndex).PrintInfo = pi
         Catch ex As Exception
+            MsgLogBox(ex)
         End Try
     End Sub
 
