@@ -620,6 +620,11 @@ Public Class P_RPT_ORDER_MORE_OR_LESS
             Return True : Exit Function
 
         Catch ex As Exception
+            Me.Cursor = Cursors.Arrow
+            ProgressBar1.Visible = False : PanelP11.Visible = False
+            vS1.Enabled = True
+            vS1.Visible = True
+            vS1.ResumeLayout(True)
             MsgLogBox(ex)
             Return False : Exit Function
         End Try
@@ -892,6 +897,7 @@ Public Class P_RPT_ORDER_MORE_OR_LESS
 
 
         Catch ex As Exception
+            MsgLogBox(ex)
         End Try
 
 
