@@ -1287,7 +1287,14 @@ SEARCH_END:
 
             Return True
 
-        Catch ex As Exception : MsgLogBox(ex) : Return False
+        Catch ex As Exception
+            Cursor = Cursors.Arrow
+            ProgressBar1.Visible = False
+            PanelP11.Visible = False
+            vS1.Enabled = True
+            vS1.Visible = True
+            vS1.ResumeLayout(True)
+            MsgLogBox(ex) : Return False
         End Try
     End Function
     ''' <summary>
@@ -1618,7 +1625,7 @@ SEARCH_END:
 
             End With
             vS1.Sheets(vS1.ActiveSheetIndex).PrintInfo = pi
-        Catch ex As Exception
+        Catch ex As Exception : MsgLogBox(ex)
         End Try
 
     End Sub
