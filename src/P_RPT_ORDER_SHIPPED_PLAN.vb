@@ -614,6 +614,11 @@ Public Class P_RPT_ORDER_SHIPPED_PLAN
 
 
         Catch ex As Exception
+            ProgressBar1.Visible = False
+            PanelP11.Visible = False
+            vS1.ResumeLayout(True)
+            vS1.Enabled = True
+            vS1.Visible = True
             Call MsgLogBox(ex)
             Return False
         End Try
@@ -977,7 +982,7 @@ Public Class P_RPT_ORDER_SHIPPED_PLAN
 
 
         Catch ex As Exception
-
+            MsgLogBox(ex)
         End Try
     End Sub
 
