@@ -476,6 +476,11 @@ Public Class P_RPT_PO
             M_SPREAD.SPR_END(Me.vS1)
             Return True
         Catch ex As Exception
+            Me.ProgressBar1.Visible = False
+            Me.PanelP11.Visible = False
+            Me.vS1.Enabled = True
+            Me.vS1.Visible = True
+            Me.vS1.ResumeLayout(True)
             MsgLogBox(ex)
             Return False
         End Try
@@ -950,7 +955,7 @@ Public Class P_RPT_PO
             End With
             vS1.Sheets(Me.vS1.ActiveSheetIndex).PrintInfo = pi
         Catch ex As Exception
-
+            MsgLogBox(ex)
         End Try
 
     End Sub
