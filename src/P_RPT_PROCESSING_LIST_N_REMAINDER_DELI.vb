@@ -833,6 +833,8 @@ Public Class P_RPT_PROCESSING_LIST_N_REMAINDER_DELI
             vS1.Visible = True : vS1.ResumeLayout(True) : SPR_END(vS1)
             DATA_SEARCH01 = True
         Catch ex As Exception
+            Cursor = Cursors.Arrow : ProgressBar1.Visible = False : PanelP11.Visible = False : vS1.Enabled = True
+            vS1.Visible = True : vS1.ResumeLayout(True)
             MsgLogBox(ex) : DATA_SEARCH01 = False
         End Try
     End Function
@@ -1131,7 +1133,7 @@ Public Class P_RPT_PROCESSING_LIST_N_REMAINDER_DELI
                 vS1.Sheets(vS1.ActiveSheetIndex).PrintInfo = pi
             End With
         Catch ex As Exception
-
+            MsgLogBox(ex)
         End Try
     End Sub
 
