@@ -661,6 +661,9 @@ Public Class P_RPT_PRODOUT_STOCK
             ''----------------------------------------------------------------------------------------------------------------------------------------------------------
             Return True
         Catch ex As Exception
+            ProgressBar1.Visible = False
+            PanelP11.Visible = False
+            vS1.ResumeLayout(True)
             MsgLogBox(ex)
             Return False
         End Try
@@ -1106,6 +1109,7 @@ Public Class P_RPT_PRODOUT_STOCK
             vS1.Sheets(vS1.ActiveSheetIndex).PrintInfo = pi
             ''----------------------------------------------------------------------------------------------------------
         Catch ex As Exception
+            MsgLogBox(ex)
         End Try
     End Sub
 
