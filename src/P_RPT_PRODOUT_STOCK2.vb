@@ -402,6 +402,9 @@ Public Class P_RPT_PRODOUT_STOCK2 : Inherits B_PFP1
          Call SPR_END(vS1)
          DATA_SEARCH01 = True
       Catch ex As Exception
+         Me.ProgressBar1.Visible = False
+         Me.PanelP11.Visible = False
+         Call vS1.ResumeLayout(True)
          MsgLogBox(ex)
          DATA_SEARCH01 = False
       End Try
@@ -924,6 +927,7 @@ Public Class P_RPT_PRODOUT_STOCK2 : Inherits B_PFP1
          vS1.Sheets(vS1.ActiveSheetIndex).PrintInfo = pi
 
       Catch ex As Exception
+         MsgLogBox(ex)
       End Try
 
    End Sub
