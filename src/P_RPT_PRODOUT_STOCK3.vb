@@ -533,6 +533,9 @@ Public Class P_RPT_PRODOUT_STOCK3
             M_SPREAD.SPR_END(vS1)
             Return True
         Catch ex As Exception
+            ProgressBar1.Visible = False
+            PanelP11.Visible = False
+            vS1.ResumeLayout(True)
             M_CTR.MsgLogBox(ex)
             '=============================================================================================================================================
             Return False
@@ -1003,7 +1006,7 @@ Public Class P_RPT_PRODOUT_STOCK3
 
             vS1.Sheets(vS1.ActiveSheetIndex).PrintInfo = pi
         Catch ex As Exception
-
+            M_CTR.MsgLogBox(ex)
         End Try
 
     End Sub
