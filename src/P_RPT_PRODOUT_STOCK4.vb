@@ -422,6 +422,9 @@ Public Class P_RPT_PRODOUT_STOCK4
         Catch ex As Exception
             ' Any failure, including a period value without "~", is logged and the search returns
             ' False.
+            ProgressBar1.Visible = False
+            PanelP11.Visible = False
+            vS1.ResumeLayout(True)
             MsgLogBox(ex)
             Return False
         End Try
@@ -971,6 +974,7 @@ Public Class P_RPT_PRODOUT_STOCK4
                 vS1.Sheets(vS1.ActiveSheetIndex).PrintInfo = pi
             End If
         Catch ex As Exception
+            MsgLogBox(ex)
         End Try
     End Sub
 #End Region
