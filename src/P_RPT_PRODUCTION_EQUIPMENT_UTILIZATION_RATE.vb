@@ -329,6 +329,7 @@ Public Class P_RPT_PRODUCTION_EQUIPMENT_UTILIZATION_RATE
 
             Return True
         Catch ex As Exception
+            vS1.ResumeLayout(True) : vS1.Visible = True
             MsgLogBox(ex) : Return False
         End Try
 
@@ -717,6 +718,7 @@ Public Class P_RPT_PRODUCTION_EQUIPMENT_UTILIZATION_RATE
             End With
             vS1.Sheets(vS1.ActiveSheetIndex).PrintInfo = pi
         Catch ex As Exception
+            MsgLogBox(ex)
         End Try
     End Sub
 #End Region
