@@ -313,6 +313,8 @@ Public Class P_RPT_PROFIT_LOSS_PROD
 
             Return True
         Catch ex As Exception
+            vS1.ResumeLayout(True)
+            vS1.Visible = True
             MsgLogBox(ex)
             Return False
         End Try
@@ -615,7 +617,7 @@ Public Class P_RPT_PROFIT_LOSS_PROD
             vS1.Sheets(vS1.ActiveSheetIndex).PrintInfo = pi
 
         Catch ex As Exception
-
+            MsgLogBox(ex)
         End Try
 
 
