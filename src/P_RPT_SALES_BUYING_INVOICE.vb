@@ -1049,6 +1049,8 @@ Public Class P_RPT_SALES_BUYING_INVOICE
 
             Return True
         Catch ex As Exception
+            vS1.ResumeLayout(True)
+            vS1.Visible = True
             Call MsgLogBox(ex)
             Return False
         End Try
@@ -1965,6 +1967,7 @@ Public Class P_RPT_SALES_BUYING_INVOICE
             vS1.Sheets(vS1.ActiveSheetIndex).PrintInfo = pi
 
         Catch ex As Exception
+            Call MsgLogBox(ex)
         End Try
     End Sub
 End Class
