@@ -397,6 +397,8 @@ Public Class P_RPT_TARGET_SULBI
 			Return True
 
 		Catch ex As Exception
+			vS1.ResumeLayout(True)
+			vS1.Visible = True
 			MsgLogBox(ex)
 			Return False
 		End Try
@@ -834,7 +836,7 @@ Public Class P_RPT_TARGET_SULBI
 			vS1.Sheets(vS1.ActiveSheetIndex).PrintInfo = pi
 
 		Catch ex As Exception
-
+			MsgLogBox(ex)
 		End Try
 	End Sub
 
