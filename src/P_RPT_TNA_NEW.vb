@@ -812,6 +812,12 @@ Public Class P_RPT_TNA_NEW
             DATA_SEARCH01 = True
 
         Catch ex As Exception
+            Me.Cursor = Cursors.Arrow
+            ProgressBar1.Visible = False
+            PanelP11.Visible = False
+            vS1.Enabled = True
+            vS1.Visible = True
+            vS1.ResumeLayout(True)
             HEADER_SETTING()
             MsgLogBox(ex)
             DATA_SEARCH01 = False
@@ -1163,7 +1169,7 @@ Public Class P_RPT_TNA_NEW
             End With
             vS1.Sheets(vS1.ActiveSheetIndex).PrintInfo = pi
         Catch ex As Exception
-
+            MsgLogBox(ex)
         End Try
     End Sub
 
