@@ -436,7 +436,7 @@ Partial Public Class P_RPT_SALES_BUYING
             vS1.Sheets(vS1.ActiveSheetIndex).PrintInfo = pi
 
         Catch ex As Exception
-
+            MsgLogBox(ex)
         End Try
     End Sub
 
