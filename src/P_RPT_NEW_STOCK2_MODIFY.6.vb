@@ -38,8 +38,7 @@ Partial Public Class P_RPT_NEW_STOCK2_MODIFY
             STRSQL = STRSQL & " WHERE BUY_NAME = @BUY_NAME "
             Dim CMD As New SqlClient.SqlCommand(STRSQL, M_L_VAR.cn)
             CMD.Parameters.AddWithValue("@BUY_NAME", If(BUYER_NAME, ""))
-            Dim DR As SqlClient.SqlDataReader
-            DR = CMD.ExecuteReader()
+            Using DR As SqlClient.SqlDataReader = CMD.ExecuteReader()
             If DR.HasRows = False Then
                 DR.Close()
                 Exit Sub
@@ -49,6 +48,7 @@ Partial Public Class P_RPT_NEW_STOCK2_MODIFY
             ' value. If several codes share the name, the first row read is used.
             objBUYER.Code = DR.Item("BUYER_CODE")
             DR.Close()
+            End Using
         Catch ex As Exception
             MsgLogBox(ex)
 
@@ -65,8 +65,7 @@ Partial Public Class P_RPT_NEW_STOCK2_MODIFY
             STRSQL = STRSQL & " WHERE KNAME = @KNAME "
             Dim CMD As New SqlClient.SqlCommand(STRSQL, M_L_VAR.cn)
             CMD.Parameters.AddWithValue("@KNAME", If(GNAME, ""))
-            Dim DR As SqlClient.SqlDataReader
-            DR = CMD.ExecuteReader()
+            Using DR As SqlClient.SqlDataReader = CMD.ExecuteReader()
             ' If the name has no match, the function returns Nothing.
             If DR.HasRows = False Then
                 DR.Close()
@@ -77,6 +76,7 @@ Partial Public Class P_RPT_NEW_STOCK2_MODIFY
             DR.Close()
 
             Return xGCODE
+            End Using
         Catch ex As Exception
             MsgLogBox(ex)
 
