@@ -712,6 +712,12 @@ Public Class P_RPT_REALSTOCK_NEW_COVER
             M_SPREAD.SPR_END(vS1)
             Return True
         Catch ex As Exception
+            Me.Cursor = Cursors.Arrow
+            ProgressBar1.Visible = False
+            PanelP11.Visible = False
+            vS1.ResumeLayout(True)
+            vS1.Enabled = True
+            vS1.Visible = True
             Call M_CTR.MsgLogBox(ex)
             Return False
         End Try
@@ -1035,8 +1041,7 @@ Public Class P_RPT_REALSTOCK_NEW_COVER
             strSQL = strSQL & " DROP TABLE #IMS_STNO "
             Dim cmd As New SqlClient.SqlCommand(strSQL, M_L_VAR.cn)
             cmd.Parameters.AddWithValue("@STNO", If(STNO, ""))
-            Dim DR01 As SqlClient.SqlDataReader
-            DR01 = cmd.ExecuteReader
+            Using DR01 As SqlClient.SqlDataReader = cmd.ExecuteReader
             If DR01.HasRows = False Then
 
                 DR01.Close()
@@ -1048,6 +1053,7 @@ Public Class P_RPT_REALSTOCK_NEW_COVER
             PONO = Trim(DR01("PONO"))
             DR01.Close()
             Return True
+            End Using
         Catch ex As Exception
             MsgBox(ex.Message, , "CHECK_STYLE")
             Return False
@@ -1068,7 +1074,7 @@ Public Class P_RPT_REALSTOCK_NEW_COVER
 
             Dim cmd As New SqlClient.SqlCommand(strSQL, M_L_VAR.cn)
             cmd.Parameters.AddWithValue("@GNAME", If(GNAME, ""))
-            Dim DR01 As SqlClient.SqlDataReader = cmd.ExecuteReader
+            Using DR01 As SqlClient.SqlDataReader = cmd.ExecuteReader
             If DR01.HasRows = False Then
 
                 DR01.Close()
@@ -1083,8 +1089,10 @@ Public Class P_RPT_REALSTOCK_NEW_COVER
             DR01.Close()
 
             Return sGCODE_ELSE
+            End Using
 
         Catch ex As Exception
+            Call M_CTR.MsgLogBox(ex)
         End Try
     End Function
 
@@ -1309,7 +1317,7 @@ Public Class P_RPT_REALSTOCK_NEW_COVER
     End Sub
 
     Private Sub form_print_setting_VS1()
-        ' Errors here are ignored, and tlbMain_Click still prints.
+        ' Errors here are shown, and tlbMain_Click still prints.
         Try
 
             ' Settings come from the report row named by xREPORT_NAME, which is only ever one of
@@ -1376,6 +1384,7 @@ Public Class P_RPT_REALSTOCK_NEW_COVER
 
 
         Catch ex As Exception
+            Call M_CTR.MsgLogBox(ex)
         End Try
 
     End Sub
