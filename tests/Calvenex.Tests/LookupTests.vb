@@ -1,4 +1,4 @@
-' Issues 13 and 15: the lookup dialogs behind the filter fields, opened through M_L_CODE from the
+' The lookup dialogs behind the filter fields, opened through M_L_CODE from the
 ' windows as the program joins them; each search lists the matching rows, the pick goes back to the field.
 Imports Calvenex
 Imports FarPoint.Win.Spread

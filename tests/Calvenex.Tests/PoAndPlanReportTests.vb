@@ -1,4 +1,4 @@
-' Issue 27 items 1 to 3: J18 (P_RPT_PO: receipts, orders, their difference), the person filters of J18 and J19,
+' J18 (P_RPT_PO: receipts, orders, their difference), the person filters of J18 and J19,
 ' and J21 (P_RPT_ORDER_SHIPPED_PLAN: five weeks, the customers numbered), opened through F_MAIN's menu.
 Imports Calvenex
 

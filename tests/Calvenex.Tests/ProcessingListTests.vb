@@ -22,7 +22,7 @@ Public Class ProcessingListTests
             "('20240301', '1', 'ORDER', 'F2', '1', '', 50, 500), ('20240306', '1', 'PROD', 'F2', '2', '02', 20, 0), ('20240301', '1', 'ORDER', 'F3', '1', '', 7, 70)")
     End Sub
 
-    ''' <summary>Item 4: 0021 lists the orders under the headings the window writes (영업순번, 생산담당, 영업담당,
+    ''' <summary>0021 lists the orders under the headings the window writes (영업순번, 생산담당, 영업담당,
     ''' 제직납기일), each in its delivery week ("24년11주" split on two lines), with its 출고 and signed 미출고.</summary>
     <Fact>
     Public Sub ProductionOrderInfoPutsEachFigureUnderItsHeading()
@@ -171,7 +171,7 @@ Public Class ProcessingListTests
         End Try
     End Sub
 
-    ''' <summary>Item 5: 0023 lists the 제직 orders (F1, F2) and marks each order's processes under their headings (제직 column 20,
+    ''' <summary>0023 lists the 제직 orders (F1, F2) and marks each order's processes under their headings (제직 column 20,
     ''' 염색 column 22); 공정수 and 항목수 count them with the 14 and 12 order cells, and 합 계 counts each column; the window is named DELI_2.</summary>
     <Fact>
     Public Sub SalesProcessInfoMarksTheOrdersProcesses()

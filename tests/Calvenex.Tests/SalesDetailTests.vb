@@ -53,7 +53,7 @@ Public Class SalesDetailTests
         Return OnUi(Function() cols.Select(Function(c) f.vS1.ActiveSheet.Cells(r, c).Text.Trim()).ToArray())
     End Function
 
-    ''' <summary>Issue 25: a 구분 chosen by hand lays the grid out for it: 출고 its captions and OUT rows, 매입 입고 the purchase captions.</summary>
+    ''' <summary>A 구분 chosen by hand lays the grid out for it: 출고 its captions and OUT rows, 매입 입고 the purchase captions.</summary>
     <Fact>
     Public Sub AKindChosenByHandLaysTheGridOutForIt()
         Move("1", "IN", "F1", "C1", 120, 300)
@@ -77,7 +77,7 @@ Public Class SalesDetailTests
         End Try
     End Sub
 
-    ''' <summary>Issue 40: a 구분 chosen with the keyboard (Space on the choice) lays the grid out as a mouse click does.</summary>
+    ''' <summary>A 구분 chosen with the keyboard (Space on the choice) lays the grid out as a mouse click does.</summary>
     <Fact>
     Public Sub AKindChosenByKeyboardLaysTheGridOutForIt()
         Move("1", "IN", "F1", "C1", 120, 300)
@@ -100,7 +100,7 @@ Public Class SalesDetailTests
         End Try
     End Sub
 
-    ''' <summary>Issue 26.3: each breakdown groups by its own key: the sale by the order's buyer, the purchase by the order's customer (매출업체) or by the supplier (매입업체).</summary>
+    ''' <summary>Each breakdown groups by its own key: the sale by the order's buyer, the purchase by the order's customer (매출업체) or by the supplier (매입업체).</summary>
     <Fact>
     Public Sub EachBreakdownGroupsByItsOwnKey()
         SalesInputs()
@@ -123,7 +123,7 @@ Public Class SalesDetailTests
         End Try
     End Sub
 
-    ''' <summary>Issue 26.4: the open balance is billed less paid: 미입금 500 - 300 = +200; 미지급 (금액) by age, 400 - 150 = 250 this month, 100 four months old.</summary>
+    ''' <summary>The open balance is billed less paid: 미입금 500 - 300 = +200; 미지급 (금액) by age, 400 - 150 = 250 this month, 100 four months old.</summary>
     <Fact>
     Public Sub OpenBalancesAreBilledLessPaid()
         Move("1", "CUNGGU", "F1", "C1", 0, 500)
@@ -149,7 +149,7 @@ Public Class SalesDetailTests
         End Try
     End Sub
 
-    ''' <summary>Issue 26.5: the purchase windows put each measure under the caption COL_SET writes over the last columns (입고 현황, 재고 내역).</summary>
+    ''' <summary>The purchase windows put each measure under the caption COL_SET writes over the last columns (입고 현황, 재고 내역).</summary>
     <Fact>
     Public Sub PurchaseMeasuresSitUnderTheirCaptions()
         Move("2", "NEED", "F1", "C3", 50, 100)
@@ -174,7 +174,7 @@ Public Class SalesDetailTests
         End Try
     End Sub
 
-    ''' <summary>Issue 26.6: 현황 is one row per group with no order columns; 내역 the orders with the group subtotals.</summary>
+    ''' <summary>현황 is one row per group with no order columns; 내역 the orders with the group subtotals.</summary>
     <Fact>
     Public Sub StatusSumsTheGroupsDetailListsTheOrders()
         SalesInputs()
@@ -197,7 +197,7 @@ Public Class SalesDetailTests
         End Try
     End Sub
 
-    ''' <summary>Issue 26.7: 차이 puts sales, purchase and sales - purchase side by side on the order's row, in the period and to date; the stocks likewise.</summary>
+    ''' <summary>차이 puts sales, purchase and sales - purchase side by side on the order's row, in the period and to date; the stocks likewise.</summary>
     <Fact>
     Public Sub DifferencePairsSalesAndPurchaseOnTheOrder()
         Move("1", "IN", "F1", "C1", 120, 300)
@@ -223,7 +223,7 @@ Public Class SalesDetailTests
         End Try
     End Sub
 
-    ''' <summary>Issue 26.8: the department keeps its own process (편직부 KNIT, 염색부 DYE); 금액 shows the amounts under the amount captions.</summary>
+    ''' <summary>The department keeps its own process (편직부 KNIT, 염색부 DYE); 금액 shows the amounts under the amount captions.</summary>
     <Fact>
     Public Sub DepartmentAndAmountChoicesAreHonoured()
         Move("2", "IN", "F1", "C3", 40, 90)
@@ -247,7 +247,7 @@ Public Class SalesDetailTests
         End Try
     End Sub
 
-    ''' <summary>Issue 34.6: in 수량, COL_SET whitens the trailing captions of purchase 지급결제 and 미지급 내역 and of 차이 결제: no figures under them; 금액 shows them.</summary>
+    ''' <summary>In 수량, COL_SET whitens the trailing captions of purchase 지급결제 and 미지급 내역 and of 차이 결제: no figures under them; 금액 shows them.</summary>
     <Fact>
     Public Sub NoFiguresUnderWhitenedCaptions()
         Move("2", "CUNGGU", "F2", "C2", 40, 400)
@@ -272,7 +272,7 @@ Public Class SalesDetailTests
         End Try
     End Sub
 
-    ''' <summary>Issue 34.7: sales 내역 puts the basis quantity under the caption COL_SET names for it: 입고 column 9 출고량, 청구 column 7 출고량, 결제 column 7 청구량.</summary>
+    ''' <summary>Sales 내역 puts the basis quantity under the caption COL_SET names for it: 입고 column 9 출고량, 청구 column 7 출고량, 결제 column 7 청구량.</summary>
     <Fact>
     Public Sub SalesDetailShowsItsBasisUnderItsCaption()
         Move("1", "IN", "F1", "C1", 120, 300)
@@ -293,7 +293,7 @@ Public Class SalesDetailTests
         End Try
     End Sub
 
-    ''' <summary>Issue 34.8, 37.4: 차이 수주.작지 gives the sales order, the work order and their difference, in the period and to date, under their captions; 차이 재고 the purchase stock
+    ''' <summary>차이 수주.작지 gives the sales order, the work order and their difference, in the period and to date, under their captions; 차이 재고 the purchase stock
     ''' to date, as the purchase 재고 window does.</summary>
     <Fact>
     Public Sub DifferenceOfOrdersAndOfStocksAsTheOtherWindows()
@@ -411,7 +411,7 @@ Public Class SalesDetailTests
         End Try
     End Sub
 
-    ''' <summary>Issue 34.2: 진행.완료 keeps the orders of its state: 완료 those of WCHK 2 (F3), 진행 the rest.</summary>
+    ''' <summary>진행.완료 keeps the orders of its state: 완료 those of WCHK 2 (F3), 진행 the rest.</summary>
     <Fact>
     Public Sub OrderStateKeepsItsOrders()
         SalesInputs()
@@ -433,7 +433,7 @@ Public Class SalesDetailTests
         End Try
     End Sub
 
-    ''' <summary>Issue 34.3: 처리종합's 기준 누계 (the default) takes the movements before the period too, 당월 the period alone.</summary>
+    ''' <summary>처리종합's 기준 누계 (the default) takes the movements before the period too, 당월 the period alone.</summary>
     <Fact>
     Public Sub SynthesisBasisTakesToDateOrThePeriod()
         Move("1", "IN", "F1", "C1", 120, 300)
@@ -453,7 +453,7 @@ Public Class SalesDetailTests
         End Try
     End Sub
 
-    ''' <summary>Issue 34.4: the 공정 field keeps its processes: in 생산부 (all departments) 공정 DYE leaves F2's DYE input alone.</summary>
+    ''' <summary>The 공정 field keeps its processes: in 생산부 (all departments) 공정 DYE leaves F2's DYE input alone.</summary>
     <Fact>
     Public Sub ProcessFieldKeepsItsProcesses()
         Move("1", "IN", "F1", "C1", 120, 300)
@@ -474,7 +474,7 @@ Public Class SalesDetailTests
         End Try
     End Sub
 
-    ''' <summary>Issue 34.5: 발생기준 발생 keeps the rows with a figure in the period: 지급청구 내역 drops F3, billed four months ago.</summary>
+    ''' <summary>발생기준 발생 keeps the rows with a figure in the period: 지급청구 내역 drops F3, billed four months ago.</summary>
     <Fact>
     Public Sub OccurrenceKeepsTheRowsWithAFigureInThePeriod()
         Move("2", "CUNGGU", "F2", "C2", 0, 400)

@@ -157,7 +157,7 @@ Public Class SalesInvoiceTests
         End Try
     End Sub
 
-    ''' <summary>Issue 34.1, 34.2: the 편직부 입고 송장 leaves out 다라무역's DYE input (F4); 진행.완료 완료 keeps the orders of WCHK 2, 진행 the rest.</summary>
+    ''' <summary>The 편직부 입고 송장 leaves out 다라무역's DYE input (F4); 진행.완료 완료 keeps the orders of WCHK 2, 진행 the rest.</summary>
     <Fact>
     Public Sub InvoiceKeepsTheTitlesDepartmentAndTheOrderState()
         Sql("INSERT INTO T_ORDER (FILENO, GCODE, WCHK) VALUES ('F3', 'C1', '2'), ('F4', 'C2', '1') " &
