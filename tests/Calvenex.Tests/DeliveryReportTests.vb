@@ -1,6 +1,6 @@
-' J24 to J26 (추가레포트 › 2.납기관리): the remaining orders by delivery date, the progress plan and its detail, opened
-' through F_MAIN's menu as the program joins them, searched and read back from the grid; and the filters of J19 to J22, J24
-' and J27 (사업부 = the order's AREA, 부서 = POTCD, 본작업 = PSEL 1 or blank, 샘플 = 2, 진행/완료 by the order's state, T_ORDER.WCHK 2 = 완료).
+' 0031 to 0036 (추가레포트 › 2.납기관리): the remaining orders by delivery date, the progress plan and its detail, opened
+' through F_MAIN's menu as the program joins them, searched and read back from the grid; and the filters of 0007 to 0022, 0031
+' and 0037 (사업부 = the order's AREA, 부서 = POTCD, 본작업 = PSEL 1 or blank, 샘플 = 2, 진행/완료 by the order's state, T_ORDER.WCHK 2 = 완료).
 Imports Calvenex
 
 Public Class DeliveryReportTests
@@ -186,7 +186,7 @@ Public Class DeliveryReportTests
                             End Function).ToArray()
     End Function
 
-    ''' <summary>J20 and J21 keep the 작업구분 their windows lock on 본작업: the sample F5 (9) is left out.</summary>
+    ''' <summary>0017 and 0020 keep the 작업구분 their windows lock on 본작업: the sample F5 (9) is left out.</summary>
     <Fact>
     Public Sub MoreOrLessAndShippedPlanKeepTheLockedMainWork()
         PutOrders()
@@ -224,7 +224,7 @@ Public Class DeliveryReportTests
         End Try
     End Sub
 
-    ''' <summary>J19 0007: 구분 진행 (F1, 완료, left out) and 완료 (F1 alone), 작업구분 샘플 alone (F5), 업체, 사업부 and 부서;
+    ''' <summary>0007: 구분 진행 (F1, 완료, left out) and 완료 (F1 alone), 작업구분 샘플 alone (F5), 업체, 사업부 and 부서;
     ''' 0008: the week picked (F4's, five weeks on) holds F4 alone.</summary>
     <Fact>
     Public Sub LossDifferenceFollowsItsFilters()

@@ -1,4 +1,4 @@
-' J01 to J03: login, logout and exit, through F_MAIN and F_LOGIN as the program joins them.
+' Login, logout and exit, through F_MAIN and F_LOGIN as the program joins them.
 Imports Calvenex
 
 Public Class LoginTests

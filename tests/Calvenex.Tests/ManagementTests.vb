@@ -1,4 +1,4 @@
-' J13 to J17: the stock closings, PO intake (P_PO_IN with I_PO_IN), rights (P_COMPETENCE) and menus (P_PGLIST),
+' The stock closings, PO intake (P_PO_IN with I_PO_IN), rights (P_COMPETENCE) and menus (P_PGLIST),
 ' each opened from its F_MAIN menu item.
 Imports Calvenex
 Imports FarPoint.Win.Spread

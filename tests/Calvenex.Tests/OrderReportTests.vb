@@ -1,4 +1,4 @@
-' J20 to J27: the order and delivery reports (추가레포트 › 2.납기관리), from F_MAIN's menu items.
+' The order and delivery reports (추가레포트 › 2.납기관리), from F_MAIN's menu items.
 Imports Calvenex
 
 Public Class OrderReportTests

@@ -1,5 +1,5 @@
-' The modes the title or a 구분 choice picks in the stock and performance reports: J33's year and
-' week checks, the 영업/생산 and 관리 accounts of J35, J36 and J38, J40's comparisons and 작업구분 ticks.
+' The modes the title or a 구분 choice picks in the stock and performance reports: P_RPT_PRODOUT_STOCK2's year and
+' week checks, the 영업/생산 and 관리 accounts of P_RPT_PROFIT_LOSS_SALES and P_RPT_PROFIT_LOSS_M, P_RPT_TARGET_SULBI's comparisons and 작업구분 ticks.
 Imports Calvenex
 
 Public Class PerformanceModeTests

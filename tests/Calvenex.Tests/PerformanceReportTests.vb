@@ -1,4 +1,4 @@
-' J35 to J41: the performance and profit reports (추가레포트 › 9.결제관리, 10.실적관리), from their menu items.
+' The performance and profit reports (추가레포트 › 9.결제관리, 10.실적관리), from their menu items.
 Imports Calvenex
 
 Public Class PerformanceReportTests

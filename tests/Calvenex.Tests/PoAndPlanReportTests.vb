@@ -1,5 +1,5 @@
-' J18 (P_RPT_PO: receipts, orders, their difference), the person filters of J18 and J19,
-' and J21 (P_RPT_ORDER_SHIPPED_PLAN: five weeks, the customers numbered), opened through F_MAIN's menu.
+' P_RPT_PO (receipts, orders, their difference), the person filters of P_RPT_PO and P_RPT_PRODOUT_STOCK4,
+' and P_RPT_ORDER_SHIPPED_PLAN (five weeks, the customers numbered), opened through F_MAIN's menu.
 Imports Calvenex
 
 Public Class PoAndPlanReportTests

@@ -1,4 +1,4 @@
-' J22 (0021 생산 작지정보) and J23 (0023–0030 영업 공정정보/납기정보): one procedure, two windows and their templates.
+' 0021 생산 작지정보 and 0023–0030 영업 공정정보/납기정보: one procedure, two windows and their templates.
 Imports Calvenex
 Imports Calvenex.Tests.OrderReportTests   ' Open (through the menu item), Cell
 

@@ -1,4 +1,4 @@
-' J04 to J12: profit and loss management (관리메뉴 › 손익 관리), P_PROFIT_LOSS and the dialogs it opens.
+' Profit and loss management (관리메뉴 › 손익 관리), P_PROFIT_LOSS and the dialogs it opens.
 Imports Calvenex
 
 Public Class ProfitLossTests
@@ -51,7 +51,7 @@ Public Class ProfitLossTests
     End Function
 
     <Fact>
-    Public Sub SearchShowsTheMonthWithTotalsAndProfitLines()     ' J04
+    Public Sub SearchShowsTheMonthWithTotalsAndProfitLines()
         SeedProfitLoss(OldMonth, "1", 1000, 300, 50, 100, 20)
         SeedProfitLoss(OldMonth, "2", 500, 200, 0, 10, 5)
         SeedProfitLoss("2024-04", "1", 9999, 0, 0, 0, 0)
@@ -77,7 +77,7 @@ Public Class ProfitLossTests
     End Sub
 
     <Fact>
-    Public Sub EnteredFiguresShowThenChangeAndDelete()     ' J05
+    Public Sub EnteredFiguresShowThenChangeAndDelete()
         Dim main = LoginTests.StartMain("admin", "admin")
         Try
             Dim p = OpenWindow(main)
@@ -123,7 +123,7 @@ Public Class ProfitLossTests
     End Sub
 
     <Fact>
-    Public Sub ContextMenuViewsTheClickedRow()     ' J04/J05: right-click a row, 조회
+    Public Sub ContextMenuViewsTheClickedRow()     ' right-click a row, 조회
         SeedProfitLoss(OldMonth, "1", 1000, 0, 0, 0, 0)
         SeedProfitLoss(OldMonth, "2", 700, 0, 0, 0, 0)
         Dim main = LoginTests.StartMain("admin", "admin")
@@ -150,7 +150,7 @@ Public Class ProfitLossTests
     End Sub
 
     <Fact>
-    Public Sub ChangeOfAnOldMonthNeedsTheRight()     ' J05: the modifiable period and T_COMPETENCE
+    Public Sub ChangeOfAnOldMonthNeedsTheRight()     ' the modifiable period and T_COMPETENCE
         SeedProfitLoss(OldMonth, "1", 1000, 0, 0, 0, 0)
         Dim main = LoginTests.StartMain("admin", "admin")
         Try
@@ -180,7 +180,7 @@ Public Class ProfitLossTests
     End Sub
 
     <Fact>
-    Public Sub NonBusinessSheetEntersAndShows()     ' J06
+    Public Sub NonBusinessSheetEntersAndShows()
         Dim main = LoginTests.StartMain("admin", "admin")
         Try
             Dim p = OpenWindow(main)
@@ -205,7 +205,7 @@ Public Class ProfitLossTests
     End Sub
 
     <Fact>
-    Public Sub SalesEntryNeedsAProfitLossRecord()     ' J07
+    Public Sub SalesEntryNeedsAProfitLossRecord()
         SeedProfitLoss(ThisMonth, "1", 1000, 0, 0, 0, 0)
         Sql("UPDATE T_PROFIT_LOSS SET SALES_OUTPUT_AMT = 800, SALES_ACCOUNT_AMT = 600")
         Dim main = LoginTests.StartMain("admin", "admin")
@@ -244,7 +244,7 @@ Public Class ProfitLossTests
     End Sub
 
     <Fact>
-    Public Sub BankBalanceDepreciationAndClaimAreSaved()     ' J08, J09, J10
+    Public Sub BankBalanceDepreciationAndClaimAreSaved()
         Sql("INSERT INTO CALDANOR4471 (K4471_SEL, K4471_CODE, K4471_NAME) VALUES ('01', '10', N'편직부'), ('01', '20', N'염색부')")
         Dim main = LoginTests.StartMain("admin", "admin")
         Try
@@ -289,7 +289,7 @@ Public Class ProfitLossTests
     End Sub
 
     <Fact>
-    Public Sub DepreciationTakenBackAfterASaveIsSavedAsZero()     ' J09: save, clear the amount, save again
+    Public Sub DepreciationTakenBackAfterASaveIsSavedAsZero()     ' save, clear the amount, save again
         Dim main = LoginTests.StartMain("admin", "admin")
         Try
             Dim p = OpenWindow(main)
@@ -311,7 +311,7 @@ Public Class ProfitLossTests
     End Sub
 
     <Fact>
-    Public Sub ProductionCostsAreSavedAndDeleted()     ' J11
+    Public Sub ProductionCostsAreSavedAndDeleted()
         Dim main = LoginTests.StartMain("admin", "admin")
         Try
             Dim p = OpenWindow(main)
@@ -341,7 +341,7 @@ Public Class ProfitLossTests
     End Sub
 
     <Fact>
-    Public Sub SalesClosingRecordsTheMonthsSales()     ' J12
+    Public Sub SalesClosingRecordsTheMonthsSales()
         SeedProfitLoss(OldMonth, "1", 0, 0, 0, 0, 0)
         Sql("INSERT INTO T_ORDER (FILENO, PSEL) VALUES ('F1', ''), ('F2', '2')")          ' F1 of no work kind: 본작업
         Sql("INSERT INTO T_ORDER_INOUT (JDATE, SB, KIND, FILENO, SEQ, AMT) VALUES " &

@@ -1,4 +1,4 @@
-' J44 to J48 (P_RPT_SALES_BUYING, USP_PRT_ORDER_REPORT_2024_VER2_TEST): the 구분 choices made by hand, the breakdowns, the open
+' P_RPT_SALES_BUYING (USP_PRT_ORDER_REPORT_2024_VER2_TEST): the 구분 choices made by hand, the breakdowns, the open
 ' balances, the purchase and 차이 layouts, 현황 and 내역, the department and 수량.금액, the visible filters and the sheet, opened from F_MAIN's
 ' menu items.
 Imports Calvenex

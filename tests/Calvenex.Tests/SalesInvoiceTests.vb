@@ -1,4 +1,4 @@
-' J42, J43: the stock and payment invoices of P_RPT_SALES_BUYING_INVOICE (USP_PRT_ORDER_REPORT_2024_VER2), each window
+' The stock and payment invoices of P_RPT_SALES_BUYING_INVOICE (USP_PRT_ORDER_REPORT_2024_VER2), each window
 ' opened from its F_MAIN menu item and searched on today's rows.
 Imports Calvenex
 
@@ -32,7 +32,7 @@ Public Class SalesInvoiceTests
         Return OnUi(Function() cols.Select(Function(c) sh.Cells(r, c).Text.Trim()).ToArray())
     End Function
 
-    ''' <summary>J42 재고 송장: the stock of the period is IN less OUT per order, dated the stock count day; the other kinds do not count.</summary>
+    ''' <summary>매출 재고 송장: the stock of the period is IN less OUT per order, dated the stock count day; the other kinds do not count.</summary>
     <Fact>
     Public Sub StockInvoiceShowsInLessOut()
         Sql("INSERT INTO MK_NIGHT_FAC2 (STD_DATE, GCODE, FILENO, FCODE, YD, KG) VALUES (@p0, 'C1', 'F1', 'KNIT', 0, 1)", Now.ToString("yyyy'/'MM'/'dd"))
@@ -51,7 +51,7 @@ Public Class SalesInvoiceTests
         End Try
     End Sub
 
-    ''' <summary>J42 입금결제, J43 지급결제 송장: the paid amount shows under 입금/지급금; the whitened quantity and unit price stay empty.</summary>
+    ''' <summary>입금결제, 지급결제 송장: the paid amount shows under 입금/지급금; the whitened quantity and unit price stay empty.</summary>
     <Fact>
     Public Sub PaymentInvoicesShowThePaidAmount()
         Dim main = LoginTests.StartMain("admin", "admin")
@@ -72,7 +72,7 @@ Public Class SalesInvoiceTests
         End Try
     End Sub
 
-    ''' <summary>J42, J43 청구 송장: the visible filters narrow the rows: 작업구분 (the order's PSEL: 본작업 1 or blank, 샘플 2), 부가세 과세
+    ''' <summary>입금청구, 지급청구 송장: the visible filters narrow the rows: 작업구분 (the order's PSEL: 본작업 1 or blank, 샘플 2), 부가세 과세
     ''' (AMT + VAT), 단가 유 (rows with an amount), 매입처 (a sales row's order bought from it; a purchase row's supplier), the
     ''' 사업부/부서/팀/담당 of 업체 (the order's AREA/POTCD/TEAM/PERSON).</summary>
     <Fact>

@@ -1,4 +1,4 @@
-' J42 to J49: the sales and purchase invoices and reports (P_RPT_SALES_BUYING_INVOICE, P_RPT_SALES_BUYING) and their 마감,
+' The sales and purchase invoices and reports (P_RPT_SALES_BUYING_INVOICE, P_RPT_SALES_BUYING) and their 마감,
 ' opened from F_MAIN's menu items as the program joins them.
 Imports Calvenex
 
@@ -30,7 +30,7 @@ Public Class SalesReportTests
         Return cols.Select(Function(c) sh.Cells(r, c).Text.Trim()).ToArray()
     End Function
 
-    ''' <summary>J44: a sales input detail by buyer lists the period's sales inputs per buyer (both orders are 바이어1's), with the subtotal and total lines styled.</summary>
+    ''' <summary>A sales input detail by buyer lists the period's sales inputs per buyer (both orders are 바이어1's), with the subtotal and total lines styled.</summary>
     <Fact>
     Public Sub SalesInputDetailListsTheInputsPerBuyer()
         Move("1", "IN", "F1", "C1", "KNIT", 120, 300)
@@ -62,7 +62,7 @@ Public Class SalesReportTests
         End Try
     End Sub
 
-    ''' <summary>J44 to J48: the title picks direction, breakdown, view, department, stage and team, whatever the item.</summary>
+    ''' <summary>The title picks direction, breakdown, view, department, stage and team, whatever the item.</summary>
     <Fact>
     Public Sub TheTitlePicksTheOptions()
         Dim main = LoginTests.StartMain("admin", "admin")
@@ -86,7 +86,7 @@ Public Class SalesReportTests
         End Try
     End Sub
 
-    ''' <summary>J45: a purchase input detail reads the purchase side per the breakdown; the breakdown and the stage rename the captions.</summary>
+    ''' <summary>A purchase input detail reads the purchase side per the breakdown; the breakdown and the stage rename the captions.</summary>
     <Fact>
     Public Sub PurchaseInputDetailReadsThePurchaseSide()
         Move("2", "IN", "F1", "C1", "KNIT", 40, 90)
@@ -109,7 +109,7 @@ Public Class SalesReportTests
         End Try
     End Sub
 
-    ''' <summary>J46: a sales order status counts the orders only; the customer filter filters; sheet 1 asks for a customer; no rows gives the no-data message.</summary>
+    ''' <summary>A sales order status counts the orders only; the customer filter filters; sheet 1 asks for a customer; no rows gives the no-data message.</summary>
     <Fact>
     Public Sub SalesOrderStatusFiltersAndChecks()
         Move("1", "ORDER", "F1", "C1", "KNIT", 100, 1000)
@@ -146,7 +146,7 @@ Public Class SalesReportTests
         End Try
     End Sub
 
-    ''' <summary>J47: a purchase order (작업지시서) status counts the purchase orders per vendor; 인쇄 previews the sheet.</summary>
+    ''' <summary>A purchase order (작업지시서) status counts the purchase orders per vendor; 인쇄 previews the sheet.</summary>
     <Fact>
     Public Sub PurchaseOrderStatusCountsTheWorkOrders()
         Move("2", "ORDER", "F2", "C2", "KNIT", 30, 300)
@@ -175,7 +175,7 @@ Public Class SalesReportTests
         End Try
     End Sub
 
-    ''' <summary>J48: a sales/purchase difference puts both sides of the stage and sales - purchase on the order's row; its captions follow the breakdown.</summary>
+    ''' <summary>A sales/purchase difference puts both sides of the stage and sales - purchase on the order's row; its captions follow the breakdown.</summary>
     <Fact>
     Public Sub DifferenceReadsBothSides()
         Move("1", "IN", "F1", "C1", "KNIT", 50, 500)
@@ -196,7 +196,7 @@ Public Class SalesReportTests
         End Try
     End Sub
 
-    ''' <summary>J42, J43: the invoices read the sales or the purchase side of their stage; the captions follow it.</summary>
+    ''' <summary>The invoices read the sales or the purchase side of their stage; the captions follow it.</summary>
     <Fact>
     Public Sub InvoicesReadTheirSideAndStage()
         Move("1", "IN", "F1", "C1", "KNIT", 12, 120)
@@ -229,7 +229,7 @@ Public Class SalesReportTests
         End Try
     End Sub
 
-    ''' <summary>J49: 마감 asks, then records the period's yarn, process and fabric stock where the stock reports read it.</summary>
+    ''' <summary>마감 asks, then records the period's yarn, process and fabric stock where the stock reports read it.</summary>
     <Fact>
     Public Sub ClosingRecordsThePeriodsStock()
         Move("1", "IN", "F1", "C1", "YARN", 100, 0)

@@ -1,4 +1,4 @@
-' J28 to J32: the filters and modes of the stock reports (4.재고관리 0116, 0117, 0118, 0126 to 0128, 0122), from their
+' The filters and modes of the stock reports (4.재고관리 0116, 0117, 0118, 0126 to 0128, 0122), from their
 ' menu items: each search must return only the rows its conditions name, with the figures of those rows.
 Imports Calvenex
 

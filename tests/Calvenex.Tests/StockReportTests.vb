@@ -1,4 +1,4 @@
-' J18, J19, J28 to J33: the order-intake, loss and stock reports, opened through F_MAIN's menu as
+' The order-intake, loss and stock reports, opened through F_MAIN's menu as
 ' the program joins them, searched and read back from the grid.
 Imports Calvenex
 
