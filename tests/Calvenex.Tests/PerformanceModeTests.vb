@@ -10,7 +10,7 @@ Public Class PerformanceModeTests
     End Sub
 
     <Fact>
-    Public Sub J33_YearAndWeekChecksCountTheirDatesOnly()
+    Public Sub YearAndWeekChecksCountTheirDatesOnly()
         ' a week (Sunday to Saturday) in June of last year, which the work calendar lists
         Dim sunday = New Date(Now.Year - 1, 6, 10)
         sunday = sunday.AddDays(-sunday.DayOfWeek)
@@ -58,7 +58,7 @@ Public Class PerformanceModeTests
     End Sub
 
     <Fact>
-    Public Sub J35_J36_J38_TheKindChoiceKeepsItsAccounts()
+    Public Sub TheKindChoiceKeepsItsAccounts()
         Dim month = Now.ToString("yyyyMM")
         Dim mm = Now.ToString("MM") & "월"
         Sql("INSERT INTO CALDANOR4471 (K4471_SEL, K4471_CODE, K4471_NAME, K4471_GUBUN) VALUES ('01', '01', N'편직부', '1'), ('01', '09', N'관리부', '2')")
@@ -85,7 +85,7 @@ Public Class PerformanceModeTests
     End Sub
 
     <Fact>
-    Public Sub J40_OrdersOfEveryProcessAgainstCapacityAndLastYearsOrders()
+    Public Sub OrdersOfEveryProcessAgainstCapacityAndLastYearsOrders()
         Sql("INSERT INTO T_PRODUCTION_EQUIPMENT (YYYYMM, PRCCD, PRCCD_NAME, CAPA_QTY, CAPA_AMT, RUN_QTY, TARGET_QTY, TARGET_AMT) VALUES ('202403', '001', N'편직', 100, 10000, 60, 90, 8000), ('202503', '001', N'편직', 100, 10000, 80, 90, 9000)")
         Sql("INSERT INTO T_ORDER (FILENO, PSEL) VALUES ('F0', '1'), ('F1', '1')")
         ' and an order of PRINT, a process with no equipment row: 15 / 1,200
@@ -119,7 +119,7 @@ Public Class PerformanceModeTests
     End Sub
 
     <Fact>
-    Public Sub J40_WorkKindTicksKeepTheirOrders()
+    Public Sub WorkKindTicksKeepTheirOrders()
         Sql("INSERT INTO T_PRODUCTION_EQUIPMENT (YYYYMM, PRCCD, PRCCD_NAME, TARGET_AMT) VALUES ('202503', '001', N'편직', 9000)")
         Sql("INSERT INTO T_ORDER (FILENO, PSEL) VALUES ('F1', '1'), ('F2', '2')")          ' 본작업, 샘플
         Sql("INSERT INTO T_ORDER_INOUT (JDATE, SB, KIND, FILENO, SEQ, PRCCD, QTY, AMT) VALUES ('20250310', '1', 'ORDER', 'F1', '1', '001', 50, 5000), ('20250320', '1', 'ORDER', 'F2', '1', '001', 20, 1500)")

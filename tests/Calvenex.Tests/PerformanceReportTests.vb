@@ -52,7 +52,7 @@ Public Class PerformanceReportTests
     End Sub
 
     <Fact>
-    Public Sub J35_SalesByOrderTypeListsTheMonthWithTotals()
+    Public Sub SalesByOrderTypeListsTheMonthWithTotals()
         ProfitLoss("1", Month, "1", 1000, 400)
         ProfitLoss("1", Month, "2", 300, 0)
         ProfitLoss("1", "202301", "1", 77, 0)      ' another month
@@ -87,7 +87,7 @@ Public Class PerformanceReportTests
     End Sub
 
     <Fact>
-    Public Sub J36_J38_TheTitlePicksBuyingOrProfitAndLoss()
+    Public Sub TheTitlePicksBuyingOrProfitAndLoss()
         ProfitLoss("1", Month, "1", 1000, 400)
         ProfitLoss("1", Month, "2", 300, 50)
         Sql("INSERT INTO T_BANK_ACCOUNT_BALANCE (JDATE, MACHINE_EXTENSION, CASH_AMT) VALUES (@p0, 120, 75)", Month)
@@ -123,7 +123,7 @@ Public Class PerformanceReportTests
     End Sub
 
     <Fact>
-    Public Sub J37_ProfitAndLossPerDepartmentForTheMonthOrQuarter()
+    Public Sub ProfitAndLossPerDepartmentForTheMonthOrQuarter()
         Sql("INSERT INTO CALDANOR4471 (K4471_SEL, K4471_CODE, K4471_NAME) VALUES ('01', '01', N'편직부'), ('01', '02', N'염색부')")
         ProfitLoss("01", "202503", "1", 1000, 400)
         ProfitLoss("02", "202503", "2", 500, 100)
@@ -194,7 +194,7 @@ Public Class PerformanceReportTests
     End Sub
 
     <Fact>
-    Public Sub J39_UtilizationComparesLastYearForTheMonthOrQuarter()
+    Public Sub UtilizationComparesLastYearForTheMonthOrQuarter()
         Equipment()
         Dim main = LoginTests.StartMain("admin", "admin")
         Try
@@ -224,7 +224,7 @@ Public Class PerformanceReportTests
     End Sub
 
     <Fact>
-    Public Sub J40_TheTitlePicksTheComparison()
+    Public Sub TheTitlePicksTheComparison()
         Equipment()
         Dim main = LoginTests.StartMain("admin", "admin")
         Try
@@ -252,7 +252,7 @@ Public Class PerformanceReportTests
     End Sub
 
     <Fact>
-    Public Sub J41_ProductionCostsInWeightsOrAmounts()
+    Public Sub ProductionCostsInWeightsOrAmounts()
         Sql("INSERT INTO T_PROFIT_LOSS_PROD (JDATE, BOILER_WGT, BOILER_AMT, ETC_AMT) VALUES ('202502', 10, 1000, 5)")
         Sql("INSERT INTO T_PROFIT_LOSS_PROD (JDATE, BOILER_WGT, BOILER_AMT, ELECTRIC_WGT) VALUES ('202503', 20, 2000, 7)")
         Sql("INSERT INTO T_PROFIT_LOSS_PROD (JDATE, BOILER_WGT) VALUES ('202403', 99)")     ' another year
