@@ -26,8 +26,7 @@ Public Class LookupTests
 
     ''' <summary>The rows of a dialog's list, two columns (from col) joined by "|".</summary>
     Private Shared Function Rows(f As Form, Optional col As Integer = 0) As String
-        Dim vS1 = CType(f.Controls.Find("vS1", True)(0), FpSpread)
-        Dim s = vS1.ActiveSheet
+        Dim s = CType(f.Controls.Find("vS1", True)(0), FpSpread).ActiveSheet
         Return String.Join(",", Enumerable.Range(0, s.RowCount).Select(Function(r) s.Cells(r, col).Text & "|" & s.Cells(r, col + 1).Text).Where(Function(x) x <> "|"))
     End Function
 

@@ -136,8 +136,7 @@ Public Class ProfitLossTests
                                         f.btnBR2.PerformClick()
                                     End Sub)
             OnUi(Sub()
-                     Dim sheet = p.vS1.ActiveSheet
-                     Dim rect = CType(GetType(FarPoint.Win.Spread.FpSpread).GetMethod("CellRectangle", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(p.vS1, {sheet, 2, 3}), Drawing.Rectangle)
+                     Dim rect = CType(GetType(FarPoint.Win.Spread.FpSpread).GetMethod("CellRectangle", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(p.vS1, {p.vS1.ActiveSheet, 2, 3}), Drawing.Rectangle)
                      GetType(Control).GetMethod("OnMouseDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(p.vS1, {New MouseEventArgs(MouseButtons.Right, 1, rect.X + 2, rect.Y + 2, 0)})
                      Assert.Equal(3, p.cmsMain.Items.Count)
                      p.cmsMain.Items(0).PerformClick()      ' 조회
