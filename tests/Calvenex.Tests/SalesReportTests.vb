@@ -210,7 +210,7 @@ Public Class SalesReportTests
                      s.btnSearch.PerformClick()
                      Dim sh = s.vS1.ActiveSheet
                      Assert.Equal({"매출업체", "입고량", "단가", "입고금"}, Texts(sh, 16, 1, 7, 8, 9))
-                     Assert.Equal({Now.ToString("yyyyMMdd"), "가나상사", "F1", "12", "10", "120"}, Texts(sh, 18, 0, 1, 2, 7, 8, 9))   ' the output is not an input
+                     Assert.Equal({Today, "가나상사", "F1", "12", "10", "120"}, Texts(sh, 18, 0, 1, 2, 7, 8, 9))   ' the output is not an input
                      Assert.Equal({"계", "12"}, Texts(sh, 19, 2, 7))
                      Assert.Equal(M_CTR.cRPTETOT4, sh.Cells(19, 2).BackColor)
                      Assert.Equal({"소 계", "12"}, Texts(sh, 20, 1, 7))
