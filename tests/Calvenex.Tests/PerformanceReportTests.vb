@@ -162,9 +162,9 @@ Public Class PerformanceReportTests
         End Try
     End Sub
 
-    ''' <summary>J37 with 30 departments: 61 rows run onto a second 59-row page, whose rest is padded and carries the 특이사항 notes.</summary>
+    ''' <summary>The accounting profit and loss with 30 departments: 61 rows run onto a second 59-row page, whose rest is padded and carries the 특이사항 notes.</summary>
     <Fact>
-    Public Sub J37_ProfitAndLossOverTwoPagesPadsTheSecond()
+    Public Sub ProfitAndLossOverTwoPagesPadsTheSecond()
         For d = 1 To 30
             ProfitLoss(d.ToString("D2"), "202503", "1", 100, 40)
         Next
