@@ -146,7 +146,7 @@ Partial Public Class F_MAIN
     ''' </summary>
     Private Function MENU_AUTHORITY()
 
-        If Pub.SAN = "00000000" Then    '전체 메뉴 노출
+        If Pub.SAN = cPEACESAN Then    '전체 메뉴 노출
             PROFIT_LOSS_MANAGE.Visible = True
             COMPETENCE_MANAGE.Visible = True
             PGLIST_MANAGE.Visible = True
@@ -155,7 +155,7 @@ Partial Public Class F_MAIN
         End If
 
         '메뉴리스트 불러오기
-        If (Pub.GRPCD_MENU Is Nothing) Or (Pub.SAN = "00000000") Or (Pub.SAN = "20200205") Or (Pub.SAN = "99999999") Then
+        If (Pub.GRPCD_MENU Is Nothing) Or (Pub.SAN = cPEACESAN) Or (Pub.SAN = "20200205") Or (Pub.SAN = "99999999") Then
             SQL = " SELECT B.GRPCD_MENU, A.PRGTAG, " & vbCrLf
             ' For example, MENUNO "3", PRGNAME "Sales" and RPTNO "0261" give "3. Sales(0261)".
             ' With an empty MENUNO the result is "Sales(0261)".

@@ -114,7 +114,7 @@ Public Class P_RPT_BUY_FABRIC_STOCK_IDATE
         CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage.Style = CType(1, FarPoint.Win.RenderStyle)
 
         ' The process filter is shown only for this Pub.SAN value.
-        If Pub.SAN = "00000000" Then
+        If Pub.SAN = cPEACESAN Then
             objPRCCD.Visible = True
         End If
 
