@@ -7,7 +7,7 @@ Module M_G_DB
         Try
             ' The connection timeout is 120 seconds. On failure the error is logged, False is
             ' returned and cn is left unopened.
-            cn.ConnectionString = "Data Source=" & Pub.SER & ";Initial Catalog=" & Pub.DBS & ";User ID=" & Pub.IDS & ";Password=" & Pub.PWS & ";Connect Timeout=" & 120 & ";"
+            cn.ConnectionString = "Data Source=" & Pub.SER & ";Initial Catalog=" & Pub.DBS & ";User ID=" & Pub.IDS & ";Password=" & Pub.PWS & ";Connect Timeout=" & cTimeout & ";"
             cn.Open()
             Return True
         Catch ex As Exception
