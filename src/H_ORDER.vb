@@ -70,7 +70,7 @@ Public Class H_ORDER
             Call M_L_CODE.OBJ_SANO_GARRORIX(objPERSON, Keys.F1, "3", "")
         End If
         If sender.Equals(objPOTCD.btnTitle) Then
-            Call M_L_CODE.OBJ_KCODE_GARRORIX(objPOTCD, Keys.F1, "101", "", "RPT", "", "")
+            Call M_L_CODE.OBJ_KCODE_GARRORIX(objPOTCD, Keys.F1, M_L_VAR.cPOTCD, "", "RPT", "", "")
         End If
     End Sub
 

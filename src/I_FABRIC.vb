@@ -170,27 +170,27 @@ Public Class I_FABRIC
                     objCLASSIFY.btnTitleClick, objDIVISION.btnTitleClick, objITEM.btnTitleClick
 
         If sender.Equals(objFABRICMATERIAL.btnTitle) Then
-            Call OBJ_KCODE_GARRORIX(objFABRICMATERIAL, Keys.F1, "013", "", "", "", "") '원단 메인소재 
+            Call OBJ_KCODE_GARRORIX(objFABRICMATERIAL, Keys.F1, cFABRICMATERIAL, "", "", "", "") '원단 메인소재 
             ' The serial is counted per material and structure, so the fabric code is rebuilt
             ' whenever either one changes.
             Call KEY_COUNT_FABRIC_CODE()
         End If
 
         If sender.Equals(objFABRICSTRUCTURE.btnTitle) Then
-            Call OBJ_KCODE_GARRORIX(objFABRICSTRUCTURE, Keys.F1, "014", "", "", "", "") '원단 조직
+            Call OBJ_KCODE_GARRORIX(objFABRICSTRUCTURE, Keys.F1, cFABRICSTRUCTURE, "", "", "", "") '원단 조직
             Call KEY_COUNT_FABRIC_CODE()
         End If
 
         If sender.Equals(objDIVISION.btnTitle) Then
-            Call OBJ_KCODE_GARRORIX(objDIVISION, Keys.F1, "019", "", "", "", "") '원단 관리 구분
+            Call OBJ_KCODE_GARRORIX(objDIVISION, Keys.F1, cFABRICDIVISION, "", "", "", "") '원단 관리 구분
         End If
 
         If sender.Equals(objITEM.btnTitle) Then
-            Call OBJ_KCODE_GARRORIX(objITEM, Keys.F1, "020", "", "", "", "") '원단 관리 품목
+            Call OBJ_KCODE_GARRORIX(objITEM, Keys.F1, cFABRICITEM, "", "", "", "") '원단 관리 품목
         End If
 
         If sender.Equals(objCLASSIFY.btnTitle) Then
-            Call OBJ_KCODE_GARRORIX(objCLASSIFY, Keys.F1, "021", "", "", "", "") '원단 관리 분류
+            Call OBJ_KCODE_GARRORIX(objCLASSIFY, Keys.F1, cFABRICCLASSIFY, "", "", "", "") '원단 관리 분류
         End If
 
     End Sub
@@ -201,25 +201,25 @@ Public Class I_FABRIC
         If e.KeyCode = Keys.Enter Then
 
             If sender.Equals(objFABRICMATERIAL.txtText) Then
-                Call OBJ_KCODE_GARRORIX(objFABRICMATERIAL, Keys.Enter, "013", "", "", "", "") '원단 메인소재 
+                Call OBJ_KCODE_GARRORIX(objFABRICMATERIAL, Keys.Enter, cFABRICMATERIAL, "", "", "", "") '원단 메인소재 
                 Call KEY_COUNT_FABRIC_CODE()
             End If
 
             If sender.Equals(objFABRICSTRUCTURE.txtText) Then
-                Call OBJ_KCODE_GARRORIX(objFABRICSTRUCTURE, Keys.Enter, "014", "", "", "", "") '원단 조직
+                Call OBJ_KCODE_GARRORIX(objFABRICSTRUCTURE, Keys.Enter, cFABRICSTRUCTURE, "", "", "", "") '원단 조직
                 Call KEY_COUNT_FABRIC_CODE()
             End If
 
             If sender.Equals(objDIVISION.txtText) Then
-                Call OBJ_KCODE_GARRORIX(objDIVISION, Keys.F1, "019", "", "", "", "") '원단 관리 구분
+                Call OBJ_KCODE_GARRORIX(objDIVISION, Keys.F1, cFABRICDIVISION, "", "", "", "") '원단 관리 구분
             End If
 
             If sender.Equals(objITEM.txtText) Then
-                Call OBJ_KCODE_GARRORIX(objITEM, Keys.F1, "020", "", "", "", "") '원단 관리 품목
+                Call OBJ_KCODE_GARRORIX(objITEM, Keys.F1, cFABRICITEM, "", "", "", "") '원단 관리 품목
             End If
 
             If sender.Equals(objCLASSIFY.txtText) Then
-                Call OBJ_KCODE_GARRORIX(objCLASSIFY, Keys.F1, "021", "", "", "", "") '원단 관리 분류
+                Call OBJ_KCODE_GARRORIX(objCLASSIFY, Keys.F1, cFABRICCLASSIFY, "", "", "", "") '원단 관리 분류
             End If
 
         End If
@@ -296,11 +296,11 @@ Public Class I_FABRIC
             Else
                 '데이터의 코드값이 정상이면 키값생성을 마무리합니다.
 
-                If T_BASIC.SEARCH_BASIC(Pub.SAJ, "013", objFABRICMATERIAL.Code) Then
+                If T_BASIC.SEARCH_BASIC(Pub.SAJ, cFABRICMATERIAL, objFABRICMATERIAL.Code) Then
                     wMMTXT = T_BASIC.D_BASIC.KSNAME
                 End If
 
-                If T_BASIC.SEARCH_BASIC(Pub.SAJ, "014", objFABRICSTRUCTURE.Code) Then
+                If T_BASIC.SEARCH_BASIC(Pub.SAJ, cFABRICSTRUCTURE, objFABRICSTRUCTURE.Code) Then
                     wOSTXT = T_BASIC.D_BASIC.KSNAME
                 End If
 

@@ -1395,7 +1395,7 @@ Module M_L_CODE
                     ' XSABUN1 is only passed to the dialog for "RPT2". KSEL "101" with no XAREA
                     ' leaves it empty before the area test is reached. XAREA "001", "003" or empty
                     ' gives "000000", "002" gives "000010", and any other area leaves it empty.
-                    If KSEL = "101" And XAREA = "" Then
+                    If KSEL = cPOTCD And XAREA = "" Then
                     ElseIf XAREA = "001" Or XAREA = "003" Or XAREA = "" Then
                         XSABUN1 = "000000"
                     ElseIf XAREA = "002" Then

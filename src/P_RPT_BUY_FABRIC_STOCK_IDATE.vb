@@ -170,15 +170,15 @@ Public Class P_RPT_BUY_FABRIC_STOCK_IDATE
     Private Sub OBJbtn_btnTitleClick(sender As Object, e As System.EventArgs) Handles objPOTCD.btnTitleClick, objTEAM.btnTitleClick, objPERSON.btnTitleClick, objSALESDIVISION.btnTitleClick, objSTYLE.btnTitleClick
         If sender.Equals(objPOTCD.btnTitle) Then
             ' The department lookup is limited by the selected business unit's code.
-            Call OBJ_KCODE_GARRORIX(objPOTCD, Keys.F1, "101", "", "RPT3", "", OBJ_OH.SelectedValue)
+            Call OBJ_KCODE_GARRORIX(objPOTCD, Keys.F1, cPOTCD, "", "RPT3", "", OBJ_OH.SelectedValue)
         End If
 
         If sender.Equals(objTEAM.btnTitle) Then
-            Call OBJ_KCODE_GARRORIX(objTEAM, Keys.F1, "103", "", "RPT2", "", "")
+            Call OBJ_KCODE_GARRORIX(objTEAM, Keys.F1, cTEAM, "", "RPT2", "", "")
         End If
 
         If sender.Equals(objSALESDIVISION.btnTitle) Then
-            Call OBJ_KCODE(objSALESDIVISION, Keys.F1, "025", "", "")
+            Call OBJ_KCODE(objSALESDIVISION, Keys.F1, cSALESDIVISION, "", "")
         End If
 
         If sender.Equals(objSTYLE.btnTitle) Then
@@ -190,15 +190,15 @@ Public Class P_RPT_BUY_FABRIC_STOCK_IDATE
     Private Sub OBJbtn_txtTextKeyDown(sender As Object, e As System.EventArgs) Handles objPOTCD.txtTextKeyDown, objTEAM.txtTextKeyDown, objPERSON.txtTextKeyDown, objSALESDIVISION.txtTextKeyDown, objSTYLE.txtTextKeyDown
 
         If sender.Equals(objPOTCD.btnTitle) Then
-            Call OBJ_KCODE_GARRORIX(objPOTCD, Keys.F1, "101", "", "RPT3", "", OBJ_OH.SelectedValue)
+            Call OBJ_KCODE_GARRORIX(objPOTCD, Keys.F1, cPOTCD, "", "RPT3", "", OBJ_OH.SelectedValue)
         End If
         If sender.Equals(objTEAM.btnTitle) Then
-            Call OBJ_KCODE_GARRORIX(objTEAM, Keys.F1, "103", "", "RPT2", "", "")
+            Call OBJ_KCODE_GARRORIX(objTEAM, Keys.F1, cTEAM, "", "RPT2", "", "")
         End If
 
 
         If sender.Equals(objSALESDIVISION.txtText) Then
-            Call OBJ_KCODE(objSALESDIVISION, Keys.F1, "025", "", "")
+            Call OBJ_KCODE(objSALESDIVISION, Keys.F1, cSALESDIVISION, "", "")
         End If
 
         If sender.Equals(objSTYLE.txtText) Then

@@ -174,18 +174,18 @@ Public Class P_RPT_BUY_YARN_STOCK_IDATE
                 objSGCODE.btnSelectClick, objYCODE.btnSelectClick
 
         If sender.Equals(objAREA.btnTitle) Then
-            OBJ_KCODE_GARRORIX(objAREA, Keys.F1, "018", "", "RPT2", "", "")
+            OBJ_KCODE_GARRORIX(objAREA, Keys.F1, cAREA, "", "RPT2", "", "")
         End If
         If sender.Equals(objPOTCD.btnTitle) Then
-            OBJ_KCODE_GARRORIX(objPOTCD, Keys.F1, "101", "", "RPT3", "", Me.OBJ_OH.SelectedValue)
+            OBJ_KCODE_GARRORIX(objPOTCD, Keys.F1, cPOTCD, "", "RPT3", "", Me.OBJ_OH.SelectedValue)
         End If
 
         If sender.Equals(objTEAM.btnTitle) Then
-            OBJ_KCODE_GARRORIX(objTEAM, Keys.F1, "103", "", "RPT2", "", "")
+            OBJ_KCODE_GARRORIX(objTEAM, Keys.F1, cTEAM, "", "RPT2", "", "")
         End If
 
         If sender.Equals(objSALESDIVISION.btnTitle) Then
-            OBJ_KCODE(Me.objSALESDIVISION, Keys.F1, "025", "", "")
+            OBJ_KCODE(Me.objSALESDIVISION, Keys.F1, cSALESDIVISION, "", "")
         End If
 
         If sender.Equals(objPERSON.btnTitle) Then
@@ -211,19 +211,19 @@ Public Class P_RPT_BUY_YARN_STOCK_IDATE
                 objFILENO.txtTextKeyDown
 
         If sender.Equals(objPOTCD.btnTitle) Then
-            OBJ_KCODE_GARRORIX(objPOTCD, Keys.F1, "101", "", "RPT3", "", Me.OBJ_OH.SelectedValue)
+            OBJ_KCODE_GARRORIX(objPOTCD, Keys.F1, cPOTCD, "", "RPT3", "", Me.OBJ_OH.SelectedValue)
         End If
 
         If sender.Equals(objTEAM.btnTitle) Then
-            OBJ_KCODE_GARRORIX(objTEAM, Keys.F1, "103", "", "RPT2", "", "")
+            OBJ_KCODE_GARRORIX(objTEAM, Keys.F1, cTEAM, "", "RPT2", "", "")
         End If
 
         If sender.Equals(objSALESDIVISION.txtText) Then
-            OBJ_KCODE(objSALESDIVISION, Keys.F1, "025", "", "")
+            OBJ_KCODE(objSALESDIVISION, Keys.F1, cSALESDIVISION, "", "")
         End If
 
         If sender.Equals(objAREA.btnTitle) Then
-            OBJ_KCODE_GARRORIX(objAREA, Keys.F1, "018", "", "RPT2", "", "")
+            OBJ_KCODE_GARRORIX(objAREA, Keys.F1, cAREA, "", "RPT2", "", "")
         End If
 
         If sender.Equals(objPERSON.btnTitle) Then

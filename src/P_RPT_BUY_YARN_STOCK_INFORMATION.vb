@@ -199,11 +199,11 @@ Public Class P_RPT_BUY_YARN_STOCK_INFORMATION
 
         ' The department lookup is limited by the 사업부 chosen in OBJ_OH.
         If sender.Equals(objPOTCD.btnTitle) Then
-            OBJ_KCODE_GARRORIX(objPOTCD, Keys.F1, "101", "", "RPT3", , Me.OBJ_OH.SelectedValue)
+            OBJ_KCODE_GARRORIX(objPOTCD, Keys.F1, cPOTCD, "", "RPT3", , Me.OBJ_OH.SelectedValue)
         End If
 
         If sender.Equals(objTEAM.btnTitle) Then
-            OBJ_KCODE_GARRORIX(objTEAM, Keys.F1, "103", "", "RPT2")
+            OBJ_KCODE_GARRORIX(objTEAM, Keys.F1, cTEAM, "", "RPT2")
         End If
 
         If sender.Equals(objPERSON.btnTitle) Then
@@ -211,7 +211,7 @@ Public Class P_RPT_BUY_YARN_STOCK_INFORMATION
         End If
 
         If sender.Equals(objAREA.btnTitle) Then
-            OBJ_KCODE_GARRORIX(objAREA, Keys.F1, "018", "", "RPT2")
+            OBJ_KCODE_GARRORIX(objAREA, Keys.F1, cAREA, "", "RPT2")
         End If
 
         If sender.Equals(objFILENO.btnTitle) Then
@@ -229,11 +229,11 @@ Public Class P_RPT_BUY_YARN_STOCK_INFORMATION
             objTEAM.txtTextKeyDown, objPERSON.txtTextKeyDown, objAREA.txtTextKeyDown, objFILENO.txtTextKeyDown
 
         If sender.Equals(objPOTCD.btnTitle) Then
-            OBJ_KCODE_GARRORIX(objPOTCD, Keys.F1, "101", "", "RPT3", , Me.OBJ_OH.SelectedValue)
+            OBJ_KCODE_GARRORIX(objPOTCD, Keys.F1, cPOTCD, "", "RPT3", , Me.OBJ_OH.SelectedValue)
         End If
 
         If sender.Equals(objTEAM.btnTitle) Then
-            OBJ_KCODE_GARRORIX(objTEAM, Keys.F1, "103", "", "RPT2")
+            OBJ_KCODE_GARRORIX(objTEAM, Keys.F1, cTEAM, "", "RPT2")
         End If
 
         If sender.Equals(objPERSON.btnTitle) Then
@@ -241,7 +241,7 @@ Public Class P_RPT_BUY_YARN_STOCK_INFORMATION
         End If
 
         If sender.Equals(objAREA.btnTitle) Then
-            OBJ_KCODE_GARRORIX(objAREA, Keys.F1, "018", "", "RPT2")
+            OBJ_KCODE_GARRORIX(objAREA, Keys.F1, cAREA, "", "RPT2")
         End If
 
         If sender.Equals(objFILENO.btnTitle) Then

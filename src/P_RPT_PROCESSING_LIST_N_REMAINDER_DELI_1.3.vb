@@ -44,11 +44,11 @@ Partial Public Class P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2
         If sender.Equals(objPOTCD.btnTitle) = True Then
             ' The code list depends on the current OBJ_OH selection, so changing the combo changes
             ' which codes are offered.
-            M_L_CODE.OBJ_KCODE_GARRORIX(objPOTCD, Keys.F1, "101", "", "RPT3", "", OBJ_OH.SelectedValue)
+            M_L_CODE.OBJ_KCODE_GARRORIX(objPOTCD, Keys.F1, M_L_VAR.cPOTCD, "", "RPT3", "", OBJ_OH.SelectedValue)
         End If
 
         If sender.Equals(objTEAM.btnTitle) = True Then
-           M_L_CODE.OBJ_KCODE_GARRORIX(objTEAM, Keys.F1, "103", "", "RPT2", "", "")
+           M_L_CODE.OBJ_KCODE_GARRORIX(objTEAM, Keys.F1, M_L_VAR.cTEAM, "", "RPT2", "", "")
         End If
 
         If sender.Equals(objPERSON.btnTitle) = True Then
@@ -60,7 +60,7 @@ Partial Public Class P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2
         End If
 
         If sender.Equals(objAREA.btnTitle) = True Then
-            M_L_CODE.OBJ_KCODE_GARRORIX(objAREA, Keys.F1, "018", "", "RPT2", "", "")
+            M_L_CODE.OBJ_KCODE_GARRORIX(objAREA, Keys.F1, M_L_VAR.cAREA, "", "RPT2", "", "")
         End If
 
         If sender.Equals(objBUYER.btnTitle) = True Then
@@ -79,7 +79,7 @@ Partial Public Class P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2
             End If
         End If
         If sender.Equals(OBJSALESDIVISION.btnTitle) = True Then
-            M_L_CODE.OBJ_KCODE(OBJSALESDIVISION, Keys.F1, "025", "", "")
+            M_L_CODE.OBJ_KCODE(OBJSALESDIVISION, Keys.F1, M_L_VAR.cSALESDIVISION, "", "")
         End If
     End Sub
     ''' <summary>
@@ -89,11 +89,11 @@ Partial Public Class P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2
     Private Sub OBJbtn_txtTextKeyDown(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles objPERSON.txtTextKeyDown, objTEAM.txtTextKeyDown, objPOTCD.txtTextKeyDown, objFILENO.txtTextKeyDown, objGCODE.txtTextKeyDown, objBUYER.txtTextKeyDown, objAREA.txtTextKeyDown, objSTNO.txtTextKeyDown, OBJPROD_PERSON.txtTextKeyDown, OBJSALESDIVISION.txtTextKeyDown
 
         If sender.Equals(objPOTCD.btnTitle) = True Then
-            M_L_CODE.OBJ_KCODE_GARRORIX(objPOTCD, Keys.F1, "101", "", "RPT3", "", OBJ_OH.SelectedValue)
+            M_L_CODE.OBJ_KCODE_GARRORIX(objPOTCD, Keys.F1, M_L_VAR.cPOTCD, "", "RPT3", "", OBJ_OH.SelectedValue)
         End If
 
         If sender.Equals(objTEAM.btnTitle) = True Then
-            M_L_CODE.OBJ_KCODE_GARRORIX(objTEAM, Keys.F1, "103", "", "RPT2", "", "")
+            M_L_CODE.OBJ_KCODE_GARRORIX(objTEAM, Keys.F1, M_L_VAR.cTEAM, "", "RPT2", "", "")
         End If
 
         If sender.Equals(objPERSON.btnTitle) = True Then
@@ -105,7 +105,7 @@ Partial Public Class P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2
         End If
 
         If sender.Equals(objAREA.btnTitle) = True Then
-            M_L_CODE.OBJ_KCODE_GARRORIX(objAREA, Keys.F1, "018", "", "RPT2", "", "")
+            M_L_CODE.OBJ_KCODE_GARRORIX(objAREA, Keys.F1, M_L_VAR.cAREA, "", "RPT2", "", "")
         End If
 
         If sender.Equals(objBUYER.btnTitle) = True Then
@@ -131,7 +131,7 @@ Partial Public Class P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2
         End If
 
         If sender.Equals(OBJSALESDIVISION.txtText) = True Then
-            M_L_CODE.OBJ_KCODE(OBJSALESDIVISION, Keys.F1, "025", "", "")
+            M_L_CODE.OBJ_KCODE(OBJSALESDIVISION, Keys.F1, M_L_VAR.cSALESDIVISION, "", "")
         End If
     End Sub
     Private Sub vS1_KeyDown(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyEventArgs) Handles vS1.KeyDown

@@ -160,22 +160,22 @@ Public Class P_RPT_PRODOUT_STOCK
         End If
         ''--------------------------------------------------------------------- 
         If sender.Equals(objAREA.btnTitle) = True Then
-            M_L_CODE.OBJ_KCODE_GARRORIX(objAREA, Keys.F1, "018", "", "RPT2", "", "")
+            M_L_CODE.OBJ_KCODE_GARRORIX(objAREA, Keys.F1, M_L_VAR.cAREA, "", "RPT2", "", "")
         End If
         If sender.Equals(objPOTCD.btnTitle) = True Then
-            M_L_CODE.OBJ_KCODE_GARRORIX(objPOTCD, Keys.F1, "101", "", "RPT2", bOH, "")
+            M_L_CODE.OBJ_KCODE_GARRORIX(objPOTCD, Keys.F1, M_L_VAR.cPOTCD, "", "RPT2", bOH, "")
         End If
         If sender.Equals(objTEAM.btnTitle) = True Then
-            M_L_CODE.OBJ_KCODE_GARRORIX(objTEAM, Keys.F1, "103", "", "RPT2", "", "")
+            M_L_CODE.OBJ_KCODE_GARRORIX(objTEAM, Keys.F1, M_L_VAR.cTEAM, "", "RPT2", "", "")
         End If
         If sender.Equals(objSALESDIVISION.btnTitle) = True Then
-            M_L_CODE.OBJ_KCODE(objSALESDIVISION, Keys.F1, "025", "", "")
+            M_L_CODE.OBJ_KCODE(objSALESDIVISION, Keys.F1, M_L_VAR.cSALESDIVISION, "", "")
         End If
         If sender.Equals(objPERSON.btnTitle) = True Then
             M_L_CODE.OBJ_SANO_GARRORIX(objPERSON, Keys.F1, "3", "")
         End If
         If sender.Equals(objAREA.btnTitle) = True Then
-            M_L_CODE.OBJ_KCODE(objAREA, Keys.F1, "018", "", "")
+            M_L_CODE.OBJ_KCODE(objAREA, Keys.F1, M_L_VAR.cAREA, "", "")
         End If
         ''----------------------------------------------------------
         If sender.Equals(objFILENO.btnTitle) = True Then
@@ -198,16 +198,16 @@ Public Class P_RPT_PRODOUT_STOCK
         End If
 
         If sender.Equals(objPOTCD.txtText) = True Then
-            M_L_CODE.OBJ_KCODE_GARRORIX(objPOTCD, Keys.F1, "101", "", "RPT2", bOH, "")
+            M_L_CODE.OBJ_KCODE_GARRORIX(objPOTCD, Keys.F1, M_L_VAR.cPOTCD, "", "RPT2", bOH, "")
         End If
         If sender.Equals(objTEAM.txtText) = True Then
-            M_L_CODE.OBJ_KCODE_GARRORIX(objTEAM, Keys.F1, "103", "", "RPT2", "", "")
+            M_L_CODE.OBJ_KCODE_GARRORIX(objTEAM, Keys.F1, M_L_VAR.cTEAM, "", "RPT2", "", "")
         End If
         If sender.Equals(objSALESDIVISION.txtText) = True Then
-            M_L_CODE.OBJ_KCODE(objSALESDIVISION, Keys.F1, "025", "", "")
+            M_L_CODE.OBJ_KCODE(objSALESDIVISION, Keys.F1, M_L_VAR.cSALESDIVISION, "", "")
         End If
         If sender.Equals(objAREA.txtText) = True Then
-            M_L_CODE.OBJ_KCODE_GARRORIX(objAREA, Keys.F1, "018", "", "RPT2", "", "")
+            M_L_CODE.OBJ_KCODE_GARRORIX(objAREA, Keys.F1, M_L_VAR.cAREA, "", "RPT2", "", "")
         End If
         If sender.Equals(objPERSON.txtText) = True Then
             M_L_CODE.OBJ_SANO_GARRORIX(objPERSON, Keys.F1, "3", "")
