@@ -215,9 +215,9 @@ Public Class H_ORDER
                         ' raw value is still stored below.
                         Select Case Trim(RI.Item("WCHK"))
                             Case "1"
-                                Call setData(vS1, colvS1.WCHK, Cnt, "진행", "", False)
+                                Call setData(vS1, colvS1.WCHK, Cnt, cWCHK1, "", False)
                             Case "2"
-                                Call setData(vS1, colvS1.WCHK, Cnt, "완료", "", False)
+                                Call setData(vS1, colvS1.WCHK, Cnt, cWCHK2, "", False)
 
                                 ' Completed orders ("2") turn blue across all 11 columns, 0 to 10.
                                 Me.vS1.Sheets(0).Cells(Cnt, 0, Cnt, 10).ForeColor = Color.Blue
@@ -257,9 +257,9 @@ Public Class H_ORDER
 
                     Select Case Trim(RI.Item("WCHK"))
                         Case "1"
-                            Call setData(vS1, colvS1.WCHK, Cnt, "진행", "", False)
+                            Call setData(vS1, colvS1.WCHK, Cnt, cWCHK1, "", False)
                         Case "2"
-                            Call setData(vS1, colvS1.WCHK, Cnt, "완료", "", False)
+                            Call setData(vS1, colvS1.WCHK, Cnt, cWCHK2, "", False)
                             Me.vS1.Sheets(0).Cells(Cnt, 0, Cnt, 10).ForeColor = Color.Blue
                         Case Else
 
