@@ -166,7 +166,7 @@ Public Class H_PRCCD
             SQL += "GROUP BY K7181_GJCD" & vbCrLf
             ' Single quotes in the search text are doubled so it stays inside the LIKE literal; %
             ' and _ still act as wildcards, and an empty search matches every code.
-            SQL += "HAVING ISNULL(STRING_AGG(B.K7171_PROCESS,'-'), '') LIKE '%" & Replace(CStr(objSearch.Data), "'", "''") & "%'" & vbCrLf
+            SQL += "HAVING ISNULL(STRING_AGG(B.K7171_PROCESS,'-'), '') LIKE '%" & Replace(objSearch.Data, "'", "''") & "%'" & vbCrLf
 
             DS01 = SqlDS(SQL, cn)
 

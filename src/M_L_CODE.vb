@@ -18,7 +18,7 @@ Module M_L_CODE
 
         Dim VBP_ST As Integer
 
-        VBP_ST = CInt(UBound(ARR))
+        VBP_ST = UBound(ARR)
 
         If VBP_ST > 0 Then
             For i = 1 To UBound(ARR)

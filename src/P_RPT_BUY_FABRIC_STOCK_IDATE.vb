@@ -406,7 +406,7 @@ Public Class P_RPT_BUY_FABRIC_STOCK_IDATE
                 ' The group number rises only when the first column after SORT_1 differs from the
                 ' previous row's. Rows whose WD_GUBN contains "ZZ" are total rows and keep the
                 ' current number.
-                If i1 > pROW And CStr(xJNAME) <> Trim(xROW(Row_Index + 1)) And InStr(xROW("WD_GUBN"), "ZZ") = 0 Then
+                If i1 > pROW And xJNAME <> Trim(xROW(Row_Index + 1)) And InStr(xROW("WD_GUBN"), "ZZ") = 0 Then
                     jNum = jNum + 1
                 End If
                 ' Row pROW is the style template. Each later record inserts a row, copies pROW's

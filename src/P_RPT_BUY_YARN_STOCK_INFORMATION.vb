@@ -387,7 +387,7 @@ Public Class P_RPT_BUY_YARN_STOCK_INFORMATION
 
             Dim APPCD_GUBN As String
             ' Index 0 leaves the value Nothing, and "미정" is sent as an empty string.
-            If CType(Me.objAPPCD_CHK.cboText, ComboBox).SelectedIndex > 0 Then
+            If Me.objAPPCD_CHK.cboText.SelectedIndex > 0 Then
                 APPCD_GUBN = IIf(Me.objAPPCD_CHK.cboText.SelectedItem = "미정", "", Me.objAPPCD_CHK.cboText.SelectedItem)
             End If
 
@@ -409,7 +409,7 @@ Public Class P_RPT_BUY_YARN_STOCK_INFORMATION
                                                Me.objPRCCD.Checked, Replace(Me.objPRCCD.SQL, "'", "''"), _
                                                Me.objSGCODE.Checked, Replace(Me.objSGCODE.SQL, "'", "''"), "", "", _
                                                Me.objBUYER_MULTI.Checked, Replace(Me.objBUYER_MULTI.SQL, "'", "''"), _
-                                               YSNAME, CType(Me.objSCHK.cboText, ComboBox).SelectedIndex, ORIGINGB, JSEL, "", "", _
+                                               YSNAME, Me.objSCHK.cboText.SelectedIndex, ORIGINGB, JSEL, "", "", _
                                                Me.vS1.ActiveSheetIndex + 1, ORDGUBUN, Me.objWDCD.Code, APPCD_GUBN, Me.objOccur.SelectIndex, M_L_VAR.Pub.SAJ, _
                                                Me.OBJ_OH.SelectedValue, Replace(CStr(Me.objCO.cboText.SelectedValue), "---", ""), "")
 
@@ -537,7 +537,7 @@ Public Class P_RPT_BUY_YARN_STOCK_INFORMATION
                     ElseIf IsNumeric(rowData(I + J)) = True Then
                         If rowData(I + J) < 0 Then
                             setData(vS1, I, iROW, Trim(CStr(rowData(I + J))))
-                            If CInt(I + J) > 14 Then
+                            If I + J > 14 Then
                                 Me.vS1.Sheets(Me.vS1.ActiveSheetIndex).Cells(iROW, I, iROW, I).ForeColor = Color.Red
                             End If
                         Else
@@ -649,7 +649,7 @@ Public Class P_RPT_BUY_YARN_STOCK_INFORMATION
                     ' appended to each row number in column 0. Column 0 merges equal neighbours
                     ' (MergePolicy.Always), so the same number no longer matches across a block
                     ' boundary and one merged cell never spans more than 60 rows.
-                    If CInt(CInt(iROW - Me.pROW) + 1) Mod 60 = 0 Then
+                    If (CInt(iROW - Me.pROW) + 1) Mod 60 = 0 Then
                         sGROUP_BASE = ""
                         If ICNT0 Mod 2 = 0 Then
                             sGROUP_BASE = " "
@@ -760,7 +760,7 @@ Public Class P_RPT_BUY_YARN_STOCK_INFORMATION
         Dim PERSON As String = ""
         Dim SALES_AREA_DATA As String = ""
 
-        PERSON = CStr(objPERSON.Data)
+        PERSON = objPERSON.Data
         ' The 사업부 name is used only when no department is chosen; a department replaces it. For
         ' example, with no department and the 사업부 set to KR, the text begins " KR 사업부".
         SALES_AREA_DATA = IIf(objPOTCD.Data <> "", "", " " & OBJ_OH.Text) &
@@ -776,7 +776,7 @@ Public Class P_RPT_BUY_YARN_STOCK_INFORMATION
             xTITLE01 &= " 전체체크"
         End If
 
-        setData(vS1, COL_S, ROW_S, CStr(P_SEL) & IIf(SALES_AREA_DATA <> "", WORDCONV_LAN(SALES_AREA_DATA), "") & IIf(Me.cboYSNAME.Visible = False, " 사종별", " " & Me.cboYSNAME.Text) & " " & xTITLE01, "")
+        setData(vS1, COL_S, ROW_S, P_SEL & IIf(SALES_AREA_DATA <> "", WORDCONV_LAN(SALES_AREA_DATA), "") & IIf(Me.cboYSNAME.Visible = False, " 사종별", " " & Me.cboYSNAME.Text) & " " & xTITLE01, "")
 
         Dim cell As FarPoint.Win.Spread.Cell
 
@@ -827,9 +827,9 @@ Public Class P_RPT_BUY_YARN_STOCK_INFORMATION
         End If
 
         ' Index 0 (all) maps to cNATION3, index 1 to cNATION1, and any later entry to cNATION2.
-        If CType(Me.objCO.cboText, ComboBox).SelectedIndex = 1 Then
+        If Me.objCO.cboText.SelectedIndex = 1 Then
             xNATION_DATA = M_L_VAR.cNATION1
-        ElseIf CType(Me.objCO.cboText, ComboBox).SelectedIndex > 1 Then
+        ElseIf Me.objCO.cboText.SelectedIndex > 1 Then
             xNATION_DATA = M_L_VAR.cNATION2
         Else
             xNATION_DATA = M_L_VAR.cNATION3
@@ -848,7 +848,7 @@ Public Class P_RPT_BUY_YARN_STOCK_INFORMATION
         Dim xORGIN As String = ""
 
         If Not IsNothing(Me.objCO.cboText.DataSource) Then
-            xORGIN = CStr(IIf(CType(Me.objCO.cboText, ComboBox).SelectedIndex > 0, Me.objCO.cboText.SelectedItem("kname"), "전체"))
+            xORGIN = CStr(IIf(Me.objCO.cboText.SelectedIndex > 0, Me.objCO.cboText.SelectedItem("kname"), "전체"))
         End If
 
         M_SPREAD.setData(Me.vS1, 0, 0, WORDCONV_LAN("사업장") & " : " & M_L_VAR.cLeftHeader1)

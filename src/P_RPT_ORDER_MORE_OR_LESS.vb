@@ -439,7 +439,7 @@ Public Class P_RPT_ORDER_MORE_OR_LESS
                 Next
 
                 If Trim(tmpDR("SEL")) = "333" Then
-                    vS1.Sheets(vS1.ActiveSheetIndex).Cells(I, 0, I, vS1.ActiveSheet.ColumnCount - 1).BackColor = CType(cRPTETOT2_TMS, Drawing.Color)
+                    vS1.Sheets(vS1.ActiveSheetIndex).Cells(I, 0, I, vS1.ActiveSheet.ColumnCount - 1).BackColor = cRPTETOT2_TMS
                     setData(vS1, 0, I, "주계")
                     setData(vS1, 1, I, " ")
                     setData(vS1, 2, I, " ")
@@ -449,11 +449,11 @@ Public Class P_RPT_ORDER_MORE_OR_LESS
 
 
                 ElseIf Trim(tmpDR("SEL")) = "777" Then
-                    vS1.Sheets(vS1.ActiveSheetIndex).Cells(I, 0, I, vS1.ActiveSheet.ColumnCount - 1).BackColor = CType(cRPTETOT6_TMS, Drawing.Color)
+                    vS1.Sheets(vS1.ActiveSheetIndex).Cells(I, 0, I, vS1.ActiveSheet.ColumnCount - 1).BackColor = cRPTETOT6_TMS
                     setData(vS1, 1, I, "   ")
                     setData(vS1, 2, I, "   ")
                 ElseIf Trim(tmpDR("SEL")) = "999" Then
-                    vS1.Sheets(vS1.ActiveSheetIndex).Cells(I, 0, I, vS1.ActiveSheet.ColumnCount - 1).BackColor = CType(cRPTETOT7_TMS, Drawing.Color)
+                    vS1.Sheets(vS1.ActiveSheetIndex).Cells(I, 0, I, vS1.ActiveSheet.ColumnCount - 1).BackColor = cRPTETOT7_TMS
                     setData(vS1, 0, I, "전체합계")
                     setData(vS1, 1, I, "    ")
                     setData(vS1, 2, I, "    ")

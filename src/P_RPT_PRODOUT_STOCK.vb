@@ -379,7 +379,7 @@ Public Class P_RPT_PRODOUT_STOCK
                 xJSEL = objJSEL.SelectedValue.ToString
             End If
             ''-----------------------------------------------------
-            If CType(objAPPCD_CHK.cboText, System.Windows.Forms.ComboBox).SelectedIndex > 0 Then
+            If objAPPCD_CHK.cboText.SelectedIndex > 0 Then
                 xAPPCD = IIf(objAPPCD_CHK.cboText.SelectedItem = "미정", "", objAPPCD_CHK.cboText.SelectedItem)
             End If
             ''-----------------------------------------------------
@@ -403,7 +403,7 @@ Public Class P_RPT_PRODOUT_STOCK
                 Me.objTEAM.Code, Me.objPERSON.Code, Me.objFILENO.Code, Me.objSTNO.Data, SEL00, SEL01, SEL02,
                 Me.objWCHK.SelectIndex, "3", Me.objPRCCD.Checked, Replace(Me.objPRCCD.SQL, "'", "''"),
                 "0", PRCCD, Me.objSGCODE.Checked, Replace(Me.objSGCODE.SQL, "'", "''"), "", "", Me.objBUYER_MULTI.Checked, Replace(Me.objBUYER_MULTI.SQL, "'", "''"),
-                CType(objSCHK.cboText, System.Windows.Forms.ComboBox).SelectedIndex, pCO,
+                objSCHK.cboText.SelectedIndex, pCO,
                 xJSEL, "1", xOrdChk, Me.objWDCD.Code, Me.objOccur.SelectIndex, xOH, Me.OBJ_OH.SelectedValue, Replace(Me.objCO.cboText.SelectedValue, "---", ""), vS1.ActiveSheetIndex,
                 "3", Me.objSALESDIVISION.Code)
             ' Empty result: hides the progress panel, resumes layout, redraws the header area and
@@ -838,10 +838,10 @@ Public Class P_RPT_PRODOUT_STOCK
             End If
         End If
         ''-----------------------------------------------------------------------------
-        If CType(objCO.cboText, System.Windows.Forms.ComboBox).SelectedIndex = 1 Then
+        If objCO.cboText.SelectedIndex = 1 Then
             ' objCO index 0 (전체) gives cNATION3, index 1 cNATION1, and any later entry cNATION2.
             PSELN = cNATION1
-        ElseIf CType(objCO.cboText, System.Windows.Forms.ComboBox).SelectedIndex > 1 Then
+        ElseIf objCO.cboText.SelectedIndex > 1 Then
             PSELN = cNATION2
         Else
             PSELN = cNATION3
@@ -862,7 +862,7 @@ Public Class P_RPT_PRODOUT_STOCK
         Dim gNATION As String
         If IsNothing(objCO.cboText.DataSource) = False Then
             ' When SEARCH_CO bound nothing, gNATION stays Nothing and row 14 shows only the label.
-            gNATION = IIf(CType(objCO.cboText, System.Windows.Forms.ComboBox).SelectedIndex > 0, objCO.cboText.SelectedItem("kname"), "전체")
+            gNATION = IIf(objCO.cboText.SelectedIndex > 0, objCO.cboText.SelectedItem("kname"), "전체")
         End If
         setData(vS1, 0, 0, M_G_FILE.WORDCONV_LAN("사업장") & " : " & cLeftHeader1, "", False)
         setData(vS1, 0, 1, M_G_FILE.WORDCONV_LAN("조회일") & " : " & DATE2STRINGDATE2(objDATE.SDATE, ""), "", False)

@@ -940,7 +940,7 @@ Public Class P_RPT_TNA_NEW
         Dim starCol As Integer = 16
         ' Counts the extra horizontal pages after column 16, 24 columns each; a remainder above 1
         ' adds a page. Example: 64 columns give 48 \ 24 = 2; 16 columns give none.
-        Dim xCountMax As Integer = CInt((vS1.ActiveSheet.ColumnCount - starCol) \ upperR) + IIf((vS1.ActiveSheet.ColumnCount - starCol) Mod upperR > 1, 1, 0)
+        Dim xCountMax As Integer = (vS1.ActiveSheet.ColumnCount - starCol) \ upperR + IIf((vS1.ActiveSheet.ColumnCount - starCol) Mod upperR > 1, 1, 0)
         Dim selEcol As Integer = Tcol - 1
         Dim _row As Integer = 3
         Dim _column As Integer = 6
@@ -1158,7 +1158,7 @@ Public Class P_RPT_TNA_NEW
                 .Margin.Top = D_REPORT.MARGIN_TOP   '조절
                 .Margin.Bottom = D_REPORT.MARGIN_BOTTON   '조절
                 ' Rows 0 to REPEATROWEND repeat on every page.
-                .RepeatRowEnd = CDbl(D_REPORT.REPEATROWEND)
+                .RepeatRowEnd = D_REPORT.REPEATROWEND
                 .Orientation = D_REPORT.ORIENTATION
                 .Centering = FarPoint.Win.Spread.Centering.None
                 .Margin.Left = 17

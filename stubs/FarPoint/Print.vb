@@ -253,7 +253,7 @@ Namespace FarPoint.Win.Spread
                         For Each c In p.Cols
                             Dim rc = Block(d, r, c, p.Rows, xs, ys, d.SpanAt(r, c), d.MergeAt(r, c))
                             If rc.IsEmpty Then Continue For
-                            Dim ar = CInt(rc.Tag.X), ac = CInt(rc.Tag.Y)
+                            Dim ar = rc.Tag.X, ac = rc.Tag.Y
                             DrawCell(g, d, ar, ac, rc.Rect, If(Info.ShowGrid, grid, Nothing), Color.Empty, CellHorizontalAlignment.General)
                             Dim st = d.StyleAt(ar, ac)
                             If st.Border IsNot Nothing Then
@@ -272,7 +272,7 @@ Namespace FarPoint.Win.Spread
                             For Each c In p.Cols
                                 Dim rc = Block(h, r, c, hy.Keys, xs, hy, h.SpanAt(r, c), Nothing)
                                 If rc.IsEmpty Then Continue For
-                                DrawCell(g, h, CInt(rc.Tag.X), CInt(rc.Tag.Y), rc.Rect, hdrPen, hdrBack, CellHorizontalAlignment.Center,
+                                DrawCell(g, h, rc.Tag.X, rc.Tag.Y, rc.Rect, hdrPen, hdrBack, CellHorizontalAlignment.Center,
                                          If(r = h.RowCount - 1 AndAlso m_Sheet.ColumnHeader.AutoText = HeaderAutoText.Letters, ColumnLetters(c), If(m_Sheet.ColumnHeader.AutoText = HeaderAutoText.Numbers AndAlso r = h.RowCount - 1, CStr(c + 1), "")))
                             Next
                         Next
