@@ -274,7 +274,7 @@ Public Class P_RPT_ORDER_SHIPPED_PLAN
             Dim COLSWITCH As String = "0"
             Dim ROWSWITCH As String = "0"
             Dim ROWSWITCH2 As String = "0"
-            Dim TAILMIARI As Integer = 0
+            Dim SEL2_SCOL As Integer = 0
 
 
             If OBJPSEL.IndexValue(0) = True Then
@@ -348,10 +348,10 @@ Public Class P_RPT_ORDER_SHIPPED_PLAN
 
             If vS1.ActiveSheetIndex = 1 Then
                 SROW = 18
-                TAILMIARI = 3
+                SEL2_SCOL = 3
             Else
                 SROW = 19
-                TAILMIARI = 4
+                SEL2_SCOL = 4
 
             End If
 
@@ -530,10 +530,10 @@ Public Class P_RPT_ORDER_SHIPPED_PLAN
                     RST4 += 4
                 Next
 
-                ' SEL 2 rows are shaded from column TAILMIARI (3 on sheet 1, 4 otherwise) to the
+                ' SEL 2 rows are shaded from column SEL2_SCOL (3 on sheet 1, 4 otherwise) to the
                 ' end. SEL 3 and 4 rows are shaded across the whole row.
                 If DR("SEL") = "2" Then
-                    vS1.Sheets(vS1.ActiveSheetIndex).Cells(irROW, TAILMIARI, irROW, vS1.ActiveSheet.ColumnCount - 1).BackColor = cRPTETOT1_TMS
+                    vS1.Sheets(vS1.ActiveSheetIndex).Cells(irROW, SEL2_SCOL, irROW, vS1.ActiveSheet.ColumnCount - 1).BackColor = cRPTETOT1_TMS
                 ElseIf DR("SEL") = "3" Then
                     If DR("HEAD_2") = "0" Then
                         Call setData(vS1, 1, irROW, "", "", False)
