@@ -1021,7 +1021,7 @@ Public Class P_RPT_TNA_NEW
 
     Private Function DATA_CHECK() As Boolean
 
-        Dim splitSTYocty As String() = New String(1) {"", ""}
+        Dim STYLE_SPLIT As String() = New String(1) {"", ""}
 
         Try
 
@@ -1029,23 +1029,23 @@ Public Class P_RPT_TNA_NEW
             ' 755 nor the title at 1186.
             If objSTYLE.Data <> "" Then
 
-                splitSTYocty = GET_SPLIT_STYLE(objSTYLE.Data)
+                STYLE_SPLIT = GET_SPLIT_STYLE(objSTYLE.Data)
 
                 ' A style needs two parts; with one, OBJ_STYLE2 is offered, and if its result
                 ' still has one part the index 1 throws and the Catch returns False.
-                If splitSTYocty.Length >= 2 Then
-                    PONO = REPLACE_SYMBOL2(splitSTYocty(1).ToString)
+                If STYLE_SPLIT.Length >= 2 Then
+                    PONO = REPLACE_SYMBOL2(STYLE_SPLIT(1).ToString)
                 Else
                     If OBJ_STYLE2(objSTYLE, "") = True Then
-                        splitSTYocty = GET_SPLIT_STYLE(objSTYLE.Data)
-                        PONO = REPLACE_SYMBOL2(splitSTYocty(1).ToString)
+                        STYLE_SPLIT = GET_SPLIT_STYLE(objSTYLE.Data)
+                        PONO = REPLACE_SYMBOL2(STYLE_SPLIT(1).ToString)
                     Else
                         MsgBox("PONO가 필요 합니다.", MsgBoxStyle.OkOnly, Nothing)
                         Return False
                     End If
                 End If
 
-                STNO = splitSTYocty(0).ToString
+                STNO = STYLE_SPLIT(0).ToString
 
             Else
                 STNO = "" : PONO = ""
