@@ -376,7 +376,7 @@ Public Class P_PE_FINISH_REPORT
                     CI01 = CI01 + 1
                 Next
 
-                Dim NEWLINE As String = ""
+                Dim xSpace As String = ""
                 ' The upper bound is read once before the loop starts, so reusing CI01 as the
                 ' counter still ends at the last filled row.
                 For CI01 = STARTROW To CI01 - 1
@@ -392,10 +392,10 @@ Public Class P_PE_FINISH_REPORT
                         ' edge. Rows after the last full block are left as they are.
                         If ((CI01 - pROW + 1) Mod 28) = 0 Then
                             If ROW2 Mod 2 = 0 Then
-                                NEWLINE = " "
+                                xSpace = " "
 
                                 For CI02 = ROW To CI01
-                                    Call setData(vS1, 0, CI02, getData(vS1, 0, CI02) & NEWLINE)
+                                    Call setData(vS1, 0, CI02, getData(vS1, 0, CI02) & xSpace)
                                 Next
                             Else
                                 For CI02 = ROW To CI01

@@ -586,11 +586,11 @@ Public Class P_RPT_BUY_FABRIC_STOCK_IDATE
                 If i1 > pROW Then
                     If (i1 - pROW + 1) Mod 60 = 0 Then
 
-                        Dim xline As String = ""
+                        Dim xSpace As String = ""
                         If (jcnt Mod 2) = 0 Then
-                            xline = " "
+                            xSpace = " "
                             For jR = jR To i1
-                                Call setData(vS1, 0, jR, getData(vS1, 0, jR) & xline, "", False)   '20130727
+                                Call setData(vS1, 0, jR, getData(vS1, 0, jR) & xSpace, "", False)   '20130727
                             Next
                         Else
                             For jR = jR To i1
@@ -610,11 +610,11 @@ Public Class P_RPT_BUY_FABRIC_STOCK_IDATE
             ' continues to the final data row.
             If i1 > pROW Then
 
-                Dim xline As String = ""
+                Dim xSpace As String = ""
                 If (jcnt Mod 2) = 0 Then
-                    xline = " "
+                    xSpace = " "
                     For jR = jR To i1 - 1
-                        Call setData(vS1, 0, jR, getData(vS1, 0, jR) & xline, "", False)   '20130727
+                        Call setData(vS1, 0, jR, getData(vS1, 0, jR) & xSpace, "", False)   '20130727
                     Next
                 Else
                     For jR = jR To i1 - 1

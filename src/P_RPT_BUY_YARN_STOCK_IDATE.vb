@@ -499,11 +499,11 @@ Public Class P_RPT_BUY_YARN_STOCK_IDATE
                 ' space. Neighbouring blocks therefore never hold equal column 0 text, and a merge
                 ' cannot cross a block boundary.
                 If nRow > pROW And (nRow - (pROW) + 1) Mod 60 = 0 Then
-                    Dim FromText1 As String = ""
+                    Dim xSpace As String = ""
                     If rRow Mod 2 = 0 Then
-                        FromText1 = " "
+                        xSpace = " "
                         For rCON As Integer = rCountS To nRow
-                            setData(vS1, 0, rCON, getData(vS1, 0, rCON) & FromText1, "")
+                            setData(vS1, 0, rCON, getData(vS1, 0, rCON) & xSpace, "")
                         Next
                     Else
                         For rCON As Integer = rCountS To nRow
@@ -520,13 +520,13 @@ Public Class P_RPT_BUY_YARN_STOCK_IDATE
             ' The last, partial block gets the same alternating treatment. It covers rows up to
             ' nRow - 1, because nRow already points past the final row.
             If nRow > pROW Then
-                Dim FromText2 As String = ""
+                Dim xSpace As String = ""
 
                 If rRow Mod 2 = 0 Then
-                    FromText2 = " "
+                    xSpace = " "
 
                     For rCON As Integer = rCountS To nRow - 1
-                        setData(vS1, 0, rCON, getData(vS1, 0, rCON) & FromText2, "")
+                        setData(vS1, 0, rCON, getData(vS1, 0, rCON) & xSpace, "")
                     Next
                 Else
                     For rCON As Integer = rCountS To nRow - 1

@@ -307,7 +307,7 @@ Public Class P_RPT_BUY_YARN_STOCK_INFORMATION
         Dim rowData As DataRow = Nothing
         Dim iROW As Integer = 0
         Dim sGROUP_PRE As String
-        Dim sGROUP_BASE As String = ""
+        Dim xSpace As String = ""
         Dim I As Integer = 0
         Dim J As Integer = 0
         Dim K As Integer = 0
@@ -650,12 +650,12 @@ Public Class P_RPT_BUY_YARN_STOCK_INFORMATION
                     ' (MergePolicy.Always), so the same number no longer matches across a block
                     ' boundary and one merged cell never spans more than 60 rows.
                     If (CInt(iROW - Me.pROW) + 1) Mod 60 = 0 Then
-                        sGROUP_BASE = ""
+                        xSpace = ""
                         If ICNT0 Mod 2 = 0 Then
-                            sGROUP_BASE = " "
+                            xSpace = " "
 
                             For I = xROW To iROW
-                                setData(vS1, 0, I, getData(vS1, 0, I) & sGROUP_BASE)
+                                setData(vS1, 0, I, getData(vS1, 0, I) & xSpace)
                             Next
                         Else
                             For I = xROW To iROW
@@ -672,12 +672,12 @@ Public Class P_RPT_BUY_YARN_STOCK_INFORMATION
             ' This closes the last partial block the same way. It stops at iROW - 1 because iROW
             ' has already moved one past the last written row.
             If iROW > Me.pROW Then
-                sGROUP_BASE = ""
+                xSpace = ""
                 If ICNT0 Mod 2 = 0 Then
-                    sGROUP_BASE = " "
+                    xSpace = " "
 
                     For I = xROW To iROW - 1
-                        setData(vS1, 0, I, getData(vS1, 0, I) & sGROUP_BASE)
+                        setData(vS1, 0, I, getData(vS1, 0, I) & xSpace)
                     Next
                 Else
                     For I = xROW To iROW - 1

@@ -317,12 +317,12 @@ Public Class P_RPT_COMPUTER_ACTUAL_STOCK_DIFFERENCE_BEFORE_AFTER_MODIFICATION
                 ' break. For example, with pROW = 18 the first block is rows 18..76 (59 rows) and
                 ' gets the space, and rows 77..135 stay unchanged.
                 If ROW_ID > pROW And (ROW_ID - pROW + 1) Mod PAGE_MAX_ROW = 0 Then
-                    Dim sKK As String = ""
+                    Dim xSpace As String = ""
 
                     If chk_count Mod 2 = 0 Then
-                        sKK = " "
+                        xSpace = " "
                         For i As Integer = start_row To ROW_ID
-                            setData(vS1, 0, i, getData(vS1, 0, i) & sKK, "", False)
+                            setData(vS1, 0, i, getData(vS1, 0, i) & xSpace, "", False)
                         Next
                     Else
                         For i As Integer = start_row To ROW_ID
@@ -351,12 +351,12 @@ Public Class P_RPT_COMPUTER_ACTUAL_STOCK_DIFFERENCE_BEFORE_AFTER_MODIFICATION
             ' Closes the last, partial page block, including the note rows, with the same
             ' alternating suffix.
             If ROW_ID > pROW Then
-                Dim sKK As String = ""
+                Dim xSpace As String = ""
 
                 If chk_count Mod 2 = 0 Then
-                    sKK = " "
+                    xSpace = " "
                     For i As Integer = start_row To ROW_ID - 1
-                        setData(vS1, 0, i, getData(vS1, 0, i) & sKK, "", False)
+                        setData(vS1, 0, i, getData(vS1, 0, i) & xSpace, "", False)
                     Next
                 Else
                     For i As Integer = start_row To ROW_ID - 1

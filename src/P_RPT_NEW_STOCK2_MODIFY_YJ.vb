@@ -1014,12 +1014,12 @@ Public Class P_RPT_NEW_STOCK2_MODIFY_YJ
                 ' space keeps a group number from merging across a block edge. Example with pROW
                 ' 18: the first block closes at row 67, since 67 - 18 + 1 = 50.
                 If LastRowCnt > pROW And ((LastRowCnt - pROW + 1) Mod 50 = 0 Or (LastRowCnt - pROW + 1 = DS01.Tables(1).Rows.Count)) = True Then
-                    Dim REPORT_SUB_NAME As String = ""
+                    Dim xSpace As String = ""
                     Dim k As Integer
                     If (pagechk Mod 2 = 0) Then
-                        REPORT_SUB_NAME = " "
+                        xSpace = " "
                         For k = Pr_ROW To LastRowCnt
-                            setData(vS1, 0, k, getData(vS1, 0, k) & REPORT_SUB_NAME, "", False)
+                            setData(vS1, 0, k, getData(vS1, 0, k) & xSpace, "", False)
                         Next
                     Else
                         For k = Pr_ROW To LastRowCnt

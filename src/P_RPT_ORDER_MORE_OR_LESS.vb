@@ -465,11 +465,11 @@ Public Class P_RPT_ORDER_MORE_OR_LESS
                 End If
 
                 If I > pROW And (((I - pROW + 1) Mod 60) = 0 Or (I - pROW + 1) = DS01.Tables(0).Rows.Count) Then
-                    Dim xMISU As String = ""
+                    Dim xSpace As String = ""
                     If I3 Mod 2 = 0 Then
-                        xMISU = " "
+                        xSpace = " "
                         For I5 = tmprow1 To I
-                            setData(vS1, 0, I5, getData(vS1, 0, I5) & xMISU)
+                            setData(vS1, 0, I5, getData(vS1, 0, I5) & xSpace)
                         Next
                     Else
                         For I5 = tmprow1 To I
@@ -479,11 +479,11 @@ Public Class P_RPT_ORDER_MORE_OR_LESS
                 End If
 
                 If I > pROW And (((I - pROW + 1) Mod 60) = 0 Or (I - pROW + 1) = DS01.Tables(0).Rows.Count) Then
-                    Dim xMISU As String = ""
+                    Dim xSpace As String = ""
                     If I3 Mod 2 = 0 Then
-                        xMISU = " "
+                        xSpace = " "
                         For I5 = tmprow1 To I
-                            setData(vS1, 1, I5, getData(vS1, 1, I5) & xMISU)
+                            setData(vS1, 1, I5, getData(vS1, 1, I5) & xSpace)
                         Next
                     Else
                         For I5 = tmprow1 To I
@@ -497,15 +497,15 @@ Public Class P_RPT_ORDER_MORE_OR_LESS
 
                 If PRCCD = 16 Then
                     If DS01.Tables(0).Rows.Count > 16 AndAlso (I > pROW And (((I - pROW + 1) Mod 60) = 0 Or ((I - pROW + 1) Mod 14) = 0 Or (I - pROW + 1) = DS01.Tables(0).Rows.Count)) Then
-                        Dim xMISU As String = ""
+                        Dim xSpace As String = ""
                         If I4 Mod 2 = 0 Then
-                            xMISU = " "
+                            xSpace = " "
                             For I5 = tmprow2 To I
 
                                 If OBJ_ORDER_GUBN.SelectIndex = 3 Then
-                                    setData(vS1, 14, I5, getData(vS1, 14, I5) & xMISU)
+                                    setData(vS1, 14, I5, getData(vS1, 14, I5) & xSpace)
                                 Else
-                                    setData(vS1, 12, I5, getData(vS1, 12, I5) & xMISU)
+                                    setData(vS1, 12, I5, getData(vS1, 12, I5) & xSpace)
                                 End If
 
                             Next
@@ -526,14 +526,14 @@ Public Class P_RPT_ORDER_MORE_OR_LESS
                 Else
 
                     If I > pROW And (((I - pROW + 1) Mod 60) = 0 Or (I - pROW + 1) = DS01.Tables(0).Rows.Count) Then
-                        Dim xMISU As String = ""
+                        Dim xSpace As String = ""
                         If I4 Mod 2 = 0 Then
-                            xMISU = " "
+                            xSpace = " "
                             For I5 = tmprow2 To I
                                 If OBJ_ORDER_GUBN.SelectIndex = 3 Then
-                                    setData(vS1, 14, I5, getData(vS1, 14, I5) & xMISU)
+                                    setData(vS1, 14, I5, getData(vS1, 14, I5) & xSpace)
                                 Else
-                                    setData(vS1, 12, I5, getData(vS1, 12, I5) & xMISU)
+                                    setData(vS1, 12, I5, getData(vS1, 12, I5) & xSpace)
                                 End If
                             Next
                         Else

@@ -898,12 +898,12 @@ SEARCH_END:
                 ' marks where the next block starts.
                 If xRow > pROW And (((xRow - pROW + 1) Mod 60 = 0) Or ((xRow - pROW + 1) = DS01.Tables(0).Rows.Count)) Then
 
-                    Dim xNO_SEL As String = " "
+                    Dim xSpace As String = " "
 
                     If vTAG Mod 2 = 0 Then
-                        xNO_SEL = " "
+                        xSpace = " "
                         For intR As Integer = vROW To xRow
-                            setData(vS1, 0, intR, getData(vS1, 0, intR) & xNO_SEL)
+                            setData(vS1, 0, intR, getData(vS1, 0, intR) & xSpace)
                         Next
                     Else
                         For intR As Integer = vROW To xRow
@@ -922,12 +922,12 @@ SEARCH_END:
                 If xSUB_GUBUN = "REM" Or (xSUB_GUBUN = "REM_WEEK2" And PRCCD <> 16) Then
                     If xRow > pROW And (((xRow - pROW + 1) Mod 60 = 0) Or ((xRow - pROW + 1) = DS01.Tables(0).Rows.Count)) Then
 
-                        Dim xNO_SEL As String = " "
+                        Dim xSpace As String = " "
 
                         If ROW_1 Mod 2 = 0 Then
-                            xNO_SEL = " "
+                            xSpace = " "
                             For intR As Integer = intROW To xRow
-                                setData(vS1, 1, intR, getData(vS1, 1, intR) & xNO_SEL)
+                                setData(vS1, 1, intR, getData(vS1, 1, intR) & xSpace)
                             Next
                         Else
                             For intR As Integer = intROW To xRow
@@ -943,13 +943,13 @@ SEARCH_END:
 
                     If xRow > pROW And (((xRow - pROW + 1) Mod 60 = 0) Or ((xRow - pROW + 1) = DS01.Tables(0).Rows.Count)) Then
 
-                        Dim xNO_SEL As String = " "
+                        Dim xSpace As String = " "
 
                         If ROW_1 Mod 2 = 0 Then
-                            xNO_SEL = " "
+                            xSpace = " "
                             For intR As Integer = intROW To xRow
-                                setData(vS1, 1, intR, getData(vS1, 1, intR) & xNO_SEL)
-                                setData(vS1, 2, intR, getData(vS1, 2, intR) & xNO_SEL)
+                                setData(vS1, 1, intR, getData(vS1, 1, intR) & xSpace)
+                                setData(vS1, 2, intR, getData(vS1, 2, intR) & xSpace)
                             Next
                         Else
                             For intR As Integer = intROW To xRow

@@ -376,7 +376,7 @@ Public Class P_RPT_PROCESSING_LIST_N_REMAINDER_DELI
             Dim XNO As Integer = 0, BEF_NO As Integer = 0
 
             Dim cBEF_SANO As String = "", cEND_WEEK As String = ""
-            Dim SSS As String = "", i As Integer = 0
+            Dim xSpace As String = "", i As Integer = 0
             Dim BorderLineColor As System.Drawing.Color = System.Drawing.Color.Gray
             Dim BorderLineStyle1 As New FarPoint.Win.ComplexBorderSide(BorderLineColor, 1, System.Drawing.Drawing2D.DashStyle.Solid)
             Dim BorderLineStyle0 As New FarPoint.Win.ComplexBorderSide(BorderLineColor, 1, System.Drawing.Drawing2D.DashStyle.Solid)
@@ -677,7 +677,7 @@ Public Class P_RPT_PROCESSING_LIST_N_REMAINDER_DELI
                 ' blocks are written back unchanged.
                 If (ROW > pROW) And ((ROW - pROW + 1) Mod 49 = 0 Or ROW - pROW + 1 = DS01.Tables(0).Rows.Count) Then
 
-                    SSS = "" : If XNO Mod 2 = 0 Then : SSS = " " : For i = BEF_NO To ROW : setData(vS1, 1, i, SSS & Mid(getData(vS1, 1, i), 1, 3) & " " & Mid(getData(vS1, 1, i), 4, 3), "", False) : Next : Else : For i = BEF_NO To ROW : setData(vS1, 1, i, getData(vS1, 1, i), "", False) : Next : End If
+                    xSpace = "" : If XNO Mod 2 = 0 Then : xSpace = " " : For i = BEF_NO To ROW : setData(vS1, 1, i, xSpace & Mid(getData(vS1, 1, i), 1, 3) & " " & Mid(getData(vS1, 1, i), 4, 3), "", False) : Next : Else : For i = BEF_NO To ROW : setData(vS1, 1, i, getData(vS1, 1, i), "", False) : Next : End If
                     BEF_NO = ROW + 1 : XNO = XNO + 1
 
                 End If
@@ -784,11 +784,11 @@ Public Class P_RPT_PROCESSING_LIST_N_REMAINDER_DELI
             ' in the loop. Column 0 keeps its number only where the stored SEL value is 1, or 1 or
             ' 2 on sheets before index 3.
             If ROW > pROW Then
-                SSS = ""
+                xSpace = ""
                 If XNO Mod 2 = 0 Then
-                    SSS = " "
+                    xSpace = " "
                     For i = BEF_NO To ROW - 1
-                        setData(vS1, 0, i, getData(vS1, 0, i) & SSS, "", False)
+                        setData(vS1, 0, i, getData(vS1, 0, i) & xSpace, "", False)
                         ' Sheets from index 3 keep numbers only on SEL 1 rows. Earlier sheets also
                         ' keep SEL 2 rows.
                         If vS1.ActiveSheetIndex >= 3 Then

@@ -320,7 +320,7 @@ Public Class P_RPT_PRODOUT_STOCK
             Dim C As Integer = 0
             Dim RC As Integer = 0                       '** 구분 
             Dim AC As Integer = 0                       '** AC 
-            Dim SROW As String = ""
+            Dim xSpace As String = ""
             Dim RCNT As Integer = 1
             Dim SEL00 As String = "0"                   '*** 정작지
             Dim SEL01 As String = "0"                   '*** 샘플 
@@ -610,11 +610,11 @@ Public Class P_RPT_PRODOUT_STOCK
                         ' reads "1" in one block and "1 " in the next, so the Always merge on
                         ' column 0 splits at the block edge, and the Restricted merges on columns
                         ' 1 to 3 split with it. Odd blocks are written back unchanged.
-                        SROW = ""
+                        xSpace = ""
                         If RC Mod 2 = 0 Then
-                            SROW = " "
+                            xSpace = " "
                             For C = SROW5 To R
-                                setData(vS1, 0, C, getData(vS1, 0, C) & SROW, "", False)
+                                setData(vS1, 0, C, getData(vS1, 0, C) & xSpace, "", False)
                             Next
                         Else
                             For C = SROW5 To R
@@ -631,11 +631,11 @@ Public Class P_RPT_PRODOUT_STOCK
                     ' The last, partial block gets the same even/odd treatment so the alternation
                     ' continues past the final 60-row edge. The range ends at R - 1 because R
                     ' already points one past the last written row.
-                    SROW = ""
+                    xSpace = ""
                     If RC Mod 2 = 0 Then
-                        SROW = " "
+                        xSpace = " "
                         For C = SROW5 To R - 1
-                            setData(vS1, 0, C, getData(vS1, 0, C) & SROW, "", False)
+                            setData(vS1, 0, C, getData(vS1, 0, C) & xSpace, "", False)
                         Next
                     Else
                         For C = SROW5 To R - 1

@@ -188,7 +188,7 @@ Public Class P_RPT_PRODOUT_STOCK2 : Inherits B_PFP1
          Dim xSAUPJANG_CODE As String = ""
          Dim xDELI_SAUPJANG_CODE As String = ""
 
-         Dim ename As String = ""
+         Dim xSpace As String = ""
          xSUB_GUBUN = vS1.ActiveSheetIndex + 1
          If objPSEL(0) = True Then ck_ptype = "1" Else ck_ptype = "0"
          If objPSEL(1) = True Then ck_qtype = "1" Else ck_qtype = "0"
@@ -356,11 +356,11 @@ Public Class P_RPT_PRODOUT_STOCK2 : Inherits B_PFP1
                ' so the changed text stops a merge from crossing a block boundary. Example: rows
                ' 18 to 77 form the first block and get the space; rows 78 to 137 keep their text.
                If iRow > pROW And ((iRow - pROW + 1) Mod 60 = 0) Then
-                  ename = ""
+                  xSpace = ""
                   If Fcnt Mod 2 = 0 Then
-                     ename = " "
+                     xSpace = " "
                      For i = fxRow To iRow
-                        setData(vS1, 0, i, getData(vS1, 0, i) & ename)
+                        setData(vS1, 0, i, getData(vS1, 0, i) & xSpace)
                      Next
                   Else
                      For i = fxRow To iRow
@@ -375,11 +375,11 @@ Public Class P_RPT_PRODOUT_STOCK2 : Inherits B_PFP1
          ' The last block, which may be shorter, is marked the same way, so the alternation runs
          ' to the final row.
          If iRow > pROW Then
-            ename = "" : xRow = 0
+            xSpace = "" : xRow = 0
             If Fcnt Mod 2 = 0 Then
-               ename = " " : xRow = 0
+               xSpace = " " : xRow = 0
                For i = fxRow To iRow - 1
-                  setData(vS1, 0, i, getData(vS1, 0, i) & ename)
+                  setData(vS1, 0, i, getData(vS1, 0, i) & xSpace)
                Next
             Else
                For i = fxRow To iRow - 1

@@ -478,12 +478,12 @@ Public Class P_RPT_PRODOUT_STOCK3
                 ' The same sequence number then differs across a block boundary ("3 " against
                 ' "3"), so a column 0 merge never spans two blocks.
                 If (nRow > pROW And (nRow - pROW + 1) Mod 60 = 0) Then
-                    Dim xROW_STR As String = ""
+                    Dim xSpace As String = ""
                     If nCnt Mod 2 = 0 Then
-                        xROW_STR = " "
+                        xSpace = " "
 
                         For iRow As Integer = nSRow To nRow
-                            Call M_SPREAD.setData(vS1, 0, iRow, M_SPREAD.getData(vS1, 0, iRow) & xROW_STR)
+                            Call M_SPREAD.setData(vS1, 0, iRow, M_SPREAD.getData(vS1, 0, iRow) & xSpace)
                         Next iRow
                     Else
                         For iRow As Integer = nSRow To nRow
@@ -500,11 +500,11 @@ Public Class P_RPT_PRODOUT_STOCK3
             ' This applies the same even/odd block rule to the last, partial block. The range is
             ' nSRow to nRow - 1, because nRow has already moved past the last written row.
             If nRow > pROW Then
-                Dim xROW_STR As String = ""
+                Dim xSpace As String = ""
                 If nCnt Mod 2 = 0 Then
-                    xROW_STR = " "
+                    xSpace = " "
                     For iRow As Integer = nSRow To nRow - 1
-                        Call M_SPREAD.setData(vS1, 0, iRow, M_SPREAD.getData(vS1, 0, iRow) & xROW_STR)
+                        Call M_SPREAD.setData(vS1, 0, iRow, M_SPREAD.getData(vS1, 0, iRow) & xSpace)
                     Next iRow
                 Else
                     For iRow As Integer = nSRow To nRow - 1

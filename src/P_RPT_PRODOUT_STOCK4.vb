@@ -372,11 +372,11 @@ Public Class P_RPT_PRODOUT_STOCK4
                     ' column 0. That way neighbouring blocks never hold equal text there, and the
                     ' Always merge on column 0 cannot span a block boundary.
                     If i > pROW And (i - pROW + 1) Mod 60 = 0 Then
-                        Dim NoBizNo As String = ""
+                        Dim xSpace As String = ""
                         If i02 Mod 2 = 0 Then
-                            NoBizNo = " "
+                            xSpace = " "
                             For jo1 = jrows To i
-                                setData(vS1, 0, jo1, getData(vS1, 0, jo1) & NoBizNo, "", False)
+                                setData(vS1, 0, jo1, getData(vS1, 0, jo1) & xSpace, "", False)
                             Next
                         Else
                             For jo1 = jrows To i
@@ -392,11 +392,11 @@ Public Class P_RPT_PRODOUT_STOCK4
                 ' therefore runs from jrows to i - 1 and gets the same even/odd treatment as the
                 ' full blocks.
                 If i > pROW Then
-                    Dim NoBizNo As String = ""
+                    Dim xSpace As String = ""
                     If i02 Mod 2 = 0 Then
-                        NoBizNo = " "
+                        xSpace = " "
                         For jo1 = jrows To i - 1
-                            setData(vS1, 0, jo1, getData(vS1, 0, jo1) & NoBizNo, "", False)
+                            setData(vS1, 0, jo1, getData(vS1, 0, jo1) & xSpace, "", False)
                         Next
                     Else
                         For jo1 = jrows To i - 1

@@ -280,12 +280,12 @@ Public Class P_RPT_PRODUCTION_EQUIPMENT_UTILIZATION_RATE
                 ' appending a space to every other block makes values differ across a block edge
                 ' and splits the merge there.
                 If Gcnt > pROW And ((Gcnt - pROW + 1) Mod 60) = 0 Then
-                    Dim A1 As String = ""
+                    Dim xSpace As String = ""
 
                     If CntRow Mod 2 = 0 Then
-                        A1 = " "
+                        xSpace = " "
                         For aaa As Int32 = NEWROW To Gcnt
-                            setData(vS1, 0, aaa, getData(vS1, 0, aaa) & A1)
+                            setData(vS1, 0, aaa, getData(vS1, 0, aaa) & xSpace)
                         Next
                     Else
                         For aaa As Int32 = NEWROW To Gcnt
@@ -302,12 +302,12 @@ Public Class P_RPT_PRODUCTION_EQUIPMENT_UTILIZATION_RATE
             ' The rows after the last full 60-row block get the same alternating treatment. Gcnt
             ' is already one past the last written row, hence Gcnt - 1.
             If Gcnt > pROW Then
-                Dim A1 As String = ""
+                Dim xSpace As String = ""
 
                 If CntRow Mod 2 = 0 Then
-                    A1 = " "
+                    xSpace = " "
                     For aaa As Int32 = NEWROW To Gcnt - 1
-                        setData(vS1, 0, aaa, getData(vS1, 0, aaa) & A1)
+                        setData(vS1, 0, aaa, getData(vS1, 0, aaa) & xSpace)
                     Next
                 Else
                     For aaa As Int32 = NEWROW To Gcnt - 1

@@ -257,11 +257,11 @@ Public Class P_RPT_PROFIT_LOSS_PROD
                 ' rows get the space.
                 If xROW > pROW And (xROW - pROW + 1) Mod PAGE_MAX_ROW = 0 Then
 
-                    Dim xW As String = ""
+                    Dim xSpace As String = ""
                     If j Mod 2 = 0 Then
-                        xW = " "
+                        xSpace = " "
                         For i = i To xROW
-                            setData(vS1, 0, i, getData(vS1, 0, i) & xW)
+                            setData(vS1, 0, i, getData(vS1, 0, i) & xSpace)
                         Next
                     Else
                         For i = i To xROW
@@ -279,11 +279,11 @@ Public Class P_RPT_PROFIT_LOSS_PROD
             ' the same alternation so this page also differs from the one before it.
             If xROW > pROW Then
 
-                Dim xW As String = ""
+                Dim xSpace As String = ""
                 If j Mod 2 = 0 Then
-                    xW = " "
+                    xSpace = " "
                     For i = i To xROW - 1
-                        setData(vS1, 0, i, getData(vS1, 0, i) & xW)
+                        setData(vS1, 0, i, getData(vS1, 0, i) & xSpace)
                     Next
                 Else
                     For i = i To xROW - 1

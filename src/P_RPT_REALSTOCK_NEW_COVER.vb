@@ -605,14 +605,14 @@ Public Class P_RPT_REALSTOCK_NEW_COVER
                 ' span merge below cannot join rows across a block boundary. A one-row result
                 ' never enters here.
                 If i > pROW And ((i - pROW + 1) Mod 50 = 0 Or i - pROW + 1 = DS01.Tables(0).Rows.Count) Then
-                    Dim sJESA As String = ""
+                    Dim xSpace As String = ""
                     If cnt_1 Mod 2 = 0 Then
 
-                        sJESA = " "
+                        xSpace = " "
 
                         For iI = iR To i
-                            M_SPREAD.setData(vS1, 0, iI, M_SPREAD.getData(vS1, 0, iI) & sJESA)
-                            M_SPREAD.setData(vS1, 1, iI, M_SPREAD.getData(vS1, 1, iI) & sJESA)
+                            M_SPREAD.setData(vS1, 0, iI, M_SPREAD.getData(vS1, 0, iI) & xSpace)
+                            M_SPREAD.setData(vS1, 1, iI, M_SPREAD.getData(vS1, 1, iI) & xSpace)
                         Next iI
 
                     Else

@@ -997,12 +997,12 @@ Public Class P_RPT_SALES_BUYING_INVOICE
                 ' blocks then differ, and the Always merge in column 0 cannot span a 60-row
                 ' boundary.
                 If r > pROW And ((r - pROW + 1) Mod 60) = 0 Then
-                    Dim ACC_SPAN As String = ""
+                    Dim xSpace As String = ""
                     ' k counts finished blocks. The first block (k = 0) gets the space, the second
                     ' is rewritten unchanged, and so on.
                     If k Mod 2 = 0 Then
-                        ACC_SPAN = " " : For Cnt = mET To r
-                            setData(vS1, 0, Cnt, getData(vS1, 0, Cnt) & ACC_SPAN, "")
+                        xSpace = " " : For Cnt = mET To r
+                            setData(vS1, 0, Cnt, getData(vS1, 0, Cnt) & xSpace, "")
                         Next
                     Else
                         For Cnt = mET To r
@@ -1018,10 +1018,10 @@ Public Class P_RPT_SALES_BUYING_INVOICE
             ' The last partial block gets the same alternation as the full blocks, so the merge
             ' break also holds at the final boundary.
             If r > pROW Then
-                Dim ACC_SPAN As String = ""
-                If k Mod 2 = 0 Then : ACC_SPAN = " "
+                Dim xSpace As String = ""
+                If k Mod 2 = 0 Then : xSpace = " "
                     For Cnt = mET To (r - 1)
-                        setData(vS1, 0, Cnt, getData(vS1, 0, Cnt) & ACC_SPAN, "")
+                        setData(vS1, 0, Cnt, getData(vS1, 0, Cnt) & xSpace, "")
                     Next
                 Else
                     For Cnt = mET To (r - 1)

@@ -336,14 +336,14 @@ Public Class P_RPT_TARGET_SULBI
 				' True on the last data row of each page. With pROW 20 and PAGE_MAX_ROW 58, page
 				' one is rows 20-77, and at row 77 (77 - 20 + 1) Mod 58 = 0.
 				If ROW > pROW And ((ROW - pROW) + 1) Mod PAGE_MAX_ROW = 0 Then
-					Dim NUM_TXT As String = ""
+					Dim xSpace As String = ""
 					' Column 0 merges equal adjacent text. On every other page a trailing space is
 					' added to each number, so equal values on both sides of a page edge differ
 					' and a merge stops at the edge.
 					If NEXT_PAGE_CHK Mod 2 = 0 Then
-						NUM_TXT = " "
+						xSpace = " "
 						For index = NEXT_ROW To ROW
-							Call setData(vS1, 0, index, getData(vS1, 0, index) & NUM_TXT, "", False)
+							Call setData(vS1, 0, index, getData(vS1, 0, index) & xSpace, "", False)
 						Next
 					Else
 						For index = NEXT_ROW To ROW
@@ -359,11 +359,11 @@ Public Class P_RPT_TARGET_SULBI
 
 			' Same marking for the final, partial page. ROW is now one past the last data row.
 			If ROW > pROW Then
-				Dim XNUM_TXT As String = ""
+				Dim xSpace As String = ""
 				If NEXT_PAGE_CHK Mod 2 = 0 Then
-					XNUM_TXT = " "
+					xSpace = " "
 					For index = NEXT_ROW To ROW - 1
-						Call setData(vS1, 0, index, getData(vS1, 0, index) & XNUM_TXT, "", False)
+						Call setData(vS1, 0, index, getData(vS1, 0, index) & xSpace, "", False)
 					Next
 				Else
 					For index = NEXT_ROW To ROW - 1

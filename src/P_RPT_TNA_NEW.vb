@@ -389,7 +389,7 @@ Public Class P_RPT_TNA_NEW
 
             Dim S_DELI_DATE1 As String = "" : Dim S_DELI_DATE2 As String = ""
 
-            Dim RCNT_TMP As String = ""
+            Dim xSpace As String = ""
 
             '//////////////////////////////////////////////////////////////////////////////////////////
             '화면 그리기
@@ -709,15 +709,15 @@ Public Class P_RPT_TNA_NEW
                 ' Every 60 rows, counted from pROW, closes a block: J = pROW + 59, pROW + 119 and
                 ' so on.
                 If J > CInt(pROW) And ((J - CInt(pROW) + 1) Mod 60) = 0 Then
-                    RCNT_TMP = ""
+                    xSpace = ""
                     ' Column 0 merges equal neighbours (set at 854), so every row of an
                     ' even-numbered block gets a space appended. The same sequence number then
                     ' reads "12 " in one block and "12" in the next, and no merge crosses a 60-row
                     ' boundary.
                     If BROW Mod 2 = 0 Then
-                        RCNT_TMP = " "
+                        xSpace = " "
                         For T = S To J
-                            setData(vS1, 0, T, getData(vS1, 0, T) & RCNT_TMP, , False)
+                            setData(vS1, 0, T, getData(vS1, 0, T) & xSpace, , False)
                         Next
                     Else
                         For T = S To J
@@ -732,11 +732,11 @@ Public Class P_RPT_TNA_NEW
             ' Applies the same marking to the last partial block; J - 1 is the last row written.
             If J > CInt(pROW) Then
 
-                RCNT_TMP = ""
+                xSpace = ""
                 If BROW Mod 2 = 0 Then
-                    RCNT_TMP = " "
+                    xSpace = " "
                     For T = S To J - 1
-                        setData(vS1, 0, T, getData(vS1, 0, T) & RCNT_TMP, , False)
+                        setData(vS1, 0, T, getData(vS1, 0, T) & xSpace, , False)
                     Next
                 Else
                     For T = S To J - 1
