@@ -41,15 +41,15 @@ Public Class P_PE_FINISH_REPORT
         Call grpCondHide(vS1)
         Me.grpCond.Visible = False
         '-----------------------------------------------------------------------------
-        Dim YYYYMMDD As String = ""
+        Dim xFileName As String = ""
         '-----------------------------------------------------------------------------
         If IO.Directory.Exists(Application.StartupPath & "\REPORT_XML\") Then
-            YYYYMMDD = Application.StartupPath & "\REPORT_XML\" & xREPORT_NAME
-            If YYYYMMDD = "" Then
+            xFileName = Application.StartupPath & "\REPORT_XML\" & xREPORT_NAME
+            If xFileName = "" Then
                 MsgBox("레포트가 없습니다.  확인 바랍니다.")
             Else
-                YYYYMMDD = YYYYMMDD & ".xml"
-                Call OpenSpreadFile(YYYYMMDD)
+                xFileName = xFileName & ".xml"
+                Call OpenSpreadFile(xFileName)
                 ' The template row keeps its formatting but loses its values. All rows below it
                 ' are cleared with formatting and cut off, leaving row pROW as the last row, whose
                 ' style DATA_SEARCH01 copies for every result row.

@@ -108,7 +108,7 @@ Public Class P_RPT_NEW_STOCK2_MODIFY_YJ
 
     Private Sub FORM_INIT()
         Dim Row_J As Integer
-        Dim LastFormat As String
+        Dim xFileName As String
         Dim Row_IDX As Integer
         Call TLS_SET(tlsMain, {True, True, True, True, True}, {False, False, False, False, True}, Nothing)
 
@@ -125,18 +125,18 @@ Public Class P_RPT_NEW_STOCK2_MODIFY_YJ
 
         objBSEL(0) = True
 
-        LastFormat = ""
+        xFileName = ""
 
         ' Nothing below runs without the REPORT_XML folder; the grid then has no template and
         ' NUMCOL stays 0.
         If Directory.Exists(Application.StartupPath & "\" & "REPORT_XML") = True Then
-            LastFormat = Application.StartupPath & "\REPORT_XML\" & xREPORT_NAME
-            If LastFormat = "" Then
+            xFileName = Application.StartupPath & "\REPORT_XML\" & xREPORT_NAME
+            If xFileName = "" Then
                 MsgBox("레포트가 없습니다.  확인 바랍니다.")
                 Exit Sub
             End If
-            LastFormat = LastFormat & ".xml"
-            OpenSpreadFile(LastFormat)
+            xFileName = xFileName & ".xml"
+            OpenSpreadFile(xFileName)
 
             ' Row pROW keeps its format, with only its data cleared, because every data row is
             ' copied from it. Rows below lose their format as well.
@@ -412,16 +412,16 @@ Public Class P_RPT_NEW_STOCK2_MODIFY_YJ
         FLAG01 = "KNITTING"
 
         Dim Row_J As Integer
-        Dim LastFormat = ""
+        Dim xFileName = ""
         If Directory.Exists(Application.StartupPath & "\" & "REPORT_XML\") = True Then
-            LastFormat = Application.StartupPath & "\REPORT_XML\" & xREPORT_NAME
-            If LastFormat = "" Then
+            xFileName = Application.StartupPath & "\REPORT_XML\" & xREPORT_NAME
+            If xFileName = "" Then
                 MsgBox("레포트가 없습니다.  확인 바랍니다.")
                 Exit Sub
             End If
-            LastFormat = LastFormat & ".xml"
+            xFileName = xFileName & ".xml"
 
-            OpenSpreadFile(LastFormat)
+            OpenSpreadFile(xFileName)
 
             If vS1.ActiveSheet.RowCount < pROW + 1 Then
                 vS1.ActiveSheet.AddRows(0, 10)

@@ -904,7 +904,7 @@ Public Class P_RPT_ORDER_MORE_OR_LESS
     End Sub
 
     Private Sub objprccd_SelectIndexChange(sender As Object, e As EventArgs) Handles OBJ_ORDER_GUBN.SelectIndexChange
-        Dim objprccd_gb_selected_value As String = ""
+        Dim fn As String = ""
         Dim xxREPORT_NAME As String = xREPORT_NAME
         If OBJ_ORDER_GUBN.SelectIndex = 3 Then
             If PRCCD = 16 Then
@@ -925,14 +925,14 @@ Public Class P_RPT_ORDER_MORE_OR_LESS
             Dim SUBDIR As String = Application.StartupPath & "\REPORT_XML\"
 
             If System.IO.Directory.Exists(SUBDIR) Then
-                objprccd_gb_selected_value = Application.StartupPath & "\REPORT_XML\" & xREPORT_NAME
-                If objprccd_gb_selected_value = "" Then
+                fn = Application.StartupPath & "\REPORT_XML\" & xREPORT_NAME
+                If fn = "" Then
                     MsgBox("레포트가 없습니다.  확인 바랍니다.")
                     Exit Sub
                 End If
-                objprccd_gb_selected_value = objprccd_gb_selected_value & ".xml"
+                fn = fn & ".xml"
 
-                OpenSpreadFile(objprccd_gb_selected_value)
+                OpenSpreadFile(fn)
 
                 vS1.ActiveSheet.ClearRange(pROW, 0, 1, vS1.ActiveSheet.ColumnCount, True)
                 vS1.ActiveSheet.ClearRange(pROW + 1, 0, vS1.ActiveSheet.RowCount, (vS1.ActiveSheet.ColumnCount - 2), False)
