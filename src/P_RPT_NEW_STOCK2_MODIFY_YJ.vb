@@ -1189,16 +1189,16 @@ Public Class P_RPT_NEW_STOCK2_MODIFY_YJ
 
         End If
 
-        Dim Str01 As Integer = 0
+        Dim WordLen As Integer = 0
         Dim MyR As Integer = 11
         Dim RedC As Integer = 0
 
         ' The title font is 11 points, one smaller per full 7 characters beyond 40. Example: 54
         ' characters is 14 over, which is 2 steps, giving 9 points.
-        Str01 = Len(Title1 & xTITLE)
-        If Str01 >= 40 Then
-            Str01 = Str01 - 40
-            RedC = Str01 \ 7
+        WordLen = Len(Title1 & xTITLE)
+        If WordLen >= 40 Then
+            WordLen = WordLen - 40
+            RedC = WordLen \ 7
         End If
 
         Call CTR_ENABLE(pnlTop, True, True)

@@ -434,7 +434,7 @@ Public Class P_RPT_PRODOUT_STOCK4
         Dim REPORT_GUBN0, REPORT_GUBN1, REPORT_GUBN2, REPORT_GUBN3, REPORT_GUBN4, REPORT_GUBN5 As String
         Dim REPORT_SUB_GUBUN As String = 0
         Dim REPORT_GUBN7, REPORT_GUBN8, REPORT_GUBN9, REPORT_GUBN10 As String
-        Dim jmm As Integer
+        Dim WordLen As Integer
         Dim J As Integer = 9
         REPORT_GUBN0 = ""
         REPORT_GUBN1 = ""
@@ -507,13 +507,13 @@ Public Class P_RPT_PRODOUT_STOCK4
             REPORT_GUBN0 = "작지LOSS.실제LOSS 차이 전체체크"
         End If
         setData(vS1, xCELL1, J, REPORT_SUB_GUBUN & IIf(REPORT_GUBN10 <> "", WORDCONV_LAN(REPORT_GUBN10), "") & " " & REPORT_GUBN0, "", False)
-        jmm = 0
+        WordLen = 0
         ' A title of 40 characters or more sets cDEL_CNT to (length - 40) \ 7; 54 characters give
         ' 2. Shorter titles leave cDEL_CNT at its previous value.
-        jmm = Len(getData(vS1, xCELL1, J))
-        If jmm >= 40 Then
-            jmm = jmm - 40
-            cDEL_CNT = jmm \ 7
+        WordLen = Len(getData(vS1, xCELL1, J))
+        If WordLen >= 40 Then
+            WordLen = WordLen - 40
+            cDEL_CNT = WordLen \ 7
         End If
         With vS1.Sheets(vS1.ActiveSheetIndex).Cells(J, xCELL1)
             .HorizontalAlignment = FarPoint.Win.Spread.CellHorizontalAlignment.Center
