@@ -845,26 +845,26 @@ Public Class P_RPT_ORDER_SHIPPED_PLAN
 
     Private Function DATA_CHECK() As Boolean
 
-        Dim QUERY1() As String = New String() {"", ""}
+        Dim STYLE_SPLIT() As String = New String() {"", ""}
         Try
 
             ' The style text is split on "^(" into style and PO. If no PO part is present,
             ' OBJ_STYLE2 is tried once and the text split again. If that fails, the search is
             ' stopped with a message.
             If objSTYLE.Data <> "" Then
-                QUERY1 = GET_SPLIT_STYLE(objSTYLE.Data, "^(")
-                If QUERY1.Length >= 2 Then
-                    PONO2 = REPLACE_SYMBOL2(QUERY1(1).ToString)
+                STYLE_SPLIT = GET_SPLIT_STYLE(objSTYLE.Data, "^(")
+                If STYLE_SPLIT.Length >= 2 Then
+                    PONO2 = REPLACE_SYMBOL2(STYLE_SPLIT(1).ToString)
                 Else
                     If OBJ_STYLE2(objSTYLE, "") = True Then
-                        QUERY1 = GET_SPLIT_STYLE(objSTYLE.Data, "^(")
-                        PONO2 = REPLACE_SYMBOL2(QUERY1(1).ToString)
+                        STYLE_SPLIT = GET_SPLIT_STYLE(objSTYLE.Data, "^(")
+                        PONO2 = REPLACE_SYMBOL2(STYLE_SPLIT(1).ToString)
                     Else
                         MsgBox("PONO가 필요 합니다.")
                         Return False
                     End If
                 End If
-                STNO2 = QUERY1(0).ToString
+                STNO2 = STYLE_SPLIT(0).ToString
             Else
                 STNO2 = ""
                 PONO2 = ""

@@ -544,22 +544,22 @@ Public Class P_RPT_PRODOUT_STOCK2 : Inherits B_PFP1
       ' objSTYLE.Data holds a style and a PONO separated by "^(". They end up in the form-level
       ' STNO and PONO, which the query and the header title use. When the PONO part is missing,
       ' OBJ_STYLE2 is called, and if it fails the search is cancelled.
-      Dim RPARA As String() = {"", ""}
+      Dim STYLE_SPLIT As String() = {"", ""}
       Try
          If objSTYLE.Data <> "" Then
-            RPARA = GET_SPLIT_STYLE(objSTYLE.Data, "^(")
-            If RPARA.Length >= 2 Then
-               PONO = REPLACE_SYMBOL2(RPARA(1).ToString)
+            STYLE_SPLIT = GET_SPLIT_STYLE(objSTYLE.Data, "^(")
+            If STYLE_SPLIT.Length >= 2 Then
+               PONO = REPLACE_SYMBOL2(STYLE_SPLIT(1).ToString)
             Else
                If Not OBJ_STYLE2(objSTYLE) Then
                   MsgBox("PONO가 필요 합니다.")
                   Exit Function
                Else
-                  RPARA = GET_SPLIT_STYLE(objSTYLE.Data, "^(")
-                  PONO = REPLACE_SYMBOL2(RPARA(1).ToString) ' PONO와 STYLE는 항상 값이 존재.
+                  STYLE_SPLIT = GET_SPLIT_STYLE(objSTYLE.Data, "^(")
+                  PONO = REPLACE_SYMBOL2(STYLE_SPLIT(1).ToString) ' PONO와 STYLE는 항상 값이 존재.
                End If
             End If
-            STNO = RPARA(0).ToString
+            STNO = STYLE_SPLIT(0).ToString
          Else
             STNO = ""
             PONO = ""

@@ -1406,25 +1406,25 @@ Public Class P_RPT_SALES_BUYING_INVOICE
         vS1.Sheets(vS1.ActiveSheetIndex).AddSpanCell(14, 0, 1, 2)
     End Sub
     Private Function DATA_CHECK() As Boolean
-        Dim FABNO() As String = New String() {"", ""}
+        Dim STYLE_SPLIT() As String = New String() {"", ""}
         Try
             If objSTYLE.Data <> "" Then
                 ' For these two 구분4 values the style text must also yield a PONO, either split
                 ' from the text or found by OBJ_STYLE2. Otherwise the search is refused, unless
                 ' the last search ran as "업무".
                 If objGUBUN4.SelectIndex = 1 Or objGUBUN4.SelectIndex = 7 Then
-                    FABNO = GET_SPLIT_STYLE(objSTYLE.Data, "^(")
-                    If FABNO.Length >= 2 Then
-                        PONO = REPLACE_SYMBOL2(FABNO(1).ToString)
+                    STYLE_SPLIT = GET_SPLIT_STYLE(objSTYLE.Data, "^(")
+                    If STYLE_SPLIT.Length >= 2 Then
+                        PONO = REPLACE_SYMBOL2(STYLE_SPLIT(1).ToString)
                     Else
                         If OBJ_STYLE2(objSTYLE, "KNITTING") Then
-                            FABNO = GET_SPLIT_STYLE(objSTYLE.Data, "^(")
-                            PONO = REPLACE_SYMBOL2(FABNO(1).ToString)
+                            STYLE_SPLIT = GET_SPLIT_STYLE(objSTYLE.Data, "^(")
+                            PONO = REPLACE_SYMBOL2(STYLE_SPLIT(1).ToString)
                         Else
                             ' mPRCCD is set by DATA_SEARCH01, so this check sees the value from
                             ' the previous search. On the first search it is Nothing.
                             If mPRCCD = "업무" Then
-                                FABNO(0) = objSTYLE.Data.ToString
+                                STYLE_SPLIT(0) = objSTYLE.Data.ToString
                                 PONO = "없음"
                             Else
                                 MsgBox("PONO가 필요 합니다.")
@@ -1432,7 +1432,7 @@ Public Class P_RPT_SALES_BUYING_INVOICE
                             End If
                         End If
                     End If
-                    STNO = FABNO(0).ToString
+                    STNO = STYLE_SPLIT(0).ToString
 
                 Else
                     ' For other 구분4 values the whole text is the style number and PONO keeps its
