@@ -213,7 +213,7 @@ Public Class H_CUSTOMER_M
     '{2)[SPINF] 검색조건 정의
     Public Overrides Function DATA_SEARCH01(Head_No As Integer) As Boolean
         'SearchHelp Application  => SearchValue Return
-        Dim SQLExe As Integer
+        Dim Drow_cnt As Integer
         Dim i As Integer
         Dim DROW01 As DataRow
         Dim pos As Integer
@@ -223,7 +223,7 @@ Public Class H_CUSTOMER_M
             Dim swhere As String = "", eWhere As String = ""
             pos = vS1.ActiveSheet.ActiveRowIndex
             pos2 = vS2.ActiveSheet.ActiveRowIndex
-            SQLExe = 0
+            Drow_cnt = 0
             i = 0
             pos3 = 0
             SPR_CLEAR(vS1, 0, 1, 1)
@@ -249,37 +249,37 @@ Public Class H_CUSTOMER_M
                 End If
 
                 SPR_CLEAR(vS1, 0, Dsu01, Dsu01)
-                ' One slot per result row, indexed by SQLExe.
+                ' One slot per result row, indexed by Drow_cnt.
                 ReDim a_CUSTOMER(Dsu01 - 1)
                 vS1.Visible = False
-                SQLExe = 0
+                Drow_cnt = 0
                 For Each DROW01 In DS01.Tables(0).Rows
-                    PRG_VALUE(prg, SQLExe + 1)
+                    PRG_VALUE(prg, Drow_cnt + 1)
                     T_CUSTOMER.MOVE_CUSTOMER(DROW01)
-                    a_CUSTOMER(SQLExe) = T_CUSTOMER.D_CUSTOMER
+                    a_CUSTOMER(Drow_cnt) = T_CUSTOMER.D_CUSTOMER
                     If wGCHK = "KNITTING" Then
                         T_CUSTOMER.MOVE_CUSTOMER_KNITTING(DROW01)
-                        a_CUSTOMER(SQLExe) = T_CUSTOMER.D_CUSTOMER
+                        a_CUSTOMER(Drow_cnt) = T_CUSTOMER.D_CUSTOMER
                     Else
                         T_CUSTOMER.MOVE_CUSTOMER(DROW01)
-                        a_CUSTOMER(SQLExe) = T_CUSTOMER.D_CUSTOMER
+                        a_CUSTOMER(Drow_cnt) = T_CUSTOMER.D_CUSTOMER
                     End If
                     ' Re-ticks rows whose code is already chosen, so picks survive a new search or
                     ' a letter change.
                     For i = 0 To CustomerList.Count - 1
-                        If CustomerList(i).GCODE = a_CUSTOMER(SQLExe).GCODE Then
-                            setData(vS1, 0, SQLExe, 1)
+                        If CustomerList(i).GCODE = a_CUSTOMER(Drow_cnt).GCODE Then
+                            setData(vS1, 0, Drow_cnt, 1)
                         End If
                     Next i
                     If wGCHK = "KNITTING" Then
                         ' Codes are formatted to a different width for each source procedure.
-                        Call setData(vS1, 1, SQLExe, a_CUSTOMER(SQLExe).GCODE, "000#")
-                        Call setData(vS1, 2, SQLExe, a_CUSTOMER(SQLExe).GNAME)
+                        Call setData(vS1, 1, Drow_cnt, a_CUSTOMER(Drow_cnt).GCODE, "000#")
+                        Call setData(vS1, 2, Drow_cnt, a_CUSTOMER(Drow_cnt).GNAME)
                     Else
-                        Call setData(vS1, 1, SQLExe, a_CUSTOMER(SQLExe).GCODE, "00000#")
-                        Call setData(vS1, 2, SQLExe, a_CUSTOMER(SQLExe).GNAME)
+                        Call setData(vS1, 1, Drow_cnt, a_CUSTOMER(Drow_cnt).GCODE, "00000#")
+                        Call setData(vS1, 2, Drow_cnt, a_CUSTOMER(Drow_cnt).GNAME)
                     End If
-                    SQLExe += 1
+                    Drow_cnt += 1
                 Next
                 SPR_END(vS1)
 
