@@ -291,12 +291,12 @@ Module T_DECISION
                 SQL = " SELECT ISNULL(COUNT(*), 0) FROM T_DECISION "
             End If
 
-            Dim cmdNAVE As New SqlClient.SqlCommand(SQL, cn)
+            Dim cmdDECISION As New SqlClient.SqlCommand(SQL, cn)
 
-            If IsDBNull(cmdNAVE.ExecuteScalar) Then
+            If IsDBNull(cmdDECISION.ExecuteScalar) Then
                 Return -1
             Else
-                Return cmdNAVE.ExecuteScalar
+                Return cmdDECISION.ExecuteScalar
             End If
 
         Catch ex As Exception
@@ -309,12 +309,12 @@ Module T_DECISION
     Public Function MAX_DECISION(ByVal Field As String, Optional ByVal Condition As String = "") As Object
         Try
             Dim SQL As String = " SELECT ISNULL(MAX(" & Field & "), '0') FROM T_DECISION " & Condition
-            Dim cmdNAVE As New SqlClient.SqlCommand(SQL, cn)
+            Dim cmdDECISION As New SqlClient.SqlCommand(SQL, cn)
 
-            If IsDBNull(cmdNAVE.ExecuteScalar) Then
+            If IsDBNull(cmdDECISION.ExecuteScalar) Then
                 Return "0"
             Else
-                Return cmdNAVE.ExecuteScalar
+                Return cmdDECISION.ExecuteScalar
             End If
         Catch ex As Exception
             MsgBox(ex.Message, , "MAX_DECISION")
@@ -326,12 +326,12 @@ Module T_DECISION
     Public Function MIN_DECISION(ByVal Field As String, Optional ByVal Condition As String = "") As Object
         Try
             Dim SQL As String = " SELECT ISNULL(MIN(" & Field & "), '0') FROM T_DECISION " & Condition
-            Dim cmdNAVE As New SqlClient.SqlCommand(SQL, cn)
+            Dim cmdDECISION As New SqlClient.SqlCommand(SQL, cn)
 
-            If IsDBNull(cmdNAVE.ExecuteScalar) Then
+            If IsDBNull(cmdDECISION.ExecuteScalar) Then
                 Return "0"
             Else
-                Return cmdNAVE.ExecuteScalar
+                Return cmdDECISION.ExecuteScalar
             End If
         Catch ex As Exception
             MsgBox(ex.Message, , "MIN_DECISION")
@@ -343,12 +343,12 @@ Module T_DECISION
     Public Function SUM_DECISION(ByVal Field As String, Optional ByVal Condition As String = "") As Int32
         Try
             Dim SQL As String = " SELECT ISNULL(SUM(" & Field & "), '0') FROM T_DECISION " & Condition
-            Dim cmdNAVE As New SqlClient.SqlCommand(SQL, cn)
+            Dim cmdDECISION As New SqlClient.SqlCommand(SQL, cn)
 
-            If IsDBNull(cmdNAVE.ExecuteScalar) Then
+            If IsDBNull(cmdDECISION.ExecuteScalar) Then
                 Return 0
             Else
-                Return cmdNAVE.ExecuteScalar
+                Return cmdDECISION.ExecuteScalar
             End If
         Catch ex As Exception
             MsgBox(ex.Message, , "SUM_DECISION")

@@ -321,11 +321,11 @@ Module T_DECISIONBOM
                 NewSqlStr = " SELECT ISNULL(COUNT(*), 0) FROM T_DECISIONBOM "
             End If
 
-            Dim Result As New SqlCommand(NewSqlStr, cn)
-            If IsDBNull(Result.ExecuteScalar()) Then
+            Dim cmdDECISIONBOM As New SqlCommand(NewSqlStr, cn)
+            If IsDBNull(cmdDECISIONBOM.ExecuteScalar()) Then
                 Return -1
             End If
-            Return Result.ExecuteScalar()
+            Return cmdDECISIONBOM.ExecuteScalar()
 
         Catch ex As Exception
             MsgBox(ex.Message, , "COUNT_DECISIONBOM")
@@ -342,11 +342,11 @@ Module T_DECISIONBOM
             Dim NewSqlStr As String
             NewSqlStr = " SELECT ISNULL(MAX(" & Field & "), '0') FROM T_DECISIONBOM " & Condition
 
-            Dim Result As New SqlCommand(NewSqlStr, cn)
-            If IsDBNull(Result.ExecuteScalar()) Then
+            Dim cmdDECISIONBOM As New SqlCommand(NewSqlStr, cn)
+            If IsDBNull(cmdDECISIONBOM.ExecuteScalar()) Then
                 Return "0"
             End If
-            Return Result.ExecuteScalar()
+            Return cmdDECISIONBOM.ExecuteScalar()
 
         Catch ex As Exception
             MsgBox(ex.Message, , "MAX_DECISIONBOM")
@@ -363,11 +363,11 @@ Module T_DECISIONBOM
             Dim NewSqlStr As String
             NewSqlStr = " SELECT ISNULL(MIN(" & Field & "), '0') FROM T_DECISIONBOM " & Condition
 
-            Dim Result As New SqlCommand(NewSqlStr, cn)
-            If IsDBNull(Result.ExecuteScalar()) Then
+            Dim cmdDECISIONBOM As New SqlCommand(NewSqlStr, cn)
+            If IsDBNull(cmdDECISIONBOM.ExecuteScalar()) Then
                 Return "0"
             End If
-            Return Result.ExecuteScalar()
+            Return cmdDECISIONBOM.ExecuteScalar()
 
         Catch ex As Exception
             MsgBox(ex.Message, , "MIN_DECISIONBOM")
@@ -384,11 +384,11 @@ Module T_DECISIONBOM
             Dim NewSqlStr As String
             NewSqlStr = " SELECT ISNULL(SUM(" & Field & "), '0') FROM T_DECISIONBOM " & Condition
 
-            Dim Result As New SqlCommand(NewSqlStr, cn)
-            If IsDBNull(Result.ExecuteScalar()) Then
+            Dim cmdDECISIONBOM As New SqlCommand(NewSqlStr, cn)
+            If IsDBNull(cmdDECISIONBOM.ExecuteScalar()) Then
                 Return 0
             End If
-            Return Result.ExecuteScalar()
+            Return cmdDECISIONBOM.ExecuteScalar()
 
         Catch ex As Exception
             MsgBox(ex.Message, , "SUM_DECISIONBOM")
