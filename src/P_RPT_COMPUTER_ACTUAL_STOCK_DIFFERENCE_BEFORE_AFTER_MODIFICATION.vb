@@ -547,8 +547,8 @@ Public Class P_RPT_COMPUTER_ACTUAL_STOCK_DIFFERENCE_BEFORE_AFTER_MODIFICATION
         Try
             vS1.Open(file)
         Catch ex As Exception
-            Dim strTitle As String = ex.Message
-            MsgBoxEx(strTitle, 0, Nothing, Nothing, Nothing, "", "", "").ToString()
+            Dim strMsg As String = ex.Message
+            MsgBoxEx(strMsg, 0, Nothing, Nothing, Nothing, "", "", "").ToString()
         End Try
     End Sub
 

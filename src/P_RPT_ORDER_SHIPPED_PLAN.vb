@@ -800,7 +800,7 @@ Public Class P_RPT_ORDER_SHIPPED_PLAN
 
         Dim R_COUNT As Integer = 0, SA As String = ""
         Dim xCHK1 As String = ""
-        Dim CheckAll As String = "전체"
+        Dim WONSanji As String = "전체"
         Dim xCHK2 As String = ""
         Dim xCHK3 As String = ""
 
@@ -829,7 +829,7 @@ Public Class P_RPT_ORDER_SHIPPED_PLAN
         Call setData(vS1, 0, 11, WORDCONV_LAN("구분④") + " : " + cSCHK2, "", False)
         Call setData(vS1, 0, 12, WORDCONV_LAN("세부①") + " : " + cOCCUR3, "", False)
         Call setData(vS1, 0, 13, WORDCONV_LAN("세부②") + " : " + cDTL3, "", False)
-        Call setData(vS1, 0, 14, WORDCONV_LAN("원산지") + " : " + CheckAll, "", False)
+        Call setData(vS1, 0, 14, WORDCONV_LAN("원산지") + " : " + WONSanji, "", False)
 
         ' Rows 5, 7, 11 and 14 of the left header are printed in light gray.
         vS1.Sheets(vS1.ActiveSheetIndex).Cells(5, 0).ForeColor = Color.LightGray

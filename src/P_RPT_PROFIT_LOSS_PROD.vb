@@ -624,8 +624,8 @@ Public Class P_RPT_PROFIT_LOSS_PROD
     End Sub
 
     Public Overrides Sub cmsMenu_Click(sender As Object, e As System.EventArgs)
-        Dim BtnMsg As String = CMS_CHK(sender)
-        Select Case BtnMsg
+        Dim strMenu As String = CMS_CHK(sender)
+        Select Case strMenu
             Case "CALVENEX 검색조건"
                 ' The Static counter lasts as long as the form. Odd-numbered clicks hide
                 ' CALVENEX_PANEL and even-numbered clicks show it, so the first click hides it.

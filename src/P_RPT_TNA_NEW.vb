@@ -983,7 +983,7 @@ Public Class P_RPT_TNA_NEW
         Dim WCHK2__ As String = cWCHK3 '구분4
         Dim WCHK3__ As String = cPsel1    '구분5
         Dim WSGBN__ As String = cWSEL3
-        Dim cNATION2 As String = cNATION3
+        Dim GUKGA As String = cNATION3
 
         ' Writes this form's tag into the shared cPRGTAG.
         cPRGTAG = PRGTAG
@@ -995,7 +995,7 @@ Public Class P_RPT_TNA_NEW
         setData(vS1, COL, 3, WORDCONV_LAN("작성자") & " : " & IIf(Pub.SAN = cPEACESAN, cADMIN, Pub.NAM))
 
         setData(vS1, COL, 4, WORDCONV_LAN("기준①") & " : " & cSALES1)
-        setData(vS1, COL, 5, WORDCONV_LAN("기준②") & " : " & cNATION2)
+        setData(vS1, COL, 5, WORDCONV_LAN("기준②") & " : " & GUKGA)
         setData(vS1, COL, 6, WORDCONV_LAN("기준③") & " : " & cJSEL4)
         setData(vS1, COL, 7, WORDCONV_LAN("기준④") & " : " & cOSEL3)
         setData(vS1, COL, 8, WORDCONV_LAN("구분①") & " : " & WORDCONV_LAN(WCHK3__))
@@ -1462,8 +1462,8 @@ Public Class P_RPT_TNA_NEW
 
 
         Catch ex As Exception
-            Dim a As String = ex.Message
-            MsgBoxEx(a).ToString()
+            Dim strMsg As String = ex.Message
+            MsgBoxEx(strMsg).ToString()
         End Try
 
     End Sub
