@@ -261,9 +261,9 @@ Public Class I_SALES
 
                 ' Any work type other than "1" is shown as the sample label.
                 If L_PROFIT_LOSS.PSEL = "1" Then
-                    Me.OBJPSEL.Text = "본작업"
+                    Me.OBJPSEL.Text = M_L_VAR.cPSEL_DTAIL1
                 Else
-                    Me.OBJPSEL.Text = "샘플"
+                    Me.OBJPSEL.Text = M_L_VAR.cPSEL_DTAIL2
                 End If
             End If
 

@@ -391,12 +391,12 @@ Public Class P_REPORT_FORMAT
             If xTITLE = "" Then xTITLE = Me.objSTYLE.Data
 
             If Me.objBSEL(0) = True Then
-                HEADER_SEL += WORDCONV_LAN("본작업")
+                HEADER_SEL += WORDCONV_LAN(cPSEL_DTAIL1)
                 xCOL = xCOL + 1
             End If
 
             If Me.objBSEL(1) = True Then
-                HEADER_SEL = HEADER_SEL & "." & WORDCONV_LAN("샘플")
+                HEADER_SEL = HEADER_SEL & "." & WORDCONV_LAN(cPSEL_DTAIL2)
                 xCOL = xCOL + 1
             End If
 

@@ -656,10 +656,10 @@ Public Class P_RPT_BUY_FABRIC_STOCK_IDATE
         Dim tStr1 As String, tTitle As String = ""
 
         If objPSEL(1) = True Then
-            If tTitle = "" Then tTitle += "샘플" Else tTitle += ".샘플" '작업구분
+            If tTitle = "" Then tTitle += cPSEL_DTAIL2 Else tTitle += "." & cPSEL_DTAIL2 '작업구분
         End If
         If objPSEL(0) = True Then
-            If tTitle = "" Then tTitle += "본작업" Else tTitle += ".본작업" '작업구분
+            If tTitle = "" Then tTitle += cPSEL_DTAIL1 Else tTitle += "." & cPSEL_DTAIL1 '작업구분
         End If
 
         Call LEFT_HEADER_SET()

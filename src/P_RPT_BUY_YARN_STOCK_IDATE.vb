@@ -575,18 +575,18 @@ Public Class P_RPT_BUY_YARN_STOCK_IDATE
         ' The title prefix lists the sample kind before the main-work kind, joined with ".".
         If objPSEL(1) = True Then
             If xPSEL = "" Then
-                xPSEL = "샘플"
+                xPSEL = cPSEL_DTAIL2
             Else
-                xPSEL = xPSEL & ".샘플"
+                xPSEL = xPSEL & "." & cPSEL_DTAIL2
             End If
 
         End If
 
         If objPSEL(0) = True Or objPSEL(2) = True Then
             If xPSEL = "" Then
-                xPSEL = "본작업"
+                xPSEL = cPSEL_DTAIL1
             Else
-                xPSEL = xPSEL & ".본작업"
+                xPSEL = xPSEL & "." & cPSEL_DTAIL1
             End If
         End If
         Call LEFT_HEADER_SET()

@@ -722,17 +722,17 @@ Public Class P_RPT_BUY_YARN_STOCK_INFORMATION
         Dim P_SEL As String = ""
         If Me.objPSEL.Checked(1) = True Then
             If P_SEL = "" Then
-                P_SEL &= "샘플"
+                P_SEL &= M_L_VAR.cPSEL_DTAIL2
             Else
-                P_SEL &= ".샘플"
+                P_SEL &= "." & M_L_VAR.cPSEL_DTAIL2
             End If
         End If
 
         If Me.objPSEL.Checked(0) = True Or Me.objPSEL.Checked(2) = True Then
             If P_SEL = "" Then
-                P_SEL &= "본작업"
+                P_SEL &= M_L_VAR.cPSEL_DTAIL1
             Else
-                P_SEL &= ".본작업"
+                P_SEL &= "." & M_L_VAR.cPSEL_DTAIL1
             End If
         End If
 

@@ -426,16 +426,16 @@ Public Class P_RPT_COMPUTER_ACTUAL_STOCK_DIFFERENCE_BEFORE_AFTER_MODIFICATION
 
         If objPSEL.Item(1) = True Then
             If PSEL = "" Then
-                PSEL = PSEL & "샘플"
+                PSEL = PSEL & cPSEL_DTAIL2
             Else
-                PSEL = PSEL & ".샘플"
+                PSEL = PSEL & "." & cPSEL_DTAIL2
             End If
         End If
         If objPSEL.Item(0) = True Then
             If PSEL = "" Then
-                PSEL = PSEL & "본작업"
+                PSEL = PSEL & cPSEL_DTAIL1
             Else
-                PSEL = PSEL & ".본작업"
+                PSEL = PSEL & "." & cPSEL_DTAIL1
             End If
         End If
 

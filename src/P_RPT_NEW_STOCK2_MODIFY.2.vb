@@ -133,7 +133,7 @@ Partial Public Class P_RPT_NEW_STOCK2_MODIFY
 
 #Region " 콤보박스 세팅 "
 
-        objBSEL.Data = WORDCONV_LAN("본작업") & ";" & WORDCONV_LAN("샘플")
+        objBSEL.Data = WORDCONV_LAN(cPSEL_DTAIL1) & ";" & WORDCONV_LAN(cPSEL_DTAIL2)
         If pub.NAT = 3 Then objBSEL.clbText.ColumnWidth = 85
         objBSEL(0) = True
 

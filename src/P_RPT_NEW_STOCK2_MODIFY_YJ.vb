@@ -117,7 +117,7 @@ Public Class P_RPT_NEW_STOCK2_MODIFY_YJ
 
 
         ' Index 0 feeds xBSEL1 and index 1 feeds xBSEL2, so the item order must stay.
-        objBSEL.Data = WORDCONV_LAN("본작업") & ";" & WORDCONV_LAN("샘플")
+        objBSEL.Data = WORDCONV_LAN(cPSEL_DTAIL1) & ";" & WORDCONV_LAN(cPSEL_DTAIL2)
         If Pub.NAT = 3 Then
             objBSEL.clbText.ColumnWidth = 85
         Else
@@ -1109,11 +1109,11 @@ Public Class P_RPT_NEW_STOCK2_MODIFY_YJ
 
 
             If Me.objBSEL(1) = True Then
-                Title1 = Title1 & WORDCONV_LAN("샘플") : TitleCnt = TitleCnt + 1
+                Title1 = Title1 & WORDCONV_LAN(cPSEL_DTAIL2) : TitleCnt = TitleCnt + 1
             End If
 
             If Me.objBSEL(0) = True Then
-                Title1 = Title1 & "." & WORDCONV_LAN("본작업") : TitleCnt = TitleCnt + 1
+                Title1 = Title1 & "." & WORDCONV_LAN(cPSEL_DTAIL1) : TitleCnt = TitleCnt + 1
             End If
 
             ' With exactly one work kind, the leading "." is removed. Example: only 본작업 gives
@@ -1135,17 +1135,17 @@ Public Class P_RPT_NEW_STOCK2_MODIFY_YJ
 
             If Me.objBSEL(1) = True Then
                 If Title1 = "" Then
-                    Title1 = Title1 & "샘플"
+                    Title1 = Title1 & cPSEL_DTAIL2
                 Else
-                    Title1 = Title1 & ".샘플"
+                    Title1 = Title1 & "." & cPSEL_DTAIL2
                 End If
             End If
 
             If Me.objBSEL(0) = True Then
                 If Title1 = "" Then
-                    Title1 = Title1 & "본작업"
+                    Title1 = Title1 & cPSEL_DTAIL1
                 Else
-                    Title1 = Title1 & ".본작업"
+                    Title1 = Title1 & "." & cPSEL_DTAIL1
                 End If
             End If
 
@@ -1227,11 +1227,11 @@ Public Class P_RPT_NEW_STOCK2_MODIFY_YJ
         Dim TitleCnt = 0
 
         If Me.objBSEL(1) = True Then
-            Title2 = Title2 & WORDCONV_LAN("샘플") : TitleCnt = TitleCnt + 1
+            Title2 = Title2 & WORDCONV_LAN(cPSEL_DTAIL2) : TitleCnt = TitleCnt + 1
         End If
 
         If Me.objBSEL(0) = True Then
-            Title2 = Title2 & "." & WORDCONV_LAN("정작지") & "" : TitleCnt = TitleCnt + 1
+            Title2 = Title2 & "." & WORDCONV_LAN(cPsel1) & "" : TitleCnt = TitleCnt + 1
         End If
 
         If TitleCnt <> 1 Then

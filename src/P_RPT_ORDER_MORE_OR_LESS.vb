@@ -661,9 +661,9 @@ Public Class P_RPT_ORDER_MORE_OR_LESS
         If OBJPSEL(1) = True Then
 
             If SEL_TMP = "" Then
-                SEL_TMP = SEL_TMP & "샘플"
+                SEL_TMP = SEL_TMP & cPSEL_DTAIL2
             Else
-                SEL_TMP = SEL_TMP & ".샘플"
+                SEL_TMP = SEL_TMP & "." & cPSEL_DTAIL2
             End If
         End If
 
@@ -671,9 +671,9 @@ Public Class P_RPT_ORDER_MORE_OR_LESS
 
 
             If SEL_TMP = "" Then
-                SEL_TMP = SEL_TMP & "본작업"
+                SEL_TMP = SEL_TMP & cPSEL_DTAIL1
             Else
-                SEL_TMP = SEL_TMP & ".본작업"
+                SEL_TMP = SEL_TMP & "." & cPSEL_DTAIL1
             End If
 
         End If

@@ -1357,10 +1357,10 @@ SEARCH_END:
         ' xWORK_GUBUN starts as Nothing, which VB treats as equal to "". When both work types are
         ' checked, the text becomes "샘플.본작업".
         If OBJPSEL(1) = True Then
-            If xWORK_GUBUN = "" Then : xWORK_GUBUN = xWORK_GUBUN & "샘플" : Else : xWORK_GUBUN = xWORK_GUBUN & ".샘플" : End If
+            If xWORK_GUBUN = "" Then : xWORK_GUBUN = xWORK_GUBUN & cPSEL_DTAIL2 : Else : xWORK_GUBUN = xWORK_GUBUN & "." & cPSEL_DTAIL2 : End If
         End If
         If OBJPSEL(0) = True Then
-            If xWORK_GUBUN = "" Then : xWORK_GUBUN = xWORK_GUBUN & "본작업" : Else : xWORK_GUBUN = xWORK_GUBUN & ".본작업" : End If
+            If xWORK_GUBUN = "" Then : xWORK_GUBUN = xWORK_GUBUN & cPSEL_DTAIL1 : Else : xWORK_GUBUN = xWORK_GUBUN & "." & cPSEL_DTAIL1 : End If
         End If
 
         Dim xNATION As String = ""

@@ -733,17 +733,17 @@ Public Class P_RPT_ORDER_SHIPPED_PLAN
         ' When both work types are on, sample comes first: "샘플.본작업".
         If OBJPSEL.IndexValue(1) = True Then
             If SA = "" Then
-                SA = SA & "샘플"
+                SA = SA & cPSEL_DTAIL2
             Else
-                SA = SA & ".샘플"
+                SA = SA & "." & cPSEL_DTAIL2
             End If
         End If
 
         If OBJPSEL.IndexValue(0) = True Then
             If SA = "" Then
-                SA = SA & "본작업"
+                SA = SA & cPSEL_DTAIL1
             Else
-                SA = SA & ".본작업"
+                SA = SA & "." & cPSEL_DTAIL1
             End If
         End If
 

@@ -526,16 +526,16 @@ Public Class P_RPT_PO
         ' "샘플.본작업".
         If Me.OBJPSEL.Item(1) = True Then
             If SAJ = "" Then
-                SAJ = SAJ & "샘플"
+                SAJ = SAJ & M_L_VAR.cPSEL_DTAIL2
             Else
-                SAJ = SAJ & ".샘플"
+                SAJ = SAJ & "." & M_L_VAR.cPSEL_DTAIL2
             End If
         End If
         If Me.OBJPSEL.Item(0) = True Then
             If SAJ = "" Then
-                SAJ = SAJ & "본작업"
+                SAJ = SAJ & M_L_VAR.cPSEL_DTAIL1
             Else
-                SAJ = SAJ & ".본작업"
+                SAJ = SAJ & "." & M_L_VAR.cPSEL_DTAIL1
             End If
         End If
 

@@ -890,16 +890,16 @@ Public Class P_RPT_PROCESSING_LIST_N_REMAINDER_DELI
             ' xSEL starts as Nothing, which equals "" in a Visual Basic string comparison. The
             ' first label therefore gets no leading ".".
             If xSEL = "" Then
-                xSEL = xSEL & "샘플"
+                xSEL = xSEL & cPSEL_DTAIL2
             Else
-                xSEL = xSEL & "." & "샘플"
+                xSEL = xSEL & "." & cPSEL_DTAIL2
             End If
         End If
         If OBJPSEL(0) = True Then
             If xSEL = "" Then
-                xSEL = xSEL & "본작업"
+                xSEL = xSEL & cPSEL_DTAIL1
             Else
-                xSEL = xSEL & "." & "본작업"
+                xSEL = xSEL & "." & cPSEL_DTAIL1
             End If
         End If
 

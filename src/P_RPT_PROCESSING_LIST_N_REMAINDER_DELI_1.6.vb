@@ -93,17 +93,17 @@ Partial Public Class P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2
         ' once.
         If OBJPSEL_CHK(1) = True Then '샘플
             If vG_NAME = "" Then
-                vG_NAME = "샘플"
+                vG_NAME = cPSEL_DTAIL2
             Else
-                vG_NAME += ".샘플"
+                vG_NAME += "." & cPSEL_DTAIL2
             End If
         End If
 
         If OBJPSEL_CHK(0) = True Or OBJPSEL_CHK(2) = True Then '본, 비본
             If vG_NAME = "" Then
-                vG_NAME = "본작업"
+                vG_NAME = cPSEL_DTAIL1
             Else
-                vG_NAME += ".본작업"
+                vG_NAME += "." & cPSEL_DTAIL1
             End If
         End If
 

@@ -685,9 +685,9 @@ Public Class P_RPT_PRODOUT_STOCK
         ''-----------------------------------------------------------------------------
         If objPSEL.Item(1) = True Then
             If PSELL = "" Then
-                PSELL = PSELL & "샘플"
+                PSELL = PSELL & M_L_VAR.cPSEL_DTAIL2
             Else
-                PSELL = PSELL & ".샘플"
+                PSELL = PSELL & "." & M_L_VAR.cPSEL_DTAIL2
             End If
         End If
         ''-----------------------------------------------------------------------------
@@ -695,9 +695,9 @@ Public Class P_RPT_PRODOUT_STOCK
             ' 정작지 and 가작지 both print as one "본작업" label. With 샘플 ticked too, the result is
             ' "샘플.본작업".
             If PSELL = "" Then
-                PSELL = PSELL & "본작업"
+                PSELL = PSELL & M_L_VAR.cPSEL_DTAIL1
             Else
-                PSELL = PSELL & ".본작업"
+                PSELL = PSELL & "." & M_L_VAR.cPSEL_DTAIL1
             End If
         End If
         ''-----------------------------------------------------------------------------

@@ -439,16 +439,16 @@ Public Class P_RPT_PRODOUT_STOCK2 : Inherits B_PFP1
       ' When both work types are checked, the prefix reads "샘플.본작업", with sample first.
       If objPSEL(1) = True Then
          If sTITLE = "" Then
-            sTITLE = sTITLE & "샘플"
+            sTITLE = sTITLE & cPSEL_DTAIL2
          Else
-            sTITLE = sTITLE & ".샘플"
+            sTITLE = sTITLE & "." & cPSEL_DTAIL2
          End If
       End If
       If objPSEL(0) = True Then
          If sTITLE = "" Then
-            sTITLE = sTITLE & "본작업"
+            sTITLE = sTITLE & cPSEL_DTAIL1
          Else
-            sTITLE = sTITLE & ".본작업"
+            sTITLE = sTITLE & "." & cPSEL_DTAIL1
          End If
       End If
 

@@ -591,16 +591,16 @@ Public Class P_RPT_PRODOUT_STOCK3
             ' "". The first part therefore gets no leading dot. With both boxes checked, the
             ' result is "샘플.본작업".
             If xTYPE = "" Then
-                xTYPE = xTYPE & "샘플"
+                xTYPE = xTYPE & M_L_VAR.cPSEL_DTAIL2
             Else
-                xTYPE = xTYPE & ".샘플"
+                xTYPE = xTYPE & "." & M_L_VAR.cPSEL_DTAIL2
             End If
         End If
         If objPSEL.Item(0) = True Then
             If xTYPE = "" Then
-                xTYPE = xTYPE & "본작업"
+                xTYPE = xTYPE & M_L_VAR.cPSEL_DTAIL1
             Else
-                xTYPE = xTYPE & ".본작업"
+                xTYPE = xTYPE & "." & M_L_VAR.cPSEL_DTAIL1
             End If
         End If
 

@@ -451,16 +451,16 @@ Public Class P_RPT_PRODOUT_STOCK4
         ' Sample is added before main work, so checking both gives "샘플.본작업".
         If objPSEL.Item(1) = True Then
             If REPORT_SUB_GUBUN = "" Then
-                REPORT_SUB_GUBUN += "샘플"
+                REPORT_SUB_GUBUN += cPSEL_DTAIL2
             Else
-                REPORT_SUB_GUBUN += ".샘플"
+                REPORT_SUB_GUBUN += "." & cPSEL_DTAIL2
             End If
         End If
         If objPSEL.Item(0) = True Then
             If REPORT_SUB_GUBUN = "" Then
-                REPORT_SUB_GUBUN += "본작업"
+                REPORT_SUB_GUBUN += cPSEL_DTAIL1
             Else
-                REPORT_SUB_GUBUN += ".본작업"
+                REPORT_SUB_GUBUN += "." & cPSEL_DTAIL1
             End If
         End If
         '-----------------------------------------------------------------------------------

@@ -37,7 +37,7 @@ Public Class P_RPT_PRODUCTION_EQUIPMENT_UTILIZATION_RATE
         M_L_CTRL.TLS_SET(tlsMain, G_TAG, G_CTL)
         grpCondHide(vS1)
 
-        OBJPSEL.Data = M_G_FILE.WORDCONV_LAN("본작업") + ";" + M_G_FILE.WORDCONV_LAN("샘플")
+        OBJPSEL.Data = M_G_FILE.WORDCONV_LAN(M_L_VAR.cPSEL_DTAIL1) + ";" + M_G_FILE.WORDCONV_LAN(M_L_VAR.cPSEL_DTAIL2)
         ' The first item is checked by default, so a first search sends Xsel1 as "1".
         OBJPSEL(0) = True
 

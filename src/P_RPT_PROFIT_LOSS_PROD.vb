@@ -31,7 +31,7 @@ Public Class P_RPT_PROFIT_LOSS_PROD
 
         M_L_CTRL.TLS_SET(Me.tlsMain, New Boolean() {True, True, True, True, True}, New Boolean() {False, False, False, False, True})
         grpCondHide(vS1)
-        OBJPSEL.Data = WORDCONV_LAN("본작업") & ";" & WORDCONV_LAN("샘플")
+        OBJPSEL.Data = WORDCONV_LAN(cPSEL_DTAIL1) & ";" & WORDCONV_LAN(cPSEL_DTAIL2)
 
         OBJPSEL(0) = True
 

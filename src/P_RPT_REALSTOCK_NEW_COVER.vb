@@ -769,12 +769,12 @@ Public Class P_RPT_REALSTOCK_NEW_COVER
             End If
 
             If objBSEL(1) = True Then
-                HEAD_GBN1 = HEAD_GBN1 & M_G_FILE.WORDCONV_LAN("샘플")
+                HEAD_GBN1 = HEAD_GBN1 & M_G_FILE.WORDCONV_LAN(M_L_VAR.cPSEL_DTAIL2)
                 cnt_1 = cnt_1 + 1
             End If
             If objBSEL(0) = True Then
 
-                HEAD_GBN1 = HEAD_GBN1 & "." & M_G_FILE.WORDCONV_LAN("본작업")
+                HEAD_GBN1 = HEAD_GBN1 & "." & M_G_FILE.WORDCONV_LAN(M_L_VAR.cPSEL_DTAIL1)
                 cnt_1 = cnt_1 + 1
             End If
             If cnt_1 = 1 Then
@@ -799,10 +799,10 @@ Public Class P_RPT_REALSTOCK_NEW_COVER
             If objBSEL(1) = True Then
                 If sTR = "" Then
 
-                    sTR = sTR & "샘플"
+                    sTR = sTR & M_L_VAR.cPSEL_DTAIL2
                 Else
 
-                    sTR = sTR & ".샘플"
+                    sTR = sTR & "." & M_L_VAR.cPSEL_DTAIL2
 
                 End If
 
@@ -811,10 +811,10 @@ Public Class P_RPT_REALSTOCK_NEW_COVER
             If objBSEL(0) = True Then
                 If sTR = "" Then
 
-                    sTR = sTR & "본작업"
+                    sTR = sTR & M_L_VAR.cPSEL_DTAIL1
                 Else
 
-                    sTR = sTR & ".본작업"
+                    sTR = sTR & "." & M_L_VAR.cPSEL_DTAIL1
 
                 End If
 
@@ -898,12 +898,12 @@ Public Class P_RPT_REALSTOCK_NEW_COVER
         Dim R_title As String = ""
         Dim rheader As String = ""
         If objBSEL(1) = True Then
-            HEAD_GBN1 = HEAD_GBN1 & M_G_FILE.WORDCONV_LAN("샘플")
+            HEAD_GBN1 = HEAD_GBN1 & M_G_FILE.WORDCONV_LAN(M_L_VAR.cPSEL_DTAIL2)
             cnt_1 = cnt_1 + 1
         End If
         If objBSEL(0) = True Then
 
-            HEAD_GBN1 = HEAD_GBN1 & "." & M_G_FILE.WORDCONV_LAN("정작지")
+            HEAD_GBN1 = HEAD_GBN1 & "." & M_G_FILE.WORDCONV_LAN(M_L_VAR.cPsel1)
             cnt_1 = cnt_1 + 1
         End If
         If objBSEL(2) = True Then

@@ -159,7 +159,7 @@ Public Class P_RPT_SALES_BUYING_INVOICE
         Call grpCondHide(vS1)
         ' The list is reduced to two items, so indices 0 and 1 are the only work types read
         ' elsewhere. Only 본작업 is checked at start.
-        objPSEL.Data = WORDCONV_LAN("본작업") & ";" & WORDCONV_LAN("샘플")
+        objPSEL.Data = WORDCONV_LAN(cPSEL_DTAIL1) & ";" & WORDCONV_LAN(cPSEL_DTAIL2)
         objPSEL(0) = True
     End Sub
     Private Sub DATA_INIT()
@@ -1090,16 +1090,16 @@ Public Class P_RPT_SALES_BUYING_INVOICE
         ' 샘플 is added before 본작업, so choosing both gives "샘플.본작업".
         If objPSEL(1) = True Then
             If STITLE = "" Then
-                STITLE = STITLE & "샘플"
+                STITLE = STITLE & cPSEL_DTAIL2
             Else
-                STITLE = STITLE & "." & "샘플"
+                STITLE = STITLE & "." & cPSEL_DTAIL2
             End If
         End If
         If objPSEL(0) = True Then
             If STITLE = "" Then
-                STITLE = STITLE & "본작업"
+                STITLE = STITLE & cPSEL_DTAIL1
             Else
-                STITLE = STITLE & "." & "본작업"
+                STITLE = STITLE & "." & cPSEL_DTAIL1
             End If
         End If
         If objGUBUN4.SelectIndex = 1 Then

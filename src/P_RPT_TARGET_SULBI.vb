@@ -68,7 +68,7 @@ Public Class P_RPT_TARGET_SULBI
 
 		Call grpCondHide(vS1)
 
-		OBJPSEL.Data = WORDCONV_LAN("본작업") & ";" & WORDCONV_LAN("샘플")
+		OBJPSEL.Data = WORDCONV_LAN(cPSEL_DTAIL1) & ";" & WORDCONV_LAN(cPSEL_DTAIL2)
 		OBJPSEL(0) = True
 	End Sub
 
@@ -503,17 +503,17 @@ Public Class P_RPT_TARGET_SULBI
 		' comes first, giving for example "샘플.본작업 편직부 2024년 2분기 영업 설비대비 목표수주 현황".
 		If OBJPSEL(1) = True Then
 			If total_title = "" Then
-				total_title += "샘플"
+				total_title += cPSEL_DTAIL2
 			Else
-				total_title += ".샘플"
+				total_title += "." & cPSEL_DTAIL2
 			End If
 		End If
 
 		If OBJPSEL(0) = True Then
 			If total_title = "" Then
-				total_title += "본작업"
+				total_title += cPSEL_DTAIL1
 			Else
-				total_title += ".본작업"
+				total_title += "." & cPSEL_DTAIL1
 			End If
 		End If
 

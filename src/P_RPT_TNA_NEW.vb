@@ -879,16 +879,16 @@ Public Class P_RPT_TNA_NEW
         ' With both checked, 샘플 comes first: "샘플.본작업".
         If OBJPSEL(1) = True Then
             If FNTITLE = "" Then
-                FNTITLE = FNTITLE + "샘플"
+                FNTITLE = FNTITLE + cPSEL_DTAIL2
             Else
-                FNTITLE = FNTITLE + ".샘플"
+                FNTITLE = FNTITLE + "." & cPSEL_DTAIL2
             End If
         End If
         If OBJPSEL(0) = True Then
             If FNTITLE = "" Then
-                FNTITLE = FNTITLE + "본작업"
+                FNTITLE = FNTITLE + cPSEL_DTAIL1
             Else
-                FNTITLE = FNTITLE + ".본작업"
+                FNTITLE = FNTITLE + "." & cPSEL_DTAIL1
             End If
         End If
 
