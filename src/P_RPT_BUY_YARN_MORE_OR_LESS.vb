@@ -682,12 +682,12 @@ Public Class P_RPT_BUY_YARN_MORE_OR_LESS
 
                 If J > pROW And ((J - pROW + 1) Mod 60 = 0) Then
 
-                    Dim SEQ_STR As String = ""
+                    Dim xSpace As String = ""
 
                     If NR Mod 2 = 0 Then
-                        SEQ_STR = " "
+                        xSpace = " "
                         For Y = PAGE_ROW To J
-                            M_SPREAD.setData(vS1, 0, Y, M_SPREAD.getData(vS1, 0, Y) & SEQ_STR)
+                            M_SPREAD.setData(vS1, 0, Y, M_SPREAD.getData(vS1, 0, Y) & xSpace)
                         Next
                     Else
 
@@ -713,12 +713,12 @@ Public Class P_RPT_BUY_YARN_MORE_OR_LESS
             ' with the previous block.
             If J > pROW Then    '20101101 끝이 빈줄로 끝날 때 6페이지 60줄
 
-                Dim SEQ_STR As String = ""
+                Dim xSpace As String = ""
 
                 If NR Mod 2 = 0 Then
-                    SEQ_STR = " "
+                    xSpace = " "
                     For Y = PAGE_ROW To J - 1
-                        M_SPREAD.setData(vS1, 0, Y, M_SPREAD.getData(vS1, 0, Y) & SEQ_STR)
+                        M_SPREAD.setData(vS1, 0, Y, M_SPREAD.getData(vS1, 0, Y) & xSpace)
                     Next
                 Else
                     For Y = PAGE_ROW To J - 1

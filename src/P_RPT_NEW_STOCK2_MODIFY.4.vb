@@ -988,16 +988,16 @@ Partial Public Class P_RPT_NEW_STOCK2_MODIFY
                 ' A block closes every 50 records counted from pROW, and at the last record.
                 ' Example: with pROW at 13, the first block ends at row 62 (62 - 13 + 1 = 50).
                 If J > pROW And ((J - pROW + 1) Mod 50 = 0 Or J - pROW + 1 = DS01.Tables(1).Rows.Count) Then
-                    Dim PR1 As String = ""
+                    Dim xSpace As String = ""
                     ' Even-numbered blocks get a trailing space in column 0, and odd ones are
                     ' rewritten unchanged. Column 0 merges equal neighbours, so the same number at
                     ' the end of one block and the start of the next differs ("7 " against "7")
                     ' and a merge never runs across a block boundary. Example: rows pROW to pROW +
                     ' 49 get the space, while rows pROW + 50 to pROW + 99 do not.
                     If ROWMOD Mod 2 = 0 Then
-                        PR1 = " "
+                        xSpace = " "
                         For RI As Integer = ROWPOS To J
-                            setData(vS1, 0, RI, getData(vS1, 0, RI) & PR1, "", False)
+                            setData(vS1, 0, RI, getData(vS1, 0, RI) & xSpace, "", False)
                         Next
                     Else
                         For RI As Integer = ROWPOS To J
@@ -1012,11 +1012,11 @@ Partial Public Class P_RPT_NEW_STOCK2_MODIFY
             ' This closes the last block if the loop did not. When the last record already closed
             ' one, ROWPOS equals J here and the loop body does not run.
             If J > pROW Then
-                Dim PR1 As String = ""
+                Dim xSpace As String = ""
                 If ROWMOD Mod 2 = 0 Then
-                    PR1 = " "
+                    xSpace = " "
                     For RI As Integer = ROWPOS To J - 1
-                        setData(vS1, 0, RI, getData(vS1, 0, RI) & PR1, "", False)
+                        setData(vS1, 0, RI, getData(vS1, 0, RI) & xSpace, "", False)
                     Next
                 Else
                     For RI As Integer = ROWPOS To J - 1

@@ -480,11 +480,11 @@ Public Class P_RPT_ORDER_PROGRESS_OR_NOT
                 ' the loop break at block edges. With pROW 19 the first block ends at row 77 (77 -
                 ' 19 + 1 = 59) and the next at row 136.
                 If roW1 > pROW And ((roW1 - pROW + 1) Mod 59 = 0 Or (roW1 - pROW + 1) = DS01.Tables(0).Rows.Count) Then
-                    Dim xTEXT As String = ""
+                    Dim xSpace As String = ""
                     If (qRowCnt Mod 2) = 0 Then
-                        xTEXT = " "
+                        xSpace = " "
                         For k As Integer = nROW To roW1
-                            setData(vS1, 0, k, getData(vS1, 0, k) & xTEXT)
+                            setData(vS1, 0, k, getData(vS1, 0, k) & xSpace)
                         Next
                     Else
                         For k As Integer = nROW To roW1
@@ -497,11 +497,11 @@ Public Class P_RPT_ORDER_PROGRESS_OR_NOT
                 ' past the block and counts it in qRowCnt, which decides which blocks get the
                 ' space.
                 If roW1 > pROW And ((roW1 - pROW + 1) Mod 59 = 0 Or (roW1 - pROW + 1) = DS01.Tables(0).Rows.Count) Then
-                    Dim xTEXT As String = ""
+                    Dim xSpace As String = ""
                     If (qRowCnt Mod 2) = 0 Then
-                        xTEXT = " "
+                        xSpace = " "
                         For k As Integer = nROW To roW1
-                            setData(vS1, 1, k, getData(vS1, 1, k) & xTEXT)
+                            setData(vS1, 1, k, getData(vS1, 1, k) & xSpace)
                         Next
                     Else
                         For k As Integer = nROW To roW1
@@ -534,11 +534,11 @@ Public Class P_RPT_ORDER_PROGRESS_OR_NOT
             ' roW1 - 1, text is kept only where getCell returns "1", or "1" or "2" on sheets with
             ' index below 3. Other cells are blanked.
             If roW1 > pROW Then
-                Dim xTEXT As String = ""
+                Dim xSpace As String = ""
                 If (qRowCnt Mod 2) = 0 Then
-                    xTEXT = " "
+                    xSpace = " "
                     For k As Integer = nROW To roW1 - 1
-                        setData(vS1, 0, k, getData(vS1, 0, k) & xTEXT)
+                        setData(vS1, 0, k, getData(vS1, 0, k) & xSpace)
 
                         If vS1.ActiveSheetIndex >= 3 Then
                             If getCell(vS1, 0, k) <> "1" Then

@@ -548,7 +548,7 @@ Public Class P_RPT_ORDER_PROGRESS_PLAN
                     ' record.
                     If rCNT Mod 59 = 0 Or rCNT - pROW + 1 = DS01.Tables(0).Rows.Count Then
 
-                        Dim STITLE_STR1 As String = " "
+                        Dim xSpace As String = " "
 
                         ' xROW starts at pROW (19, odd), so the first block leaves column 0 as it
                         ' is and the second appends a space. Alternate blocks thus differ in
@@ -556,13 +556,13 @@ Public Class P_RPT_ORDER_PROGRESS_PLAN
                         ' boundary.
                         If xROW Mod 2 = 0 Then
                             For ROWS = j To rCNT
-                                setData(vS1, 0, ROWS, getData(vS1, 0, ROWS) & STITLE_STR1)
-                                setData(vS1, 1, ROWS, getData(vS1, 1, ROWS) & STITLE_STR1)
+                                setData(vS1, 0, ROWS, getData(vS1, 0, ROWS) & xSpace)
+                                setData(vS1, 1, ROWS, getData(vS1, 1, ROWS) & xSpace)
                             Next
                         Else
                             For ROWS = j To rCNT
                                 setData(vS1, 0, ROWS, "" & getData(vS1, 0, ROWS))
-                                setData(vS1, 1, ROWS, getData(vS1, 1, ROWS) & STITLE_STR1)
+                                setData(vS1, 1, ROWS, getData(vS1, 1, ROWS) & xSpace)
                             Next
                         End If
 
@@ -576,19 +576,19 @@ Public Class P_RPT_ORDER_PROGRESS_PLAN
                     If rCNT > pROW Then
                         If rCNT Mod 59 = 0 Or rCNT - pROW + 1 = DS01.Tables(0).Rows.Count Then
 
-                            Dim STITLE_STR2 As String = ""
+                            Dim xSpace As String = ""
 
                             ' Same alternation for column 13: even blocks get two spaces and odd
                             ' blocks one, so equal values in neighbouring blocks stay apart.
                             If SROW Mod 2 = 0 Then
-                                STITLE_STR2 = " "
+                                xSpace = " "
                                 For ROWS = JCNT To rCNT
-                                    setData(vS1, 13, ROWS, getData(vS1, 13, ROWS) & STITLE_STR2 & STITLE_STR2)
+                                    setData(vS1, 13, ROWS, getData(vS1, 13, ROWS) & xSpace & xSpace)
                                 Next
                             Else
-                                STITLE_STR2 = " "
+                                xSpace = " "
                                 For ROWS = JCNT To rCNT
-                                    setData(vS1, 13, ROWS, getData(vS1, 13, ROWS) & STITLE_STR2)
+                                    setData(vS1, 13, ROWS, getData(vS1, 13, ROWS) & xSpace)
                                 Next
                             End If
 

@@ -501,15 +501,15 @@ Partial Public Class P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2
                     ' Every mrow rows a page block ends. Here (j - pROW + 1) Mod 50 = 0 first
                     ' holds at j = pROW + 49.
                     If j > pROW And (j - pROW + 1) Mod mrow = 0 Then
-                        Dim ylwstring As String = ""
+                        Dim xSpace As String = ""
                         ' On even-numbered blocks a trailing space is added to column 0, so equal
                         ' values on adjacent blocks no longer match. Column 0 uses Always merge,
                         ' so without this they would merge across the page break.
                         If x_col Mod 2 = 0 Then
 
-                            ylwstring = " "
+                            xSpace = " "
                             For rowscnt As Integer = c_row To j
-                                M_SPREAD.setData(vS1, 0, rowscnt, M_SPREAD.getData(vS1, 0, rowscnt) & ylwstring, "")
+                                M_SPREAD.setData(vS1, 0, rowscnt, M_SPREAD.getData(vS1, 0, rowscnt) & xSpace, "")
 
                                 ' NO is kept only on rows whose cell tag is "1" (or "1"/"2" on
                                 ' sheets before index 3). Total and subtotal rows are blanked.
@@ -796,12 +796,12 @@ Partial Public Class P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2
             ' Closes the last, partial block the same way as above. It runs up to j - 1 because j
             ' already points past the last written row.
             If j > pROW Then
-                Dim ylwstring As String = ""
+                Dim xSpace As String = ""
                 If x_col Mod 2 = 0 Then
 
-                    ylwstring = " "
+                    xSpace = " "
                     For rowscnt As Integer = c_row To j - 1
-                        M_SPREAD.setData(vS1, 0, rowscnt, M_SPREAD.getData(vS1, 0, rowscnt) & ylwstring, "")
+                        M_SPREAD.setData(vS1, 0, rowscnt, M_SPREAD.getData(vS1, 0, rowscnt) & xSpace, "")
 
                         If vS1.ActiveSheetIndex >= 3 Then
                             If M_SPREAD.getCell(vS1, 0, rowscnt) <> "1" Then

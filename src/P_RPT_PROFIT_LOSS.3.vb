@@ -228,16 +228,16 @@ Partial Public Class P_RPT_PROFIT_LOSS
                 ' For example, with pROW = 18 the first block is rows 18 to 76.
                 If J > pROW And (J - pROW + 1) Mod 59 = 0 Then
 
-                    Dim MM As String
-                    MM = ""
+                    Dim xSpace As String
+                    xSpace = ""
 
                     ' Only even-numbered blocks (CNT 0, 2, 4, and so on) get the space. Odd blocks
                     ' are written back unchanged, so neighbouring blocks always differ by the
                     ' trailing space.
                     If CNT Mod 2 = 0 Then
-                        MM = " "
+                        xSpace = " "
                         For I2 = ROW1 To J
-                            setData(vS1, 1, I2, getData(vS1, 1, I2) & MM, "")
+                            setData(vS1, 1, I2, getData(vS1, 1, I2) & xSpace, "")
                         Next
                     Else
                         For I2 = ROW1 To J
@@ -253,19 +253,19 @@ Partial Public Class P_RPT_PROFIT_LOSS
             Next
 
             Dim I4 As Integer
-            Dim MM2 As String
+            Dim xSpace2 As String
 
             ' This closes the last, possibly short block, rows ROW1 to J - 1, since J is already
             ' one past the last data row. The alternation continues from CNT, so this block still
             ' differs from the block before it.
             If J > pROW Then
 
-                MM2 = ""
+                xSpace2 = ""
 
                 If CNT Mod 2 = 0 Then
-                    MM2 = " "
+                    xSpace2 = " "
                     For I4 = ROW1 To J - 1
-                        setData(vS1, 1, I4, getData(vS1, 1, I4) & MM2, "")
+                        setData(vS1, 1, I4, getData(vS1, 1, I4) & xSpace2, "")
                     Next
                 Else
                     For I4 = ROW1 To J - 1

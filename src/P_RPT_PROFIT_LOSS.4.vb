@@ -214,14 +214,14 @@ Partial Public Class P_RPT_PROFIT_LOSS : Inherits B_PFP1
                 ' and so on. iROW1 marks the first row of the open block and iLine counts the
                 ' blocks closed so far.
                 If iRow > pROW And (iRow - pROW + 1) Mod 59 = 0 Then
-                    Dim VX As String = ""
+                    Dim xSpace As String = ""
                     ' Even-numbered blocks get a trailing space on their column 1 text, while odd
                     ' blocks are rewritten unchanged. Because column 1 merges under
                     ' MergePolicy.Always, "A" and "A " no longer match, so a merged label cannot
                     ' run across two 59-row blocks.
                     If iLine Mod 2 = 0 Then
-                        VX = " "
-                        For ia As Integer = iROW1 To iRow : M_SPREAD.setData(vS1, 1, ia, M_SPREAD.getData(vS1, 1, ia) & VX, "", False) : Next
+                        xSpace = " "
+                        For ia As Integer = iROW1 To iRow : M_SPREAD.setData(vS1, 1, ia, M_SPREAD.getData(vS1, 1, ia) & xSpace, "", False) : Next
                     Else
                         For ia As Integer = iROW1 To iRow : M_SPREAD.setData(vS1, 1, ia, M_SPREAD.getData(vS1, 1, ia), "", False) : Next
                     End If
@@ -235,10 +235,10 @@ Partial Public Class P_RPT_PROFIT_LOSS : Inherits B_PFP1
             ' points past the final data row, so the range ends at iRow - 1. The empty-result
             ' return above guarantees at least one data row, so this always runs.
             If iRow > pROW Then
-                Dim VX As String = ""
+                Dim xSpace As String = ""
                 If iLine Mod 2 = 0 Then
-                    VX = " "
-                    For ia As Integer = iROW1 To iRow - 1 : M_SPREAD.setData(vS1, 1, ia, M_SPREAD.getData(vS1, 1, ia) & VX, "", False) : Next
+                    xSpace = " "
+                    For ia As Integer = iROW1 To iRow - 1 : M_SPREAD.setData(vS1, 1, ia, M_SPREAD.getData(vS1, 1, ia) & xSpace, "", False) : Next
                 Else
                     For ia As Integer = iROW1 To iRow - 1 : M_SPREAD.setData(vS1, 1, ia, M_SPREAD.getData(vS1, 1, ia), "", False) : Next
                 End If

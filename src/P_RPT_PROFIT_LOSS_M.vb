@@ -320,7 +320,7 @@ Public Class P_RPT_PROFIT_LOSS_M
         Dim CELL_ROW As Integer = 0
 
         Dim Rcnt As Integer = 0
-        Dim LTEXT As String = ""
+        Dim xSpace As String = ""
         Dim xkey01 As String = ""
 
         Dim MIDXGAP As Integer = 0
@@ -552,15 +552,15 @@ Public Class P_RPT_PROFIT_LOSS_M
                     ' is at row 67, which closes block 0 (rows 18-67), and SROW01 becomes 68.
                     If DSR01 > pROW Then
                         If ((DSR01 - pROW + 1) Mod 50) = 0 Then
-                            LTEXT = ""
+                            xSpace = ""
                             If Rcnt Mod 2 = 0 Then
                                 For MIDXGAP = SROW01 To DSR01
                                     setData(vS1, 1, MIDXGAP, getData(vS1, 1, MIDXGAP))
                                 Next
                             Else
-                                LTEXT = " "
+                                xSpace = " "
                                 For MIDXGAP = SROW01 To DSR01
-                                    setData(vS1, 1, MIDXGAP, getData(vS1, 1, MIDXGAP) & LTEXT)
+                                    setData(vS1, 1, MIDXGAP, getData(vS1, 1, MIDXGAP) & xSpace)
                                 Next
                             End If
                             SROW01 = DSR01 + 1
@@ -604,15 +604,15 @@ Public Class P_RPT_PROFIT_LOSS_M
             ' This closes the last, partial block with the same even/odd rule. When the data ends
             ' exactly on a block boundary, SROW01 already equals DSR01 and the loops do nothing.
             If DSR01 > pROW Then
-                LTEXT = ""
+                xSpace = ""
                 If Rcnt Mod 2 = 0 Then
                     For MIDXGAP = SROW01 To DSR01 - 1
                         setData(vS1, 1, MIDXGAP, getData(vS1, 1, MIDXGAP))
                     Next
                 Else
-                    LTEXT = " "
+                    xSpace = " "
                     For MIDXGAP = SROW01 To DSR01 - 1
-                        setData(vS1, 1, MIDXGAP, getData(vS1, 1, MIDXGAP) & LTEXT)
+                        setData(vS1, 1, MIDXGAP, getData(vS1, 1, MIDXGAP) & xSpace)
                     Next
                 End If
                 SROW01 = DSR01 + 1

@@ -157,7 +157,7 @@ Public Class P_RPT_PROFIT_LOSS_SALES
             Dim X As Integer
             Dim intCol_Span, intRow_Span As Integer
             Dim xStrRow, xEndRow As Integer
-            Dim vSCV, vSHL, vSVL As String
+            Dim xSpace, vSHL, vSVL As String
             Dim xtr2 As Integer = 0, ytr As Integer = 0
             vS1.SuspendLayout()
             ProgressBar1.Visible = True
@@ -298,16 +298,16 @@ Public Class P_RPT_PROFIT_LOSS_SALES
                 ' 18, rows 18 to 67 keep their text and rows 68 to 117 get the space.
                 If xtr2 > pROW And (xtr2 - pROW + 1) Mod PAGE_MAX_ROW = 0 Then  ''PAGE_MAX_ROW봐서 넣어주기
 
-                    vSCV = ""
+                    xSpace = ""
                     If (ytr Mod 2) = 0 Then
 
                         For xStrRow = xtr To xtr2 Step 1
                             setData(vS1, 0, xStrRow, getData(vS1, 0, xStrRow), "", False)
                         Next
                     Else
-                        vSCV = " "
+                        xSpace = " "
                         For xStrRow = xtr To xtr2 Step 1
-                            setData(vS1, 0, xStrRow, getData(vS1, 0, xStrRow) & vSCV, "", False)
+                            setData(vS1, 0, xStrRow, getData(vS1, 0, xStrRow) & xSpace, "", False)
                         Next
                     End If
                     xtr = xtr2 + 1
@@ -319,15 +319,15 @@ Public Class P_RPT_PROFIT_LOSS_SALES
             ' Closes the last, partial page group the same way. The loop has already moved xtr2
             ' one past the last data row, so this range stops at xtr2 - 1.
             If xtr2 > pROW Then
-                vSCV = ""
+                xSpace = ""
                 If (ytr Mod 2) = 0 Then
                     For xStrRow = xtr To xtr2 - 1 Step 1
                         setData(vS1, 0, xStrRow, getData(vS1, 0, xStrRow), "", False)
                     Next
                 Else
-                    vSCV = " "
+                    xSpace = " "
                     For xStrRow = xtr To xtr2 - 1 Step 1
-                        setData(vS1, 0, xStrRow, getData(vS1, 0, xStrRow) & vSCV, "", False)
+                        setData(vS1, 0, xStrRow, getData(vS1, 0, xStrRow) & xSpace, "", False)
                     Next
                 End If
                 xtr = xtr2 + 1

@@ -38,7 +38,7 @@ Partial Public Class P_RPT_REALSTOCK_NEW
         Dim SERIALNO As Integer
         Dim I_TC As Integer
         Dim DSGU As String
-        Dim HEIGHTCHK As String
+        Dim xSpace As String
 
         Dim DSEL As String
         Dim pgubun01 As String
@@ -172,7 +172,7 @@ Partial Public Class P_RPT_REALSTOCK_NEW
             SERIALNO = 0
             I_TC = 0
             DSGU = ""
-            HEIGHTCHK = ""
+            xSpace = ""
 
             pgubun01 = ""
 
@@ -518,9 +518,9 @@ Partial Public Class P_RPT_REALSTOCK_NEW
                     ' and the Always merge on column 0 stops at the block edge.
                     If ROWPOINT1 > pROW And ((ROWPOINT1 - pROW + 1) Mod 50 = 0 Or (ROWPOINT1 - pROW + 1) = DS01.Tables(0).Rows.Count) Then
                         If TFLAG Mod 2 = 0 Then
-                            HEIGHTCHK = " "
+                            xSpace = " "
                             For I_TC = OROW To ROWPOINT1
-                                Call setData(vS1, 0, I_TC, getData(vS1, 0, I_TC) & HEIGHTCHK)
+                                Call setData(vS1, 0, I_TC, getData(vS1, 0, I_TC) & xSpace)
                             Next
                         Else
                             For I_TC = OROW To ROWPOINT1
@@ -566,9 +566,9 @@ Partial Public Class P_RPT_REALSTOCK_NEW
                 ' past the last filled row, hence the -1.
                 If ROWPOINT1 > pROW Then
                     If TFLAG Mod 2 = 0 Then
-                        HEIGHTCHK = " "
+                        xSpace = " "
                         For I_TC = OROW To ROWPOINT1 - 1
-                            Call setData(vS1, 0, I_TC, getData(vS1, 0, I_TC) & HEIGHTCHK)
+                            Call setData(vS1, 0, I_TC, getData(vS1, 0, I_TC) & xSpace)
                         Next
                     Else
                         For I_TC = OROW To ROWPOINT1 - 1
@@ -587,9 +587,9 @@ Partial Public Class P_RPT_REALSTOCK_NEW
                     ' Always on this sheet.
                     If COLPOINT1 > pROW And (COLPOINT1 - pROW + 1) Mod 26 = 0 Then
                         If TFLAG Mod 2 = 0 Then
-                            HEIGHTCHK = " "
+                            xSpace = " "
                             For I_TC = OROW To COLPOINT1
-                                Call setData(vS1, 1, I_TC, getData(vS1, 1, I_TC) & HEIGHTCHK)
+                                Call setData(vS1, 1, I_TC, getData(vS1, 1, I_TC) & xSpace)
                             Next
                         Else
                             For I_TC = OROW To COLPOINT1
@@ -606,9 +606,9 @@ Partial Public Class P_RPT_REALSTOCK_NEW
                 ' to COLPOINT1 - 1 therefore covers the rows left after the last full 26-row
                 ' block.
                 If TFLAG Mod 2 = 0 Then
-                    HEIGHTCHK = " "
+                    xSpace = " "
                     For I_TC = OROW To COLPOINT1 - 1
-                        Call setData(vS1, 1, I_TC, getData(vS1, 1, I_TC) & HEIGHTCHK)
+                        Call setData(vS1, 1, I_TC, getData(vS1, 1, I_TC) & xSpace)
                     Next
                 Else
                     For I_TC = OROW To COLPOINT1 - 1

@@ -1070,15 +1070,15 @@ Partial Public Class P_RPT_SALES_BUYING
                     ' PAGE_MAX_ROW, counted from pROW. With pROW = 3 and PAGE_MAX_ROW = 40,
                     ' the first page ends at ROW 42 (42 - 3 + 1 = 40) and the next at ROW 82.
                     If ROW > pROW And (((ROW - pROW + 1) Mod PAGE_MAX_ROW) = 0) Then
-                        Dim xCOD4 As String = ""
+                        Dim xSpace As String = ""
                         ' Pages alternate by SIGN. On even pages (the first, third, and so on)
                         ' a trailing space is appended to column 0 of every row from ROW1 to
                         ' ROW. The same number then differs in text between neighbouring
                         ' pages, so column 0 cells do not merge across a page boundary.
                         If SIGN Mod 2 = 0 Then
-                            xCOD4 = " "
+                            xSpace = " "
                             For MSEQ = ROW1 To ROW
-                                Call M_SPREAD.setData(vS1, 0, MSEQ, M_SPREAD.getData(vS1, 0, MSEQ) & xCOD4)
+                                Call M_SPREAD.setData(vS1, 0, MSEQ, M_SPREAD.getData(vS1, 0, MSEQ) & xSpace)
                             Next
                         Else
                             For MSEQ = ROW1 To ROW
@@ -1095,11 +1095,11 @@ Partial Public Class P_RPT_SALES_BUYING
                 ' covering ROW1 to ROW - 1, because ROW already points past the last filled
                 ' row.
                 If ROW > pROW Then
-                    Dim xCOD4 As String = ""
+                    Dim xSpace As String = ""
                     If SIGN Mod 2 = 0 Then
-                        xCOD4 = " "
+                        xSpace = " "
                         For MSEQ = ROW1 To ROW - 1
-                            Call M_SPREAD.setData(vS1, 0, MSEQ, M_SPREAD.getData(vS1, 0, MSEQ) & xCOD4)
+                            Call M_SPREAD.setData(vS1, 0, MSEQ, M_SPREAD.getData(vS1, 0, MSEQ) & xSpace)
                         Next
                     Else
                         For MSEQ = ROW1 To ROW - 1

@@ -332,12 +332,12 @@ Public Class P_RPT_STOCK_DIFFERENCE
                     ' 67 - 18 + 1 = 50. A one-record result never enters here.
                     If xI > pROW And (((xI - pROW + 1) Mod 50 = 0) Or (xI - pROW + 1 = DS01.Tables(0).Rows.Count)) Then
 
-                        Dim ZEBRAS As String = ""
+                        Dim xSpace As String = ""
                         If AddRows Mod 2 = 0 Then
-                            ZEBRAS = " "
+                            xSpace = " "
                             For xJ = xRows To xI
-                                setData(vS1, 0, xJ, getData(vS1, 0, xJ) & ZEBRAS)
-                                setData(vS1, 1, xJ, getData(vS1, 1, xJ) & ZEBRAS)
+                                setData(vS1, 0, xJ, getData(vS1, 0, xJ) & xSpace)
+                                setData(vS1, 1, xJ, getData(vS1, 1, xJ) & xSpace)
                             Next
                         Else
                             For xJ = xRows To xI
