@@ -46,11 +46,11 @@ Partial Public Class P_RPT_NEW_STOCK2_MODIFY
             PanelP11.Visible = True
 
             '비고포함 선택 
-            Dim cubi As String = "0"
+            Dim xDSEL As String = "0"
             If objDSEL(0) = True Then
-                cubi = "1"
+                xDSEL = "1"
             Else
-                cubi = "0"
+                xDSEL = "0"
             End If
 
             '이월 선택 
@@ -210,7 +210,7 @@ Partial Public Class P_RPT_NEW_STOCK2_MODIFY
                xSEL,
                xRGCD_CODE,
                objBUYER.Code,
-               cubi,
+               xDSEL,
                xObj2,
                PRC_BUSEO, PRC_BUSEO_SPLIT(1),
                "2",
@@ -503,7 +503,7 @@ Partial Public Class P_RPT_NEW_STOCK2_MODIFY
                     setData(vS1, 0, J, NUMBER, "", False)
                 End If
 
-                Dim ROB As Integer = 0
+                Dim xSHIFT As Integer = 0
                 Dim DCOL As Integer = 0
 
                 ' Column 0 holds the number, so body columns run from 1 to Columns.Count - L1 - 1
@@ -532,13 +532,13 @@ Partial Public Class P_RPT_NEW_STOCK2_MODIFY
                         setData(vS1, K, J, N_TOT(K), "", False)
                     ElseIf xREPORT_GUBUN = "AMT" And K >= NUMCOL And InStr(Me.Text, "처리") <= 0 Then
                         ' AMT without 처리. From NUMCOL on, only every other column gets a value.
-                        ' ROB counts the values already written, so the field index falls one
+                        ' xSHIFT counts the values already written, so the field index falls one
                         ' further behind for each. Example: NUMCOL reads field L1 + NUMCOL, NUMCOL
                         ' + 2 reads L1 + NUMCOL + 1, and NUMCOL + 4 reads L1 + NUMCOL + 2. Columns
                         ' below NUMCOL take the plain field through the last Else.
                         If (K - NUMCOL) Mod 2 = 0 Then
-                            setData(vS1, K, J, DR(L1 + K - ROB), "", False)
-                            ROB += 1
+                            setData(vS1, K, J, DR(L1 + K - xSHIFT), "", False)
+                            xSHIFT += 1
                         End If
                     ElseIf xREPORT_GUBUN = "QTYAMT" And InStr(Me.Text, "처리") > 0 Then
                         ' QTYAMT with 처리: each record spreads over three grid rows, J for the YD
@@ -592,17 +592,17 @@ Partial Public Class P_RPT_NEW_STOCK2_MODIFY
                             setData(vS1, K, J + 2, DR(L1 + K), "", False)
                         End If
                     ElseIf xREPORT_GUBUN = "AMT" And InStr(Me.Text, "처리") > 0 Then
-                        ' AMT with 처리 gives one row with the 금액 / USD labels. Setting ROB to 2 at
+                        ' AMT with 처리 gives one row with the 금액 / USD labels. Setting xSHIFT to 2 at
                         ' the first label column shifts every later column back by two fields, so
                         ' column NUMCOL reads field L1 + NUMCOL - 2. This relies on K reaching
                         ' NUMCOL - 2 before NUMCOL, which the ascending loop gives.
                         If K = NUMCOL - 2 Then
                             setData(vS1, NUMCOL - 2, J, "금액", "", False)
-                            ROB = 2
+                            xSHIFT = 2
                         ElseIf K = NUMCOL - 1 Then
                             setData(vS1, NUMCOL - 1, J, "USD", "", False)
                         ElseIf K >= NUMCOL Then
-                            setData(vS1, K, J, DR(L1 + K - ROB), "", False)
+                            setData(vS1, K, J, DR(L1 + K - xSHIFT), "", False)
                         Else
                             setData(vS1, K, J, DR(L1 + K), "", False)
                         End If

@@ -80,11 +80,11 @@ Public Class P_RPT_ORDER_PROGRESS_OR_NOT
         Dim xFILENAME As String = ""
         Dim k As Integer = 0
 
-        Dim fackstr As String
-        fackstr = Application.StartupPath + "\REPORT_XML\"
+        Dim SUBDIR As String
+        SUBDIR = Application.StartupPath + "\REPORT_XML\"
         ' Without the REPORT_XML folder, the rest of setup is skipped: no template, no delivery
         ' list and no column captions.
-        If Not System.IO.Directory.Exists(fackstr) Then
+        If Not System.IO.Directory.Exists(SUBDIR) Then
             Exit Sub
         Else
             xFILENAME = Application.StartupPath + "\REPORT_XML\" + xREPORT_NAME

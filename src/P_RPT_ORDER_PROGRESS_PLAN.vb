@@ -268,7 +268,7 @@ Public Class P_RPT_ORDER_PROGRESS_PLAN
     End Sub
     Private Sub vS1_GotFocus(ByVal sender As Object, ByVal e As System.EventArgs)
         Dim pTYPE As String = ""
-        Dim pCHK_CODE As Integer = vS1.ActiveSheet.ActiveRow.Index
+        Dim ActiveRowIndex As Integer = vS1.ActiveSheet.ActiveRow.Index
         TLS_SET(tlsMain, , {False, False, True, False, True})
 
     End Sub
@@ -868,7 +868,7 @@ Public Class P_RPT_ORDER_PROGRESS_PLAN
     End Function
 
     Public Overrides Sub tlbMain_Click(ByVal btn As System.Windows.Forms.ToolStripSplitButton)
-        Dim pCHK_CODE As Integer = vS1.ActiveSheet.ActiveRow.Index
+        Dim ActiveRowIndex As Integer = vS1.ActiveSheet.ActiveRow.Index
         If btn.Equals(tsbMain1) Then
         ElseIf btn.Equals(tsbMain2) Then
         ElseIf btn.Equals(tsbMain3) Then

@@ -38,7 +38,7 @@ Partial Public Class P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2
             Dim mauto As Integer = 0
             Dim repeatrow As Integer = 1
             Dim repeatcol As Integer = 1
-            Dim x_col As Integer = 0
+            Dim XNO As Integer = 0
             Dim t_col As Integer = 0
             Dim k As Integer = 0
             Dim i As Integer = 0
@@ -505,7 +505,7 @@ Partial Public Class P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2
                         ' On even-numbered blocks a trailing space is added to column 0, so equal
                         ' values on adjacent blocks no longer match. Column 0 uses Always merge,
                         ' so without this they would merge across the page break.
-                        If x_col Mod 2 = 0 Then
+                        If XNO Mod 2 = 0 Then
 
                             xSpace = " "
                             For rowscnt As Integer = c_row To j
@@ -545,7 +545,7 @@ Partial Public Class P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2
                         End If
 
                         c_row = j + 1
-                        x_col = x_col + 1
+                        XNO = XNO + 1
                     End If
 
                     If InStr(xSUB_GUBUN, "PRC") > 0 Then
@@ -797,7 +797,7 @@ Partial Public Class P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2
             ' already points past the last written row.
             If j > pROW Then
                 Dim xSpace As String = ""
-                If x_col Mod 2 = 0 Then
+                If XNO Mod 2 = 0 Then
 
                     xSpace = " "
                     For rowscnt As Integer = c_row To j - 1

@@ -73,7 +73,7 @@ Public Class P_RPT_PROFIT_LOSS_M
     Private Sub FORM_INIT()
         Dim CHK(4) As Boolean
         Dim FNC(4) As Boolean
-        Dim SO_Region As String
+        Dim xFileName As String
 
         CHK(0) = True   'SELECTION FORM
         CHK(1) = True   'INSERT FORM
@@ -90,15 +90,15 @@ Public Class P_RPT_PROFIT_LOSS_M
         XPROCEDURE = "[USP_RPT_PROFIT_LOSS_MANAGEMENT]"
         xREPORT_NAME = "F_RPT_PROFIT_LOSS_AREA_BUY"
 
-        SO_Region = ""
+        xFileName = ""
         If System.IO.Directory.Exists(Application.StartupPath & "\REPORT_XML\") = True Then
-            SO_Region = Application.StartupPath & "\REPORT_XML\" & xREPORT_NAME
-            If SO_Region = "" Then
+            xFileName = Application.StartupPath & "\REPORT_XML\" & xREPORT_NAME
+            If xFileName = "" Then
                 MsgBox("레포트가 없습니다.  확인 바랍니다.")
                 Exit Sub
             End If
-            SO_Region = SO_Region & ".xml"
-            Call OpenSpreadFile(SO_Region)
+            xFileName = xFileName & ".xml"
+            Call OpenSpreadFile(xFileName)
 
             ' The first call clears only the values of the template row and keeps its formatting.
             ' The second clears both values and formatting from every row below it.
@@ -1454,16 +1454,16 @@ Public Class P_RPT_PROFIT_LOSS_M
     Private Sub XML_SET(Optional ByVal NonXML As String = "")
         ' A non-empty NonXML keeps the loaded sheet and only refreshes the image and font. An
         ' empty one reopens the template and clears it below the template row.
-        Dim SO_Region As String = ""
+        Dim xFileName As String = ""
         If NonXML = "" Then
             If System.IO.Directory.Exists(Application.StartupPath & "\REPORT_XML\") = True Then
-                SO_Region = Application.StartupPath & "\REPORT_XML\" & xREPORT_NAME
-                If SO_Region = "" Then
+                xFileName = Application.StartupPath & "\REPORT_XML\" & xREPORT_NAME
+                If xFileName = "" Then
                     MsgBox("레포트가 없습니다.  확인 바랍니다.")
                     Exit Sub
                 End If
-                SO_Region = SO_Region & ".xml"
-                Call OpenSpreadFile(SO_Region)
+                xFileName = xFileName & ".xml"
+                Call OpenSpreadFile(xFileName)
 
 
                 vS1.ActiveSheet.ClearRange(pROW, 0, 1, vS1.ActiveSheet.ColumnCount, True)

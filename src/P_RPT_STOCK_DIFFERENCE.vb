@@ -660,13 +660,13 @@ Public Class P_RPT_STOCK_DIFFERENCE
             ' prints.
             If Not SEARCH_REPORT(True, " WHERE REPORT_NAME = '" & xREPORT_NAME & "' ") Then Exit Sub
 
-            Dim SmartPrintRuInfes As New FarPoint.Win.Spread.SmartPrintRulesCollection()
+            Dim smartPrintRules As New FarPoint.Win.Spread.SmartPrintRulesCollection()
             Dim scaleRule As New FarPoint.Win.Spread.ScaleRule(FarPoint.Win.Spread.ResetOption.None, 1.0F, 0.1F, 0.01F)
-            SmartPrintRuInfes.Add(scaleRule)
-            SmartPrintRuInfes.Add(New FarPoint.Win.Spread.BestFitColumnRule(FarPoint.Win.Spread.ResetOption.None))
-            SmartPrintRuInfes.Add(New FarPoint.Win.Spread.LandscapeRule(FarPoint.Win.Spread.ResetOption.None))
+            smartPrintRules.Add(scaleRule)
+            smartPrintRules.Add(New FarPoint.Win.Spread.BestFitColumnRule(FarPoint.Win.Spread.ResetOption.None))
+            smartPrintRules.Add(New FarPoint.Win.Spread.LandscapeRule(FarPoint.Win.Spread.ResetOption.None))
 
-            pi.SmartPrintRules = SmartPrintRuInfes
+            pi.SmartPrintRules = smartPrintRules
             With pi
                 .ZoomFactor = 1.0F
                 .FirstPageNumber = 1
