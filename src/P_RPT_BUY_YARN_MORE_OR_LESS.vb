@@ -225,13 +225,13 @@ Public Class P_RPT_BUY_YARN_MORE_OR_LESS
 
         If sender.Equals(objPOTCD.btnTitle) = True Then
             '***** 부서 *****************************
-            M_L_CODE.OBJ_KCODE_GARRORIX(objPOTCD, System.Windows.Forms.Keys.F1, "101", "", "RPT2", objAREA.Code, "")
+            M_L_CODE.OBJ_KCODE_GARRORIX(objPOTCD, System.Windows.Forms.Keys.F1, M_L_VAR.cPOTCD, "", "RPT2", objAREA.Code, "")
 
         End If
 
         If sender.Equals(objTEAM.btnTitle) = True Then
             '***** 팀 *****************************
-            M_L_CODE.OBJ_KCODE_GARRORIX(objTEAM, System.Windows.Forms.Keys.F1, "103", "", "RPT2", "", "")
+            M_L_CODE.OBJ_KCODE_GARRORIX(objTEAM, System.Windows.Forms.Keys.F1, M_L_VAR.cTEAM, "", "RPT2", "", "")
 
 
         End If
@@ -246,7 +246,7 @@ Public Class P_RPT_BUY_YARN_MORE_OR_LESS
 
         If sender.Equals(objAREA.btnTitle) = True Then
             '***** 영업구분 *****************************
-            M_L_CODE.OBJ_KCODE_GARRORIX(objAREA, System.Windows.Forms.Keys.F1, "018", "", "RPT2", "", "")
+            M_L_CODE.OBJ_KCODE_GARRORIX(objAREA, System.Windows.Forms.Keys.F1, M_L_VAR.cAREA, "", "RPT2", "", "")
 
         End If
 
@@ -266,13 +266,13 @@ Public Class P_RPT_BUY_YARN_MORE_OR_LESS
 
         If sender.Equals(objPOTCD.btnTitle) = True Then
             '***** 부서 *****************************
-            M_L_CODE.OBJ_KCODE_GARRORIX(objPOTCD, System.Windows.Forms.Keys.F1, "101", "", "RPT2", objAREA.Code, "")
+            M_L_CODE.OBJ_KCODE_GARRORIX(objPOTCD, System.Windows.Forms.Keys.F1, M_L_VAR.cPOTCD, "", "RPT2", objAREA.Code, "")
 
         End If
 
         If sender.Equals(objTEAM.btnTitle) = True Then
             '***** 팀 *****************************
-            M_L_CODE.OBJ_KCODE_GARRORIX(objTEAM, System.Windows.Forms.Keys.F1, "103", "", "RPT2", "", "")
+            M_L_CODE.OBJ_KCODE_GARRORIX(objTEAM, System.Windows.Forms.Keys.F1, M_L_VAR.cTEAM, "", "RPT2", "", "")
 
         End If
 
@@ -286,7 +286,7 @@ Public Class P_RPT_BUY_YARN_MORE_OR_LESS
 
         If sender.Equals(objAREA.btnTitle) = True Then
             '***** 영업구분 *****************************
-            M_L_CODE.OBJ_KCODE_GARRORIX(objAREA, System.Windows.Forms.Keys.F1, "018", "", "RPT2", "", "")
+            M_L_CODE.OBJ_KCODE_GARRORIX(objAREA, System.Windows.Forms.Keys.F1, M_L_VAR.cAREA, "", "RPT2", "", "")
 
         End If
 

@@ -9,7 +9,7 @@ Partial Public Class P_RPT_REALSTOCK_NEW
         Dim PSEL1 As String = ""
         Dim S_UIJANG As String = ""
         '//2021-10-04 조건 텍스트 박스 [의장] 으로 대체
-        If T_BASIC.SEARCH_BASIC(M_L_VAR.Pub.SAJ, "992", "001") Then
+        If T_BASIC.SEARCH_BASIC(M_L_VAR.Pub.SAJ, M_L_VAR.cCOMPANY, "001") Then
             S_UIJANG = T_BASIC.D_BASIC.KNAME
         End If
         '의장 불러오기
