@@ -1210,7 +1210,7 @@ Public Class P_RPT_PROFIT_LOSS_M
                     ACT2 = "수출용1.수출용2.임가공"
                     ACT3 = "영업생산.관리"
                 ElseIf vS1.ActiveSheetIndex = 1 Then
-                    ACT2 = "수출용1.수출용2"
+                    ACT2 = cJSEL3
                     ACT3 = "영업.관리"
                 ElseIf vS1.ActiveSheetIndex = 2 Then
                     ACT2 = "롱탄 ㈜ 정우섬유"
@@ -1221,7 +1221,7 @@ Public Class P_RPT_PROFIT_LOSS_M
                     ACT2 = "수출용1.수출용2.임가공"
                     ACT3 = "영업생산"
                 ElseIf vS1.ActiveSheetIndex = 1 Then
-                    ACT2 = "수출용1.수출용2"
+                    ACT2 = cJSEL3
                     ACT3 = "영업"
                 ElseIf vS1.ActiveSheetIndex = 2 Then
                     ACT2 = "롱탄 ㈜ 정우섬유"
@@ -1232,7 +1232,7 @@ Public Class P_RPT_PROFIT_LOSS_M
                     ACT2 = "수출용1.수출용2.임가공"
                     ACT3 = "관리"
                 ElseIf vS1.ActiveSheetIndex = 1 Then
-                    ACT2 = "수출용1.수출용2"
+                    ACT2 = cJSEL3
                     ACT3 = "관리"
                 ElseIf vS1.ActiveSheetIndex = 2 Then
                     ACT2 = "롱탄 ㈜ 정우섬유"

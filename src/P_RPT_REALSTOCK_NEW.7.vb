@@ -47,7 +47,7 @@ Partial Public Class P_RPT_REALSTOCK_NEW
         ' The fixed account cPEACESAN is shown as cADMIN instead of the user's name.
         Call M_SPREAD.setData(vS1, 0, 3, M_G_FILE.WORDCONV_LAN("작성자") & " : " & IIf(M_L_VAR.Pub.SAN = M_L_VAR.cPEACESAN, M_L_VAR.cADMIN, M_L_VAR.Pub.NAM), "", False)
         Call M_SPREAD.setData(vS1, 0, 4, M_G_FILE.WORDCONV_LAN("기준①") & " : " & M_L_VAR.cSALES1, "", False)
-        Call M_SPREAD.setData(vS1, 0, 5, M_G_FILE.WORDCONV_LAN("기준②") & " : " & "해외", "", False)
+        Call M_SPREAD.setData(vS1, 0, 5, M_G_FILE.WORDCONV_LAN("기준②") & " : " & M_L_VAR.cNATION2, "", False)
         ' "전체" on objSJGU is shown as cJSEL3 rather than the combo text.
         Call M_SPREAD.setData(vS1, 0, 6, M_G_FILE.WORDCONV_LAN("기준③") & " : " & IIf(SJGU <> "전체", objSJGU.Text, M_L_VAR.cJSEL3), "", False)
         Call M_SPREAD.setData(vS1, 0, 7, M_G_FILE.WORDCONV_LAN("기준④") & " : " & M_L_VAR.cOSEL3, "", False)

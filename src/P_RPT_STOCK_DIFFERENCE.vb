@@ -546,7 +546,7 @@ Public Class P_RPT_STOCK_DIFFERENCE
         setData(vS1, 0, 2, WORDCONV_LAN("작성일") & " : " & WORDCONV_LAN(SQLServer_Now_Word()))
         setData(vS1, 0, 3, WORDCONV_LAN("작성자") & " : " & IIf(Pub.SAN = cPEACESAN, cADMIN, Pub.NAM))
         setData(vS1, 0, 4, WORDCONV_LAN("기준①") & " : " & cSALES1)
-        setData(vS1, 0, 5, WORDCONV_LAN("기준②") & " : " & "해외")
+        setData(vS1, 0, 5, WORDCONV_LAN("기준②") & " : " & cNATION2)
         setData(vS1, 0, 6, WORDCONV_LAN("기준③") & " : " & cJSEL4)
         setData(vS1, 0, 7, WORDCONV_LAN("기준④") & " : " & cOSEL3)
         setData(vS1, 0, 8, WORDCONV_LAN("구분①") & " : " & WORDCONV_LAN(XTITLE22))
