@@ -772,17 +772,17 @@ Public Class P_RPT_BUY_YARN_MORE_OR_LESS
         ' text becomes "샘플.본작업".
         If objPSEL(1) = True Then
             If XSAMSAI = "" Then
-                XSAMSAI = XSAMSAI & "샘플"
+                XSAMSAI = XSAMSAI & M_L_VAR.cPSEL_DTAIL2
             Else
-                XSAMSAI = XSAMSAI & ".샘플"
+                XSAMSAI = XSAMSAI & "." & M_L_VAR.cPSEL_DTAIL2
             End If
         End If
 
         If objPSEL(0) = True Or objPSEL(2) = True Then
             If XSAMSAI = "" Then
-                XSAMSAI = XSAMSAI & "본작업"
+                XSAMSAI = XSAMSAI & M_L_VAR.cPSEL_DTAIL1
             Else
-                XSAMSAI = XSAMSAI & ".본작업"
+                XSAMSAI = XSAMSAI & "." & M_L_VAR.cPSEL_DTAIL1
             End If
         End If
 
@@ -843,18 +843,18 @@ Public Class P_RPT_BUY_YARN_MORE_OR_LESS
         '***** 본작업 정 *****************
         If objPSEL(0) = True Then
             If ZWORDER = "" Then
-                ZWORDER = ZWORDER & "정작지"
+                ZWORDER = ZWORDER & M_L_VAR.cPsel1
             Else
-                ZWORDER = ZWORDER & ".정작지"
+                ZWORDER = ZWORDER & "." & M_L_VAR.cPsel1
             End If
         End If
 
         '***** 본작업 가 *****************
         If objPSEL(2) = True Then
             If ZWORDER = "" Then
-                ZWORDER = ZWORDER & "가작지"
+                ZWORDER = ZWORDER & M_L_VAR.cPsel2
             Else
-                ZWORDER = ZWORDER & ".가작지"
+                ZWORDER = ZWORDER & "." & M_L_VAR.cPsel2
             End If
         End If
 

@@ -85,12 +85,12 @@ Partial Public Class P_RPT_NEW_STOCK2_MODIFY
             If xTITLE = "" Then xTITLE = STNO
 
             If objBSEL.Item(1) = True Then
-                xSEL_BSEL_NAME = xSEL_BSEL_NAME & WORDCONV_LAN("샘플")
+                xSEL_BSEL_NAME = xSEL_BSEL_NAME & WORDCONV_LAN(cPSEL_DTAIL2)
                 xCNT = xCNT + 1
             End If
 
             If objBSEL.Item(0) = True Then
-                xSEL_BSEL_NAME = xSEL_BSEL_NAME & "." & WORDCONV_LAN("본작업")
+                xSEL_BSEL_NAME = xSEL_BSEL_NAME & "." & WORDCONV_LAN(cPSEL_DTAIL1)
                 xCNT = xCNT + 1
             End If
 
@@ -131,17 +131,17 @@ Partial Public Class P_RPT_NEW_STOCK2_MODIFY
             ' When both are checked the text is "샘플.본작업", with sample always first.
             If objBSEL.Item(1) = True Then
                 If xSEL_TOT3 = "" Then
-                    xSEL_TOT3 = xSEL_TOT3 & "샘플"
+                    xSEL_TOT3 = xSEL_TOT3 & cPSEL_DTAIL2
                 Else
-                    xSEL_TOT3 = xSEL_TOT3 & ".샘플"
+                    xSEL_TOT3 = xSEL_TOT3 & "." & cPSEL_DTAIL2
                 End If
             End If
             '--------------------------------------------------------------------------------------------
             If objBSEL.Item(0) = True Then
                 If xSEL_TOT3 = "" Then
-                    xSEL_TOT3 = xSEL_TOT3 & "본작업"
+                    xSEL_TOT3 = xSEL_TOT3 & cPSEL_DTAIL1
                 Else
-                    xSEL_TOT3 = xSEL_TOT3 & ".본작업"
+                    xSEL_TOT3 = xSEL_TOT3 & "." & cPSEL_DTAIL1
                 End If
             End If
 
@@ -227,12 +227,12 @@ Partial Public Class P_RPT_NEW_STOCK2_MODIFY
         End If
 
         If objBSEL.Item(1) = True Then
-            xSEL_BSEL_NAME = xSEL_BSEL_NAME & WORDCONV_LAN("샘플")
+            xSEL_BSEL_NAME = xSEL_BSEL_NAME & WORDCONV_LAN(cPSEL_DTAIL2)
             xCNT = xCNT + 1
         End If
 
         If objBSEL.Item(0) = True Then
-            xSEL_BSEL_NAME = xSEL_BSEL_NAME & "." & WORDCONV_LAN("정작지")
+            xSEL_BSEL_NAME = xSEL_BSEL_NAME & "." & WORDCONV_LAN(cPsel1)
             xCNT = xCNT + 1
         End If
 

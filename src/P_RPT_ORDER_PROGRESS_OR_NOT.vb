@@ -624,17 +624,17 @@ Public Class P_RPT_ORDER_PROGRESS_OR_NOT
         ' is "샘플.본작업", with the sample part always first.
         If OBJPSEL(1) = True Then
             If xTEMP = "" Then
-                xTEMP += "샘플"
+                xTEMP += cPSEL_DTAIL2
             Else
-                xTEMP += ".샘플"
+                xTEMP += "." & cPSEL_DTAIL2
             End If
         End If
 
         If OBJPSEL(0) = True Then
             If xTEMP = "" Then
-                xTEMP += "본작업"
+                xTEMP += cPSEL_DTAIL1
             Else
-                xTEMP += ".본작업"
+                xTEMP += "." & cPSEL_DTAIL1
             End If
         End If
 

@@ -700,19 +700,19 @@ Public Class P_RPT_ORDER_PROGRESS_PLAN
 
         If OBJPSEL(1) = True Then
             If STR = "" Then
-                STR = STR & "샘플"
+                STR = STR & cPSEL_DTAIL2
 
             Else
-                STR = STR & ".샘플"
+                STR = STR & "." & cPSEL_DTAIL2
             End If
         End If
 
         If OBJPSEL(0) = True Then
             If STR = "" Then
-                STR = STR & "본작업"
+                STR = STR & cPSEL_DTAIL1
 
             Else
-                STR = STR & ".본작업"
+                STR = STR & "." & cPSEL_DTAIL1
             End If
         End If
 

@@ -56,9 +56,9 @@ Partial Public Class P_RPT_PROFIT_LOSS
         If OBJPSEL_CHK(0) = True And OBJPSEL_CHK(1) = True Then
             xGubunGroup = "샘플.본작업"
         ElseIf OBJPSEL_CHK(0) = True Then
-            xGubunGroup = "본작업"
+            xGubunGroup = M_L_VAR.cPSEL_DTAIL1
         ElseIf OBJPSEL_CHK(1) = True Then
-            xGubunGroup = "샘플"
+            xGubunGroup = M_L_VAR.cPSEL_DTAIL2
         End If
 
         ' setData takes column then row, so this writes column 5, row 10. The With block below

@@ -55,9 +55,9 @@ Partial Public Class P_RPT_REALSTOCK_NEW
         If Me.objBSEL(0) = True And Me.objBSEL(1) = True Then
             SBUN = "샘플.본작업"
         ElseIf Me.objBSEL(0) = True Then
-            SBUN = "본작업"
+            SBUN = M_L_VAR.cPSEL_DTAIL1
         ElseIf Me.objBSEL(1) = True Then
-            SBUN = "샘플"
+            SBUN = M_L_VAR.cPSEL_DTAIL2
         End If
 
         Call LEFT_HEADER_SET() '비고사항 출력

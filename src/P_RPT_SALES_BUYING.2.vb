@@ -168,7 +168,7 @@ Partial Class P_RPT_SALES_BUYING
 
         Call grpCondHide(vS1)
 
-        objPSEL.Data = WORDCONV_LAN("본작업") & ";" & WORDCONV_LAN("샘플")
+        objPSEL.Data = WORDCONV_LAN(cPSEL_DTAIL1) & ";" & WORDCONV_LAN(cPSEL_DTAIL2)
         objPSEL(0) = True
 
     End Sub

@@ -52,17 +52,17 @@ Partial Public Class P_RPT_SALES_BUYING
         ' Sample is added before main work, so with both boxes ticked the title begins "샘플.본작업".
         If objPSEL(1) = True Then
             If ee = "" Then
-                ee = ee & "샘플"
+                ee = ee & M_L_VAR.cPSEL_DTAIL2
             Else
-                ee = ee & "." & "샘플"
+                ee = ee & "." & M_L_VAR.cPSEL_DTAIL2
             End If
         End If
         If objPSEL(0) = True Then
             If ee = "" Then
-                ee = ee & "본작업"
+                ee = ee & M_L_VAR.cPSEL_DTAIL1
 
             Else
-                ee = ee & "." & "본작업"
+                ee = ee & "." & M_L_VAR.cPSEL_DTAIL1
             End If
         End If
         If objGUBUN4.SelectIndex = 1 Then

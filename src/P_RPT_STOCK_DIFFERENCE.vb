@@ -78,7 +78,7 @@ Public Class P_RPT_STOCK_DIFFERENCE
 
         ' Narrows the work-type list to two items. Item(0) and Item(1) feed ORGLV and ORGLV2 in
         ' the query and the title text.
-        objBSEL.Data = WORDCONV_LAN("본작업") & ";" & WORDCONV_LAN("샘플")
+        objBSEL.Data = WORDCONV_LAN(cPSEL_DTAIL1) & ";" & WORDCONV_LAN(cPSEL_DTAIL2)
         If Pub.NAT = 3 Then objBSEL.clbText.ColumnWidth = 85
         objBSEL.Item(0) = True
 
@@ -409,11 +409,11 @@ Public Class P_RPT_STOCK_DIFFERENCE
         If xTITLE = "" Then xTITLE = STNO
 
         If objBSEL.Item(1) = True Then
-            XTITLE1 = XTITLE1 & WORDCONV_LAN("샘플") : j = j + 1
+            XTITLE1 = XTITLE1 & WORDCONV_LAN(cPSEL_DTAIL2) : j = j + 1
         End If
 
         If objBSEL.Item(0) = True Then
-            XTITLE1 = XTITLE1 & "." & WORDCONV_LAN("본작업") : j = j + 1
+            XTITLE1 = XTITLE1 & "." & WORDCONV_LAN(cPSEL_DTAIL1) : j = j + 1
         End If
 
         If j = 1 Then
@@ -423,17 +423,17 @@ Public Class P_RPT_STOCK_DIFFERENCE
         ' TMP_TITLE is untranslated and dotted only between parts, so both boxes give "샘플.본작업".
         If objBSEL.Item(1) = True Then
             If TMP_TITLE = "" Then
-                TMP_TITLE = TMP_TITLE & "샘플"
+                TMP_TITLE = TMP_TITLE & cPSEL_DTAIL2
             Else
-                TMP_TITLE = TMP_TITLE & ".샘플"
+                TMP_TITLE = TMP_TITLE & "." & cPSEL_DTAIL2
             End If
         End If
 
         If objBSEL.Item(0) = True Then
             If TMP_TITLE = "" Then
-                TMP_TITLE = TMP_TITLE & "본작업"
+                TMP_TITLE = TMP_TITLE & cPSEL_DTAIL1
             Else
-                TMP_TITLE = TMP_TITLE & ".본작업"
+                TMP_TITLE = TMP_TITLE & "." & cPSEL_DTAIL1
             End If
         End If
 
@@ -476,11 +476,11 @@ Public Class P_RPT_STOCK_DIFFERENCE
         '========================================================================================================
 
         If objBSEL.Item(1) = True Then
-            XTITLE = XTITLE & WORDCONV_LAN("샘플") : j = j + 1
+            XTITLE = XTITLE & WORDCONV_LAN(cPSEL_DTAIL2) : j = j + 1
         End If
 
         If objBSEL.Item(0) = True Then
-            XTITLE = XTITLE & "." & WORDCONV_LAN("정작지") : j = j + 1
+            XTITLE = XTITLE & "." & WORDCONV_LAN(cPsel1) : j = j + 1
         End If
 
         ' With one box checked the dot is removed: only Item(0) gives "정작지" rather than ".정작지",
