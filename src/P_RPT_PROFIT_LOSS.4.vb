@@ -82,7 +82,7 @@ Partial Public Class P_RPT_PROFIT_LOSS : Inherits B_PFP1
 
             '' (FLAG, YEAR, PROFIT_TYPE, PART_GUBUN, ATA_REMOVE_CODE, CA_ADMIN_GUBUN, Job_Type) 
             M_L_VAR.DS01 = M_G_DB.PrcDS(XPROCEDURE, M_L_VAR.cn,
-                New Object() {objChk.SelectIndex, Mid$(CType(objYEAR.cboText, ComboBox).Text, 1, 4), Mid$(CType(objYEAR.cboText, ComboBox).Text, 6, 2), AC_REMOVE_CODE, objPOTCD.Code, "1", objJSEL.SelectedValue})
+                New Object() {objChk.SelectIndex, Mid$(objYEAR.cboText.Text, 1, 4), Mid$(objYEAR.cboText.Text, 6, 2), AC_REMOVE_CODE, objPOTCD.Code, "1", objJSEL.SelectedValue})
 
             ' On an empty result the layout is resumed and the progress panel hidden before the
             ' message box, because the early return skips the cleanup at the end.

@@ -26,19 +26,19 @@ Partial Public Class P_RPT_PROFIT_LOSS
             Case 1
                 ' The combo text is expected as yyyy-MM, so characters 6-7 are the two-digit
                 ' month. The same slice drives the quarter and half-year branches below.
-                xGubun = CStr(Mid(objYEAR.cboText.Text, 6, 2)) & "월"
+                xGubun = Mid(objYEAR.cboText.Text, 6, 2) & "월"
             Case 2
-                If CStr(Mid(objYEAR.cboText.Text, 6, 2)) = "01" Or CStr(Mid(objYEAR.cboText.Text, 6, 2)) = "02" Or CStr(Mid(objYEAR.cboText.Text, 6, 2)) = "03" Then
+                If Mid(objYEAR.cboText.Text, 6, 2) = "01" Or Mid(objYEAR.cboText.Text, 6, 2) = "02" Or Mid(objYEAR.cboText.Text, 6, 2) = "03" Then
                     xGubun = "1분기"
-                ElseIf CStr(Mid(objYEAR.cboText.Text, 6, 2)) = "04" Or CStr(Mid(objYEAR.cboText.Text, 6, 2)) = "05" Or CStr(Mid(objYEAR.cboText.Text, 6, 2)) = "06" Then
+                ElseIf Mid(objYEAR.cboText.Text, 6, 2) = "04" Or Mid(objYEAR.cboText.Text, 6, 2) = "05" Or Mid(objYEAR.cboText.Text, 6, 2) = "06" Then
                     xGubun = "2분기"
-                ElseIf CStr(Mid(objYEAR.cboText.Text, 6, 2)) = "07" Or CStr(Mid(objYEAR.cboText.Text, 6, 2)) = "08" Or CStr(Mid(objYEAR.cboText.Text, 6, 2)) = "09" Then
+                ElseIf Mid(objYEAR.cboText.Text, 6, 2) = "07" Or Mid(objYEAR.cboText.Text, 6, 2) = "08" Or Mid(objYEAR.cboText.Text, 6, 2) = "09" Then
                     xGubun = "3분기"
-                ElseIf CStr(Mid(objYEAR.cboText.Text, 6, 2)) = "10" Or CStr(Mid(objYEAR.cboText.Text, 6, 2)) = "11" Or CStr(Mid(objYEAR.cboText.Text, 6, 2)) = "12" Then
+                ElseIf Mid(objYEAR.cboText.Text, 6, 2) = "10" Or Mid(objYEAR.cboText.Text, 6, 2) = "11" Or Mid(objYEAR.cboText.Text, 6, 2) = "12" Then
                     xGubun = "4분기"
                 End If
             Case 3
-                If CStr(Mid(objYEAR.cboText.Text, 6, 2)) = "01" Or CStr(Mid(objYEAR.cboText.Text, 6, 2)) = "02" Or CStr(Mid(objYEAR.cboText.Text, 6, 2)) = "03" Or CStr(Mid(objYEAR.cboText.Text, 6, 2)) = "04" Or CStr(Mid(objYEAR.cboText.Text, 6, 2)) = "05" Or CStr(Mid(objYEAR.cboText.Text, 6, 2)) = "06" Then
+                If Mid(objYEAR.cboText.Text, 6, 2) = "01" Or Mid(objYEAR.cboText.Text, 6, 2) = "02" Or Mid(objYEAR.cboText.Text, 6, 2) = "03" Or Mid(objYEAR.cboText.Text, 6, 2) = "04" Or Mid(objYEAR.cboText.Text, 6, 2) = "05" Or Mid(objYEAR.cboText.Text, 6, 2) = "06" Then
                     xGubun = "상반기"
                 Else
                     xGubun = "하반기"

@@ -1251,7 +1251,7 @@ Public Class P_RPT_PROFIT_LOSS_M
         With vS1.Sheets(vS1.ActiveSheetIndex).Cells(ROW, COL)
             .HorizontalAlignment = 2
             .VerticalAlignment = CellVerticalAlignment.Bottom
-            .Font = New System.Drawing.Font("굴림", REPORT_HEADER_FONT_SIZE(Len(getData(vS1, COL, ROW))), CType(FontStyle.Underline Or FontStyle.Bold, FontStyle))
+            .Font = New System.Drawing.Font("굴림", REPORT_HEADER_FONT_SIZE(Len(getData(vS1, COL, ROW))), FontStyle.Underline Or FontStyle.Bold)
             ' ShrinkToFit is set on the shared TextCellType object, not on a copy. Every cell that
             ' uses TextCellType picks up the change, not just the title cell.
             DirectCast(TextCellType, FarPoint.Win.Spread.CellType.EditBaseCellType).ShrinkToFit = True

@@ -82,7 +82,7 @@ Partial Public Class P_RPT_REALSTOCK_NEW
                     ' Exactly one checked item is required. Zero or several items show a message
                     ' and return "", the same result as an error or an unknown ButtonTitle, so
                     ' callers cannot tell these apart.
-                    If CInt(AC.clbText.CheckedItems.Count) >= 2 Or CInt(AC.clbText.CheckedItems.Count) <= 0 Then
+                    If AC.clbText.CheckedItems.Count >= 2 Or AC.clbText.CheckedItems.Count <= 0 Then
                         MsgBox("[작업구분]은 하나만 선택해주세요")
                         Return ""
                     ElseIf AC(0) = True Then
@@ -93,7 +93,7 @@ Partial Public Class P_RPT_REALSTOCK_NEW
                         CHK1 = "3"
                     End If
                 Case "공정구분"
-                    If CInt(AC.clbText.CheckedItems.Count) >= 2 Or CInt(AC.clbText.CheckedItems.Count) <= 0 Then
+                    If AC.clbText.CheckedItems.Count >= 2 Or AC.clbText.CheckedItems.Count <= 0 Then
                         MsgBox("[공정구분]은 하나만 선택해주세요")
                         Return ""
                     ElseIf AC(1) = True Then
@@ -108,7 +108,7 @@ Partial Public Class P_RPT_REALSTOCK_NEW
                         CHK1 = "005"
                     End If
                 Case "렉구분"
-                    If CInt(AC.clbText.CheckedItems.Count) >= 2 Or CInt(AC.clbText.CheckedItems.Count) <= 0 Then
+                    If AC.clbText.CheckedItems.Count >= 2 Or AC.clbText.CheckedItems.Count <= 0 Then
                         MsgBox("[렉구분]은 하나만 선택하십시오.")
                         Return ""
                     ElseIf objRACK_CHK(0) = True Then

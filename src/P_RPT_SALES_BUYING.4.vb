@@ -282,8 +282,8 @@ Partial Public Class P_RPT_SALES_BUYING
             .Font = New Font("굴림", M_L_CTRL.REPORT_HEADER_FONT_SIZE(Len(M_SPREAD.getData(vS1, mEndRow2, mExcelRow))), FontStyle.Bold Or FontStyle.Underline)
             ' Shrink-to-fit with wrapping turned off keeps a long title on one line inside the
             ' cell.
-            DirectCast(TextCellType1, FarPoint.Win.Spread.CellType.TextCellType).ShrinkToFit = True
-            DirectCast(TextCellType1, FarPoint.Win.Spread.CellType.TextCellType).WordWrap = False
+            TextCellType1.ShrinkToFit = True
+            TextCellType1.WordWrap = False
             vS1.Sheets(vS1.ActiveSheetIndex).Cells(mExcelRow, mEndRow2).CellType = TextCellType1
         End With
 
