@@ -2,27 +2,12 @@
 Imports Calvenex
 
 Public Class ProfitLossTests
-    Implements IDisposable
 
     Private Shared ReadOnly ThisMonth As String = Now.ToString("yyyy-MM")   ' still modifiable
     Private Const OldMonth As String = "2024-03"                             ' past the modifiable period
 
     Public Sub New()
         FreshDatabase()
-    End Sub
-
-    Private ReadOnly dialogs As New List(Of Form)
-
-    Public Sub Dispose() Implements IDisposable.Dispose
-        OnUi(Sub() dialogs.ForEach(Sub(f) f.Dispose()))     ' the program closes its dialogs without disposing them
-    End Sub
-
-    ''' <summary>WhenShown, keeping the dialog to dispose it at the end.</summary>
-    Private Sub Shown(Of T As Form)(action As Action(Of T))
-        WhenShown(Of T)(Sub(f)
-                            dialogs.Add(f)
-                            action(f)
-                        End Sub)
     End Sub
 
     Private Shared Sub SeedProfitLoss(month As String, psel As String, sales As Double, buy As Double, stock As Double, indirect As Double, support As Double)
@@ -83,7 +68,7 @@ Public Class ProfitLossTests
             Dim p = OpenWindow(main)
             Search(p, ThisMonth, "")
             Messages.Clear()
-            Shown(Of I_PROFIT_LOSS)(Sub(f)
+            WhenShown(Of I_PROFIT_LOSS)(Sub(f)
                                             f.objYEAR.cboText.Text = ThisMonth
                                             f.OBJPSEL.SelectedValue = "1"
                                             f.vS1.ActiveSheet.Cells(0, 0).Value = 1000      ' SALES_AMT
@@ -94,7 +79,7 @@ Public Class ProfitLossTests
             OnUi(Sub() p.tsbMain1.PerformButtonClick())                 ' 입력
             Assert.Equal(700.0, CDbl(Cell(p, 1, 15)))
 
-            Shown(Of I_PROFIT_LOSS)(Sub(f)
+            WhenShown(Of I_PROFIT_LOSS)(Sub(f)
                                             Assert.Equal(1000.0, CDbl(f.vS1.ActiveSheet.Cells(0, 0).Value))
                                             f.vS1.ActiveSheet.Cells(0, 0).Value = 2000
                                             f.btnBR1.PerformClick()
@@ -107,7 +92,7 @@ Public Class ProfitLossTests
             Assert.Equal(1700.0, CDbl(Cell(p, 1, 15)))
             Assert.Equal("2000", Sql("SELECT SALES_AMT FROM T_PROFIT_LOSS").Rows(0)(0).ToString())
 
-            Shown(Of I_PROFIT_LOSS)(Sub(f)
+            WhenShown(Of I_PROFIT_LOSS)(Sub(f)
                                             f.btnBL1.PerformClick()
                                             If f.Visible Then f.Close()
                                         End Sub)
@@ -131,7 +116,7 @@ Public Class ProfitLossTests
             Dim p = OpenWindow(main)
             Search(p, OldMonth, "")
             Dim seen As String = Nothing
-            Shown(Of I_PROFIT_LOSS)(Sub(f)
+            WhenShown(Of I_PROFIT_LOSS)(Sub(f)
                                         seen = f.objYEAR.cboText.Text & " " & CStr(f.OBJPSEL.SelectedValue) & " " & CStr(f.vS1.ActiveSheet.Cells(0, 0).Value) & " " & f.btnBR1.Visible
                                         f.btnBR2.PerformClick()
                                     End Sub)
@@ -156,7 +141,7 @@ Public Class ProfitLossTests
             Dim p = OpenWindow(main)
             Search(p, OldMonth, "1")
             Dim opened As Integer = 0
-            Shown(Of I_PROFIT_LOSS)(Sub(f)
+            WhenShown(Of I_PROFIT_LOSS)(Sub(f)
                                             opened += 1
                                             f.Close()
                                         End Sub)
@@ -187,7 +172,7 @@ Public Class ProfitLossTests
                      p.objYEAR.cboText.Text = ThisMonth
                      p.vS1.ActiveSheetIndex = 2
                  End Sub)
-            Shown(Of I_PROFIT_LOSS_NON_BUSINESS)(Sub(f)
+            WhenShown(Of I_PROFIT_LOSS_NON_BUSINESS)(Sub(f)
                                                          f.vS1.ActiveSheet.Cells(0, 1).Value = 400     ' SALES_ACCOUNT_AMT
                                                          f.vS1.ActiveSheet.Cells(0, 2).Value = 100     ' SALES_DEFERRAL_AMT
                                                          f.btnBR1.PerformClick()
@@ -215,7 +200,7 @@ Public Class ProfitLossTests
             Assert.Equal(800.0, CDbl(Cell(p, 1, 7)))        ' SALES_OUTPUT_AMT
             Assert.Equal(200.0, CDbl(Cell(p, 1, 9)))        ' SALES_DEFERRAL_AMT
             Dim output As Object = Nothing
-            Shown(Of I_SALES)(Sub(f)
+            WhenShown(Of I_SALES)(Sub(f)
                                       output = f.vs1.ActiveSheet.Cells(0, 7).Value
                                       f.vs1.ActiveSheet.Cells(0, 13).Value = 50      ' SALES_NOMAL_MI_AMT
                                       f.btnBR1.PerformClick()
@@ -251,7 +236,7 @@ Public Class ProfitLossTests
             OnUi(Sub() p.objYEAR.cboText.Text = ThisMonth)
             Dim key = ThisMonth.Replace("-", "")
 
-            Shown(Of I_BANK_ACCOUNT_BALANCE)(Sub(f)
+            WhenShown(Of I_BANK_ACCOUNT_BALANCE)(Sub(f)
                                                      f.vS1.ActiveSheet.Cells(0, 0).Value = 100      ' MACHINE_EXTENSION
                                                      f.vS1.ActiveSheet.Cells(0, 11).Value = 50      ' CASH_AMT
                                                      f.btnBR1.PerformClick()
@@ -261,7 +246,7 @@ Public Class ProfitLossTests
             Dim bank = Sql("SELECT MACHINE_EXTENSION, CASH_AMT FROM T_BANK_ACCOUNT_BALANCE WHERE JDATE = @p0", key)
             Assert.Equal({100.0, 50.0}, {CDbl(bank.Rows(0)(0)), CDbl(bank.Rows(0)(1))})
 
-            Shown(Of I_DEPRECIATION)(Sub(f)
+            WhenShown(Of I_DEPRECIATION)(Sub(f)
                                              f.vS1.ActiveSheet.Cells(0, 0).Value = 70
                                              f.vS1.ActiveSheet.Cells(0, 1).Value = 30
                                              f.btnBR1.PerformClick()
@@ -272,7 +257,7 @@ Public Class ProfitLossTests
             Assert.Equal({70.0, 30.0}, {CDbl(dep.Rows(0)(0)), CDbl(dep.Rows(0)(1))})
 
             Dim listed As Integer
-            Shown(Of I_CLAIM)(Sub(f)
+            WhenShown(Of I_CLAIM)(Sub(f)
                                       listed = f.vS1.ActiveSheet.RowCount
                                       f.vS1.ActiveSheet.Cells(1, 1).Value = 25       ' 염색부
                                       f.btnBR1.PerformClick()
@@ -293,7 +278,7 @@ Public Class ProfitLossTests
         Try
             Dim p = OpenWindow(main)
             OnUi(Sub() p.objYEAR.cboText.Text = ThisMonth)
-            Shown(Of I_DEPRECIATION)(Sub(f)
+            WhenShown(Of I_DEPRECIATION)(Sub(f)
                                              f.vS1.ActiveSheet.Cells(0, 0).Value = 70
                                              f.vS1.ActiveSheet.Cells(0, 1).Value = 30
                                              f.btnBR1.PerformClick()
@@ -316,7 +301,7 @@ Public Class ProfitLossTests
             Dim p = OpenWindow(main)
             OnUi(Sub() p.objYEAR.cboText.Text = ThisMonth)
             Dim key = ThisMonth.Replace("-", "")
-            Shown(Of I_PROFIT_LOSS_PROD)(Sub(f)
+            WhenShown(Of I_PROFIT_LOSS_PROD)(Sub(f)
                                                  f.vs1.ActiveSheet.Cells(0, 1).Value = 1234     ' BOILER_AMT
                                                  f.btnBR1.PerformClick()
                                                  f.Close()
@@ -325,7 +310,7 @@ Public Class ProfitLossTests
             Assert.Equal(1234.0, CDbl(Sql("SELECT BOILER_AMT FROM T_PROFIT_LOSS_PROD WHERE JDATE = @p0", key).Rows(0)(0)))
 
             Dim loaded As Object = Nothing
-            Shown(Of I_PROFIT_LOSS_PROD)(Sub(f)
+            WhenShown(Of I_PROFIT_LOSS_PROD)(Sub(f)
                                                  loaded = f.vs1.ActiveSheet.Cells(0, 1).Value
                                                  f.btnBL1.PerformClick()
                                                  If f.Visible Then f.Close()
