@@ -26,21 +26,21 @@ Public Class I_BASIC
 
         wJOB = w
 
-        Select Case wJOB
-            Case _JOB.insert
-                ' On insert, KSEL itself must exist as a code in group "000", the group of
-                ' headers. In every other mode, KSEL and KCODE must name an existing record.
-                If Not T_BASIC.SEARCH_BASIC(Pub.SAJ, "000", Format(CInt(KSEL), "00#")) Then MsgBoxEx("[인수]가 잘못되었습니다.", , Nothing, Nothing, Nothing, "", "", "") : Me.Close()
-            Case Else
-                If Not T_BASIC.SEARCH_BASIC(Pub.SAJ, Format(CInt(KSEL), "00#"), Format(CInt(KCODE), IIf(Format(CInt(KSEL), "00#") = "301", "000#", "00#"))) Then MsgBoxEx("[인수]가 잘못되었습니다.", , Nothing, Nothing, Nothing, "", "", "") : Me.Close()
-        End Select
-
         ' CInt throws if KSEL or KCODE is not numeric.
         L_BASIC.KSEL = Format(CInt(KSEL), "00#")
         ' KSEL and KCODE are stored zero-padded. Group "301" uses at least four digits and every
         ' other group at least three. For example, KSEL "5" becomes "005" and KCODE "7" becomes
         ' "007", while in group "301" it becomes "0007". Lookups must use this same form to match.
         L_BASIC.KCODE = Format(CInt(KCODE), IIf(Format(CInt(KSEL), "00#") = "301", "000#", "00#"))
+
+        Select Case wJOB
+            Case _JOB.insert
+                ' On insert, KSEL itself must exist as a code in group "000", the group of
+                ' headers. In every other mode, KSEL and KCODE must name an existing record.
+                If Not T_BASIC.SEARCH_BASIC(Pub.SAJ, "000", L_BASIC.KSEL) Then MsgBoxEx("[인수]가 잘못되었습니다.", , Nothing, Nothing, Nothing, "", "", "") : Me.Close()
+            Case Else
+                If Not T_BASIC.SEARCH_BASIC(Pub.SAJ, L_BASIC.KSEL, L_BASIC.KCODE) Then MsgBoxEx("[인수]가 잘못되었습니다.", , Nothing, Nothing, Nothing, "", "", "") : Me.Close()
+        End Select
 
         Me.Pipe = Value
         Me.Pipe.Response = Me
