@@ -213,7 +213,7 @@ Public Class I_DEPRECIATION : Inherits B_ISUD0
                 ' Every row is written with the fixed code "40".
                 A_DEPRECIATION(Row).POTCD = "40"
 
-                ' A blank or non-numeric cell leaves the field unassigned instead of writing zero.
+                ' A blank or non-numeric cell leaves the field unassigned, so it is written as zero.
                 If IsNumeric(getData(vS1, ColVs1.POTCD_DEPRECIATION, Row)) Then
                     A_DEPRECIATION(Row).POTCD_DEPRECIATION = Trim(getData(vS1, ColVs1.POTCD_DEPRECIATION, Row))
                 End If
