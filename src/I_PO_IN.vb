@@ -359,6 +359,7 @@ Public Class I_PO_IN
             L_PO_IN.SEQ = T_PO_IN.KEY_COUNT_PO_IN_SEQ(L_PO_IN.IDATE)
             If L_PO_IN.SEQ Is Nothing Then Return False
             L_PO_IN.DEGREE = CStr(T_PO_IN.KEY_COUNT_PO_IN_DEGREE(L_PO_IN.SJCODE, L_PO_IN.STNO, L_PO_IN.GCODE_SALES, L_PO_IN.FCODE, L_PO_IN.IDATE))
+            If L_PO_IN.DEGREE = "0" Then Return False
             If T_PO_IN.INSERT_PO_IN(L_PO_IN) < 0 Then Return False
             If SAVE_LINES() = False Then Return False
             MsgBoxEx("등록되었습니다.", , Nothing, Nothing, Nothing, "", "", "")
