@@ -335,7 +335,7 @@ Public Class TextSelect
                     txtText.AutoCompleteCustomSource.AddRange(Auto)
                 End If
             Else
-                If IsNothing(conn) = False Then tmp_Ds = M_G_DB.SqlDS(SQL, conn) Else tmp_Ds = M_G_DB.SqlDS(SQL, M_L_VAR.cn)
+                tmp_Ds = M_G_DB.SqlDS(SQL, If(conn, M_L_VAR.cn))
 
                 If tmp_Ds.Tables(0).Rows.Count > 0 Then
                     txtText.AutoCompleteMode = AutoCompleteMode.SuggestAppend
