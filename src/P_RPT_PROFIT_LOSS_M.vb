@@ -704,11 +704,7 @@ Public Class P_RPT_PROFIT_LOSS_M
             ' 50 when the data already ends on a multiple of 50. The first padding row is DSR01,
             ' and it carries the notes label spanning all of the padding. Example: 30 data rows
             ' add 20 rows; 70 data rows add 30.
-            If DSR01 - pROW > 50 Then
-                vS1.ActiveSheet.AddRows(DSR01, 50 - ((DSR01 - pROW) Mod 50))
-            Else
-                vS1.ActiveSheet.AddRows(DSR01, 50 - ((DSR01 - pROW) Mod 50))
-            End If
+            vS1.ActiveSheet.AddRows(DSR01, 50 - ((DSR01 - pROW) Mod 50))
 
             ' These borders outline the notes area: a left edge at PuLG below the first padding
             ' row, a top-left corner at DSR01, and the bottom edge across columns 1 to PuLG.
@@ -731,11 +727,7 @@ Public Class P_RPT_PROFIT_LOSS_M
             vS1.ActiveSheet.Cells(DSR01, 1, DSR01, 1).VerticalAlignment = CellVerticalAlignment.Center
             ' The span must use the same count as the AddRows call above, so the label covers
             ' exactly the padding rows.
-            If DSR01 - pROW > 50 Then
-                vS1.ActiveSheet.Cells(DSR01, 1).RowSpan = 50 - ((DSR01 - pROW) Mod 50)
-            Else
-                vS1.ActiveSheet.Cells(DSR01, 1).RowSpan = 50 - ((DSR01 - pROW) Mod 50)
-            End If
+            vS1.ActiveSheet.Cells(DSR01, 1).RowSpan = 50 - ((DSR01 - pROW) Mod 50)
             vS1.Sheets(vS1.ActiveSheetIndex).Cells(DSR01, 1, DSR01, 1).Border = customBorder_All
 
             ' Profit-and-loss, scope 1 and objAREAchk index 2 get a second 50-row notes area. It
