@@ -14,9 +14,10 @@ if [ $# -gt 0 ]; then runs=("$*"); else
 fi
 passed=0; failed=0
 for run in "${runs[@]}"; do
-  for try in 1 2; do   # a run that Mono itself ends before the summary (a runtime crash) is tried once more
+  for try in 1 2 3; do   # a run that Mono itself ends before the summary (a runtime crash) is tried again
     log=$(mktemp)
-    (cd "$out" && LANG=ko_KR.UTF-8 MONO_IOMAP=all xvfb-run -a mono xunit.console.exe Calvenex.Tests.dll -noshadow -noappdomain -parallel none $run) 2>&1 | tee "$log"
+    # a larger nursery: with the default, Mono's collector now and then crashes a class's run (seen in CI)
+    (cd "$out" && LANG=ko_KR.UTF-8 MONO_IOMAP=all MONO_GC_PARAMS=nursery-size=64m xvfb-run -a mono xunit.console.exe Calvenex.Tests.dll -noshadow -noappdomain -parallel none $run) 2>&1 | tee "$log"
     total=$(grep -o 'Total: [0-9]*' "$log" | tail -1 | grep -o '[0-9]*')
     f=$(grep -o 'Failed: [0-9]*' "$log" | tail -1 | grep -o '[0-9]*')
     e=$(grep -o 'Errors: [0-9]*' "$log" | tail -1 | grep -o '[0-9]*')
