@@ -40,14 +40,12 @@ Partial Public Class P_RPT_NEW_STOCK2_MODIFY
             CMD.Parameters.AddWithValue("@BUY_NAME", If(BUYER_NAME, ""))
             Using DR As SqlClient.SqlDataReader = CMD.ExecuteReader()
             If DR.HasRows = False Then
-                DR.Close()
                 Exit Sub
             End If
             DR.Read()
             ' The code is set only when a row matches; on no match objBUYER.Code keeps its old
             ' value. If several codes share the name, the first row read is used.
             objBUYER.Code = DR.Item("BUYER_CODE")
-            DR.Close()
             End Using
         Catch ex As Exception
             MsgLogBox(ex)
@@ -68,12 +66,10 @@ Partial Public Class P_RPT_NEW_STOCK2_MODIFY
             Using DR As SqlClient.SqlDataReader = CMD.ExecuteReader()
             ' If the name has no match, the function returns Nothing.
             If DR.HasRows = False Then
-                DR.Close()
                 Exit Function
             End If
             DR.Read()
             Dim xGCODE As String = DR.Item("CODE")
-            DR.Close()
 
             Return xGCODE
             End Using
