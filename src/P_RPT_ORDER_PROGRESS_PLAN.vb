@@ -693,8 +693,6 @@ Public Class P_RPT_ORDER_PROGRESS_PLAN
             week_st = "전체"
         End If
 
-        STR = ""
-
         Dim ROW_NO_D As Integer = 12
         Dim COL_NO_D As Integer = 3
 
