@@ -772,8 +772,9 @@ Partial Public Class P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2
                 End If
             Next
 
-            ' Uses a fixed step of 50 rows. Column 2 of the previous row gives the way back to the
-            ' first row of that week, which gets a plain gray border.
+            ' PRC lists only, since only they keep the row count in column 2. Uses a fixed step of
+            ' 50 rows. Column 2 of the previous row gives the way back to the first row of that
+            ' week, which gets a plain gray border.
             For cnt_1 = pROW + 1 To vS1.ActiveSheet.NonEmptyRowCount - 2
                 If InStr(xSUB_GUBUN, "PRC") > 0 AndAlso (cnt_1 - pROW) Mod 50 = 0 Then
                     vS1.Sheets(vS1.ActiveSheetIndex).Cells(cnt_1 - M_SPREAD.getData(vS1, 2, cnt_1 - 1), 1, cnt_1 - M_SPREAD.getData(vS1, 2, cnt_1 - 1), 1).Border = bordS41
