@@ -148,30 +148,19 @@ PROC_EXIT:
                 ' The sort key returned here becomes the upper bound of the children. When the
                 ' search fails, the previous SORT2 is kept.
                 SORT2 = T_PGLIST.D_PGLIST.SORT
-                DATA_SEARCH01(NODE + 1, SORT1, SORT2)
-                ' An empty result has already cleared the grid, so the clicked row's own level is
-                ' redisplayed and NODE is stepped back to match. A top-level item has no level above
-                ' it, so the top-level list is reloaded instead.
-                If CHECK = True Then
-                    If NODE = "1" Then
-                        Call objGROUP_cboTextSelectedIndexChanged(sender, e)
-                        GoTo PROC_EXIT
-                    End If
-                    DATA_SEARCH02(NODE + 1, SORT1)
-                    NODE = NODE - 1
+            End If
+            DATA_SEARCH01(NODE + 1, SORT1, SORT2)
+            ' An empty result has already cleared the grid, so the clicked row's own level is
+            ' redisplayed and NODE is stepped back to match. A top-level item has no level above
+            ' it, so the top-level list is reloaded instead.
+            If CHECK = True Then
+                If NODE = "1" Then
+                    Call objGROUP_cboTextSelectedIndexChanged(sender, e)
                     GoTo PROC_EXIT
                 End If
-            Else
-                DATA_SEARCH01(NODE + 1, SORT1, SORT2)
-                If CHECK = True Then
-                    If NODE = "1" Then
-                        Call objGROUP_cboTextSelectedIndexChanged(sender, e)
-                        GoTo PROC_EXIT
-                    End If
-                    DATA_SEARCH02(NODE + 1, SORT1)
-                    NODE = NODE - 1
-                    GoTo PROC_EXIT
-                End If
+                DATA_SEARCH02(NODE + 1, SORT1)
+                NODE = NODE - 1
+                GoTo PROC_EXIT
             End If
         End If
 PROC_EXIT:
