@@ -422,7 +422,6 @@ Partial Public Class P_RPT_SALES_BUYING
         vS1.Sheets(vS1.ActiveSheetIndex).AddSpanCell(6, 0, 1, 5)
         vS1.Sheets(vS1.ActiveSheetIndex).AddSpanCell(7, 0, 1, 5)
 
-        vS1.Sheets(vS1.ActiveSheetIndex).AddSpanCell(7, 0, 1, 5)
         vS1.Sheets(vS1.ActiveSheetIndex).AddSpanCell(8, 0, 1, 2)
         vS1.Sheets(vS1.ActiveSheetIndex).AddSpanCell(9, 0, 1, 2)
         vS1.Sheets(vS1.ActiveSheetIndex).AddSpanCell(10, 0, 1, 2)
