@@ -1396,7 +1396,6 @@ Public Class P_RPT_SALES_BUYING_INVOICE
         vS1.Sheets(vS1.ActiveSheetIndex).AddSpanCell(5, 0, 1, 5)
         vS1.Sheets(vS1.ActiveSheetIndex).AddSpanCell(6, 0, 1, 5)
         vS1.Sheets(vS1.ActiveSheetIndex).AddSpanCell(7, 0, 1, 5)
-        vS1.Sheets(vS1.ActiveSheetIndex).AddSpanCell(7, 0, 1, 5)
         vS1.Sheets(vS1.ActiveSheetIndex).AddSpanCell(8, 0, 1, 2)
         vS1.Sheets(vS1.ActiveSheetIndex).AddSpanCell(9, 0, 1, 2)
         vS1.Sheets(vS1.ActiveSheetIndex).AddSpanCell(10, 0, 1, 2)
