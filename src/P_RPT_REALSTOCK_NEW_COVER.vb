@@ -1044,14 +1044,11 @@ Public Class P_RPT_REALSTOCK_NEW_COVER
             Using DR01 As SqlClient.SqlDataReader = cmd.ExecuteReader
             If DR01.HasRows = False Then
 
-                DR01.Close()
-
                 Return False
             End If
             DR01.Read()
 
             PONO = Trim(DR01("PONO"))
-            DR01.Close()
             Return True
             End Using
         Catch ex As Exception
@@ -1077,16 +1074,12 @@ Public Class P_RPT_REALSTOCK_NEW_COVER
             Using DR01 As SqlClient.SqlDataReader = cmd.ExecuteReader
             If DR01.HasRows = False Then
 
-                DR01.Close()
-
                 Exit Function
             End If
             DR01.Read()
 
 
             Dim sGCODE_ELSE As String = DR01("CODE")
-
-            DR01.Close()
 
             Return sGCODE_ELSE
             End Using
