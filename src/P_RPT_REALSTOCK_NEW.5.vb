@@ -612,7 +612,7 @@ Partial Public Class P_RPT_REALSTOCK_NEW
                     Next
                 Else
                     For I_TC = OROW To COLPOINT1 - 1
-                        Call setData(vS1, 0, I_TC, getData(vS1, 0, I_TC))
+                        Call setData(vS1, 1, I_TC, getData(vS1, 1, I_TC))
                     Next
                 End If
                 ' Spans columns 13 to 15 over each run of equal column-0 text. A span is added
