@@ -590,19 +590,14 @@ As Boolean
     Public Function MAX_PO_IN(ByVal Field As String,
     Optional ByVal Condition As String = "") _
     As Object
-        Try
-            Dim sqlstring As String
-            sqlstring = " SELECT ISNULL(MAX(" & Field & "), '0') FROM T_PO_IN " & Condition
-            Dim cmd As New SqlClient.SqlCommand(sqlstring, Cn)
-            If IsDBNull(cmd.ExecuteScalar()) Then
-                MAX_PO_IN = "0"
-            Else
-                MAX_PO_IN = cmd.ExecuteScalar()
-            End If
-        Catch ex As Exception
-            MsgBox(ex.Message, MsgBoxStyle.OkOnly, "MAX_PO_IN")
-            Throw
-        End Try
+        Dim sqlstring As String
+        sqlstring = " SELECT ISNULL(MAX(" & Field & "), '0') FROM T_PO_IN " & Condition
+        Dim cmd As New SqlClient.SqlCommand(sqlstring, Cn)
+        If IsDBNull(cmd.ExecuteScalar()) Then
+            MAX_PO_IN = "0"
+        Else
+            MAX_PO_IN = cmd.ExecuteScalar()
+        End If
     End Function
 
     ''' <summary>
