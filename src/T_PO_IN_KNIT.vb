@@ -428,18 +428,13 @@ Module T_PO_IN_KNIT
     ' <returns></returns>
     ' <remarks></remarks>
     Public Function MAX_PO_IN_KNIT(ByVal Field As String, Optional ByVal Condition As String = "") As Object
-        Try
-            Dim Sql As String = " SELECT ISNULL(MAX(" & Field & "), '0') FROM T_PO_IN_KNIT " & Condition
-            Dim cmd As New SqlClient.SqlCommand(Sql, cn)
-            Dim Value As Object = cmd.ExecuteScalar
-            If IsDBNull(Value) Then
-                Return "0"
-            End If
-            Return cmd.ExecuteScalar
-        Catch ex As Exception
-            MsgBox(ex.Message, vbOKOnly, "MAX_PO_IN_KNIT")
-            Throw
-        End Try
+        Dim Sql As String = " SELECT ISNULL(MAX(" & Field & "), '0') FROM T_PO_IN_KNIT " & Condition
+        Dim cmd As New SqlClient.SqlCommand(Sql, cn)
+        Dim Value As Object = cmd.ExecuteScalar
+        If IsDBNull(Value) Then
+            Return "0"
+        End If
+        Return cmd.ExecuteScalar
     End Function
     ' <summary>
     ' Field의 Min값을 가져온다.
