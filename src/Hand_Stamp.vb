@@ -34,9 +34,6 @@ Partial Public Class HAND_STAMP
             Dim d As New DataTable
 
 
-            Dim dt As DateTime = New DateTime(1992, 6, 6)
-
-
             Dim Temp As String = ""
             Dim Temp2 As Double = 0
             Dim Temp3 As Double = 0
@@ -105,7 +102,6 @@ Partial Public Class HAND_STAMP
             Adt.SelectCommand = Cmd
             Adt.Fill(d)
 
-            dt = New DateTime(1992, 6, 6)
             Temp = ""
             Temp2 = 0
             Temp3 = 0
