@@ -7,7 +7,6 @@ Public Class CheckSelect
     Private m_Data As String = ""
     Private m_SendTab As Boolean = True
     Private m_CellBorderStyle As TableLayoutPanelCellBorderStyle = TableLayoutPanelCellBorderStyle.[Single]
-    Private m_ButtonTitle As String
     Private m_ButtonEnabled As Boolean = False
     Private m_AllChecked As Boolean = False
 
@@ -48,8 +47,6 @@ Public Class CheckSelect
             Return btnTitle.Text
         End Get
         Set(ByVal Value As String)
-            m_ButtonTitle = Value
-
             btnTitle.Text = Value
         End Set
     End Property
