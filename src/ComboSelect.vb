@@ -21,7 +21,6 @@ Public Class ComboSelect
     ''' Single is enum value 1, matching DefaultValue(1) on PanelStyle.
     ''' </summary>
     Private m_CellBorderStyle As TableLayoutPanelCellBorderStyle = TableLayoutPanelCellBorderStyle.Single
-    Private m_ButtonTitle As String
     Private m_ButtonEnabled As Boolean = False
     Private m_ComboBoxEnabled As Boolean = True
     ''' <summary>
@@ -69,8 +68,6 @@ Public Class ComboSelect
             Return Me.btnTitle.Text
         End Get
         Set(value As String)
-            m_ButtonTitle = value
-
             Me.btnTitle.Text = value
         End Set
     End Property
