@@ -22,7 +22,6 @@ Public Class DateSelect
     Private m_SDATE As Date                                      '*** 날짜
     Private m_SendTab As Boolean = True                          '*** [Tab]키 입력 보내기
     Private m_CellBorderStyle As TableLayoutPanelCellBorderStyle = System.Windows.Forms.TableLayoutPanelCellBorderStyle.Single '*** 내부선설정값
-    Private m_ButtonTitle As String                              '*** 버튼 타이틀
     Private m_ButtonEnabled As Boolean = True                    '*** 버튼 사용여부 
 
 #End Region
@@ -84,7 +83,6 @@ Public Class DateSelect
             Return Me.btnTitle.Text
         End Get
         Set(ByVal Value As String)
-            m_ButtonTitle = Value
             Me.btnTitle.Text = Value
         End Set
     End Property
