@@ -40,7 +40,6 @@ Public Class MaskSelect     '데이터 입력을 위한 특수한 기능의 컨�
         End Set
     End Property
 
-    Dim m_ButtonTitle As String
     <DefaultValue("Title")> _
     <Description("검색버튼의 [문자열]을 지정합니다.")> _
     Public Property ButtonTitle() As String
@@ -48,7 +47,6 @@ Public Class MaskSelect     '데이터 입력을 위한 특수한 기능의 컨�
             Return btnTitle.Text
         End Get
         Set(ByVal Value As String)
-            m_ButtonTitle = Value
             btnTitle.Text = Value
         End Set
     End Property
