@@ -23,7 +23,6 @@ Public Class MultiSelect
     Private m_SqlCodeName As String = ""
     Private m_SqlPreName As String = ""
     Private m_SendTab As Boolean = True
-    Private m_ButtonTitle As String
     Private m_SelectTitle As String
     Private m_CheckBoxTitle As String
     Private m_CheckBoxEnabled As Boolean = True
@@ -58,8 +57,6 @@ Public Class MultiSelect
             Return btnTitle.Text
         End Get
         Set(ByVal Value As String)
-            m_ButtonTitle = Value
-
             btnTitle.Text = Value
         End Set
     End Property
