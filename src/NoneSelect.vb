@@ -38,11 +38,9 @@ Public Class NoneSelect
             ButtonTitle = btnTitle.Text
         End Get
         Set(ByVal Value As String)
-            m_ButtonTitle = Value
             btnTitle.Text = Value
         End Set
     End Property
-    Dim m_ButtonTitle As String
     <System.ComponentModel.DefaultValue(False)>
     <System.ComponentModel.Description("검색버튼의 [사용여부]를 지정합니다.")>
     Public Overloads Property ButtonEnabled() As Boolean
