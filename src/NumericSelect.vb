@@ -70,11 +70,9 @@ Public Class NumericSelect
             Return btnTitle.Text
         End Get
         Set(ByVal Value As String)
-            m_ButtonTitle = Value
             btnTitle.Text = Value
         End Set
     End Property
-    Private m_ButtonTitle As String
     ''' <summary>
     ''' 검색 버튼 사용
     ''' </summary>
