@@ -5,7 +5,6 @@ Public Class RadioSelect
 
     Private m_SendTab As Boolean = True
     Private m_CellBorderStyle As TableLayoutPanelCellBorderStyle = TableLayoutPanelCellBorderStyle.[Single]
-    Private m_ButtonTitle As String
     Private m_ButtonEnabled As Boolean = False
 
     Public Event btnTitleClick(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -50,8 +49,6 @@ Public Class RadioSelect
             Return btnTitle.Text
         End Get
         Set(ByVal Value As String)
-            m_ButtonTitle = Value
-
             btnTitle.Text = Value
 
         End Set
