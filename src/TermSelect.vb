@@ -28,7 +28,6 @@ Public Class TermSelect
     Private m_SDATE As Date, m_EDATE As Date
     Private m_SendTab As Boolean = True
     Private m_CellBorderStyle As TableLayoutPanelCellBorderStyle = TableLayoutPanelCellBorderStyle.Single
-    Private m_ButtonTitle As String
     Private m_ButtonEnabled As Boolean = True
 
     <Description("[Enter] 시 다음 컨트롤로 이동 여부를 선택합니다."), DefaultValue(True)> _
@@ -58,7 +57,6 @@ Public Class TermSelect
             Return Me.btnTitle.Text
         End Get
         Set(ByVal value As String)
-            Me.m_ButtonTitle = value
             Me.btnTitle.Text = value
         End Set
     End Property
