@@ -10,7 +10,6 @@ Public Class TextSelect
     Private m_Clicked As Boolean = False
     Private m_CellBorderStyle As TableLayoutPanelCellBorderStyle = TableLayoutPanelCellBorderStyle.Single
 
-    Private m_ButtonTitle As String
     Private m_ButtonEnabled As Boolean = False
 
     Private m_TextBoxEnabled As Boolean = True
@@ -108,7 +107,6 @@ Public Class TextSelect
             Return btnTitle.Text
         End Get
         Set(ByVal value As String)
-            m_ButtonTitle = value
             btnTitle.Text = value
         End Set
     End Property
