@@ -8,7 +8,6 @@ Public Class TextSelect2
     Dim m_SendTab As Boolean = True
     Dim m_Clicked As Boolean = False
     Dim m_CellBorderStyle As TableLayoutPanelCellBorderStyle = TableLayoutPanelCellBorderStyle.[Single]
-    Dim m_ButtonTitle As String
     Dim m_ButtonEnabled As Boolean = False
     Dim m_TextBoxEnabled As Boolean = True
     Dim m_TextBoxMultiline As Boolean = False
@@ -107,7 +106,6 @@ Public Class TextSelect2
             Return btnTitle.Text
         End Get
         Set(ByVal Value As String)
-            m_ButtonTitle = Value
             btnTitle.Text = Value
         End Set
     End Property
