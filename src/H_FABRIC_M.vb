@@ -119,6 +119,7 @@ Public Class H_FABRIC_M
             If sender.Equals(vS1) Then
                 If e.Row <> -1 Then
                     btnBR1.PerformClick()
+                    Exit Sub
                 End If
 
                 If e.Column = 1 Then
