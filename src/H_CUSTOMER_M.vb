@@ -131,7 +131,10 @@ Public Class H_CUSTOMER_M
         Else
 
             If sender Is vS1 Then
-                If e.Row <> -1 Then btnBR1.PerformClick()
+                If e.Row <> -1 Then
+                    btnBR1.PerformClick()
+                    Exit Sub
+                End If
                 ' In single mode, column 2 sets W1_Head 1 and any other column sets 2, the reverse
                 ' of the multi mode header mapping.
                 If e.Column = 2 Then
