@@ -140,6 +140,7 @@ Public Class H_PROCESSING_M
                 If e.Row <> -1 Then
                     ' In single-select mode, a change on a data row confirms that row at once.
                     btnBR1.PerformClick()
+                    Exit Sub
                 End If
                 If e.Column = 2 Then
                     W1_Head = 1
@@ -202,6 +203,7 @@ Public Class H_PROCESSING_M
             If sender.Equals(vS1) Then
                 If e.Row <> -1 Then
                     btnBR1.PerformClick()
+                    Exit Sub
                 End If
                 If e.Column = 2 Then
                     W1_Head = 1
