@@ -1049,6 +1049,8 @@ Public Class P_RPT_SALES_BUYING_INVOICE
 
             Return True
         Catch ex As Exception
+            ProgressBar1.Visible = False
+            PanelP11.Visible = False
             vS1.ResumeLayout(True)
             vS1.Visible = True
             Call MsgLogBox(ex)

@@ -51,6 +51,24 @@ Public Class SalesInvoiceTests
         End Try
     End Sub
 
+    ''' <summary>입고 송장 with a row that the fill cannot read (다라무역's input without a quantity): the error shows, the progress
+    ''' panel goes away and the grid is shown and enabled again with the rows before it.</summary>
+    <Fact>
+    Public Sub InvoiceThatFailsToFillShowsTheGridAgain()
+        Sql("INSERT INTO T_ORDER (FILENO, PONO, STNO, GCODE) VALUES ('F3', 'P3', 'S3', 'C2') " &
+            "INSERT INTO T_ORDER_INOUT (JDATE, SB, KIND, FILENO, SEQ, GCODE, PRCCD, QTY, AMT) VALUES (@p0, '1', 'IN', 'F3', '1', 'C2', 'KNIT', NULL, 60)", Today)
+        Dim main = LoginTests.StartMain("admin", "admin")
+        Try
+            Dim sh = Search(main, main.RPTNO_0309_KNIT)
+            Dim f = OnUi(Function() main.MdiChildren.OfType(Of P_RPT_SALES_BUYING_INVOICE)().Last())
+            Assert.Single(Messages)
+            Assert.Equal({"가나상사", "F1", "120", "300"}, Texts(sh, 18, 1, 2, 7, 9))
+            Assert.Equal({False, False, True, True}, OnUi(Function() {f.PanelP11.Visible, f.ProgressBar1.Visible, f.vS1.Visible, f.vS1.Enabled}))
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+
     ''' <summary>입금결제, 지급결제 송장: the paid amount shows under 입금/지급금; the whitened quantity and unit price stay empty.</summary>
     <Fact>
     Public Sub PaymentInvoicesShowThePaidAmount()
