@@ -492,8 +492,8 @@ Public Class P_RPT_REALSTOCK_NEW_COVER
                 End If
 
                 ' The running number goes up only when a SEL 1 row's key differs from the key kept
-                ' in h_GNAME from the previous row.
-                If i > pROW And h_GNAME <> Trim(DR01.Item(SEL_COL + 1)) And DR01.Item("SEL") = 1 Then
+                ' in h_GNAME from the previous row, read from the same column it is kept from.
+                If i > pROW And h_GNAME <> Trim(DR01.Item(SEL_COL + If(OBJREPORT.SelectIndex = 1, 3, 1))) And DR01.Item("SEL") = 1 Then
                     NUMBER += 1
 
                 End If
