@@ -361,8 +361,9 @@ Public Class P_PE_FINISH_REPORT
                         Call setData(vS1, CI02, CI01, DR01(CI02 + CI03))
 
                         If IsNumeric(getData(vS1, CI02, CI01)) Or Mid(getData(vS1, CI02, CI01), 1, 1) = "^" Then
-                            ' Values below zero show in red, others in black.
-                            If getData(vS1, CI02, CI01) < 0 Then
+                            ' Values below zero show in red, others in black. A leading "^" marker is
+                            ' dropped first, and text that is no number counts as zero.
+                            If Val(Replace(getData(vS1, CI02, CI01), "^", "")) < 0 Then
                                 Me.vS1.ActiveSheet.Cells(CI01, CI02).ForeColor = Color.Red
                             Else
                                 Me.vS1.ActiveSheet.Cells(CI01, CI02).ForeColor = Color.Black
