@@ -207,6 +207,34 @@ Public Class StockReportTests
     End Sub
 
     <Fact>
+    Public Sub DifferenceBeforeAfterModificationSavesTheNotesUnderTheReportShown()
+        StockOf(80, 100, 90)
+        Dim main = LoginTests.StartMain("admin", "admin")
+        Try
+            Dim f = Open(Of P_RPT_COMPUTER_ACTUAL_STOCK_DIFFERENCE_BEFORE_AFTER_MODIFICATION)(main, Function(m) m.NODE3_RPTNO_0126)
+            OnUi(Sub() f.btnSearch.PerformClick())          ' after modification, as the window opens
+            Assert.Equal("100", Cell(f.vS1, 18, 5))
+            OnUi(Sub()
+                     f.objMODIFY.SelectIndex = 1            ' switched after the search: the report shown is still the after one
+                     f.vS1.ActiveSheet.Cells(21, 1).Value = "재고 확인"
+                     f.obj_Spetial_Note.PerformClick()
+                 End Sub)
+            Assert.Equal({"Calvenex|저장되었습니다."}, Messages)
+            Assert.Equal("2", Sql("SELECT BEFORE_AFTER FROM T_COMPUTER_ACTUAL_STOCK_DIFFERENCE_BEFORE_AFTER_MODIFICATION_SPECIAL_NOTE WHERE NOTE = N'재고 확인'").Rows(0)(0))
+            OnUi(Sub() f.btnSearch.PerformClick())          ' before modification: not its note
+            Assert.Equal("80", Cell(f.vS1, 18, 5))
+            Assert.Equal("", Cell(f.vS1, 21, 1).Trim())
+            OnUi(Sub()
+                     f.objMODIFY.SelectIndex = 2
+                     f.btnSearch.PerformClick()
+                 End Sub)
+            Assert.Equal("재고 확인", Cell(f.vS1, 21, 1))
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub PhysicalStockByCustomerOfTheKnittingLocations()
         StockOf(0, 0, 30, "002")
         Sql("INSERT INTO TSL15 (CODE, SNAME) VALUES ('G1', N'업체1')")
