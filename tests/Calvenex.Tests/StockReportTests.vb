@@ -235,6 +235,21 @@ Public Class StockReportTests
     End Sub
 
     <Fact>
+    Public Sub DifferenceBeforeAfterModificationOpensWithoutItsTemplate()
+        Dim xml = IO.Path.Combine(Application.StartupPath, "REPORT_XML", "F_RPT_COMPUTEL_ACTUAL_STOCK_DIFFERENCE_BEFORE_AFTER_MODIFICATION_YJ.xml")
+        IO.File.Move(xml, xml & ".away")
+        Dim main = LoginTests.StartMain("admin", "admin")
+        Try
+            Dim f = Open(Of P_RPT_COMPUTER_ACTUAL_STOCK_DIFFERENCE_BEFORE_AFTER_MODIFICATION)(main, Function(m) m.NODE3_RPTNO_0126)
+            Assert.Contains("F_RPT_COMPUTEL_ACTUAL_STOCK_DIFFERENCE_BEFORE_AFTER_MODIFICATION_YJ.xml", Assert.Single(Messages))   ' the sheet without a template has no sign box
+            Assert.StartsWith("조회일 : ", Cell(f.vS1, 1, 0))      ' the load went on to the header
+        Finally
+            IO.File.Move(xml & ".away", xml)
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub PhysicalStockByCustomerOfTheKnittingLocations()
         StockOf(0, 0, 30, "002")
         Sql("INSERT INTO TSL15 (CODE, SNAME) VALUES ('G1', N'업체1')")
