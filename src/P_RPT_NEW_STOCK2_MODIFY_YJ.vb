@@ -1008,12 +1008,15 @@ Public Class P_RPT_NEW_STOCK2_MODIFY_YJ
                 Else
                     ZSTG_NO = Trim(dr(xSELCOL + 1))
                 End If
-                ' Every 50 sheet rows from pROW, and at the row whose offset equals the result row
-                ' count, the block from Pr_ROW to here is closed. Even-numbered blocks get a
+                ' The cursor moves past the rows the 처리 layouts added below this row, to the last
+                ' sheet row of this result.
+                LastRowCnt = LastRowCnt + IIf(InStr(Me.Text, "처리") > 0 And xREPORT_GUBUN <> "AMT", IIf(xREPORT_GUBUN = "QTYAMT", 2, 1), 0)
+                ' Every 50 sheet rows from pROW, and at the last result row, the block from Pr_ROW
+                ' to here is closed. Even-numbered blocks get a
                 ' trailing space on column 0. Column 0 merges equal neighbours, so the alternating
                 ' space keeps a group number from merging across a block edge. Example with pROW
                 ' 18: the first block closes at row 67, since 67 - 18 + 1 = 50.
-                If LastRowCnt > pROW And ((LastRowCnt - pROW + 1) Mod 50 = 0 Or (LastRowCnt - pROW + 1 = DS01.Tables(1).Rows.Count)) = True Then
+                If LastRowCnt > pROW And ((LastRowCnt - pROW + 1) Mod 50 = 0 Or dr Is DS01.Tables(1).Rows(DS01.Tables(1).Rows.Count - 1)) = True Then
                     Dim xSpace As String = ""
                     Dim k As Integer
                     If (pagechk Mod 2 = 0) Then

@@ -301,6 +301,29 @@ Public Class StockReportTests
             OnUi(Sub() main.Dispose())
         End Try
     End Sub
+
+    <Fact>
+    Public Sub ComputerStockInTwoRowsPerOrderKeepsEachOrdersRowsTogether()
+        ' a report of the 처리 kind shows each order in two rows (YD, KG): after SEL and three text
+        ' columns, its result holds a pair of values for each sheet column from NUMCOL on
+        Sql("ALTER PROCEDURE USP_RPT_STOCK_VER15 " & String.Join(", ", Enumerable.Range(1, 60).Select(Function(i) "@P" & i & " NVARCHAR(4000) = ''")) & " AS " &
+            "SELECT N'편직' AS PRC1 " &
+            "SELECT SEL, GKEY, FILENO, STNO, Y1, K1, Y2, K2 FROM (SELECT '1' AS SEL, N'업체1' AS GKEY, 'F-1' AS FILENO, 'ST-1' AS STNO, 11 AS Y1, 12 AS K1, 13 AS Y2, 14 AS K2, 1 AS ORD " &
+            "UNION ALL SELECT '1', N'업체1', 'F-2', 'ST-2', 21, 22, 23, 24, 2 UNION ALL SELECT '1', N'업체2', 'F-3', 'ST-3', 31, 32, 33, 34, 3) R ORDER BY ORD")
+        Dim main = LoginTests.StartMain("admin", "admin")
+        Try
+            Dim f = Open(Of P_RPT_NEW_STOCK2_MODIFY_YJ)(main, Function(m) m.RPTNO_0116_OUTBOUND)
+            OnUi(Sub()
+                     f.Text = "업체별 전산재고 처리"
+                     f.btnSearch.PerformClick()
+                 End Sub)
+            Assert.Empty(Messages)
+            Dim rows = Enumerable.Range(18, 6).Select(Function(r) String.Join(" ", {Cell(f.vS1, r, 2), Cell(f.vS1, r, 5), Cell(f.vS1, r, 6), Cell(f.vS1, r, 7)})).ToArray()
+            Assert.Equal({"F-1 YD 11 13", "F-1 KG 12 14", "F-2 YD 21 23", "F-2 KG 22 24", "F-3 YD 31 33", "F-3 KG 32 34"}, rows)
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
     <Fact>
     Public Sub PoIntakeReportConvertsToExcel()
         Dim today = Now.ToString("yyyyMMdd")
