@@ -1006,14 +1006,14 @@ Public Class P_RPT_ORDER_SHIPPED_PLAN
         selweek1 = objSweek.SelectedIndex
 
         SQL = ""
-        If objSweek.SelectedIndex <= 250 Then
-            selweek1 = 250 - selweek1
+        If objSweek.SelectedIndex <= 100 Then
+            selweek1 = 100 - selweek1
             ' The range runs from the day DATEPART(DW) counts as 1 to the day it counts as 7, for
             ' the week that is selweek1 weeks from today.
             SQL = SQL & " select CONVERT(varchar(8), DATEADD(d,(DATEPART(DW, DATEADD(d,-(7*" & selweek1.ToString & "),GETDATE()))-1)*-1,DATEADD(d,-(7*" & selweek1.ToString & "),GETDATE())) ,112) + '~' + "
             SQL = SQL & " CONVERT(varchar(8), DATEADD(d,(DATEPART(DW, DATEADD(d,-(7*" & selweek1.ToString & "),GETDATE()))-7)*-1,DATEADD(d,-(7*" & selweek1.ToString & "),GETDATE())) ,112) selweek"
         Else
-            selweek1 = selweek1 - 250
+            selweek1 = selweek1 - 100
             SQL = SQL & " select CONVERT(varchar(8), DATEADD(d,(DATEPART(DW, DATEADD(d,+(7*" & selweek1.ToString & "),GETDATE()))-1)*-1,DATEADD(d,+(7*" & selweek1.ToString & "),GETDATE())) ,112) + '~' + "
             SQL = SQL & " CONVERT(varchar(8), DATEADD(d,(DATEPART(DW, DATEADD(d,+(7*" & selweek1.ToString & "),GETDATE()))-7)*-1,DATEADD(d,+(7*" & selweek1.ToString & "),GETDATE())) ,112) selweek"
         End If

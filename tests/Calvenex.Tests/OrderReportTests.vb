@@ -182,6 +182,26 @@ Public Class OrderReportTests
         End Try
     End Sub
 
+    ''' <summary>The week list opens on the current week: with 주별조건 on, the header's 납기일 is that week, Sunday to Saturday.</summary>
+    <Fact>
+    Public Sub ShippedPlanWeekConditionNamesTheCurrentWeek()
+        PutOrders()
+        Dim main = Login()
+        Try
+            Dim f = Open(Of P_RPT_ORDER_SHIPPED_PLAN)(main, main.RPTNO_0020_PRCCD)
+            OnUi(Sub()
+                     f.OBJWEEK_CHK.Checked = True
+                     f.btnSearch.PerformClick()
+                 End Sub)
+            Assert.Empty(Messages)
+            Dim sunday = Today.AddDays(-CInt(Today.DayOfWeek))
+            Dim range = sunday.ToString("yyyy'년'MM'월'dd'일'") & "~" & sunday.AddDays(6).ToString("yyyy'년'MM'월'dd'일'")
+            Assert.Contains(" 납기일 : " & range & "(", Cell(f.vS1, 1, 0))
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+
     <Fact>
     Public Sub ProgressPlanDetailListsOrdersUnderTheProcedureHeader()
         PutOrders()
