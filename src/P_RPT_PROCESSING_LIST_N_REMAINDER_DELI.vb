@@ -441,7 +441,8 @@ Public Class P_RPT_PROCESSING_LIST_N_REMAINDER_DELI
                 PERSON_SL1 = objPERSON.Code
             End If
             ' Arguments are positional and must follow the procedure's parameter order. The search
-            ' date is passed as both first and second argument.
+            ' date is passed as both first and second argument. The person goes 16th, with "2" (a
+            ' sales person) 28th.
             DS01 = PrcDS("[USP_RPT_PROCESSING_LIST_N_REMAINDER_DELI_1_VER8]", cn, _
                                                                          DATE2STR(objDATE.SDATE), _
                                                                          DATE2STR(objDATE.SDATE), _
@@ -453,7 +454,8 @@ Public Class P_RPT_PROCESSING_LIST_N_REMAINDER_DELI
                                                                          objDEPT.cboText.SelectedValue, _
                                                                          objPART.cboText.SelectedValue, _
                                                                          objTEAM.cboText.SelectedValue, _
-                                                                         PONO)
+                                                                         PONO, "", PERSON_SL1, _
+                                                                         "", "", "", "", "", "", "", "", "", "", "", "2")
 
             If xSUB_GUBUN = "SALE_PERSON" Or xSUB_GUBUN = "PROD_PERSON" Then
                 mCOL_TEXT = {"제직"}

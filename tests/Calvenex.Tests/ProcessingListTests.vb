@@ -102,6 +102,35 @@ Public Class ProcessingListTests
         End Try
     End Sub
 
+    ''' <summary>The window in its 영업 작지정보 mode (a title no menu item gives it): the person picked in 담당자, 박영업, leaves F2 alone.</summary>
+    <Fact>
+    Public Sub SalesOrderInfoListsThePersonsOrdersOnly()
+        PutOrders()
+        Dim main = LoginTests.StartMain("admin", "admin")
+        Try
+            Dim f = OnUi(Function()
+                             Dim w As Form = New P_RPT_PROCESSING_LIST_N_REMAINDER_DELI
+                             M_L_CTRL.FRM_SHOW(main, w, "영업 작지정보 전체체크", True)
+                             Return CType(w, P_RPT_PROCESSING_LIST_N_REMAINDER_DELI)
+                         End Function)
+            ' Enter in 담당자 opens the persons (H_SANO): 박영업 is picked
+            Sql("UPDATE TCFUSER SET team_code = '01', use_ox = '0'")
+            WhenShown(Of H_SANO)(Sub(h)
+                                     Dim list = CType(h.Controls.Find("vS1", True)(0), FarPoint.Win.Spread.FpSpread).ActiveSheet
+                                     list.SetActiveCell(Enumerable.Range(0, list.RowCount).First(Function(i) list.Cells(i, 0).Text = "박영업"), 0)
+                                     h.btnBR1.PerformClick()
+                                 End Sub)
+            OnUi(Sub() GetType(Control).GetMethod("OnKeyDown", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance) _
+                     .Invoke(f.objPERSON.txtText, {New KeyEventArgs(Keys.Enter)}))
+            Assert.Equal({"박영업", "e2"}, OnUi(Function() {f.objPERSON.Data, f.objPERSON.Code}))
+            OnUi(Sub() f.btnSearch.PerformClick())
+            Assert.Empty(Messages)
+            Assert.Equal({"박영업|F2", "|"}, PerformanceReportTests.Rows(f.vS1, 18, 19, 5, 6))
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+
     ''' <summary>0023's filters, on F1 to F3 (AREA 1 but F2 2; 영업구분 001 but F2; 작업기준 01 but F3 02; F3 also through 원사) and F4 (다라, 샘플,
     ''' 제직), F5 (가나, C/O 국내, 제직): as it opens (원사, 본작업 정작지, C/O 해외, 사업부 KR) F3 alone; 제직 with 샘플 and 본작업 가작지,
     ''' 사업부 KR.GT F1 to F4; 제직, 본작업 정작지, C/O 전체, 영업구분 001 and 작업기준 01 F1 and F5.</summary>
