@@ -146,6 +146,7 @@ Partial Public Class P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2
                 End If
             Else
                 L_PERSON_DIVISION = objPERSON.Code
+                LPERSONCHK = "2"
             End If
 
             ' mrow is the page length in rows. Both the page separators and the alternating column

@@ -263,6 +263,33 @@ Public Class ProcessingListTests
         End Try
     End Sub
 
+    ''' <summary>The window in its 영업 담당 mode (a title no menu item gives it): the person picked in 영업담당, 박영업, leaves F2 alone.</summary>
+    <Fact>
+    Public Sub SalesPersonOrderInfoListsThePersonsOrdersOnly()
+        PutOrders()
+        Dim main = LoginTests.StartMain("admin", "admin")
+        Try
+            Dim f = OnUi(Function()
+                             Dim w As Form = New P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2
+                             M_L_CTRL.FRM_SHOW(main, w, "영업 담당 작지정보 전체체크", True)
+                             Return CType(w, P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2)
+                         End Function)
+            ' 박영업 by an employee number, as a user and as a person (T_PERSON, which the window's 영업담당 lookup H_PERSON lists)
+            Sql("UPDATE TCFUSER SET emp_code = '000102' WHERE emp_code = 'e2'")
+            Sql("UPDATE T_ORDER SET PERSON = '000102' WHERE PERSON = 'e2'")
+            Sql("INSERT INTO T_PERSON (SJCODE, SANO, SNAME, POTCD, XCHK) VALUES ('000000', '000102', N'박영업', '', '1')")
+            WhenShown(Of H_PERSON)(Sub(h) LookupTests.DoubleClick(h, 0))
+            OnUi(Sub() LookupTests.Title(f, f.objPERSON))
+            Assert.Equal({"박영업", "000102"}, OnUi(Function() {f.objPERSON.Data, f.objPERSON.Code}))
+            PerformanceReportTests.Choose(f.objprccd1, 2)               ' 공정구분 제직: F1, F2
+            OnUi(Sub() f.btnSearch.PerformClick())
+            Assert.Empty(Messages)
+            Assert.Equal({"박영업|F2", "|"}, PerformanceReportTests.Rows(f.vS1, 14, 15, 5, 6))
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+
     ''' <summary>0023 with 염색: F1 (week 11) and F4 (다라, week 12) each alone in its week are NO 1 and 2, each 순번 1 in its week,
     ''' 오더순번 1 and 2; F6 (가나, week 12) of 사업부 GT (AREA 2) shows under GT alone and with KR.GT between them.</summary>
     <Fact>
