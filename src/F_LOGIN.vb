@@ -63,37 +63,37 @@ Public Class F_LOGIN
                 Case "1"
                     M_L_VAR.Pub.SER = "192.168.0.2, 14580"   'SQL SERVER 서버
                     M_L_VAR.Pub.DBS = "jwdb_viet"           'SQL SERVER 디비명
-                    M_L_VAR.Pub.IDS = "SQL_USER"    'SQL SERVER 계정
-                    M_L_VAR.Pub.PWS = "SQL_PASSWORD"         'SQL SERVER 패스워드
+                    M_L_VAR.Pub.IDS = My.Settings.SQLUser    'SQL SERVER 계정
+                    M_L_VAR.Pub.PWS = My.Settings.SQLPassword         'SQL SERVER 패스워드
 
                     If File.Exists(Application.StartupPath & "\ID.DAT") = False Then
 
                         My.Computer.Network.DownloadFile("\\192.168.0.2\D$\DOWNLOAD\download\REPORT_LT/ID.DAT",
                                                          Application.StartupPath & "\ID.DAT",
-                                                         "NETWORK_USER", "NETWORK_PASSWORD")
+                                                         My.Settings.ShareUser, My.Settings.SharePassword)
                     End If
 
                 Case "2"
                     M_L_VAR.Pub.SER = "203.0.113.14,14580"   'SQL SERVER 서버
                     M_L_VAR.Pub.DBS = "jwdb_viet"           'SQL SERVER 디비명
-                    M_L_VAR.Pub.IDS = "SQL_USER"    'SQL SERVER 계정
-                    M_L_VAR.Pub.PWS = "SQL_PASSWORD"         'SQL SERVER 패스워드
+                    M_L_VAR.Pub.IDS = My.Settings.SQLUser    'SQL SERVER 계정
+                    M_L_VAR.Pub.PWS = My.Settings.SQLPassword         'SQL SERVER 패스워드
 
                     If File.Exists(Application.StartupPath & "\ID.DAT") = False Then
                         My.Computer.Network.DownloadFile("\\203.0.113.14\D$\DOWNLOAD\download\REPORT_LT/ID.DAT",
                                                          Application.StartupPath & "\ID.DAT",
-                                                         "NETWORK_USER", "NETWORK_PASSWORD")
+                                                         My.Settings.ShareUser, My.Settings.SharePassword)
                     End If
                 Case "3"
                     M_L_VAR.Pub.SER = "192.168.0.2, 14580"   'SQL SERVER 서버
                     M_L_VAR.Pub.DBS = "jwdb_viet"           'SQL SERVER 디비명
-                    M_L_VAR.Pub.IDS = "SQL_USER"    'SQL SERVER 계정
-                    M_L_VAR.Pub.PWS = "SQL_PASSWORD"         'SQL SERVER 패스워드
+                    M_L_VAR.Pub.IDS = My.Settings.SQLUser    'SQL SERVER 계정
+                    M_L_VAR.Pub.PWS = My.Settings.SQLPassword         'SQL SERVER 패스워드
 
                     If File.Exists(Application.StartupPath & "\ID.DAT") = False Then
                         My.Computer.Network.DownloadFile("\\203.0.113.218\D$\DOWNLOAD\download\REPORT_LT/ID.DAT",
                                                          Application.StartupPath & "\ID.DAT",
-                                                         "NETWORK_USER", "NETWORK_PASSWORD")
+                                                         My.Settings.ShareUser, My.Settings.SharePassword)
                     End If
 
             End Select

@@ -61,6 +61,42 @@ Namespace My
                 Return CType(Me("SQLServer"),String)
             End Get
         End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("SQL_USER")>  _
+        Public ReadOnly Property SQLUser() As String
+            Get
+                Return CType(Me("SQLUser"),String)
+            End Get
+        End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("SQL_PASSWORD")>  _
+        Public ReadOnly Property SQLPassword() As String
+            Get
+                Return CType(Me("SQLPassword"),String)
+            End Get
+        End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("NETWORK_USER")>  _
+        Public ReadOnly Property ShareUser() As String
+            Get
+                Return CType(Me("ShareUser"),String)
+            End Get
+        End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("NETWORK_PASSWORD")>  _
+        Public ReadOnly Property SharePassword() As String
+            Get
+                Return CType(Me("SharePassword"),String)
+            End Get
+        End Property
     End Class
 End Namespace
 
