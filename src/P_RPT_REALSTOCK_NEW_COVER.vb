@@ -433,8 +433,8 @@ Public Class P_RPT_REALSTOCK_NEW_COVER
                 My.Computer.Network.DownloadFile(
                "\\files.example\share/ID.DAT",
                Application.StartupPath & ("\ID.DAT"),
-               "YOUR_USER_NAME",
-               "YOUR_PASSWORD")
+               My.Settings.FileShareUser,
+               My.Settings.FileSharePassword)
 
 
             End If

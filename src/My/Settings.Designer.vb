@@ -97,6 +97,24 @@ Namespace My
                 Return CType(Me("SharePassword"),String)
             End Get
         End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("YOUR_USER_NAME")>  _
+        Public ReadOnly Property FileShareUser() As String
+            Get
+                Return CType(Me("FileShareUser"),String)
+            End Get
+        End Property
+        
+        <Global.System.Configuration.ApplicationScopedSettingAttribute(),  _
+         Global.System.Diagnostics.DebuggerNonUserCodeAttribute(),  _
+         Global.System.Configuration.DefaultSettingValueAttribute("YOUR_PASSWORD")>  _
+        Public ReadOnly Property FileSharePassword() As String
+            Get
+                Return CType(Me("FileSharePassword"),String)
+            End Get
+        End Property
     End Class
 End Namespace
 
