@@ -37,6 +37,7 @@ Partial Public Class F_MAIN
 
             '다국어전환
             If Pub.NAT = "3" Then                      '로그인 창에서 언어를 선택한 경우
+                mnuMain.Dispose()                       'the setup below makes the menu anew; the old one goes
                 InitializeComponent()                   '다국어 컴포넌트 초기화
             End If
 

@@ -47,6 +47,43 @@ Public Class LoginTests
     End Sub
 
     <Fact>
+    Public Sub ThirdLanguageLoginKeepsOneMenu()
+        Dim ui = OnUi(Function() Threading.Thread.CurrentThread.CurrentUICulture)
+        Dim login = Sub(f As F_LOGIN)
+                        f.cboLanguage.SelectedIndex = 2      ' the third language: Pub.NAT "3"
+                        f.txtLOGID.Text = "admin"
+                        f.txtPASWD.Text = "admin"
+                        f.btnLogin.PerformClick()
+                    End Sub
+        WhenShown(Of F_LOGIN)(login)
+        Dim main = OnUi(Function()
+                            M_L_VAR.Pub = Nothing
+                            Dim m As New F_MAIN
+                            m.Show()
+                            Return m
+                        End Function)
+        Try
+            OnUi(Sub()
+                     Assert.Equal("3", M_L_VAR.Pub.NAT)
+                     Assert.Equal(1, main.Controls.OfType(Of MenuStrip)().Count())     ' the designer setup made no second menu
+                     Assert.True(main.mnuMain.Visible)
+                 End Sub)
+            WhenShown(Of F_LOGIN)(login)
+            OnUi(Sub() main.BTN_LOGOUT.PerformClick())
+            OnUi(Sub()
+                     Assert.Equal(1, main.Controls.OfType(Of MenuStrip)().Count())     ' nor at the next login
+                     main.PROFIT_LOSS_MANAGE.PerformClick()
+                     Assert.Equal(1, main.MdiChildren.OfType(Of P_PROFIT_LOSS)().Count())
+                 End Sub)
+        Finally
+            OnUi(Sub()
+                     main.Dispose()
+                     Threading.Thread.CurrentThread.CurrentUICulture = ui
+                 End Sub)
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub WrongPasswordStaysOnTheLogin()
         Dim stayed As Boolean
         Dim main = StartMain("admin", "wrong", Sub(f)
