@@ -45,6 +45,8 @@ Public Module Harness
         If File.Exists(template & "-wal") Then File.Copy(template & "-wal", db & "-wal")
         StartServer(db, False)
         Calvenex.My.MySettings.Default("SQLServer") = "127.0.0.1," & Port   ' the program's setting points F_LOGIN here
+        Calvenex.My.MySettings.Default("SQLUser") = "SQL_USER"    ' and the login that app.config gives it
+        Calvenex.My.MySettings.Default("SQLPassword") = "SQL_PASSWORD"
         Calvenex.M_L_VAR.cn.Close()     ' the program's session of the test before
         Calvenex.M_L_VAR.cn2.Close()
         SqlConnection.ClearAllPools()
