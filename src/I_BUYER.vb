@@ -305,7 +305,7 @@ Public Class I_BUYER
             Case _JOB.insert
                 W_BUYER.INS_SANO = Pub.SAN
             Case _JOB.update
-                W_BUYER.UP_DATE = objREMK.Data
+                W_BUYER.UP_DATE = Pub.DAT
                 W_BUYER.UP_SANO = Pub.SAN
             Case _JOB.delete
         End Select
