@@ -171,13 +171,13 @@ Module M_G_CALC
                         OBJDELI_COMBO.cboText.SelectedIndex = JJ
                         ARR_WEEK = Split(OBJDELI_COMBO.cboText.SelectedValue, "~")
 
-                        ' For entries more than two years before Pub.DAT's year, JJ jumps ahead by
-                        ' the gap minus 1 instead of stepping row by row. The For statement adds
-                        ' the remaining 1.
+                        ' For entries more than two years before Pub.DAT's year, JJ jumps ahead to
+                        ' the last row whose range ends before Pub.DAT instead of stepping row by
+                        ' row. The For statement adds the remaining 1.
                         If Mid(DATE_SAVE, 1, 4) <> Mid(ARR_WEEK(0), 1, 4) And CDbl(Mid(ARR_WEEK(0), 1, 4)) < CDbl(Mid(DATE_SAVE, 1, 4)) - 2 Then
-                            JJ = JJ + DateDiff(DateInterval.DayOfYear, M_G_CONV.STR2DATE(ARR_WEEK(0), ""), M_G_CONV.STR2DATE(DATE_SAVE, ""), FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1) - 1
+                            JJ = DS01.Tables(0).Select("SUBSTRING(PERIOD, 10, 8) < '" & DATE_SAVE & "'").Length - 1
                         ElseIf Mid(DATE_SAVE, 5, 2) <> Mid(ARR_WEEK(0), 5, 2) And CDbl(Mid(ARR_WEEK(0), 1, 4)) < CDbl(Mid(DATE_SAVE, 1, 4)) - 2 Then
-                            JJ = JJ + DateDiff(DateInterval.DayOfYear, M_G_CONV.STR2DATE(ARR_WEEK(0), ""), M_G_CONV.STR2DATE(DATE_SAVE, ""), FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1) - 1
+                            JJ = DS01.Tables(0).Select("SUBSTRING(PERIOD, 10, 8) < '" & DATE_SAVE & "'").Length - 1
                         ElseIf (DATE_SAVE = ARR_WEEK(0)) And (DATE_SAVE = ARR_WEEK(1)) Then
                             OBJDELI_COMBO.cboText.SelectedIndex = JJ
                             Exit For
@@ -189,9 +189,9 @@ Module M_G_CALC
                         ARR_WEEK = Split(OBJDELI_COMBO.cboText.SelectedValue, "~")
 
                         If Mid(DATE_SAVE, 1, 4) <> Mid(ARR_WEEK(0), 1, 4) And CDbl(Mid(ARR_WEEK(0), 1, 4)) < CDbl(Mid(DATE_SAVE, 1, 4)) - 2 Then
-                            JJ = JJ + DateDiff(DateInterval.WeekOfYear, M_G_CONV.STR2DATE(ARR_WEEK(0), ""), M_G_CONV.STR2DATE(DATE_SAVE, ""), FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1) - 1
+                            JJ = DS01.Tables(0).Select("SUBSTRING(PERIOD, 10, 8) < '" & DATE_SAVE & "'").Length - 1
                         ElseIf Mid(DATE_SAVE, 5, 2) <> Mid(ARR_WEEK(0), 5, 2) And CDbl(Mid(ARR_WEEK(0), 1, 4)) < CDbl(Mid(DATE_SAVE, 1, 4)) - 2 Then
-                            JJ = JJ + DateDiff(DateInterval.WeekOfYear, M_G_CONV.STR2DATE(ARR_WEEK(0), ""), M_G_CONV.STR2DATE(DATE_SAVE, ""), FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1) - 1
+                            JJ = DS01.Tables(0).Select("SUBSTRING(PERIOD, 10, 8) < '" & DATE_SAVE & "'").Length - 1
                         ElseIf (DATE_SAVE >= ARR_WEEK(0)) And (DATE_SAVE <= ARR_WEEK(1)) Then
                             OBJDELI_COMBO.cboText.SelectedIndex = JJ
                             Exit For
@@ -203,9 +203,9 @@ Module M_G_CALC
                         ARR_WEEK = Split(OBJDELI_COMBO.cboText.SelectedValue, "~")
 
                         If Mid(DATE_SAVE, 1, 4) <> Mid(ARR_WEEK(0), 1, 4) And CDbl(Mid(ARR_WEEK(0), 1, 4)) < CDbl(Mid(DATE_SAVE, 1, 4)) - 2 Then
-                            JJ = JJ + DateDiff(DateInterval.Month, M_G_CONV.STR2DATE(ARR_WEEK(0), ""), M_G_CONV.STR2DATE(DATE_SAVE, ""), FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1) - 1
+                            JJ = DS01.Tables(0).Select("SUBSTRING(PERIOD, 10, 8) < '" & DATE_SAVE & "'").Length - 1
                         ElseIf Mid(DATE_SAVE, 5, 2) <> Mid(ARR_WEEK(0), 5, 2) And CDbl(Mid(ARR_WEEK(0), 1, 4)) < CDbl(Mid(DATE_SAVE, 1, 4)) - 2 Then
-                            JJ = JJ + DateDiff(DateInterval.Month, M_G_CONV.STR2DATE(ARR_WEEK(0), ""), M_G_CONV.STR2DATE(DATE_SAVE, ""), FirstDayOfWeek.Sunday, FirstWeekOfYear.Jan1) - 1
+                            JJ = DS01.Tables(0).Select("SUBSTRING(PERIOD, 10, 8) < '" & DATE_SAVE & "'").Length - 1
                         ElseIf (Mid(DATE_SAVE, 1, 6) = Mid(ARR_WEEK(0), 1, 6)) Then
                             OBJDELI_COMBO.cboText.SelectedIndex = JJ
                             Exit For
