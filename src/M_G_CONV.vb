@@ -32,9 +32,9 @@ Module M_G_CONV
         Dim sData As String
         If Not IsNothing(Value) Then
             sData = Trim(Value.ToShortDateString)                '2014-10-10         DB --->  Screen ShortDateString
-            ' Characters are cut by position from the date's string form, so this expects a
-            ' year-first form like 2014-10-10, which becomes 2014/10/10.
-            sData = Mid(Value, 1, 4) & "/" & Mid(Value, 6, 2) & "/" & Mid(Value, 9, 2)
+            ' Year, month and day are formatted one by one, so 2014-10-10 becomes 2014/10/10 under
+            ' any culture, and the default date 0001/01/01 gives "".
+            sData = Format(Value, "yyyy") & "/" & Format(Value, "MM") & "/" & Format(Value, "dd")
             If sData = "0001/01/01" Then
                 DATE2STR2 = ""
             Else
