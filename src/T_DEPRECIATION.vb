@@ -317,7 +317,7 @@ Module T_DEPRECIATION
 
     End Function
 
-    Public Function SUM_DEPRECIATION(ByVal Field As String, Optional ByVal Condition As String = "") As Integer
+    Public Function SUM_DEPRECIATION(ByVal Field As String, Optional ByVal Condition As String = "") As Double
         Dim sSql As String
         Dim cmd As SqlCommand
 
