@@ -679,8 +679,8 @@ Module T_PROFIT_LOSS_PROD
     ''' </summary>
     ''' <param name="Field">필드명</param>
     ''' <param name="Condition">조건문</param>
-    ''' <returns>integer</returns>
-    Public Function SUM_PROFIT_LOSS_PROD(ByVal Field As String, Optional ByVal Condition As String = "") As Integer
+    ''' <returns>double</returns>
+    Public Function SUM_PROFIT_LOSS_PROD(ByVal Field As String, Optional ByVal Condition As String = "") As Double
         Try
             Dim mySql As String = " SELECT ISNULL(SUM(" & Field & "), '0') FROM T_PROFIT_LOSS_PROD " & Condition
 
@@ -688,7 +688,7 @@ Module T_PROFIT_LOSS_PROD
             If IsDBNull(myCommand.ExecuteScalar()) = True Then
                 Return 0
             Else
-                Return CType(myCommand.ExecuteScalar(), Integer)
+                Return CType(myCommand.ExecuteScalar(), Double)
             End If
         Catch ex As Exception
             MsgBox(ex.Message, , "SUM_PROFIT_LOSS_PROD")
