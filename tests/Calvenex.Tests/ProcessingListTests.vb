@@ -102,6 +102,24 @@ Public Class ProcessingListTests
         End Try
     End Sub
 
+    ''' <summary>0022's 납기 list, with old days far apart in TPD16 (2015, 2016) before the calendar: 일별 and 주별 still preselect today's entry.</summary>
+    <Fact>
+    Public Sub DeliveryListPreselectsTodayPastOldDays()
+        Sql("INSERT INTO TPD16 (JAKUP_DATE) VALUES ('2015/03/02'), ('2015/09/07'), ('2016/01/04')")
+        Dim main = LoginTests.StartMain("admin", "admin")
+        Try
+            Dim f = Open(Of P_RPT_PROCESSING_LIST_N_REMAINDER_DELI)(main, main.RPTNO_0022_PRCCD)
+            Dim today = Date.Today.ToString("yyyyMMdd")
+            PerformanceReportTests.Choose(f.OBJDELI_STAN, 1)
+            Assert.Equal(today & "~" & today, OnUi(Function() CStr(f.OBJDELI_COMBO.cboText.SelectedValue)))
+            PerformanceReportTests.Choose(f.OBJDELI_STAN, 2)
+            Dim week = OnUi(Function() Split(CStr(f.OBJDELI_COMBO.cboText.SelectedValue), "~"))
+            Assert.InRange(today, week(0), week(1))
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+
     ''' <summary>The window in its 영업 작지정보 mode (a title no menu item gives it): the person picked in 담당자, 박영업, leaves F2 alone.</summary>
     <Fact>
     Public Sub SalesOrderInfoListsThePersonsOrdersOnly()
