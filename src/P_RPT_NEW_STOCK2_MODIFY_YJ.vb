@@ -731,11 +731,11 @@ Public Class P_RPT_NEW_STOCK2_MODIFY_YJ
                     ' and this row's SEL is 1. Rows sharing a key share one number, and total rows
                     ' never raise it. GONGJUNG layouts key on the second column after SEL; the
                     ' others key on the first.
-                    If (LastRowCnt > pROW And ZSTG_NO <> Trim(dr(xSELCOL + 2))) And dr.Item("SEL") = 1 Then
+                    If (LastRowCnt > pROW And ZSTG_NO <> Trim(dr(xSELCOL + 2))) And dr.Item("SEL") = "1" Then
                         NUMBER += 1
                     End If
                 Else
-                    If (LastRowCnt > pROW And ZSTG_NO <> Trim(dr(xSELCOL + 1))) And dr.Item("SEL") = 1 Then
+                    If (LastRowCnt > pROW And ZSTG_NO <> Trim(dr(xSELCOL + 1))) And dr.Item("SEL") = "1" Then
                         NUMBER += 1
                     End If
                 End If
