@@ -236,8 +236,9 @@ Public Class P_RPT_NEW_STOCK2_MODIFY_YJ
         vS1.ActiveSheet.ClearRange(pROW, NUMCOL, 1, vS1.ActiveSheet.ColumnCount, True)
         vS1.ActiveSheet.ClearRange(pROW, 0, vS1.ActiveSheet.RowCount, vS1.ActiveSheet.ColumnCount, True)
         vS1.ActiveSheet.RowCount = pROW + 1
-        ' Group numbering restarts at 1.
+        ' Group numbering restarts at 1, and the 생산부서 running totals at 0.
         NUMBER = 1
+        ReDim D_TOT(30), Y_TOT(30), M_TOT(30), N_TOT(30)
         KNIT_LAST_I = 0
 
         Call DATA_SEARCH01()

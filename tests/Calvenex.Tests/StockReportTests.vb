@@ -327,7 +327,8 @@ Public Class StockReportTests
 
     <Fact>
     Public Sub ProductionDepartmentRowsShowTheirRunningTotals()
-        ' under a 생산부서 caption a row with SEL D shows the running total of the D rows so far
+        ' under a 생산부서 caption a row with SEL D shows the running total of the D rows so far in
+        ' its search, a second search the same
         Sql("ALTER PROCEDURE USP_RPT_STOCK_VER15 " & String.Join(", ", Enumerable.Range(1, 60).Select(Function(i) "@P" & i & " NVARCHAR(4000) = ''")) & " AS " &
             "SELECT N'편직' AS PRC1 " &
             "SELECT SEL, GKEY, FILENO, STNO, PONO, COMBO, Q1, A1 FROM (SELECT '1' AS SEL, N'업체1' AS GKEY, 'F-1' AS FILENO, 'ST-1' AS STNO, 'PO-1' AS PONO, '' AS COMBO, 5 AS Q1, 50 AS A1, 1 AS ORD " &
@@ -335,12 +336,12 @@ Public Class StockReportTests
         Dim main = LoginTests.StartMain("admin", "admin")
         Try
             Dim f = Open(Of P_RPT_NEW_STOCK2_MODIFY_YJ)(main, Function(m) m.RPTNO_0116_OUTBOUND)
-            OnUi(Sub()
-                     f.Text = "생산부서 업체별 전산재고 전체체크"
-                     f.btnSearch.PerformClick()
-                 End Sub)
-            Assert.Empty(Messages)
-            Assert.Equal({"5", "50"}, {Cell(f.vS1, 19, 6), Cell(f.vS1, 19, 7)})
+            OnUi(Sub() f.Text = "생산부서 업체별 전산재고 전체체크")
+            For Each search In {1, 2}
+                OnUi(Sub() f.btnSearch.PerformClick())
+                Assert.Empty(Messages)
+                Assert.Equal({"5", "50"}, {Cell(f.vS1, 19, 6), Cell(f.vS1, 19, 7)})
+            Next
         Finally
             OnUi(Sub() main.Dispose())
         End Try
