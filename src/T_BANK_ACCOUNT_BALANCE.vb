@@ -394,7 +394,7 @@ Module T_BANK_ACCOUNT_BALANCE
 			Return "0"
 		End Try
 	End Function
-	Public Function SUM_BANK_ACCOUNT_BALANCE(ByVal Field As String, Optional ByVal Condition As String = "") As Integer
+	Public Function SUM_BANK_ACCOUNT_BALANCE(ByVal Field As String, Optional ByVal Condition As String = "") As Double
 		Try
 			Dim SQL As String
 			Dim command As SqlCommand
