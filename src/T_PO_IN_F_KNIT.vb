@@ -434,7 +434,7 @@ Module T_PO_IN_F_KNIT
 
     End Function
 
-    Public Function SUM_PO_IN_F_KNIT(ByVal Field As String, Optional ByVal Condition As String = "") As Integer
+    Public Function SUM_PO_IN_F_KNIT(ByVal Field As String, Optional ByVal Condition As String = "") As Double
         Try
             Dim Sql As String
             Dim Cmd As SqlCommand
