@@ -704,7 +704,7 @@ Module T_PROFIT_LOSS
         End Try
     End Function
 
-    Public Function SUM_PROFIT_LOSS(ByVal Field As String, Optional ByVal Condition As String = "") As Integer
+    Public Function SUM_PROFIT_LOSS(ByVal Field As String, Optional ByVal Condition As String = "") As Double
         '************************************************************************
         '***  FILE명    :  SUM_PROFIT_LOSS
         '***  TABLE명   :  PROFIT_LOSS
