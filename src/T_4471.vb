@@ -445,7 +445,7 @@ Module T_4471
         End Try
     End Function
 
-    Public Function SUM_4471(ByVal Field As String, Optional ByVal Condition As String = "") As Integer
+    Public Function SUM_4471(ByVal Field As String, Optional ByVal Condition As String = "") As Double
         Try
             Dim READSTR As String
             READSTR = " SELECT ISNULL(SUM(" & Field & "), '0') FROM CALDANOR4471 " & Condition
@@ -453,7 +453,7 @@ Module T_4471
             If IsDBNull(SQLCMD.ExecuteScalar) Then
                 Return 0
             Else
-                Return CInt(SQLCMD.ExecuteScalar)
+                Return CDbl(SQLCMD.ExecuteScalar)
             End If
         Catch ex As Exception
             MsgBox(ex.Message, MsgBoxStyle.OkOnly, "SUM_4471")
