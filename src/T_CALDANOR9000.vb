@@ -679,7 +679,7 @@ Module T_CALDANOR9000
             Return "0"
         End Try
     End Function
-    Public Function SUM_CALDANOR9000(ByVal Field As String, Optional ByVal Condition As String = "") As Integer
+    Public Function SUM_CALDANOR9000(ByVal Field As String, Optional ByVal Condition As String = "") As Double
 
         Try
             Dim cmdCALDANOR9000 As SqlClient.SqlCommand
