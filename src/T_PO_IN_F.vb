@@ -427,7 +427,7 @@ Module T_PO_IN_F
         End Try
     End Function
 
-    Public Function SUM_PO_IN_F(ByVal Field As String, Optional ByVal Condition As String = "") As Integer
+    Public Function SUM_PO_IN_F(ByVal Field As String, Optional ByVal Condition As String = "") As Double
         Try
             Dim cmdSQL As SqlCommand
 
