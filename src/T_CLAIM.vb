@@ -251,7 +251,7 @@ Module T_CLAIM
             Return "0"
         End Try
     End Function
-    Public Function SUM_CLAIM(ByVal Field As String, Optional ByVal Condition As String = "") As Integer
+    Public Function SUM_CLAIM(ByVal Field As String, Optional ByVal Condition As String = "") As Double
         Try
             Dim sqlcom As SqlCommand
             Dim sqlstat As String

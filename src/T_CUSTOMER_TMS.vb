@@ -1063,7 +1063,7 @@ Module T_CUSTOMER_TMS
         End Try
     End Function
 
-    Public Function SUM_CUSTOMER_TMS(Field As String, Optional ByVal Condition As String = "") As Integer
+    Public Function SUM_CUSTOMER_TMS(Field As String, Optional ByVal Condition As String = "") As Double
         Try
             Dim strSQL As String, cmd As SqlCommand
             strSQL = " SELECT ISNULL(SUM(" & Field & "), '0') FROM LANDENIX.GALVORIA.DBO.T_CUSTOMER " _

@@ -427,7 +427,7 @@ Module T_FABRIC
     End Try
   End Function
 
-  Public Function SUM_FABRIC(ByVal Field As String, Optional ByVal Condition As String = "") As Integer
+  Public Function SUM_FABRIC(ByVal Field As String, Optional ByVal Condition As String = "") As Double
     Try
       Dim USQL As String = " SELECT ISNULL(SUM(" & Field & "), '0') FROM CALDANOR7111 " & Condition
       Dim M_DATA As New SqlClient.SqlCommand(USQL, cn)

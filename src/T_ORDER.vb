@@ -971,7 +971,7 @@ Module T_ORDER
 
     End Function
 
-    Public Function SUM_ORDER(ByVal Field As String, Optional ByVal Condition As String = "") As Integer
+    Public Function SUM_ORDER(ByVal Field As String, Optional ByVal Condition As String = "") As Double
 
         Try
             Dim SQL As String

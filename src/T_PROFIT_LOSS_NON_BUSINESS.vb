@@ -490,7 +490,7 @@ Module T_PROFIT_LOSS_NON_BUSINESS
 		End Try
 	End Function
 
-    Public Function SUM_PROFIT_LOSS_NON_BUSINESS(ByVal Field As String, Optional ByVal Condition As String = "") As Integer
+    Public Function SUM_PROFIT_LOSS_NON_BUSINESS(ByVal Field As String, Optional ByVal Condition As String = "") As Double
 		Try
             Dim cmd As SqlCommand
             Dim SqlString As String

@@ -350,7 +350,7 @@ Module T_REPORT
         End Try
     End Function
 
-    Public Function SUM_REPORT(ByVal Field As String, Optional ByVal Condition As String = "") As Integer
+    Public Function SUM_REPORT(ByVal Field As String, Optional ByVal Condition As String = "") As Double
         ' Return Sum number
         Try
             Dim pSql As String
