@@ -337,9 +337,10 @@ Public Class I_BUYER
                     W_BUYERBOM.BUYER = W_BUYER.BUYER
                     W_BUYERBOM.BSEQ = Format(Dsu02, "0#")
                     W_BUYERBOM.DIVNAME = getData(vS1, 0, Row01)
-                    Call INSERT_BUYERBOM(W_BUYERBOM)
+                    If INSERT_BUYERBOM(W_BUYERBOM) < 0 Then Return (False)
                 End If
             Next
+            Return (True)
         Catch ex As Exception
             Call MsgLogBox(ex)
             Return (False)
@@ -371,11 +372,10 @@ Public Class I_BUYER
             '-----------------------------
             If INSERT_BUYER(W_BUYER) > 0 Then
                 '-----
-                Call DATA_MOVE_WRITE()
-                Return (True)
+                Return DATA_MOVE_WRITE()
             End If
             '-----------------------------
-            Return (True)
+            Return (False)
         Catch ex As Exception
             Call MsgLogBox(ex)
             Return (False)
@@ -408,10 +408,9 @@ Public Class I_BUYER
                 '-----------------------------
 
                 If UPDATE_BUYER(W_BUYER) > 0 Then
-                    Call DATA_MOVE_WRITE()
-                    Return (True)
+                    Return DATA_MOVE_WRITE()
                 End If
-                Return (True)
+                Return (False)
             End If
 
         Catch ex As Exception
