@@ -464,7 +464,8 @@ GO
 -- for the five weeks from the one of @SDATE: the week (yyyyWW of its Saturday), its days, to ship and shipped in it (by the delivery date;
 -- an order due before the first week counts in the first, one due after the fifth is not in the plan);
 -- after each customer's orders its total row (SEL 2) with a blank HEAD_1, the customer in HEAD_2: the window numbers the customers from it.
--- The orders of the work types checked: @COLSWITCH 본작업 (PSEL 1 or blank), @ROWSWITCH 샘플 (2)
+-- The orders of the work types checked: @COLSWITCH 본작업 (PSEL 1 or blank), @ROWSWITCH 샘플 (2); with 주별조건 the ones due in the week
+-- @SWEEK (yyyyWW of its Saturday, as the window's week list)
 CREATE PROCEDURE USP_RPT_ORDER_SHIPPED_PLAN_ver8
     @SDATE NVARCHAR(4000) = '',
     @EDATE NVARCHAR(4000) = '',
@@ -479,7 +480,8 @@ CREATE PROCEDURE USP_RPT_ORDER_SHIPPED_PLAN_ver8
     @TEAM NVARCHAR(4000) = '',
     @PERSON NVARCHAR(4000) = '',
     @PONO NVARCHAR(4000) = '',
-    @SUB_GUBUN NVARCHAR(4000) = ''
+    @SUB_GUBUN NVARCHAR(4000) = '',
+    @SWEEK NVARCHAR(4000) = ''
 AS
 DECLARE @W0 DATETIME
 SET @W0 = DATEADD(DAY, 1 - DATEPART(DW, @SDATE), @SDATE)
@@ -503,6 +505,7 @@ WHERE (@SDATE = '' OR O.JDATE <= @SDATE)
   AND (ISNULL(@TEAM, '') = '' OR O.TEAM = @TEAM)
   AND (ISNULL(@PERSON, '') = '' OR O.PERSON = @PERSON)
   AND O.PONO LIKE '%' + @PONO + '%' AND O.NDATE < CONVERT(NVARCHAR(8), DATEADD(DAY, 35, @W0), 112)
+  AND (@SWEEK = '' OR LEFT(CONVERT(NVARCHAR(8), DATEADD(DAY, 7 - DATEPART(DW, O.NDATE), O.NDATE), 112), 4) + RIGHT('00' + CAST(DATEPART(WK, DATEADD(DAY, 7 - DATEPART(DW, O.NDATE), O.NDATE)) AS NVARCHAR(2)), 2) = @SWEEK)
   AND ((@COLSWITCH = '1' AND ISNULL(O.PSEL, '') IN ('1', '')) OR (@ROWSWITCH = '1' AND O.PSEL = '2') OR (@COLSWITCH <> '1' AND @ROWSWITCH <> '1'))
 SELECT R.HEAD_1, R.HEAD_2, R.HEAD_3, R.HEAD_4, R.HEAD_5, R.HEAD_6, R.HEAD_7, R.HEAD_8, R.HEAD_9, R.HEAD_10, R.HEAD_11, R.HEAD_12, R.HEAD_13,
        '' AS HEAD_14, '' AS HEAD_15, '' AS HEAD_16, '' AS HEAD_17, '' AS HEAD_18, '' AS HEAD_19, R.HEAD_20, '' AS WEEK_6, '' AS WEEK_19, '' AS WEEK_32, R.SEL,

@@ -309,7 +309,7 @@ Public Class P_RPT_ORDER_SHIPPED_PLAN
                          DATE2STR(objDATE.SDATE), DATE2STR(objDATE.SDATE), COLSWITCH, ROWSWITCH, ROWSWITCH2, "1", _
                          objBUYER.Code, objGCODE.Code, _
                          objDEPT.cboText.SelectedValue, objPART.cboText.SelectedValue, objTEAM.cboText.SelectedValue, _
-                         objPERSON.Code, PONO2, xSUB_GUBUN)
+                         objPERSON.Code, PONO2, xSUB_GUBUN, sweek)
 
             If DS01.Tables(0).Rows.Count = 0 Then
                 ProgressBar1.Visible = False

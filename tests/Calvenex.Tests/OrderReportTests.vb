@@ -202,6 +202,30 @@ Public Class OrderReportTests
         End Try
     End Sub
 
+    ''' <summary>With 주별조건 on, the week picked (F4's delivery, three weeks after the current one) keeps the orders due in it: F4 alone.</summary>
+    <Fact>
+    Public Sub ShippedPlanWeekConditionKeepsTheOrdersDueThatWeek()
+        PutOrders()
+        Sql("INSERT INTO T_ORDER (FILENO, PONO, STNO, GCODE, PSEL, OSEL, JDATE, NDATE) VALUES ('F4', 'P4', 'S4', 'G1', '1', '002', @p0, @p1)", Now.ToString("yyyyMMdd"), Now.AddDays(21).ToString("yyyyMMdd"))
+        Sql("INSERT INTO T_ORDER_INOUT (JDATE, SB, KIND, FILENO, SEQ, QTY, AMT) VALUES (@p0, '1', 'ORDER', 'F4', '1', 30, 300)", Now.ToString("yyyyMMdd"))
+        Dim main = Login()
+        Try
+            Dim f = Open(Of P_RPT_ORDER_SHIPPED_PLAN)(main, main.RPTNO_0020_PRCCD)
+            OnUi(Sub()
+                     f.OBJWEEK_CHK.Checked = True
+                     f.objSweek.SelectedIndex = 103                      ' the list opens on the current week, 100
+                     f.btnSearch.PerformClick()
+                 End Sub)
+            Assert.Empty(Messages)
+            Dim p = 19
+            Assert.Equal({"F4", "가나 계"}, {Cell(f.vS1, p, 1), Cell(f.vS1, p + 1, 1)})
+            Assert.Equal({"30", "30"}, {Cell(f.vS1, p, 9), Cell(f.vS1, p + 1, 25)})    ' its 30 to ship, in the fourth week
+            Assert.Equal(p + 2, OnUi(Function() f.vS1.ActiveSheet.RowCount))
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+
     <Fact>
     Public Sub ProgressPlanDetailListsOrdersUnderTheProcedureHeader()
         PutOrders()
