@@ -210,8 +210,10 @@ Public Class P_RPT_ORDER_REMAINDER_DELI
                 setData(vS1, intCount, pROW - 2, WORDCONV_LAN(getData(vS1, intCount, pROW - 2)))
             Next
 
-            CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Picture = System.Drawing.Image.FromFile(Application.StartupPath & "/" & "SIGN.PNG")
-            CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Top = SignBoxTopMargin
+            If Not IsNothing(vS1.ActiveSheet.GetShape("rectangle1")) And Pub.NAT <> "3" Then
+                CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Picture = System.Drawing.Image.FromFile(Application.StartupPath & "/" & "SIGN.PNG")
+                CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Top = SignBoxTopMargin
+            End If
 
         End If
 
@@ -294,8 +296,10 @@ Public Class P_RPT_ORDER_REMAINDER_DELI
                 End If
             End If
 
-            CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Picture = System.Drawing.Image.FromFile(Application.StartupPath & "/" & "SIGN.PNG")
-            CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Top = SignBoxTopMargin
+            If Not IsNothing(vS1.ActiveSheet.GetShape("rectangle1")) And Pub.NAT <> "3" Then
+                CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Picture = System.Drawing.Image.FromFile(Application.StartupPath & "/" & "SIGN.PNG")
+                CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Top = SignBoxTopMargin
+            End If
         End If
 
         Dim j = 0

@@ -80,6 +80,32 @@ Public Class DeliveryReportTests
         End Try
     End Sub
 
+    ''' <summary>At site 3 (Pub.NAT "3", the third language) the sign box shows SIGN_VIET.PNG, not SIGN.PNG: as 0031 opens and after
+    ''' a search of 0033, which reopens its template. A SIGN_VIET.PNG of its own size tells the two apart.</summary>
+    <Fact>
+    Public Sub RemainderWindowsKeepTheSiteSignature()
+        PutOrders()
+        Dim viet = IO.Path.Combine(Application.StartupPath, "SIGN_VIET.PNG")
+        IO.File.Move(viet, viet & ".away")
+        Using b As New Drawing.Bitmap(20, 10)
+            b.Save(viet, Drawing.Imaging.ImageFormat.Png)
+        End Using
+        Dim main = LoginTests.StartMain("admin", "admin")
+        Try
+            M_L_VAR.Pub.NAT = "3"
+            Dim sign = Function(f As P_RPT_ORDER_REMAINDER_DELI) OnUi(Function() f.vS1.ActiveSheet.GetShape("rectangle1").Picture.Width)
+            Assert.Equal(20, sign(Open(Of P_RPT_ORDER_REMAINDER_DELI)(main, main.RPTNO_0031_PRCCD)))
+            Dim d = Open(Of P_RPT_ORDER_REMAINDER_DELI)(main, main.RPTNO_0033_PRCCD)
+            OnUi(Sub() d.btnSearch.PerformClick())
+            Assert.Empty(Messages)
+            Assert.Equal(20, sign(d))
+        Finally
+            IO.File.Delete(viet)
+            IO.File.Move(viet & ".away", viet)
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+
     ''' <summary>0034: the amounts in 오더금액/출고금액, a company's total line with its 오더수량.</summary>
     <Fact>
     Public Sub ProgressPlanShowsTheAmountsAndTheTotalsOrderQuantity()
