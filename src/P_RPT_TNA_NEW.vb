@@ -776,13 +776,14 @@ Public Class P_RPT_TNA_NEW
 
             ' Second colour pass over every value column from NUMCOL - 1, on values rounded to 2
             ' places: -0.004 rounds to 0 and shows black. Positive values get "+" and blue only in
-            ' columns whose title contains "오더". Text that CDbl cannot convert ends in the Catch.
+            ' columns whose title contains "오더". A blank cell counts as 0; other text that CDbl cannot
+            ' convert ends in the Catch.
             For SEL = NUMCOL - 1 To vS1.ActiveSheet.NonEmptyColumnCount - 1
                 For K = CInt(pROW) To vS1.ActiveSheet.NonEmptyRowCount - 1
 
-                    If Math.Round(CDbl(getData(vS1, SEL, K)), 2) < 0 Then '문자열로 "-" 를 표시하지 않기때문에 수정.
+                    If Math.Round(CDbl(IIf(Trim(getData(vS1, SEL, K)) = "", 0, getData(vS1, SEL, K))), 2) < 0 Then '문자열로 "-" 를 표시하지 않기때문에 수정.
                         vS1.Sheets(vS1.ActiveSheetIndex).Cells(K, SEL, K, SEL).ForeColor = Color.Red
-                    ElseIf Math.Round(CDbl(getData(vS1, SEL, K)), 2) > 0 Then
+                    ElseIf Math.Round(CDbl(IIf(Trim(getData(vS1, SEL, K)) = "", 0, getData(vS1, SEL, K))), 2) > 0 Then
 
 
                         If InStr(getData(vS1, SEL, pROW - 2), "오더") >= 1 Then

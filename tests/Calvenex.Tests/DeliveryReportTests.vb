@@ -176,6 +176,33 @@ Public Class DeliveryReportTests
         End Try
     End Sub
 
+    ''' <summary>0036's procedure in place of db/'s: the headings from 오더잔량 on, the sixth given, then one row each SEL, GKEY,
+    ''' FILENO, REMAIN_QTY (under 오더잔량) and OUT_QTY (under the sixth heading) given; 오더수량 10, the other figures 0.</summary>
+    Private Shared Sub TnaResult(heading6 As String, ParamArray rows() As String)
+        Sql("ALTER PROCEDURE USP_RPT_PROCESSING_LIST_N_REMAINDER_DELI_NEW6_1_VER3 " & String.Join(", ", Enumerable.Range(1, 16).Select(Function(i) "@P" & i & " NVARCHAR(4000) = ''")) & " AS " &
+            "SELECT N'잔량' AS HEAD_1, N'오더수량' AS HEAD_2, N'필요수량' AS HEAD_3, N'입고' AS HEAD_4, N'생산' AS HEAD_5, N'" & heading6 & "' AS HEAD_6, N'오더금액' AS HEAD_7, N'출고금액' AS HEAD_8 " &
+            "SELECT SEL, GKEY, FILENO, '' AS PONO, '' AS STNO, '' AS BNAME, '' AS JDATE, '' AS NDATE, REMAIN_QTY, '10' AS ORDER_QTY, '0' AS NEED_QTY, '0' AS IN_QTY, '0' AS PROD_QTY, " &
+            "OUT_QTY, '0' AS ORDER_AMT, '0' AS OUT_AMT, '' AS C16 FROM (" & String.Join(" UNION ALL ", rows.Select(Function(r, i) "SELECT " & r & ", " & i & " AS ORD")) & ") R ORDER BY ORD")
+    End Sub
+
+    ''' <summary>0036: a blank figure in a total row counts as 0 when the 오더잔량 column is signed, so the search ends without an
+    ''' error and signs the rows below it too.</summary>
+    <Fact>
+    Public Sub ProgressPlanDetailTakesABlankTotalFigureAsZero()
+        TnaResult("출고", "1 AS SEL, N'가나' AS GKEY, 'F1' AS FILENO, '5' AS REMAIN_QTY, '5' AS OUT_QTY", "2, N'가나 계', '', '', '5'", "7, N'합계', '', '5', '5'")
+        Dim main = LoginTests.StartMain("admin", "admin")
+        Try
+            Dim f = Open(Of P_RPT_TNA_NEW)(main, main.RPTNO_0036_PRCCD)
+            OnUi(Sub() f.btnSearch.PerformClick())
+            Assert.Empty(Messages)
+            Dim p = 18
+            Assert.Equal({"+5", "", "+5"}, Enumerable.Range(p, 3).Select(Function(r) Cell(f.vS1, r, 8)))
+            Assert.Equal("합계", Cell(f.vS1, p + 2, 3))
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+
     ''' <summary>가나 as a customer to pick (TSL15) with its 사업부 and 부서 (DEPT_SUB_VIEW): F1 (and the sample F5) 편직사업부 편직1부,
     ''' F2 편직사업부 편직2부, F4 염색사업부 염색1부 and without a work type (PSEL blank: 본작업).</summary>
     Private Shared Sub PutDepartments()
