@@ -593,6 +593,9 @@ Public Class P_RPT_TNA_NEW
                                 setData(vS1, K, J, Trim(Dr01(K + M)))
                                 vS1.Sheets(vS1.ActiveSheetIndex).Cells(J, K, J, K).ForeColor = Color.Red
                             End If
+                        Else
+                            ' A blank clears the value the row copied from row pROW.
+                            setData(vS1, K, J, "")
                         End If
 
                     ElseIf (Trim(Dr01(K + M)) = "" Or Trim(Dr01(K + M)) = "0" Or Trim(Dr01(K + M)) = "0.00") And Trim(Dr01("SEL")) = 1 Then

@@ -203,6 +203,24 @@ Public Class DeliveryReportTests
         End Try
     End Sub
 
+    ''' <summary>0036: under a heading that begins with 미 a blank figure shows blank, not the first order's signed figure that its
+    ''' row was copied with.</summary>
+    <Fact>
+    Public Sub ProgressPlanDetailLeavesABlankMiFigureBlank()
+        TnaResult("미출고", "1 AS SEL, N'가나' AS GKEY, 'F1' AS FILENO, '5' AS REMAIN_QTY, '3' AS OUT_QTY", "1, N'가나', 'F2', '2', ''", "7, N'합계', '', '7', '3'")
+        Dim main = LoginTests.StartMain("admin", "admin")
+        Try
+            Dim f = Open(Of P_RPT_TNA_NEW)(main, main.RPTNO_0036_PRCCD)
+            OnUi(Sub() f.btnSearch.PerformClick())
+            Assert.Empty(Messages)
+            Dim p = 18
+            Assert.Equal({"F1", "F2"}, {Cell(f.vS1, p, 2), Cell(f.vS1, p + 1, 2)})
+            Assert.Equal({"+3", "", "+3"}, Enumerable.Range(p, 3).Select(Function(r) Cell(f.vS1, r, 13)))
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+
     ''' <summary>가나 as a customer to pick (TSL15) with its 사업부 and 부서 (DEPT_SUB_VIEW): F1 (and the sample F5) 편직사업부 편직1부,
     ''' F2 편직사업부 편직2부, F4 염색사업부 염색1부 and without a work type (PSEL blank: 본작업).</summary>
     Private Shared Sub PutDepartments()
