@@ -23,6 +23,18 @@ Public Class PerformanceReportTests
         Return OnUi(Function() Enumerable.Range(r1, r2 - r1 + 1).Select(Function(r) String.Join("|", Enumerable.Range(c1, c2 - c1 + 1).Select(Function(c) vS.ActiveSheet.Cells(r, c).Text.Trim()))).ToArray())
     End Function
 
+    ''' <summary>Moves the template REPORT_XML\name.xml away, opens the window of the menu item and puts the template back; returns
+    ''' the window.</summary>
+    Private Shared Function OpenWithout(Of T As Form)(name As String, main As F_MAIN, item As Func(Of F_MAIN, ToolStripMenuItem)) As T
+        Dim xml = IO.Path.Combine(Application.StartupPath, "REPORT_XML", name & ".xml")
+        IO.File.Move(xml, xml & ".away")
+        Try
+            Return Open(Of T)(main, item)
+        Finally
+            IO.File.Move(xml & ".away", xml)
+        End Try
+    End Function
+
     ''' <summary>Clicks the print button and returns the preview dialog's title (Nothing when none showed).</summary>
     Private Shared Function Print(button As ToolStripSplitButton) As String
         Dim shown As String = Nothing
@@ -218,6 +230,18 @@ Public Class PerformanceReportTests
                      f.btnSearch.PerformClick()
                  End Sub)
             Assert.Equal({NoData}, Texts())
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+
+    <Fact>
+    Public Sub UtilizationOpensWithoutItsTemplate()
+        Dim main = LoginTests.StartMain("admin", "admin")
+        Try
+            Dim f = OpenWithout(Of P_RPT_PRODUCTION_EQUIPMENT_UTILIZATION_RATE)("F_RPT_PRODUCTION_EQUIPMENT_UTILIZATION_RATE", main, Function(m) m.RPTNO_0261)
+            Assert.Contains("F_RPT_PRODUCTION_EQUIPMENT_UTILIZATION_RATE.xml", Assert.Single(Messages))   ' the sheet without a template has no sign box
+            Assert.Equal(Now.Year.ToString(), OnUi(Function() f.OBJYEAR.cboText.Text))      ' the load went on to the year list
         Finally
             OnUi(Sub() main.Dispose())
         End Try
