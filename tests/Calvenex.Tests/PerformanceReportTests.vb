@@ -310,4 +310,16 @@ Public Class PerformanceReportTests
         End Try
     End Sub
 
+    <Fact>
+    Public Sub ProductionCostsOpenWithoutTheirTemplate()
+        Dim main = LoginTests.StartMain("admin", "admin")
+        Try
+            Dim f = OpenWithout(Of P_RPT_PROFIT_LOSS_PROD)("F_RPT_PROFIT_LOSS_PROD_WGT", main, Function(m) m.RPTNO_0268)
+            Assert.Contains("F_RPT_PROFIT_LOSS_PROD_WGT.xml", Assert.Single(Messages))   ' the sheet without a template has no sign box
+            Assert.Equal(Now.Year.ToString(), OnUi(Function() f.OBJYEAR.cboText.Text))      ' the load went on to the year list
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+
 End Class
