@@ -276,6 +276,19 @@ Public Class PerformanceReportTests
     End Sub
 
     <Fact>
+    Public Sub TargetOrdersOpensWithoutItsTemplate()
+        Dim main = LoginTests.StartMain("admin", "admin")
+        Try
+            Dim f = OpenWithout(Of P_RPT_TARGET_SULBI)("F_RPT_PROCESS_SALES_ORDER", main, Function(m) m.RPTNO_0264)
+            Assert.Equal(2, Messages.Count)        ' the load and the choice of report each open the template
+            Assert.All(Messages, Sub(m) Assert.Contains("F_RPT_PROCESS_SALES_ORDER.xml", m))   ' the sheet without a template has no sign box
+            Assert.Equal(Now.Year.ToString(), OnUi(Function() f.OBJYEAR.cboText.Text))      ' the load went on to the year list
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub ProductionCostsInWeightsOrAmounts()
         Sql("INSERT INTO T_PROFIT_LOSS_PROD (JDATE, BOILER_WGT, BOILER_AMT, ETC_AMT) VALUES ('202502', 10, 1000, 5)")
         Sql("INSERT INTO T_PROFIT_LOSS_PROD (JDATE, BOILER_WGT, BOILER_AMT, ELECTRIC_WGT) VALUES ('202503', 20, 2000, 7)")
