@@ -188,6 +188,30 @@ Public Class PoAndPlanReportTests
         End Try
     End Sub
 
+    ''' <summary>0001 바이어별 with its templates F_RPT_PO_REGISTER_DEPT (opened first) and F_RPT_PO_REGISTER_BUYER gone: the error
+    ''' of each opening shows, and the window opens with its filters and date set instead of stopping at the missing sign box.</summary>
+    <Fact>
+    Public Sub PoReceiptsOpenWithoutTheirTemplates()
+        Dim templates = {"F_RPT_PO_REGISTER_DEPT.xml", "F_RPT_PO_REGISTER_BUYER.xml"}.Select(Function(n) IO.Path.Combine(Application.StartupPath, "REPORT_XML", n)).ToArray()
+        For Each template In templates
+            IO.File.Move(template, template & ".away")
+        Next
+        Dim main = LoginTests.StartMain("admin", "admin")
+        Try
+            Dim f = Open(Of P_RPT_PO)(main, Function(m) m.NODE5_RPTNO_0001_KNIT_BUYER)
+            Assert.Equal(2, Messages.Count)        ' the load opens the first template, the title's 바이어 picks the second
+            Assert.Contains("F_RPT_PO_REGISTER_DEPT.xml", Messages(0))
+            Assert.Contains("F_RPT_PO_REGISTER_BUYER.xml", Messages(1))
+            Assert.True(OnUi(Function() f.OBJPSEL.Item(0)))                     ' the load went on to the filters and the date
+            Assert.Equal(Now.Date, OnUi(Function() f.objDATE.SDATE.Date))
+        Finally
+            For Each template In templates
+                IO.File.Move(template & ".away", template)
+            Next
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+
     <Fact>
     Public Sub ShippedPlanLabelsFiveWeeksAndNumbersTheCustomers()
         Sql("INSERT INTO T_CUSTOMER (SJCODE, GCODE, GNAME) VALUES ('000000', 'G1', N'가나'), ('000000', 'G2', N'다라')")
