@@ -95,10 +95,10 @@ Public Class P_RPT_PROCESSING_LIST_N_REMAINDER_DELI
     End Sub
 
     ''' <summary>
-    ''' This runs on every activation. Setting a week checkbox raises its own CheckedChanged, so
-    ''' SEARCH_DELI can run more than once, refilling OBJDELI_COMBO.
+    ''' This runs once, when the form is first shown. Setting a week checkbox raises its own
+    ''' CheckedChanged, so SEARCH_DELI can run more than once, refilling OBJDELI_COMBO.
     ''' </summary>
-    Private Sub P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_Activated(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Activated
+    Private Sub P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_Shown(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Shown
 
         If InStr(Me.Text, "주체크") >= 1 Then
             OBJWEEK_CHK.Checked = True

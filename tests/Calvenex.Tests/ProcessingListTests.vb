@@ -120,6 +120,27 @@ Public Class ProcessingListTests
         End Try
     End Sub
 
+    ''' <summary>0022 (주체크) with the week after this one picked in 납기: going to 0021's window and back through 0022's menu item
+    ''' keeps the picked week; the week box stays checked.</summary>
+    <Fact>
+    Public Sub WeekListKeepsThePickedWeekWhenTheWindowComesBack()
+        Dim main = LoginTests.StartMain("admin", "admin")
+        Try
+            Dim f = Open(Of P_RPT_PROCESSING_LIST_N_REMAINDER_DELI)(main, main.RPTNO_0022_PRCCD)
+            Dim picked = OnUi(Function()
+                                  f.OBJDELI_COMBO.cboText.SelectedIndex += 1
+                                  Return CStr(f.OBJDELI_COMBO.cboText.SelectedValue)
+                              End Function)
+            Open(Of P_RPT_PROCESSING_LIST_N_REMAINDER_DELI)(main, main.RPTNO_0021_PRCCD)
+            OnUi(Sub() main.RPTNO_0022_PRCCD.PerformClick())
+            Assert.Same(f, OnUi(Function() main.ActiveMdiChild))
+            Assert.Equal(picked, OnUi(Function() CStr(f.OBJDELI_COMBO.cboText.SelectedValue)))
+            Assert.True(OnUi(Function() f.OBJWEEK_CHK.Checked))
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+
     ''' <summary>The window in its 영업 작지정보 mode (a title no menu item gives it): the person picked in 담당자, 박영업, leaves F2 alone.</summary>
     <Fact>
     Public Sub SalesOrderInfoListsThePersonsOrdersOnly()
