@@ -97,10 +97,10 @@ Partial Public Class P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2
     End Sub
 
     ''' <summary>
-    ''' This runs on every activation, not only the first one. Each time, it forces one week box on
-    ''' and calls its handler directly, depending on "주체크" in the title.
+    ''' This runs once, when the form is first shown. It forces one week box on and calls its
+    ''' handler directly, depending on "주체크" in the title.
     ''' </summary>
-    Private Sub P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_1_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_1_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
 
         If InStr(Me.Text, "주체크") >= 1 Then
             OBJWEEK_CHK.Checked = True

@@ -121,7 +121,7 @@ Public Class ProcessingListTests
     End Sub
 
     ''' <summary>0022 (주체크) with the week after this one picked in 납기: going to 0021's window and back through 0022's menu item
-    ''' keeps the picked week; the week box stays checked.</summary>
+    ''' keeps the picked week; the week box stays checked. The same for 0024 (DELI_2, 주체크) and 0023.</summary>
     <Fact>
     Public Sub WeekListKeepsThePickedWeekWhenTheWindowComesBack()
         Dim main = LoginTests.StartMain("admin", "admin")
@@ -136,6 +136,16 @@ Public Class ProcessingListTests
             Assert.Same(f, OnUi(Function() main.ActiveMdiChild))
             Assert.Equal(picked, OnUi(Function() CStr(f.OBJDELI_COMBO.cboText.SelectedValue)))
             Assert.True(OnUi(Function() f.OBJWEEK_CHK.Checked))
+            Dim f2 = Open(Of P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2)(main, main.RPTNO_0024_POTCD)
+            picked = OnUi(Function()
+                              f2.OBJDELI_COMBO.cboText.SelectedIndex += 1
+                              Return CStr(f2.OBJDELI_COMBO.cboText.SelectedValue)
+                          End Function)
+            Open(Of P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2)(main, main.RPTNO_0023_POTCD)
+            OnUi(Sub() main.RPTNO_0024_POTCD.PerformClick())
+            Assert.Same(f2, OnUi(Function() main.ActiveMdiChild))
+            Assert.Equal(picked, OnUi(Function() CStr(f2.OBJDELI_COMBO.cboText.SelectedValue)))
+            Assert.True(OnUi(Function() f2.OBJWEEK_CHK.Checked))
         Finally
             OnUi(Sub() main.Dispose())
         End Try
