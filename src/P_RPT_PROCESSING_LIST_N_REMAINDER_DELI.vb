@@ -676,11 +676,12 @@ Public Class P_RPT_PROCESSING_LIST_N_REMAINDER_DELI
                 ' column 1 is rewritten as a space, the first 3 characters, a space, then
                 ' characters 4 to 6; "ABCDEFG" becomes " ABC DEF". Equal values on either side of
                 ' a block boundary then no longer match, so they do not merge across it. Odd
-                ' blocks are written back unchanged.
+                ' blocks are written back unchanged. The last data row leaves BEF_NO and XNO on
+                ' its block, for the column 0 pass after the loop.
                 If (ROW > pROW) And ((ROW - pROW + 1) Mod 49 = 0 Or ROW - pROW + 1 = DS01.Tables(0).Rows.Count) Then
 
                     xSpace = "" : If XNO Mod 2 = 0 Then : xSpace = " " : For i = BEF_NO To ROW : setData(vS1, 1, i, xSpace & Mid(getData(vS1, 1, i), 1, 3) & " " & Mid(getData(vS1, 1, i), 4, 3), "", False) : Next : Else : For i = BEF_NO To ROW : setData(vS1, 1, i, getData(vS1, 1, i), "", False) : Next : End If
-                    BEF_NO = ROW + 1 : XNO = XNO + 1
+                    If ROW - pROW + 1 < DS01.Tables(0).Rows.Count Then BEF_NO = ROW + 1 : XNO = XNO + 1
 
                 End If
 
@@ -782,9 +783,9 @@ Public Class P_RPT_PROCESSING_LIST_N_REMAINDER_DELI
                 End If
             End If
 
-            ' Only rows from BEF_NO onward are reached here, the ones after the last 49-row pass
-            ' in the loop. Column 0 keeps its number only where the stored SEL value is 1, or 1 or
-            ' 2 on sheets before index 3.
+            ' Only rows from BEF_NO onward are reached here, the last block of the loop's passes.
+            ' Column 0 keeps its number only where the stored SEL value is 1, or 1 or 2 on sheets
+            ' before index 3.
             If ROW > pROW Then
                 xSpace = ""
                 If XNO Mod 2 = 0 Then

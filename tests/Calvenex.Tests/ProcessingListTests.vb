@@ -60,6 +60,28 @@ Public Class ProcessingListTests
         End Try
     End Sub
 
+    ''' <summary>0021's numbers (전체순번, column 0) on three orders read as on a single one: the block's space follows each
+    ''' number ("1 " to "3 "), as the week (" 24년 11주") carries the block's spaces.</summary>
+    <Fact>
+    Public Sub ProductionOrderInfoSpacesTheNumbersOfItsLastBlock()
+        PutOrders()
+        Dim main = LoginTests.StartMain("admin", "admin")
+        Try
+            Dim f = Open(Of P_RPT_PROCESSING_LIST_N_REMAINDER_DELI)(main, main.RPTNO_0021_PRCCD)
+            OnUi(Sub() f.btnSearch.PerformClick())
+            Assert.Equal({"1 ", "2 ", "3 "}, {Cell(f.vS1, 18, 0), Cell(f.vS1, 19, 0), Cell(f.vS1, 20, 0)})
+            Assert.Equal(" 24년 11주", Cell(f.vS1, 18, 1))
+            OnUi(Sub()
+                     f.OBJWCHK.SelectIndex = 2                            ' 완료: F1 alone
+                     f.btnSearch.PerformClick()
+                 End Sub)
+            Assert.Equal("1 ", Cell(f.vS1, 18, 0))
+            Assert.Empty(Messages)
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+
     ''' <summary>진행.완료: 진행 leaves out F1 (완료, T_ORDER.WCHK 2), 완료 lists it alone.</summary>
     <Fact>
     Public Sub ProductionOrderInfoFollowsTheShippingState()
