@@ -317,171 +317,170 @@ Partial Public Class P_RPT_PROFIT_LOSS
 
                 If DS01.Tables(2).Rows.Count <> 0 Then
 
-                    ' With a selection in objJSEL, the panel starts three rows above J, at J - 3
-                    ' to J + 9, and overlaps the last rows before the filler. Without one, it
-                    ' starts at J and lies in the filler rows, J to J + 12.
+                    ' With or without a selection in objJSEL, the panel lies in the filler rows,
+                    ' J to J + 12.
                     If objJSEL.SelectedValue <> "" Then
 
                         ' Every row of the third result table writes the same panel cells, so only
                         ' the last row's values remain. The labels are rewritten on each pass.
                         For Each DR1 In DS01.Tables(2).Rows
 
-                            setData(vS1, COL1 + 4, (J - 4) + 1, "기계증설비", "")
-                            setData(vS1, COL1 + 4, (J - 4) + 2, "설비증설비", "")
-                            setData(vS1, COL1 + 4, (J - 4) + 3, "건축증설비", "")
-                            setData(vS1, COL1 + 4, (J - 4) + 4, "토지증설비", "")
-                            setData(vS1, COL1 + 4, (J - 4) + 5, "기타증설비", "")
-                            setData(vS1, COL1 + 4, (J - 4) + 6, "계", "")
-                            setData(vS1, COL1 + 4, (J - 4) + 7, "기잔액", "")
-                            setData(vS1, COL1 + 4, (J - 4) + 8, "증감액", "")
-                            setData(vS1, COL1 + 4, (J - 4) + 9, "기본사송금액", "")
-                            setData(vS1, COL1 + 4, (J - 4) + 10, "정기.보통.시재잔액", "")
-                            setData(vS1, COL1 + 4, (J - 4) + 11, "정기예금잔액", "")
-                            setData(vS1, COL1 + 4, (J - 4) + 12, "보통예금잔액", "")
-                            setData(vS1, COL1 + 4, (J - 4) + 13, "시재보관잔액", "")
+                            setData(vS1, COL1 + 4, (J - 1) + 1, "기계증설비", "")
+                            setData(vS1, COL1 + 4, (J - 1) + 2, "설비증설비", "")
+                            setData(vS1, COL1 + 4, (J - 1) + 3, "건축증설비", "")
+                            setData(vS1, COL1 + 4, (J - 1) + 4, "토지증설비", "")
+                            setData(vS1, COL1 + 4, (J - 1) + 5, "기타증설비", "")
+                            setData(vS1, COL1 + 4, (J - 1) + 6, "계", "")
+                            setData(vS1, COL1 + 4, (J - 1) + 7, "기잔액", "")
+                            setData(vS1, COL1 + 4, (J - 1) + 8, "증감액", "")
+                            setData(vS1, COL1 + 4, (J - 1) + 9, "기본사송금액", "")
+                            setData(vS1, COL1 + 4, (J - 1) + 10, "정기.보통.시재잔액", "")
+                            setData(vS1, COL1 + 4, (J - 1) + 11, "정기예금잔액", "")
+                            setData(vS1, COL1 + 4, (J - 1) + 12, "보통예금잔액", "")
+                            setData(vS1, COL1 + 4, (J - 1) + 13, "시재보관잔액", "")
 
                             ' A value of zero leaves its cell unwritten, so it shows blank.
                             ' Positive values are blue and negative values red, both formatted
                             ' "#,##0".
                             If DR1("MACHINE_EXTENSION") > 0 Then
-                                vS1.Sheets(vS1.ActiveSheetIndex).Cells((J - 4) + 1, (COL1 + 4 + 2), (J - 4) + 1, (COL1 + 4 + 2)).ForeColor = Color.Blue
-                                setData(vS1, COL1 + 4 + 2, (J - 4) + 1, Format(DR1("MACHINE_EXTENSION"), "#,##0"), "")
+                                vS1.Sheets(vS1.ActiveSheetIndex).Cells((J - 1) + 1, (COL1 + 4 + 2), (J - 1) + 1, (COL1 + 4 + 2)).ForeColor = Color.Blue
+                                setData(vS1, COL1 + 4 + 2, (J - 1) + 1, Format(DR1("MACHINE_EXTENSION"), "#,##0"), "")
                             ElseIf DR1("MACHINE_EXTENSION") < 0 Then
-                                vS1.Sheets(vS1.ActiveSheetIndex).Cells((J - 4) + 1, (COL1 + 4 + 2), (J - 4) + 1, (COL1 + 4 + 2)).ForeColor = Color.Red
-                                setData(vS1, COL1 + 4 + 2, (J - 4) + 1, Format(DR1("MACHINE_EXTENSION"), "#,##0"), "")
+                                vS1.Sheets(vS1.ActiveSheetIndex).Cells((J - 1) + 1, (COL1 + 4 + 2), (J - 1) + 1, (COL1 + 4 + 2)).ForeColor = Color.Red
+                                setData(vS1, COL1 + 4 + 2, (J - 1) + 1, Format(DR1("MACHINE_EXTENSION"), "#,##0"), "")
                             End If
 
                             If DR1("SULBI_EXTENSION") > 0 Then
-                                vS1.Sheets(vS1.ActiveSheetIndex).Cells((J - 4) + 2, (COL1 + 4 + 2), (J - 4) + 2, (COL1 + 4 + 2)).ForeColor = Color.Blue
-                                setData(vS1, COL1 + 4 + 2, (J - 4) + 2, Format(DR1("SULBI_EXTENSION"), "#,##0"), "")
+                                vS1.Sheets(vS1.ActiveSheetIndex).Cells((J - 1) + 2, (COL1 + 4 + 2), (J - 1) + 2, (COL1 + 4 + 2)).ForeColor = Color.Blue
+                                setData(vS1, COL1 + 4 + 2, (J - 1) + 2, Format(DR1("SULBI_EXTENSION"), "#,##0"), "")
                             ElseIf DR1("SULBI_EXTENSION") < 0 Then
-                                vS1.Sheets(vS1.ActiveSheetIndex).Cells((J - 4) + 2, (COL1 + 4 + 2), (J - 4) + 2, (COL1 + 4 + 2)).ForeColor = Color.Red
-                                setData(vS1, COL1 + 4 + 2, (J - 4) + 2, Format(DR1("SULBI_EXTENSION"), "#,##0"), "")
+                                vS1.Sheets(vS1.ActiveSheetIndex).Cells((J - 1) + 2, (COL1 + 4 + 2), (J - 1) + 2, (COL1 + 4 + 2)).ForeColor = Color.Red
+                                setData(vS1, COL1 + 4 + 2, (J - 1) + 2, Format(DR1("SULBI_EXTENSION"), "#,##0"), "")
                             End If
 
                             If DR1("ARCHITECTURE_EXTENSION") > 0 Then
-                                vS1.Sheets(vS1.ActiveSheetIndex).Cells((J - 4) + 3, (COL1 + 4 + 2), (J - 4) + 3, (COL1 + 4 + 2)).ForeColor = Color.Blue
-                                setData(vS1, COL1 + 4 + 2, (J - 4) + 3, Format(DR1("ARCHITECTURE_EXTENSION"), "#,##0"), "")
+                                vS1.Sheets(vS1.ActiveSheetIndex).Cells((J - 1) + 3, (COL1 + 4 + 2), (J - 1) + 3, (COL1 + 4 + 2)).ForeColor = Color.Blue
+                                setData(vS1, COL1 + 4 + 2, (J - 1) + 3, Format(DR1("ARCHITECTURE_EXTENSION"), "#,##0"), "")
                             ElseIf DR1("ARCHITECTURE_EXTENSION") < 0 Then
-                                vS1.Sheets(vS1.ActiveSheetIndex).Cells((J - 4) + 3, (COL1 + 4 + 2), (J - 4) + 3, (COL1 + 4 + 2)).ForeColor = Color.Red
-                                setData(vS1, COL1 + 4 + 2, (J - 4) + 3, Format(DR1("ARCHITECTURE_EXTENSION"), "#,##0"), "")
+                                vS1.Sheets(vS1.ActiveSheetIndex).Cells((J - 1) + 3, (COL1 + 4 + 2), (J - 1) + 3, (COL1 + 4 + 2)).ForeColor = Color.Red
+                                setData(vS1, COL1 + 4 + 2, (J - 1) + 3, Format(DR1("ARCHITECTURE_EXTENSION"), "#,##0"), "")
                             End If
 
                             If DR1("LAND_EXTENSION") > 0 Then
-                                vS1.Sheets(vS1.ActiveSheetIndex).Cells((J - 4) + 4, (COL1 + 4 + 2), (J - 4) + 4, (COL1 + 4 + 2)).ForeColor = Color.Blue
-                                setData(vS1, COL1 + 4 + 2, (J - 4) + 4, Format(DR1("LAND_EXTENSION"), "#,##0"), "")
+                                vS1.Sheets(vS1.ActiveSheetIndex).Cells((J - 1) + 4, (COL1 + 4 + 2), (J - 1) + 4, (COL1 + 4 + 2)).ForeColor = Color.Blue
+                                setData(vS1, COL1 + 4 + 2, (J - 1) + 4, Format(DR1("LAND_EXTENSION"), "#,##0"), "")
                             ElseIf DR1("LAND_EXTENSION") < 0 Then
-                                vS1.Sheets(vS1.ActiveSheetIndex).Cells((J - 4) + 4, (COL1 + 4 + 2), (J - 4) + 4, (COL1 + 4 + 2)).ForeColor = Color.Red
-                                setData(vS1, COL1 + 4 + 2, (J - 4) + 4, Format(DR1("LAND_EXTENSION"), "#,##0"), "")
+                                vS1.Sheets(vS1.ActiveSheetIndex).Cells((J - 1) + 4, (COL1 + 4 + 2), (J - 1) + 4, (COL1 + 4 + 2)).ForeColor = Color.Red
+                                setData(vS1, COL1 + 4 + 2, (J - 1) + 4, Format(DR1("LAND_EXTENSION"), "#,##0"), "")
                             End If
 
                             If DR1("ETC_EXTENSION") > 0 Then
-                                vS1.Sheets(vS1.ActiveSheetIndex).Cells((J - 4) + 5, (COL1 + 4 + 2), (J - 4) + 5, (COL1 + 4 + 2)).ForeColor = Color.Blue
-                                setData(vS1, COL1 + 4 + 2, (J - 4) + 5, Format(DR1("ETC_EXTENSION"), "#,##0"), "")
+                                vS1.Sheets(vS1.ActiveSheetIndex).Cells((J - 1) + 5, (COL1 + 4 + 2), (J - 1) + 5, (COL1 + 4 + 2)).ForeColor = Color.Blue
+                                setData(vS1, COL1 + 4 + 2, (J - 1) + 5, Format(DR1("ETC_EXTENSION"), "#,##0"), "")
                             ElseIf DR1("ETC_EXTENSION") < 0 Then
-                                vS1.Sheets(vS1.ActiveSheetIndex).Cells((J - 4) + 5, (COL1 + 4 + 2), (J - 4) + 5, (COL1 + 4 + 2)).ForeColor = Color.Red
-                                setData(vS1, COL1 + 4 + 2, (J - 4) + 5, Format(DR1("ETC_EXTENSION"), "#,##0"), "")
+                                vS1.Sheets(vS1.ActiveSheetIndex).Cells((J - 1) + 5, (COL1 + 4 + 2), (J - 1) + 5, (COL1 + 4 + 2)).ForeColor = Color.Red
+                                setData(vS1, COL1 + 4 + 2, (J - 1) + 5, Format(DR1("ETC_EXTENSION"), "#,##0"), "")
                             End If
 
                             If DR1("TOTAL_EXTENSION") > 0 Then
-                                vS1.Sheets(vS1.ActiveSheetIndex).Cells((J - 4) + 6, (COL1 + 4 + 2), (J - 4) + 6, (COL1 + 4 + 2)).ForeColor = Color.Blue
-                                setData(vS1, COL1 + 4 + 2, (J - 4) + 6, Format(DR1("TOTAL_EXTENSION"), "#,##0"), "")
+                                vS1.Sheets(vS1.ActiveSheetIndex).Cells((J - 1) + 6, (COL1 + 4 + 2), (J - 1) + 6, (COL1 + 4 + 2)).ForeColor = Color.Blue
+                                setData(vS1, COL1 + 4 + 2, (J - 1) + 6, Format(DR1("TOTAL_EXTENSION"), "#,##0"), "")
                             ElseIf DR1("TOTAL_EXTENSION") < 0 Then
-                                vS1.Sheets(vS1.ActiveSheetIndex).Cells((J - 4) + 6, (COL1 + 4 + 2), (J - 4) + 6, (COL1 + 4 + 2)).ForeColor = Color.Red
-                                setData(vS1, COL1 + 4 + 2, (J - 4) + 6, Format(DR1("TOTAL_EXTENSION"), "#,##0"), "")
+                                vS1.Sheets(vS1.ActiveSheetIndex).Cells((J - 1) + 6, (COL1 + 4 + 2), (J - 1) + 6, (COL1 + 4 + 2)).ForeColor = Color.Red
+                                setData(vS1, COL1 + 4 + 2, (J - 1) + 6, Format(DR1("TOTAL_EXTENSION"), "#,##0"), "")
                             End If
 
                             If DR1("BALANCE_AMT") > 0 Then
-                                vS1.Sheets(vS1.ActiveSheetIndex).Cells((J - 4) + 7, (COL1 + 4 + 2), (J - 4) + 7, (COL1 + 4 + 2)).ForeColor = Color.Blue
-                                setData(vS1, COL1 + 4 + 2, (J - 4) + 7, Format(DR1("BALANCE_AMT"), "#,##0"), "")
+                                vS1.Sheets(vS1.ActiveSheetIndex).Cells((J - 1) + 7, (COL1 + 4 + 2), (J - 1) + 7, (COL1 + 4 + 2)).ForeColor = Color.Blue
+                                setData(vS1, COL1 + 4 + 2, (J - 1) + 7, Format(DR1("BALANCE_AMT"), "#,##0"), "")
                             ElseIf DR1("BALANCE_AMT") < 0 Then
-                                vS1.Sheets(vS1.ActiveSheetIndex).Cells((J - 4) + 7, (COL1 + 4 + 2), (J - 4) + 7, (COL1 + 4 + 2)).ForeColor = Color.Red
-                                setData(vS1, COL1 + 4 + 2, (J - 4) + 7, Format(DR1("BALANCE_AMT"), "#,##0"), "")
+                                vS1.Sheets(vS1.ActiveSheetIndex).Cells((J - 1) + 7, (COL1 + 4 + 2), (J - 1) + 7, (COL1 + 4 + 2)).ForeColor = Color.Red
+                                setData(vS1, COL1 + 4 + 2, (J - 1) + 7, Format(DR1("BALANCE_AMT"), "#,##0"), "")
                             End If
 
                             If DR1("IN_DECREASE_AMT") > 0 Then
-                                vS1.Sheets(vS1.ActiveSheetIndex).Cells((J - 4) + 8, (COL1 + 4 + 2), (J - 4) + 8, (COL1 + 4 + 2)).ForeColor = Color.Blue
-                                setData(vS1, COL1 + 4 + 2, (J - 4) + 8, Format(DR1("IN_DECREASE_AMT"), "#,##0"), "")
+                                vS1.Sheets(vS1.ActiveSheetIndex).Cells((J - 1) + 8, (COL1 + 4 + 2), (J - 1) + 8, (COL1 + 4 + 2)).ForeColor = Color.Blue
+                                setData(vS1, COL1 + 4 + 2, (J - 1) + 8, Format(DR1("IN_DECREASE_AMT"), "#,##0"), "")
                             ElseIf DR1("IN_DECREASE_AMT") < 0 Then
-                                vS1.Sheets(vS1.ActiveSheetIndex).Cells((J - 4) + 8, (COL1 + 4 + 2), (J - 4) + 8, (COL1 + 4 + 2)).ForeColor = Color.Red
-                                setData(vS1, COL1 + 4 + 2, (J - 4) + 8, Format(DR1("IN_DECREASE_AMT"), "#,##0"), "")
+                                vS1.Sheets(vS1.ActiveSheetIndex).Cells((J - 1) + 8, (COL1 + 4 + 2), (J - 1) + 8, (COL1 + 4 + 2)).ForeColor = Color.Red
+                                setData(vS1, COL1 + 4 + 2, (J - 1) + 8, Format(DR1("IN_DECREASE_AMT"), "#,##0"), "")
                             End If
 
                             If DR1("PURCHASE_AMT") > 0 Then
-                                vS1.Sheets(vS1.ActiveSheetIndex).Cells((J - 4) + 9, (COL1 + 4 + 2), (J - 4) + 9, (COL1 + 4 + 2)).ForeColor = Color.Blue
-                                setData(vS1, COL1 + 4 + 2, (J - 4) + 9, Format(DR1("PURCHASE_AMT"), "#,##0"), "")
+                                vS1.Sheets(vS1.ActiveSheetIndex).Cells((J - 1) + 9, (COL1 + 4 + 2), (J - 1) + 9, (COL1 + 4 + 2)).ForeColor = Color.Blue
+                                setData(vS1, COL1 + 4 + 2, (J - 1) + 9, Format(DR1("PURCHASE_AMT"), "#,##0"), "")
                             ElseIf DR1("PURCHASE_AMT") < 0 Then
-                                vS1.Sheets(vS1.ActiveSheetIndex).Cells((J - 4) + 9, (COL1 + 4 + 2), (J - 4) + 9, (COL1 + 4 + 2)).ForeColor = Color.Red
-                                setData(vS1, COL1 + 4 + 2, (J - 4) + 9, Format(DR1("PURCHASE_AMT"), "#,##0"), "")
+                                vS1.Sheets(vS1.ActiveSheetIndex).Cells((J - 1) + 9, (COL1 + 4 + 2), (J - 1) + 9, (COL1 + 4 + 2)).ForeColor = Color.Red
+                                setData(vS1, COL1 + 4 + 2, (J - 1) + 9, Format(DR1("PURCHASE_AMT"), "#,##0"), "")
                             End If
 
                             If DR1("TOTAL_DEPOSIT_AMT") > 0 Then
-                                vS1.Sheets(vS1.ActiveSheetIndex).Cells((J - 4) + 10, (COL1 + 4 + 2), (J - 4) + 10, (COL1 + 4 + 2)).ForeColor = Color.Blue
-                                setData(vS1, COL1 + 4 + 2, (J - 4) + 10, Format(DR1("TOTAL_DEPOSIT_AMT"), "#,##0"), "")
+                                vS1.Sheets(vS1.ActiveSheetIndex).Cells((J - 1) + 10, (COL1 + 4 + 2), (J - 1) + 10, (COL1 + 4 + 2)).ForeColor = Color.Blue
+                                setData(vS1, COL1 + 4 + 2, (J - 1) + 10, Format(DR1("TOTAL_DEPOSIT_AMT"), "#,##0"), "")
                             ElseIf DR1("TOTAL_DEPOSIT_AMT") < 0 Then
-                                vS1.Sheets(vS1.ActiveSheetIndex).Cells((J - 4) + 10, (COL1 + 4 + 2), (J - 4) + 10, (COL1 + 4 + 2)).ForeColor = Color.Red
-                                setData(vS1, COL1 + 4 + 2, (J - 4) + 10, Format(DR1("TOTAL_DEPOSIT_AMT"), "#,##0"), "")
+                                vS1.Sheets(vS1.ActiveSheetIndex).Cells((J - 1) + 10, (COL1 + 4 + 2), (J - 1) + 10, (COL1 + 4 + 2)).ForeColor = Color.Red
+                                setData(vS1, COL1 + 4 + 2, (J - 1) + 10, Format(DR1("TOTAL_DEPOSIT_AMT"), "#,##0"), "")
                             End If
 
                             If DR1("BALANCE_TIME_DEPOSIT_AMT") > 0 Then
-                                vS1.Sheets(vS1.ActiveSheetIndex).Cells((J - 4) + 11, (COL1 + 4 + 2), (J - 4) + 11, (COL1 + 4 + 2)).ForeColor = Color.Blue
-                                setData(vS1, COL1 + 4 + 2, (J - 4) + 11, Format(DR1("BALANCE_TIME_DEPOSIT_AMT"), "#,##0"), "")
+                                vS1.Sheets(vS1.ActiveSheetIndex).Cells((J - 1) + 11, (COL1 + 4 + 2), (J - 1) + 11, (COL1 + 4 + 2)).ForeColor = Color.Blue
+                                setData(vS1, COL1 + 4 + 2, (J - 1) + 11, Format(DR1("BALANCE_TIME_DEPOSIT_AMT"), "#,##0"), "")
                             ElseIf DR1("BALANCE_TIME_DEPOSIT_AMT") < 0 Then
-                                vS1.Sheets(vS1.ActiveSheetIndex).Cells((J - 4) + 11, (COL1 + 4 + 2), (J - 4) + 11, (COL1 + 4 + 2)).ForeColor = Color.Red
-                                setData(vS1, COL1 + 4 + 2, (J - 4) + 11, Format(DR1("BALANCE_TIME_DEPOSIT_AMT"), "#,##0"), "")
+                                vS1.Sheets(vS1.ActiveSheetIndex).Cells((J - 1) + 11, (COL1 + 4 + 2), (J - 1) + 11, (COL1 + 4 + 2)).ForeColor = Color.Red
+                                setData(vS1, COL1 + 4 + 2, (J - 1) + 11, Format(DR1("BALANCE_TIME_DEPOSIT_AMT"), "#,##0"), "")
                             End If
 
                             If DR1("BALANCE_ORDINARY_DEPOSIT_AMT") > 0 Then
-                                vS1.Sheets(vS1.ActiveSheetIndex).Cells((J - 4) + 12, (COL1 + 4 + 2), (J - 4) + 12, (COL1 + 4 + 2)).ForeColor = Color.Blue
-                                setData(vS1, COL1 + 4 + 2, (J - 4) + 12, Format(DR1("BALANCE_ORDINARY_DEPOSIT_AMT"), "#,##0"), "")
+                                vS1.Sheets(vS1.ActiveSheetIndex).Cells((J - 1) + 12, (COL1 + 4 + 2), (J - 1) + 12, (COL1 + 4 + 2)).ForeColor = Color.Blue
+                                setData(vS1, COL1 + 4 + 2, (J - 1) + 12, Format(DR1("BALANCE_ORDINARY_DEPOSIT_AMT"), "#,##0"), "")
                             ElseIf DR1("BALANCE_ORDINARY_DEPOSIT_AMT") < 0 Then
-                                vS1.Sheets(vS1.ActiveSheetIndex).Cells((J - 4) + 12, (COL1 + 4 + 2), (J - 4) + 12, (COL1 + 4 + 2)).ForeColor = Color.Red
-                                setData(vS1, COL1 + 4 + 2, (J - 4) + 12, Format(DR1("BALANCE_ORDINARY_DEPOSIT_AMT"), "#,##0"), "")
+                                vS1.Sheets(vS1.ActiveSheetIndex).Cells((J - 1) + 12, (COL1 + 4 + 2), (J - 1) + 12, (COL1 + 4 + 2)).ForeColor = Color.Red
+                                setData(vS1, COL1 + 4 + 2, (J - 1) + 12, Format(DR1("BALANCE_ORDINARY_DEPOSIT_AMT"), "#,##0"), "")
                             End If
 
                             If DR1("CASH_AMT") > 0 Then
-                                vS1.Sheets(vS1.ActiveSheetIndex).Cells((J - 4) + 13, (COL1 + 4 + 2), (J - 4) + 13, (COL1 + 4 + 2)).ForeColor = Color.Blue
-                                setData(vS1, COL1 + 4 + 2, (J - 4) + 13, Format(DR1("CASH_AMT"), "#,##0"), "")
+                                vS1.Sheets(vS1.ActiveSheetIndex).Cells((J - 1) + 13, (COL1 + 4 + 2), (J - 1) + 13, (COL1 + 4 + 2)).ForeColor = Color.Blue
+                                setData(vS1, COL1 + 4 + 2, (J - 1) + 13, Format(DR1("CASH_AMT"), "#,##0"), "")
                             ElseIf DR1("CASH_AMT") < 0 Then
-                                vS1.Sheets(vS1.ActiveSheetIndex).Cells((J - 4) + 13, (COL1 + 4 + 2), (J - 4) + 13, (COL1 + 4 + 2)).ForeColor = Color.Red
-                                setData(vS1, COL1 + 4 + 2, (J - 4) + 13, Format(DR1("CASH_AMT"), "#,##0"), "")
+                                vS1.Sheets(vS1.ActiveSheetIndex).Cells((J - 1) + 13, (COL1 + 4 + 2), (J - 1) + 13, (COL1 + 4 + 2)).ForeColor = Color.Red
+                                setData(vS1, COL1 + 4 + 2, (J - 1) + 13, Format(DR1("CASH_AMT"), "#,##0"), "")
                             End If
 
                         Next
 
-                        vS1.Sheets(vS1.ActiveSheetIndex).Cells((J - 4) + 1, (COL1 + 4), (J - 4) + 13, (COL1 + 4 + 3)).Border = borderAll
-                        vS1.Sheets(vS1.ActiveSheetIndex).Cells((J - 4) + 13 + 1, (COL1 + 4 + 3), (J - 4) + 13 + 1, (COL1 + 4 + 3)).Border = borderBottomLeft
+                        vS1.Sheets(vS1.ActiveSheetIndex).Cells((J - 1) + 1, (COL1 + 4), (J - 1) + 13, (COL1 + 4 + 3)).Border = borderAll
+                        vS1.Sheets(vS1.ActiveSheetIndex).Cells((J - 1) + 13 + 1, (COL1 + 4 + 3), (J - 1) + 13 + 1, (COL1 + 4 + 3)).Border = borderBottomLeft
 
                         ' Each label spans two columns, so the value column is COL1 + 6 and not
                         ' COL1 + 5.
-                        vS1.ActiveSheet.Cells((J - 4) + 1, COL1 + 4).ColumnSpan = 2
-                        vS1.ActiveSheet.Cells((J - 4) + 2, COL1 + 4).ColumnSpan = 2
-                        vS1.ActiveSheet.Cells((J - 4) + 3, COL1 + 4).ColumnSpan = 2
-                        vS1.ActiveSheet.Cells((J - 4) + 4, COL1 + 4).ColumnSpan = 2
-                        vS1.ActiveSheet.Cells((J - 4) + 5, COL1 + 4).ColumnSpan = 2
-                        vS1.ActiveSheet.Cells((J - 4) + 6, COL1 + 4).ColumnSpan = 2
-                        vS1.ActiveSheet.Cells((J - 4) + 7, COL1 + 4).ColumnSpan = 2
-                        vS1.ActiveSheet.Cells((J - 4) + 8, COL1 + 4).ColumnSpan = 2
-                        vS1.ActiveSheet.Cells((J - 4) + 9, COL1 + 4).ColumnSpan = 2
-                        vS1.ActiveSheet.Cells((J - 4) + 10, COL1 + 4).ColumnSpan = 2
-                        vS1.ActiveSheet.Cells((J - 4) + 11, COL1 + 4).ColumnSpan = 2
-                        vS1.ActiveSheet.Cells((J - 4) + 12, COL1 + 4).ColumnSpan = 2
-                        vS1.ActiveSheet.Cells((J - 4) + 13, COL1 + 4).ColumnSpan = 2
+                        vS1.ActiveSheet.Cells((J - 1) + 1, COL1 + 4).ColumnSpan = 2
+                        vS1.ActiveSheet.Cells((J - 1) + 2, COL1 + 4).ColumnSpan = 2
+                        vS1.ActiveSheet.Cells((J - 1) + 3, COL1 + 4).ColumnSpan = 2
+                        vS1.ActiveSheet.Cells((J - 1) + 4, COL1 + 4).ColumnSpan = 2
+                        vS1.ActiveSheet.Cells((J - 1) + 5, COL1 + 4).ColumnSpan = 2
+                        vS1.ActiveSheet.Cells((J - 1) + 6, COL1 + 4).ColumnSpan = 2
+                        vS1.ActiveSheet.Cells((J - 1) + 7, COL1 + 4).ColumnSpan = 2
+                        vS1.ActiveSheet.Cells((J - 1) + 8, COL1 + 4).ColumnSpan = 2
+                        vS1.ActiveSheet.Cells((J - 1) + 9, COL1 + 4).ColumnSpan = 2
+                        vS1.ActiveSheet.Cells((J - 1) + 10, COL1 + 4).ColumnSpan = 2
+                        vS1.ActiveSheet.Cells((J - 1) + 11, COL1 + 4).ColumnSpan = 2
+                        vS1.ActiveSheet.Cells((J - 1) + 12, COL1 + 4).ColumnSpan = 2
+                        vS1.ActiveSheet.Cells((J - 1) + 13, COL1 + 4).ColumnSpan = 2
 
-                        vS1.ActiveSheet.Cells((J - 4) + 1, COL1 + 4, (J - 4) + 13, (COL1 + 4 + 3)).CellPadding.Top = 0
-                        vS1.ActiveSheet.Cells((J - 4) + 1, COL1 + 4, (J - 4) + 13, (COL1 + 4 + 3)).Font = New Font("굴림", 5.5)
-                        vS1.ActiveSheet.Cells((J - 4) + 1, COL1 + 4, (J - 4) + 13, COL1 + 4).HorizontalAlignment = CellHorizontalAlignment.Center
-                        vS1.ActiveSheet.Cells((J - 4) + 1, (COL1 + 4 + 2), (J - 4) + 13, (COL1 + 4 + 3)).HorizontalAlignment = CellHorizontalAlignment.Right
-                        vS1.ActiveSheet.Cells((J - 4) + 1, COL1 + 4, (J - 4) + 13, (COL1 + 4 + 3)).VerticalAlignment = CellVerticalAlignment.Center
+                        vS1.ActiveSheet.Cells((J - 1) + 1, COL1 + 4, (J - 1) + 13, (COL1 + 4 + 3)).CellPadding.Top = 0
+                        vS1.ActiveSheet.Cells((J - 1) + 1, COL1 + 4, (J - 1) + 13, (COL1 + 4 + 3)).Font = New Font("굴림", 5.5)
+                        vS1.ActiveSheet.Cells((J - 1) + 1, COL1 + 4, (J - 1) + 13, COL1 + 4).HorizontalAlignment = CellHorizontalAlignment.Center
+                        vS1.ActiveSheet.Cells((J - 1) + 1, (COL1 + 4 + 2), (J - 1) + 13, (COL1 + 4 + 3)).HorizontalAlignment = CellHorizontalAlignment.Right
+                        vS1.ActiveSheet.Cells((J - 1) + 1, COL1 + 4, (J - 1) + 13, (COL1 + 4 + 3)).VerticalAlignment = CellVerticalAlignment.Center
 
                         ' The sixth and tenth panel rows are the total rows, so they get the total
                         ' colour.
-                        vS1.Sheets(vS1.ActiveSheetIndex).Cells((J - 4) + 6, (COL1 + 4), (J - 4) + 6, (COL1 + 4 + 3)).BackColor = cRPTETOT7_TMS
-                        vS1.Sheets(vS1.ActiveSheetIndex).Cells((J - 4) + 10, (COL1 + 4), (J - 4) + 10, (COL1 + 4 + 3)).BackColor = cRPTETOT7_TMS
+                        vS1.Sheets(vS1.ActiveSheetIndex).Cells((J - 1) + 6, (COL1 + 4), (J - 1) + 6, (COL1 + 4 + 3)).BackColor = cRPTETOT7_TMS
+                        vS1.Sheets(vS1.ActiveSheetIndex).Cells((J - 1) + 10, (COL1 + 4), (J - 1) + 10, (COL1 + 4 + 3)).BackColor = cRPTETOT7_TMS
 
                         ' The panel is made text after its values are written as formatted
                         ' strings, so they display unchanged.
-                        vS1.ActiveSheet.Cells((J - 4) + 1, COL1 + 4, (J - 4) + 13, (COL1 + 4 + 3)).CellType = TextCellType1
+                        vS1.ActiveSheet.Cells((J - 1) + 1, COL1 + 4, (J - 1) + 13, (COL1 + 4 + 3)).CellType = TextCellType1
                     Else
 
                         For Each DR1 In DS01.Tables(2).Rows
