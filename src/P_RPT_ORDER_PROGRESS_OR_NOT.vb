@@ -56,9 +56,9 @@ Public Class P_RPT_ORDER_PROGRESS_OR_NOT
         DATA_INIT()
     End Sub
 
-    Private Sub P_RPT_ORDER_PROGRESS_OR_NOT_Activated(sender As Object, e As EventArgs) Handles Me.Activated
-        ' Runs on every activation. Under a title holding this text, weekly is re-selected and the
-        ' delivery list rebuilt each time the form is focused. Load appends to the caller's
+    Private Sub P_RPT_ORDER_PROGRESS_OR_NOT_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+        ' Runs once, when the form is first shown. Under a title holding this text, weekly is selected
+        ' and the delivery list rebuilt. Load appends to the caller's
         ' Me.Text, so the caller's text reaches this check.
         If InStr(Me.Text, "작지오더 진행여부 주체크") >= 1 Then
             OBJDELI_STAN.SelectIndex = 1

@@ -78,10 +78,10 @@ Public Class P_RPT_ORDER_PROGRESS_PLAN
 
     End Sub
     ''' <summary>
-    ''' Runs on every activation, so when the title matches, the weekly list is rebuilt each time
-    ''' the form regains focus.
+    ''' Runs once, when the form is first shown, so when the title matches, the weekly list is
+    ''' built then.
     ''' </summary>
-    Private Sub P_RPT_ORDER_PROGRESS_PLAN_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Activated
+    Private Sub P_RPT_ORDER_PROGRESS_PLAN_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Shown
         If InStr(Me.Text, "작지오더 진행계획 주체크") >= 1 Then
             OBJDELI_STAN.SelectIndex = 1
             OBJDELI_STAN_SelectIndexChange()

@@ -38,10 +38,10 @@ Public Class P_RPT_PRODOUT_STOCK2 : Inherits B_PFP1
    End Sub
 
    ''' <summary>
-   ''' This runs on every activation, so the mode taken from the window text is applied again each
-   ''' time the form regains focus. Only weekly mode reloads the week list here.
+   ''' This runs once, when the form is first shown, and applies the mode taken from the window
+   ''' text. Only weekly mode reloads the week list here.
    ''' </summary>
-   Private Sub P_RPT_PRODOUT_STOCK2_Activated(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Activated
+   Private Sub P_RPT_PRODOUT_STOCK2_Shown(ByVal sender As Object, ByVal e As EventArgs) Handles Me.Shown
       If InStr(Me.Text, "작지출고.실제출고.차이 주체크") >= 1 Then
          OBJDELI_STAN.SelectIndex = 1
          OBJDELI_STAN_SelectIndexChange()

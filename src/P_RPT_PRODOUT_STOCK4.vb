@@ -36,9 +36,9 @@ Public Class P_RPT_PRODOUT_STOCK4
     Dim STNO As String = ""
     Dim PONO As String = ""
     Dim PRGTAG As String = ""
-    Private Sub P_RPT_PRODOUT_STOCK4_Activated(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Activated
-        ' This runs on every activation. A form opened under the weekly title is forced back to
-        ' the weekly basis, period list and dates each time it is activated.
+    Private Sub P_RPT_PRODOUT_STOCK4_Shown(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Shown
+        ' This runs once, when the form is first shown. A form opened under the weekly title is set
+        ' to the weekly basis, period list and dates.
         If InStr(Me.Text, "작지LOSS.실제LOSS.차이 주체크") >= 1 Then
             OBJDELI_STAN.SelectIndex = 1
             OBJDELI_STAN_SelectIndex()

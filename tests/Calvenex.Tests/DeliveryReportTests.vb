@@ -106,6 +106,31 @@ Public Class DeliveryReportTests
         End Try
     End Sub
 
+    ''' <summary>The weekly windows 0035, 0038, 0008 and 0138 keep the week picked when another window has been in front.</summary>
+    <Fact>
+    Public Sub WeeklyWindowsKeepThePickedWeekWhenTheyComeBack()
+        Dim main = LoginTests.StartMain("admin", "admin")
+        Try
+            For Each item In {main.RPTNO_0035_PRCCD, main.RPTNO_0038_PRCCD, main.RPTNO_0008, main.RPTNO_0138}
+                Dim f = OnUi(Function()
+                                 item.PerformClick()
+                                 Return main.ActiveMdiChild
+                             End Function)
+                Dim combo = CType(f.Controls.Find("OBJDELI_COMBO", True)(0), ComboSelect).cboText
+                Dim picked = OnUi(Function()
+                                      combo.SelectedIndex += 1
+                                      Return CStr(combo.SelectedValue)
+                                  End Function)
+                Open(Of Form)(main, main.RPTNO_0034_PRCCD)
+                OnUi(Sub() item.PerformClick())
+                Assert.Same(f, OnUi(Function() main.ActiveMdiChild))
+                Assert.Equal(picked, OnUi(Function() CStr(combo.SelectedValue)))
+            Next
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+
     ''' <summary>0034: the amounts in 오더금액/출고금액, a company's total line with its 오더수량.</summary>
     <Fact>
     Public Sub ProgressPlanShowsTheAmountsAndTheTotalsOrderQuantity()
