@@ -235,13 +235,23 @@ Public Class PerformanceReportTests
         End Try
     End Sub
 
+    ''' <summary>Without its template each window says so and its load goes on to the year list: the sheet has no sign box.</summary>
     <Fact>
-    Public Sub UtilizationOpensWithoutItsTemplate()
+    Public Sub UtilizationTargetAndCostWindowsOpenWithoutTheirTemplates()
         Dim main = LoginTests.StartMain("admin", "admin")
         Try
-            Dim f = OpenWithout(Of P_RPT_PRODUCTION_EQUIPMENT_UTILIZATION_RATE)("F_RPT_PRODUCTION_EQUIPMENT_UTILIZATION_RATE", main, Function(m) m.RPTNO_0261)
-            Assert.Contains("F_RPT_PRODUCTION_EQUIPMENT_UTILIZATION_RATE.xml", Assert.Single(Messages))   ' the sheet without a template has no sign box
-            Assert.Equal(Now.Year.ToString(), OnUi(Function() f.OBJYEAR.cboText.Text))      ' the load went on to the year list
+            Dim rate = OpenWithout(Of P_RPT_PRODUCTION_EQUIPMENT_UTILIZATION_RATE)("F_RPT_PRODUCTION_EQUIPMENT_UTILIZATION_RATE", main, Function(m) m.RPTNO_0261)
+            Assert.Contains("F_RPT_PRODUCTION_EQUIPMENT_UTILIZATION_RATE.xml", Assert.Single(Messages))
+            Assert.Equal(Now.Year.ToString(), OnUi(Function() rate.OBJYEAR.cboText.Text))
+            Messages.Clear()
+            Dim orders = OpenWithout(Of P_RPT_TARGET_SULBI)("F_RPT_PROCESS_SALES_ORDER", main, Function(m) m.RPTNO_0264)
+            Assert.Equal(2, Messages.Count)        ' the load and the choice of report each open the template
+            Assert.All(Messages, Sub(m) Assert.Contains("F_RPT_PROCESS_SALES_ORDER.xml", m))
+            Assert.Equal(Now.Year.ToString(), OnUi(Function() orders.OBJYEAR.cboText.Text))
+            Messages.Clear()
+            Dim costs = OpenWithout(Of P_RPT_PROFIT_LOSS_PROD)("F_RPT_PROFIT_LOSS_PROD_WGT", main, Function(m) m.RPTNO_0268)
+            Assert.Contains("F_RPT_PROFIT_LOSS_PROD_WGT.xml", Assert.Single(Messages))
+            Assert.Equal(Now.Year.ToString(), OnUi(Function() costs.OBJYEAR.cboText.Text))
         Finally
             OnUi(Sub() main.Dispose())
         End Try
@@ -270,19 +280,6 @@ Public Class PerformanceReportTests
             Assert.Equal({"No|구분|공정|목표|||||수주|||차이||비율||", "1|월계|편직|8,000|9,000|+1,000|||0|5,000|+5,000|-8,000|-4,000|0.0%|55.6%|+55.6%"}, Rows(orders.vS1, 16, 20, 0, 15).Where(Function(r, i) i = 0 OrElse i = 4))
             Assert.Contains("영업 목표대비 오더수주 현황", Rows(orders.vS1, 8, 8, 5, 5)(0))
             Assert.NotNull(Print(orders.tsbMain5))
-        Finally
-            OnUi(Sub() main.Dispose())
-        End Try
-    End Sub
-
-    <Fact>
-    Public Sub TargetOrdersOpensWithoutItsTemplate()
-        Dim main = LoginTests.StartMain("admin", "admin")
-        Try
-            Dim f = OpenWithout(Of P_RPT_TARGET_SULBI)("F_RPT_PROCESS_SALES_ORDER", main, Function(m) m.RPTNO_0264)
-            Assert.Equal(2, Messages.Count)        ' the load and the choice of report each open the template
-            Assert.All(Messages, Sub(m) Assert.Contains("F_RPT_PROCESS_SALES_ORDER.xml", m))   ' the sheet without a template has no sign box
-            Assert.Equal(Now.Year.ToString(), OnUi(Function() f.OBJYEAR.cboText.Text))      ' the load went on to the year list
         Finally
             OnUi(Sub() main.Dispose())
         End Try
@@ -318,18 +315,6 @@ Public Class PerformanceReportTests
                      f.btnSearch.PerformClick()
                  End Sub)
             Assert.Equal({NoData}, Texts())
-        Finally
-            OnUi(Sub() main.Dispose())
-        End Try
-    End Sub
-
-    <Fact>
-    Public Sub ProductionCostsOpenWithoutTheirTemplate()
-        Dim main = LoginTests.StartMain("admin", "admin")
-        Try
-            Dim f = OpenWithout(Of P_RPT_PROFIT_LOSS_PROD)("F_RPT_PROFIT_LOSS_PROD_WGT", main, Function(m) m.RPTNO_0268)
-            Assert.Contains("F_RPT_PROFIT_LOSS_PROD_WGT.xml", Assert.Single(Messages))   ' the sheet without a template has no sign box
-            Assert.Equal(Now.Year.ToString(), OnUi(Function() f.OBJYEAR.cboText.Text))      ' the load went on to the year list
         Finally
             OnUi(Sub() main.Dispose())
         End Try
