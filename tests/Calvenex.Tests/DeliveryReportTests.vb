@@ -210,10 +210,11 @@ Public Class DeliveryReportTests
             "OUT_QTY, '0' AS ORDER_AMT, '0' AS OUT_AMT, '' AS C16 FROM (" & String.Join(" UNION ALL ", rows.Select(Function(r, i) "SELECT " & r & ", " & i & " AS ORD")) & ") R ORDER BY ORD")
     End Sub
 
-    ''' <summary>0036: a blank figure in a total row counts as 0 when the 오더잔량 column is signed, so the search ends without an
-    ''' error and signs the rows below it too.</summary>
+    ''' <summary>0036 on blank figures: one in a total row counts as 0 when the 오더잔량 column is signed, so the search ends without
+    ''' an error and signs the rows below it too; under a heading that begins with 미 one shows blank, not the first order's signed
+    ''' figure that its row was copied with.</summary>
     <Fact>
-    Public Sub ProgressPlanDetailTakesABlankTotalFigureAsZero()
+    Public Sub ProgressPlanDetailTakesBlankFigures()
         TnaResult("출고", "1 AS SEL, N'가나' AS GKEY, 'F1' AS FILENO, '5' AS REMAIN_QTY, '5' AS OUT_QTY", "2, N'가나 계', '', '', '5'", "7, N'합계', '', '5', '5'")
         Dim main = LoginTests.StartMain("admin", "admin")
         Try
@@ -223,22 +224,9 @@ Public Class DeliveryReportTests
             Dim p = 18
             Assert.Equal({"+5", "", "+5"}, Enumerable.Range(p, 3).Select(Function(r) Cell(f.vS1, r, 8)))
             Assert.Equal("합계", Cell(f.vS1, p + 2, 3))
-        Finally
-            OnUi(Sub() main.Dispose())
-        End Try
-    End Sub
-
-    ''' <summary>0036: under a heading that begins with 미 a blank figure shows blank, not the first order's signed figure that its
-    ''' row was copied with.</summary>
-    <Fact>
-    Public Sub ProgressPlanDetailLeavesABlankMiFigureBlank()
-        TnaResult("미출고", "1 AS SEL, N'가나' AS GKEY, 'F1' AS FILENO, '5' AS REMAIN_QTY, '3' AS OUT_QTY", "1, N'가나', 'F2', '2', ''", "7, N'합계', '', '7', '3'")
-        Dim main = LoginTests.StartMain("admin", "admin")
-        Try
-            Dim f = Open(Of P_RPT_TNA_NEW)(main, main.RPTNO_0036_PRCCD)
+            TnaResult("미출고", "1 AS SEL, N'가나' AS GKEY, 'F1' AS FILENO, '5' AS REMAIN_QTY, '3' AS OUT_QTY", "1, N'가나', 'F2', '2', ''", "7, N'합계', '', '7', '3'")
             OnUi(Sub() f.btnSearch.PerformClick())
             Assert.Empty(Messages)
-            Dim p = 18
             Assert.Equal({"F1", "F2"}, {Cell(f.vS1, p, 2), Cell(f.vS1, p + 1, 2)})
             Assert.Equal({"+3", "", "+3"}, Enumerable.Range(p, 3).Select(Function(r) Cell(f.vS1, r, 13)))
         Finally
