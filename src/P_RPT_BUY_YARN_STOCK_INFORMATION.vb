@@ -857,7 +857,7 @@ Public Class P_RPT_BUY_YARN_STOCK_INFORMATION
         M_SPREAD.setData(Me.vS1, 0, 3, WORDCONV_LAN("작성자") & " : " & IIf(M_L_VAR.Pub.SAN = M_L_VAR.cPEACESAN, M_L_VAR.cADMIN, M_L_VAR.Pub.NAM))
         M_SPREAD.setData(Me.vS1, 0, 4, WORDCONV_LAN("기준①") & " : " & M_L_VAR.cSALES2)
         M_SPREAD.setData(Me.vS1, 0, 5, WORDCONV_LAN("기준②") & " : " & (xNATION_DATA))
-        M_SPREAD.setData(Me.vS1, 0, 6, WORDCONV_LAN("기준③") & " : " & IIf(Me.objJSEL.SelectedValue.ToString <> "", " " & WORDCONV_LAN(Me.objJSEL.Text), M_L_VAR.cJSEL3))
+        M_SPREAD.setData(Me.vS1, 0, 6, WORDCONV_LAN("기준③") & " : " & IIf(CStr(Me.objJSEL.SelectedValue) <> "", " " & WORDCONV_LAN(Me.objJSEL.Text), M_L_VAR.cJSEL3))
         M_SPREAD.setData(Me.vS1, 0, 7, WORDCONV_LAN("기준④") & " : " & xSUB_SEL)
         M_SPREAD.setData(Me.vS1, 0, 8, WORDCONV_LAN("구분①") & " : " & WORDCONV_LAN(FTITLE))
         M_SPREAD.setData(Me.vS1, 0, 9, WORDCONV_LAN("구분②") & " : " & M_L_VAR.cWSEL3)
