@@ -727,7 +727,7 @@ Public Class P_RPT_BUY_FABRIC_STOCK_IDATE
         setData(vS1, 0, 4, WORDCONV_LAN("기준①") & " : " & cSALES1, "", False)
         setData(vS1, 0, 5, WORDCONV_LAN("기준②") & " : " & cNATION2, "", False)
         ' An empty value ('전체') shows the default cJSEL3 text instead of the combo text.
-        setData(vS1, 0, 6, WORDCONV_LAN("기준③") & " : " & IIf(objJSEL.SelectedValue.ToString() <> "", " " + WORDCONV_LAN(objJSEL.Text), cJSEL3), "", False)
+        setData(vS1, 0, 6, WORDCONV_LAN("기준③") & " : " & IIf(CStr(objJSEL.SelectedValue) <> "", " " + WORDCONV_LAN(objJSEL.Text), cJSEL3), "", False)
         setData(vS1, 0, 7, WORDCONV_LAN("기준④") & " : " & cOSEL3, "", False)
 
         setData(vS1, 0, 8, WORDCONV_LAN("구분①") & " : " & WORDCONV_LAN(tTITLE), "", False)

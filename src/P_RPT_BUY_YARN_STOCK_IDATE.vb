@@ -688,7 +688,7 @@ Public Class P_RPT_BUY_YARN_STOCK_IDATE
         setData(vS1, 0, 5, WORDCONV_LAN("기준②") & " : " & STRK2, "")
         ' An empty value is the "전체" row from FORM_INIT, which shows the default label instead of
         ' a name.
-        setData(vS1, 0, 6, WORDCONV_LAN("기준③") & " : " & IIf(objJSEL.SelectedValue.ToString <> "", " " & WORDCONV_LAN(objJSEL.Text), cJSEL3), "")
+        setData(vS1, 0, 6, WORDCONV_LAN("기준③") & " : " & IIf(CStr(objJSEL.SelectedValue) <> "", " " & WORDCONV_LAN(objJSEL.Text), cJSEL3), "")
         setData(vS1, 0, 7, WORDCONV_LAN("기준④") & " : " & STR3, "")
 
         setData(vS1, 0, 8, WORDCONV_LAN("구분①") & " : " & WORDCONV_LAN(STR2), "")
