@@ -110,8 +110,10 @@ Public Class P_RPT_BUY_FABRIC_STOCK_IDATE
         ' Defaults to the combined KR.VN entry, so only sheet 0 can be searched until another unit
         ' is chosen.
         OBJ_OH.SelectedIndex = 2
-        CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage = New FarPoint.Win.Picture(System.Drawing.Image.FromFile(Application.StartupPath + "/SIGN.PNG"))
-        CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage.Style = CType(1, FarPoint.Win.RenderStyle)
+        If IsNothing(vS1.ActiveSheet.GetShape("rectangle1")) = False Then
+            CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage = New FarPoint.Win.Picture(System.Drawing.Image.FromFile(Application.StartupPath + "/SIGN.PNG"))
+            CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage.Style = CType(1, FarPoint.Win.RenderStyle)
+        End If
 
         ' The process filter is shown only for this Pub.SAN value.
         If Pub.SAN = cPEACESAN Then

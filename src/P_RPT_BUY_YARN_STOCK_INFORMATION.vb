@@ -117,13 +117,15 @@ Public Class P_RPT_BUY_YARN_STOCK_INFORMATION
         Me.objBSEL_INCLUDE.SelectIndex = 2
 
         ''그림sheet안에 사인
-        CType(Me.vS1.ActiveSheet.GetShape("rectangle1"),  _
-              FarPoint.Win.ElementWindowless).BackgroundImage = _
-              New FarPoint.Win.Picture(System.Drawing.Image.FromFile(Application.StartupPath & "/SIGN.PNG"))
-        ' Put picture scaled in the background
-        CType(Me.vS1.ActiveSheet.GetShape("rectangle1"),  _
-              FarPoint.Win.ElementWindowless).BackgroundImage.Style =  _
-              FarPoint.Win.RenderStyle.Stretch
+        If Not IsNothing(Me.vS1.ActiveSheet.GetShape("rectangle1")) Then
+            CType(Me.vS1.ActiveSheet.GetShape("rectangle1"),  _
+                  FarPoint.Win.ElementWindowless).BackgroundImage = _
+                  New FarPoint.Win.Picture(System.Drawing.Image.FromFile(Application.StartupPath & "/SIGN.PNG"))
+            ' Put picture scaled in the background
+            CType(Me.vS1.ActiveSheet.GetShape("rectangle1"),  _
+                  FarPoint.Win.ElementWindowless).BackgroundImage.Style =  _
+                  FarPoint.Win.RenderStyle.Stretch
+        End If
 
     End Sub
     Private Sub SEARCH_CO()
