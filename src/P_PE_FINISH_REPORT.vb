@@ -63,11 +63,13 @@ Public Class P_PE_FINISH_REPORT
                 ' ReDim without Preserve replaces the array with zeros for indices 0 to 6, so a
                 ' sheet index above 6 makes the H_FLAG lookups throw.
                 ReDim H_FLAG(6)
-                ' The template must contain a shape named rectangle1, and sign.png must exist in
-                ' the startup folder. This runs outside any Try, so a missing file throws out of
-                ' Load.
-                DirectCast(Me.vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage = New FarPoint.Win.Picture(System.Drawing.Image.FromFile(Application.StartupPath & "/sign.png"))
-                DirectCast(Me.vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage.Style = FarPoint.Win.RenderStyle.Tile
+                ' The sign picture goes into the shape named rectangle1 when the sheet has one, and
+                ' sign.png must exist in the startup folder. This runs outside any Try, so a
+                ' missing sign.png throws out of Load.
+                If Not IsNothing(Me.vS1.ActiveSheet.GetShape("rectangle1")) Then
+                    DirectCast(Me.vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage = New FarPoint.Win.Picture(System.Drawing.Image.FromFile(Application.StartupPath & "/sign.png"))
+                    DirectCast(Me.vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage.Style = FarPoint.Win.RenderStyle.Tile
+                End If
             End If
         End If
         '-----------------------------------------------------------------------------
