@@ -150,8 +150,10 @@ Public Class P_RPT_BUY_YARN_MORE_OR_LESS
             objAPPCD_CHK.cboText.SelectedIndex = 0
             objBSEL_INCLUDE.SelectIndex = 2
 
-            CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage = New FarPoint.Win.Picture(System.Drawing.Image.FromFile(Application.StartupPath & "/" & "SIGN.PNG"))
-            CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage.Style = 1
+            If IsNothing(vS1.ActiveSheet.GetShape("rectangle1")) = False Then
+                CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage = New FarPoint.Win.Picture(System.Drawing.Image.FromFile(Application.StartupPath & "/" & "SIGN.PNG"))
+                CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage.Style = 1
+            End If
 
         End If
 
