@@ -986,8 +986,10 @@ Public Class P_RPT_ORDER_PROGRESS_PLAN
 
         mCOL_TEXT = {"작지오더량", "실제 생산량", "작지 생산량", "잔량"}
 
-        vS1.ActiveSheet.GetShape("rectangle1").Picture = System.Drawing.Image.FromFile("" & Application.StartupPath & "/SIGN.PNG")
-        vS1.ActiveSheet.GetShape("rectangle1").Top = SignBoxTopMargin
+        If Not IsNothing(vS1.ActiveSheet.GetShape("rectangle1")) Then
+            vS1.ActiveSheet.GetShape("rectangle1").Picture = System.Drawing.Image.FromFile("" & Application.StartupPath & "/SIGN.PNG")
+            vS1.ActiveSheet.GetShape("rectangle1").Top = SignBoxTopMargin
+        End If
 
         Dim CCNT As Integer = 0
 
