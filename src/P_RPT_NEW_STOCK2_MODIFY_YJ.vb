@@ -441,7 +441,9 @@ Public Class P_RPT_NEW_STOCK2_MODIFY_YJ
             End If
 
             ' Sits 4 above SignBoxTopMargin, at 29.
-            CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Top = SignBoxTopMargin - 4
+            If Not IsNothing(vS1.ActiveSheet.GetShape("rectangle1")) Then
+                CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Top = SignBoxTopMargin - 4
+            End If
 
 
             Call GRPCOND_CTR_SET()

@@ -90,14 +90,16 @@ Public Class P_RPT_STOCK_DIFFERENCE
         ' formatting from every row beneath it.
         vS1.ActiveSheet.ClearRange(pROW + 1, 0, vS1.ActiveSheet.RowCount, vS1.ActiveSheet.ColumnCount, False)
         vS1.ActiveSheet.SetRowHeight(0, 12)
-        ' Needs a shape named rectangle1 in the template and SIGN.png in the startup folder.
-        ' Image.FromFile throws when the file is missing, and the exception reaches the Load
-        ' handler.
-        Dim s As FarPoint.Win.ElementWindowless = vS1.ActiveSheet.GetShape("rectangle1")
-        Dim psf As String = Application.StartupPath & "/SIGN.png"
-        Dim p As FarPoint.Win.Picture = New FarPoint.Win.Picture(System.Drawing.Image.FromFile(psf))
-        s.BackgroundImage = p
-        s.BackgroundImage.Style = FarPoint.Win.RenderStyle.Stretch
+        ' Runs only when the template has a shape named rectangle1; SIGN.png must then be in the
+        ' startup folder. Image.FromFile throws when the file is missing, and the exception
+        ' reaches the Load handler.
+        If Not IsNothing(vS1.ActiveSheet.GetShape("rectangle1")) Then
+            Dim s As FarPoint.Win.ElementWindowless = vS1.ActiveSheet.GetShape("rectangle1")
+            Dim psf As String = Application.StartupPath & "/SIGN.png"
+            Dim p As FarPoint.Win.Picture = New FarPoint.Win.Picture(System.Drawing.Image.FromFile(psf))
+            s.BackgroundImage = p
+            s.BackgroundImage.Style = FarPoint.Win.RenderStyle.Stretch
+        End If
         '========================================================================================================
     End Sub
 

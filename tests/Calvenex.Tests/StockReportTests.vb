@@ -250,6 +250,29 @@ Public Class StockReportTests
     End Sub
 
     <Fact>
+    Public Sub ComputerStockAndItsDifferenceOpenWithoutTheirTemplates()
+        Dim buyer = IO.Path.Combine(Application.StartupPath, "REPORT_XML", "F_RPT_KNIT_STOCK2_MODIFY_BUYER.xml")
+        Dim difference = IO.Path.Combine(Application.StartupPath, "REPORT_XML", "F_RPT_DIFFERENCE_STOCK.xml")
+        IO.File.Move(buyer, buyer & ".away")
+        IO.File.Move(difference, difference & ".away")
+        Dim main = LoginTests.StartMain("admin", "admin")
+        Try
+            Dim f = Open(Of P_RPT_NEW_STOCK2_MODIFY_YJ)(main, Function(m) m.RPTNO_0116_OUTBOUND)
+            Assert.Equal(2, Messages.Count)        ' the load and the choice of report each open the template; the sheet has no sign box
+            Assert.All(Messages, Sub(m) Assert.Contains("F_RPT_KNIT_STOCK2_MODIFY_BUYER.xml", m))
+            Assert.Equal("업체", Cell(f.vS1, 16, 1))      ' the choice of report went on to its column title
+            Messages.Clear()
+            Dim d = Open(Of P_RPT_STOCK_DIFFERENCE)(main, Function(m) m.RPTNO_0118)
+            Assert.Contains("F_RPT_DIFFERENCE_STOCK.xml", Assert.Single(Messages))
+            Assert.StartsWith("조회일 : ", Cell(d.vS1, 1, 0))      ' the load went on to the header
+        Finally
+            IO.File.Move(buyer & ".away", buyer)
+            IO.File.Move(difference & ".away", difference)
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+
+    <Fact>
     Public Sub PhysicalStockByCustomerOfTheKnittingLocations()
         StockOf(0, 0, 30, "002")
         Sql("INSERT INTO TSL15 (CODE, SNAME) VALUES ('G1', N'업체1')")
