@@ -242,8 +242,10 @@ Public Class P_RPT_PROCESSING_LIST_N_REMAINDER_DELI
                 Next
 
                 '서명 IMAGE 
-                CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Picture = Image.FromFile(Application.StartupPath & "/SIGN.PNG")
-                CType(Me.vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Top = SignBoxTopMargin
+                If Not IsNothing(vS1.ActiveSheet.GetShape("rectangle1")) Then
+                    CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Picture = Image.FromFile(Application.StartupPath & "/SIGN.PNG")
+                    CType(Me.vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Top = SignBoxTopMargin
+                End If
             End If
         End If
     End Sub

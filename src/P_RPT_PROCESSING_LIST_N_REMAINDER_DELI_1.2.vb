@@ -358,8 +358,10 @@ Partial Public Class P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2
             objORIGIN.Item(0) = False
             objORIGIN.Item(1) = True
 
-            CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Picture = Image.FromFile(Application.StartupPath & "/SIGN.PNG")
-            CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Top = SignBoxTopMargin
+            If Not IsNothing(vS1.ActiveSheet.GetShape("rectangle1")) Then
+                CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Picture = Image.FromFile(Application.StartupPath & "/SIGN.PNG")
+                CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Top = SignBoxTopMargin
+            End If
 
             '기본 납기기준 납기로 설정
             objCO.cboText.SelectedIndex = 2

@@ -173,6 +173,29 @@ Public Class ProcessingListTests
         End Try
     End Sub
 
+    ''' <summary>Without its template each window says so and its load goes on to the header: the sheet has no sign box.</summary>
+    <Fact>
+    Public Sub BothWindowsOpenWithoutTheirTemplates()
+        Dim person = IO.Path.Combine(Application.StartupPath, "REPORT_XML", "F_RPT_STNO_PROD_PERSON.xml")
+        Dim list = IO.Path.Combine(Application.StartupPath, "REPORT_XML", "F_RPT_PROCESSING_LIST.xml")
+        IO.File.Move(person, person & ".away")
+        IO.File.Move(list, list & ".away")
+        Dim main = LoginTests.StartMain("admin", "admin")
+        Try
+            Dim f = Open(Of P_RPT_PROCESSING_LIST_N_REMAINDER_DELI)(main, main.RPTNO_0021_PRCCD)
+            Assert.Contains("F_RPT_STNO_PROD_PERSON.xml", Assert.Single(Messages))
+            Assert.StartsWith("사업장 : ", Cell(f.vS1, 0, 0))
+            Messages.Clear()
+            Dim f2 = Open(Of P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2)(main, main.RPTNO_0023_POTCD)
+            Assert.Contains("F_RPT_PROCESSING_LIST.xml", Assert.Single(Messages))
+            Assert.StartsWith("사업장 : ", Cell(f2.vS1, 0, 0))
+        Finally
+            IO.File.Move(person & ".away", person)
+            IO.File.Move(list & ".away", list)
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+
     ''' <summary>The window in its 영업 작지정보 mode (a title no menu item gives it): the person picked in 담당자, 박영업, leaves F2 alone.</summary>
     <Fact>
     Public Sub SalesOrderInfoListsThePersonsOrdersOnly()
