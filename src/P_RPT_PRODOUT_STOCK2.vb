@@ -59,8 +59,10 @@ Public Class P_RPT_PRODOUT_STOCK2 : Inherits B_PFP1
       objWCHK.Data = My.rs.Sel.rsS_RPTWCHK
       objWCHK.SelectIndex = 3
       ' Image.FromFile throws when SIGN.PNG is missing from the startup folder.
-      CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage = New FarPoint.Win.Picture(System.Drawing.Image.FromFile((Application.StartupPath + "/SIGN.PNG")))
-      CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage.Style = FarPoint.Win.RenderStyle.Stretch
+      If Not IsNothing(vS1.ActiveSheet.GetShape("rectangle1")) Then
+         CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage = New FarPoint.Win.Picture(System.Drawing.Image.FromFile((Application.StartupPath + "/SIGN.PNG")))
+         CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage.Style = FarPoint.Win.RenderStyle.Stretch
+      End If
       ' This fills OBJDELI_COMBO. The search and the left header both split its "~"-joined value.
       SEARCH_DELI("ALL")
    End Sub
@@ -733,9 +735,11 @@ Public Class P_RPT_PRODOUT_STOCK2 : Inherits B_PFP1
          vS1.Sheets(vS1.ActiveSheetIndex).Cells(0, 0, 10, 0).Font = New Font("굴림", 4.5)
          ' These set the signature shape's size and position. vS1_ActiveSheetChanged repeats them
          ' because each sheet holds its own shape.
-         CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Width = 276
-         CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Height = 63
-         CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Location = New System.Drawing.Point(851, 26)
+         If Not IsNothing(vS1.ActiveSheet.GetShape("rectangle1")) Then
+            CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Width = 276
+            CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Height = 63
+            CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Location = New System.Drawing.Point(851, 26)
+         End If
       End If
    End Sub
 

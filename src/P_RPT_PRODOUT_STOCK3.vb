@@ -58,8 +58,10 @@ Public Class P_RPT_PRODOUT_STOCK3
         objWCHK.Data = My.rs.Sel.rsS_RPTWCHK
         objWCHK.SelectIndex = 3
 
-        CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage = New FarPoint.Win.Picture(System.Drawing.Image.FromFile(Application.StartupPath & "/SIGN.PNG"))
-        CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage.Style = FarPoint.Win.RenderStyle.Stretch
+        If IsNothing(vS1.ActiveSheet.GetShape("rectangle1")) = False Then
+            CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage = New FarPoint.Win.Picture(System.Drawing.Image.FromFile(Application.StartupPath & "/SIGN.PNG"))
+            CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage.Style = FarPoint.Win.RenderStyle.Stretch
+        End If
 
     End Sub
     Private Sub DATA_INIT()
@@ -926,9 +928,11 @@ Public Class P_RPT_PRODOUT_STOCK3
 
             ' The size and location here must match those in vS1_ActiveSheetChanged, because each
             ' sheet carries its own "rectangle1".
-            vS1.ActiveSheet.GetShape("rectangle1").Width = 276
-            vS1.ActiveSheet.GetShape("rectangle1").Height = 63
-            vS1.ActiveSheet.GetShape("rectangle1").Location = New System.Drawing.Point(851, 26)
+            If IsNothing(vS1.ActiveSheet.GetShape("rectangle1")) = False Then
+                vS1.ActiveSheet.GetShape("rectangle1").Width = 276
+                vS1.ActiveSheet.GetShape("rectangle1").Height = 63
+                vS1.ActiveSheet.GetShape("rectangle1").Location = New System.Drawing.Point(851, 26)
+            End If
         End If
 
     End Sub

@@ -57,8 +57,10 @@ Public Class P_RPT_PRODOUT_STOCK4
         Me.objWCHK.SelectIndex = 3
         '--
         With vS1.ActiveSheet
-            CType(.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage = New FarPoint.Win.Picture(System.Drawing.Image.FromFile(Application.StartupPath & "/SIGN.PNG"))
-            CType(.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage.Style = FarPoint.Win.RenderStyle.Stretch
+            If Not IsNothing(.GetShape("rectangle1")) Then
+                CType(.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage = New FarPoint.Win.Picture(System.Drawing.Image.FromFile(Application.StartupPath & "/SIGN.PNG"))
+                CType(.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage.Style = FarPoint.Win.RenderStyle.Stretch
+            End If
         End With
         ' The period combo starts with the all-basis list.
         SEARCH_DELI("ALL")
@@ -785,9 +787,11 @@ Public Class P_RPT_PRODOUT_STOCK4
             With vS1.ActiveSheet
                 ' These are the same size and position as in vS1_ActiveSheetChanged; change both
                 ' together.
-                CType(.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Width = 276
-                CType(.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Height = 63
-                CType(.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Location = New Point(851, 26)
+                If Not IsNothing(.GetShape("rectangle1")) Then
+                    CType(.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Width = 276
+                    CType(.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Height = 63
+                    CType(.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Location = New Point(851, 26)
+                End If
             End With
         End If
     End Sub

@@ -249,6 +249,36 @@ Public Class StockReportTests
         End Try
     End Sub
 
+    ''' <summary>Moves the template REPORT_XML\name.xml away, opens the window of the menu item, checks that only the template's
+    ''' message showed and puts the template back; returns the window.</summary>
+    Private Shared Function OpenWithout(Of T As Form)(name As String, main As F_MAIN, item As Func(Of F_MAIN, ToolStripMenuItem)) As T
+        Messages.Clear()
+        Dim xml = IO.Path.Combine(Application.StartupPath, "REPORT_XML", name & ".xml")
+        IO.File.Move(xml, xml & ".away")
+        Try
+            Dim f = Open(Of T)(main, item)
+            Assert.Contains(name & ".xml", Assert.Single(Messages))   ' the sheet without a template has no sign box
+            Return f
+        Finally
+            IO.File.Move(xml & ".away", xml)
+        End Try
+    End Function
+
+    <Fact>
+    Public Sub ShipmentLossAndProcessStockWindowsOpenWithoutTheirTemplates()
+        Dim main = LoginTests.StartMain("admin", "admin")
+        Try
+            Dim shipment = OpenWithout(Of P_RPT_PRODOUT_STOCK2)("F_RPT_PRODOUT_STOCK2_PRCCD_VN", main, Function(m) m.RPTNO_0137)
+            Assert.Equal("20010101~21001231", OnUi(Function() CStr(shipment.OBJDELI_COMBO.cboText.SelectedValue)))   ' the load went on to the period list
+            Dim process = OpenWithout(Of P_RPT_PRODOUT_STOCK3)("F_RPT_PRODOUT_STOCK3_PRCCD_VN", main, Function(m) m.RPTNO_0122)
+            Assert.True(OnUi(Function() process.objPSEL.Item(0)))   ' 본작업 ticked
+            Dim loss = OpenWithout(Of P_RPT_PRODOUT_STOCK4)("F_RPT_JAKJI_LOSS_REAL_LOSS_DIFFERENCE", main, Function(m) m.RPTNO_0007)
+            Assert.Equal("20010101~21001231", OnUi(Function() CStr(loss.OBJDELI_COMBO.cboText.SelectedValue)))
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+
     <Fact>
     Public Sub ComputerStockAndItsDifferenceOpenWithoutTheirTemplates()
         Dim buyer = IO.Path.Combine(Application.StartupPath, "REPORT_XML", "F_RPT_KNIT_STOCK2_MODIFY_BUYER.xml")
