@@ -91,8 +91,10 @@ Public Class P_RPT_PRODOUT_STOCK
         objAPPCD_CHK.Data = "전체;" & My.rs.Sel.rsS_APPCDCHK2
         CType(objAPPCD_CHK.cboText, System.Windows.Forms.ComboBox).SelectedIndex = 0
         ''----------------------------------------------------------------------------------------------------------------------------------------------------
-        CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage = New FarPoint.Win.Picture(Image.FromFile(System.Windows.Forms.Application.StartupPath & "/SIGN.PNG"))
-        CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage.Style = FarPoint.Win.RenderStyle.Stretch
+        If IsNothing(vS1.ActiveSheet.GetShape("rectangle1")) = False Then
+            CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage = New FarPoint.Win.Picture(Image.FromFile(System.Windows.Forms.Application.StartupPath & "/SIGN.PNG"))
+            CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage.Style = FarPoint.Win.RenderStyle.Stretch
+        End If
         '----------------------------------------------------------------------------------------------------------------------------------------------------
     End Sub
     Private Sub SEARCH_CO()
@@ -1035,10 +1037,12 @@ Public Class P_RPT_PRODOUT_STOCK
             End If
             vS1.Sheets(vS1.ActiveSheetIndex).Cells(0, 0, 10, 0).Font = New System.Drawing.Font("굴림", 4.5)
             ''----------------------------------------------------------------------------            
-            CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Width = 276
-            ' Must match vS1_ActiveSheetChanged so the image stays in place when sheets switch.
-            CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Height = 63
-            CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Location = New System.Drawing.Point(851, 26)
+            If IsNothing(vS1.ActiveSheet.GetShape("rectangle1")) = False Then
+                CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Width = 276
+                ' Must match vS1_ActiveSheetChanged so the image stays in place when sheets switch.
+                CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Height = 63
+                CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Location = New System.Drawing.Point(851, 26)
+            End If
             ''-----------------------------------------------------------------------------
         End If
     End Sub
