@@ -134,6 +134,19 @@ Public Class PerformanceReportTests
         End Try
     End Sub
 
+    ''' <summary>Without the site template that its load opens first, 매입 내역 says so and its load goes on to the month list.</summary>
+    <Fact>
+    Public Sub BuyingOpensWithoutTheSiteTemplate()
+        Dim main = LoginTests.StartMain("admin", "admin")
+        Try
+            Dim buy = OpenWithout(Of P_RPT_PROFIT_LOSS_M)("F_RPT_PROFIT_LOSS_AREA_BUY", main, Function(m) m.NODE3_RPTNO_0257)
+            Assert.Contains("F_RPT_PROFIT_LOSS_AREA_BUY.xml", Assert.Single(Messages))
+            Assert.Equal(Now.ToString("yyyy-MM"), OnUi(Function() buy.objYEAR.cboText.Text))
+        Finally
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+
     <Fact>
     Public Sub ProfitAndLossPerDepartmentForTheMonthOrQuarter()
         Sql("INSERT INTO CALDANOR4471 (K4471_SEL, K4471_CODE, K4471_NAME) VALUES ('01', '01', N'편직부'), ('01', '02', N'염색부')")
