@@ -1827,11 +1827,13 @@ Public Class P_RPT_SALES_BUYING_INVOICE
         End If
 
         vS1.Sheets(vS1.ActiveSheetIndex).Cells(0, 0, 10, 0).Font = New Font("굴림", 4.0)
-        ' These lines need a shape named rectangle1 in the template. Unlike the block above, they
-        ' do not check for it.
-        CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Width = 276
-        CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Height = 63
-        CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Location = New Point(851, 26)
+        ' Like the block above, these lines run only when the template has a shape named
+        ' rectangle1.
+        If IsNothing(vS1.ActiveSheet.GetShape("rectangle1")) = False Then
+            CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Width = 276
+            CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Height = 63
+            CType(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Location = New Point(851, 26)
+        End If
     End Sub
     Private Sub COL_SET()
         Dim i As Integer = 0

@@ -51,6 +51,23 @@ Public Class SalesInvoiceTests
         End Try
     End Sub
 
+    ''' <summary>Without its template 입고 송장 says so (its load opens it twice) and its load goes on to the dates.</summary>
+    <Fact>
+    Public Sub InvoiceOpensWithoutItsTemplate()
+        Dim main = LoginTests.StartMain("admin", "admin")
+        Dim xml = IO.Path.Combine(Application.StartupPath, "REPORT_XML", "F_RPT_SALES_BUYING_INVOICE.xml")
+        IO.File.Move(xml, xml & ".away")
+        Try
+            Dim f = PerformanceReportTests.Open(Of P_RPT_SALES_BUYING_INVOICE)(main, Function(m) m.RPTNO_0309_KNIT)
+            Assert.Equal(2, Messages.Count)
+            Assert.All(Messages, Sub(m) Assert.Contains("F_RPT_SALES_BUYING_INVOICE.xml", m))
+            Assert.Equal(Now.Date, OnUi(Function() f.objDATE.EDATE.Date))
+        Finally
+            IO.File.Move(xml & ".away", xml)
+            OnUi(Sub() main.Dispose())
+        End Try
+    End Sub
+
     ''' <summary>입고 송장 with a row that the fill cannot read (다라무역's input without a quantity): the error shows, the progress
     ''' panel goes away and the grid is shown and enabled again with the rows before it.</summary>
     <Fact>
