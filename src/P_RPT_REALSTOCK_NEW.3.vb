@@ -42,9 +42,8 @@ Partial Public Class P_RPT_REALSTOCK_NEW
         vS1.Sheets(vS1.ActiveSheetIndex).AddSpanCell(13, 3, 1, 1)
         vS1.ActiveSheet.CopyRange(13, 3, 9, 2, 1, 1, False)
         vS1.Sheets(vS1.ActiveSheetIndex).AddSpanCell(12, 2, 3, 8)
-        ' The template must contain a shape named "rectangle1", or this cast and the ones below
-        ' fail on a missing object.
-        DirectCast(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Top = SignBoxTopMargin
+        ' The sign box is set here and below only when the template has a shape named "rectangle1".
+        If IsNothing(vS1.ActiveSheet.GetShape("rectangle1")) = False Then DirectCast(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Top = SignBoxTopMargin
       Else
         vS1.Sheets(vS1.ActiveSheetIndex).AddSpanCell(12, 0, 1, 3)
         vS1.Sheets(vS1.ActiveSheetIndex).AddSpanCell(13, 0, 1, 3)
@@ -52,16 +51,18 @@ Partial Public Class P_RPT_REALSTOCK_NEW
         vS1.Sheets(vS1.ActiveSheetIndex).AddSpanCell(13, 5, 1, 1)
         vS1.ActiveSheet.CopyRange(13, 5, 9, 3, 1, 1, False)
         vS1.Sheets(vS1.ActiveSheetIndex).AddSpanCell(12, 3, 3, 9)
-        DirectCast(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Top = SignBoxTopMargin
+        If IsNothing(vS1.ActiveSheet.GetShape("rectangle1")) = False Then DirectCast(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Top = SignBoxTopMargin
       End If
       vS1.Sheets(vS1.ActiveSheetIndex).Cells(0, 0, 13, 0).Font = New System.Drawing.Font("굴림", 4)
 
-      DirectCast(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Top = SignBoxTopMargin
+      If IsNothing(vS1.ActiveSheet.GetShape("rectangle1")) = False Then DirectCast(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.Spread.DrawingSpace.PSObject).Top = SignBoxTopMargin
       ' ReDim with upper bound 6 gives seven elements, 0 to 6.
       ReDim H_FLAG(6)
       ' sign.png must sit in the startup folder. Image.FromFile throws if it is absent.
-      DirectCast(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage = New FarPoint.Win.Picture(System.Drawing.Image.FromFile(Application.StartupPath & "/sign.png"))
-      DirectCast(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage.Style = FarPoint.Win.RenderStyle.Stretch
+      If IsNothing(vS1.ActiveSheet.GetShape("rectangle1")) = False Then
+        DirectCast(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage = New FarPoint.Win.Picture(System.Drawing.Image.FromFile(Application.StartupPath & "/sign.png"))
+        DirectCast(vS1.ActiveSheet.GetShape("rectangle1"), FarPoint.Win.ElementWindowless).BackgroundImage.Style = FarPoint.Win.RenderStyle.Stretch
+      End If
 
       ' The blank code in the UNION stands for all and sorts ahead of every real kcode. UNION also
       ' removes duplicate rows.

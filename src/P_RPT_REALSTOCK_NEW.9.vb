@@ -244,9 +244,10 @@ Partial Public Class P_RPT_REALSTOCK_NEW
                 vS1.ActiveSheet.CopyRange(13, 3, 9, 2, 1, 1, False)
 
                 vS1.Sheets(vS1.ActiveSheetIndex).AddSpanCell(12, 2, 3, 8)
-                ' Each layout file must contain a shape named rectangle1. This method has no Try,
-                ' so a failure here ends the handler before HEADER_SETTING and COL_SET run.
-                vS1.ActiveSheet.GetShape("rectangle1").Top = SignBoxTopMargin
+                ' The sign box is moved only when the layout has a shape named rectangle1.
+                If IsNothing(vS1.ActiveSheet.GetShape("rectangle1")) = False Then
+                    vS1.ActiveSheet.GetShape("rectangle1").Top = SignBoxTopMargin
+                End If
             Else
                 vS1.Sheets(vS1.ActiveSheetIndex).AddSpanCell(12, 0, 1, 3)
                 vS1.Sheets(vS1.ActiveSheetIndex).AddSpanCell(13, 0, 1, 3)
@@ -256,7 +257,9 @@ Partial Public Class P_RPT_REALSTOCK_NEW
                 vS1.ActiveSheet.CopyRange(13, 5, 9, 3, 1, 1, False)
                 vS1.Sheets(vS1.ActiveSheetIndex).AddSpanCell(12, 3, 3, 9)
 
-                vS1.ActiveSheet.GetShape("rectangle1").Top = SignBoxTopMargin
+                If IsNothing(vS1.ActiveSheet.GetShape("rectangle1")) = False Then
+                    vS1.ActiveSheet.GetShape("rectangle1").Top = SignBoxTopMargin
+                End If
             End If
 
             HEADER_SETTING("", 0, Nothing)
