@@ -134,19 +134,6 @@ Public Class PerformanceReportTests
         End Try
     End Sub
 
-    ''' <summary>Without the site template that its load opens first, 매입 내역 says so and its load goes on to the month list.</summary>
-    <Fact>
-    Public Sub BuyingOpensWithoutTheSiteTemplate()
-        Dim main = LoginTests.StartMain("admin", "admin")
-        Try
-            Dim buy = OpenWithout(Of P_RPT_PROFIT_LOSS_M)("F_RPT_PROFIT_LOSS_AREA_BUY", main, Function(m) m.NODE3_RPTNO_0257)
-            Assert.Contains("F_RPT_PROFIT_LOSS_AREA_BUY.xml", Assert.Single(Messages))
-            Assert.Equal(Now.ToString("yyyy-MM"), OnUi(Function() buy.objYEAR.cboText.Text))
-        Finally
-            OnUi(Sub() main.Dispose())
-        End Try
-    End Sub
-
     <Fact>
     Public Sub ProfitAndLossPerDepartmentForTheMonthOrQuarter()
         Sql("INSERT INTO CALDANOR4471 (K4471_SEL, K4471_CODE, K4471_NAME) VALUES ('01', '01', N'편직부'), ('01', '02', N'염색부')")
@@ -248,9 +235,9 @@ Public Class PerformanceReportTests
         End Try
     End Sub
 
-    ''' <summary>Without its template each window says so and its load goes on to the year list: the sheet has no sign box.</summary>
+    ''' <summary>Without its template each window says so and its load goes on to its year or month list: the sheet has no sign box.</summary>
     <Fact>
-    Public Sub UtilizationTargetAndCostWindowsOpenWithoutTheirTemplates()
+    Public Sub PerformanceWindowsOpenWithoutTheirTemplates()
         Dim main = LoginTests.StartMain("admin", "admin")
         Try
             Dim rate = OpenWithout(Of P_RPT_PRODUCTION_EQUIPMENT_UTILIZATION_RATE)("F_RPT_PRODUCTION_EQUIPMENT_UTILIZATION_RATE", main, Function(m) m.RPTNO_0261)
@@ -265,6 +252,10 @@ Public Class PerformanceReportTests
             Dim costs = OpenWithout(Of P_RPT_PROFIT_LOSS_PROD)("F_RPT_PROFIT_LOSS_PROD_WGT", main, Function(m) m.RPTNO_0268)
             Assert.Contains("F_RPT_PROFIT_LOSS_PROD_WGT.xml", Assert.Single(Messages))
             Assert.Equal(Now.Year.ToString(), OnUi(Function() costs.OBJYEAR.cboText.Text))
+            Messages.Clear()
+            Dim buy = OpenWithout(Of P_RPT_PROFIT_LOSS_M)("F_RPT_PROFIT_LOSS_AREA_BUY", main, Function(m) m.NODE3_RPTNO_0257)   ' the site template its load opens first
+            Assert.Contains("F_RPT_PROFIT_LOSS_AREA_BUY.xml", Assert.Single(Messages))
+            Assert.Equal(Now.ToString("yyyy-MM"), OnUi(Function() buy.objYEAR.cboText.Text))
         Finally
             OnUi(Sub() main.Dispose())
         End Try

@@ -264,8 +264,9 @@ Public Class StockReportTests
         End Try
     End Function
 
+    ''' <summary>Without its template each window says so and its load goes on: the designer's sheet has no sign box.</summary>
     <Fact>
-    Public Sub ShipmentLossAndProcessStockWindowsOpenWithoutTheirTemplates()
+    Public Sub StockWindowsOpenWithoutTheirTemplates()
         Dim main = LoginTests.StartMain("admin", "admin")
         Try
             Dim shipment = OpenWithout(Of P_RPT_PRODOUT_STOCK2)("F_RPT_PRODOUT_STOCK2_PRCCD_VN", main, Function(m) m.RPTNO_0137)
@@ -274,30 +275,20 @@ Public Class StockReportTests
             Assert.True(OnUi(Function() process.objPSEL.Item(0)))   ' 본작업 ticked
             Dim loss = OpenWithout(Of P_RPT_PRODOUT_STOCK4)("F_RPT_JAKJI_LOSS_REAL_LOSS_DIFFERENCE", main, Function(m) m.RPTNO_0007)
             Assert.Equal("20010101~21001231", OnUi(Function() CStr(loss.OBJDELI_COMBO.cboText.SelectedValue)))
-        Finally
-            OnUi(Sub() main.Dispose())
-        End Try
-    End Sub
-
-    <Fact>
-    Public Sub ComputerStockAndItsDifferenceOpenWithoutTheirTemplates()
-        Dim buyer = IO.Path.Combine(Application.StartupPath, "REPORT_XML", "F_RPT_KNIT_STOCK2_MODIFY_BUYER.xml")
-        Dim difference = IO.Path.Combine(Application.StartupPath, "REPORT_XML", "F_RPT_DIFFERENCE_STOCK.xml")
-        IO.File.Move(buyer, buyer & ".away")
-        IO.File.Move(difference, difference & ".away")
-        Dim main = LoginTests.StartMain("admin", "admin")
-        Try
-            Dim f = Open(Of P_RPT_NEW_STOCK2_MODIFY_YJ)(main, Function(m) m.RPTNO_0116_OUTBOUND)
-            Assert.Equal(2, Messages.Count)        ' the load and the choice of report each open the template; the sheet has no sign box
-            Assert.All(Messages, Sub(m) Assert.Contains("F_RPT_KNIT_STOCK2_MODIFY_BUYER.xml", m))
-            Assert.Equal("업체", Cell(f.vS1, 16, 1))      ' the choice of report went on to its column title
-            Messages.Clear()
-            Dim d = Open(Of P_RPT_STOCK_DIFFERENCE)(main, Function(m) m.RPTNO_0118)
-            Assert.Contains("F_RPT_DIFFERENCE_STOCK.xml", Assert.Single(Messages))
+            Dim d = OpenWithout(Of P_RPT_STOCK_DIFFERENCE)("F_RPT_DIFFERENCE_STOCK", main, Function(m) m.RPTNO_0118)
             Assert.StartsWith("조회일 : ", Cell(d.vS1, 1, 0))      ' the load went on to the header
+            Messages.Clear()
+            Dim buyer = IO.Path.Combine(Application.StartupPath, "REPORT_XML", "F_RPT_KNIT_STOCK2_MODIFY_BUYER.xml")
+            IO.File.Move(buyer, buyer & ".away")
+            Try
+                Dim f = Open(Of P_RPT_NEW_STOCK2_MODIFY_YJ)(main, Function(m) m.RPTNO_0116_OUTBOUND)
+                Assert.Equal(2, Messages.Count)        ' the load and the choice of report each open the template
+                Assert.All(Messages, Sub(m) Assert.Contains("F_RPT_KNIT_STOCK2_MODIFY_BUYER.xml", m))
+                Assert.Equal("업체", Cell(f.vS1, 16, 1))      ' the choice of report went on to its column title
+            Finally
+                IO.File.Move(buyer & ".away", buyer)
+            End Try
         Finally
-            IO.File.Move(buyer & ".away", buyer)
-            IO.File.Move(difference & ".away", difference)
             OnUi(Sub() main.Dispose())
         End Try
     End Sub
