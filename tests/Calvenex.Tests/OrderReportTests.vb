@@ -132,20 +132,11 @@ Public Class OrderReportTests
     Public Sub MoreOrLessAndProgressPlanOpenWithoutTheirTemplates()
         Dim main = Login()
         Try
-            Dim without = Function(name As String, item As ToolStripMenuItem) As Form
-                              Dim xml = IO.Path.Combine(Application.StartupPath, "REPORT_XML", name & ".xml")
-                              IO.File.Move(xml, xml & ".away")
-                              Try
-                                  Return Open(Of Form)(main, item)
-                              Finally
-                                  IO.File.Move(xml & ".away", xml)
-                              End Try
-                          End Function
-            Dim m = CType(without("F_RPT_MORE_OR_LESS", main.RPTNO_0017_PRCCD), P_RPT_ORDER_MORE_OR_LESS)
+            Dim m = PerformanceReportTests.OpenWithout(Of P_RPT_ORDER_MORE_OR_LESS)("F_RPT_MORE_OR_LESS", main, Function(x) x.RPTNO_0017_PRCCD)
             Assert.Contains("F_RPT_MORE_OR_LESS.xml", Assert.Single(Messages))
             Assert.Contains("과부족", Cell(m.vS1, 12, 3))
             Messages.Clear()
-            Dim p = CType(without("F_RPT_PROGRESS_PLAN", main.RPTNO_0034_PRCCD), P_RPT_ORDER_PROGRESS_PLAN)
+            Dim p = PerformanceReportTests.OpenWithout(Of P_RPT_ORDER_PROGRESS_PLAN)("F_RPT_PROGRESS_PLAN", main, Function(x) x.RPTNO_0034_PRCCD)
             Assert.Contains("F_RPT_PROGRESS_PLAN.xml", Assert.Single(Messages))
             Assert.Contains("진행계획", Cell(p.vS1, 12, 3))
         Finally

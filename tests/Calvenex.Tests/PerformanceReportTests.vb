@@ -25,7 +25,7 @@ Public Class PerformanceReportTests
 
     ''' <summary>Moves the template REPORT_XML\name.xml away, opens the window of the menu item and puts the template back; returns
     ''' the window.</summary>
-    Private Shared Function OpenWithout(Of T As Form)(name As String, main As F_MAIN, item As Func(Of F_MAIN, ToolStripMenuItem)) As T
+    Friend Shared Function OpenWithout(Of T As Form)(name As String, main As F_MAIN, item As Func(Of F_MAIN, ToolStripMenuItem)) As T
         Dim xml = IO.Path.Combine(Application.StartupPath, "REPORT_XML", name & ".xml")
         IO.File.Move(xml, xml & ".away")
         Try

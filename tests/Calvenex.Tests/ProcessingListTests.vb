@@ -176,22 +176,16 @@ Public Class ProcessingListTests
     ''' <summary>Without its template each window says so and its load goes on to the header: the sheet has no sign box.</summary>
     <Fact>
     Public Sub BothWindowsOpenWithoutTheirTemplates()
-        Dim person = IO.Path.Combine(Application.StartupPath, "REPORT_XML", "F_RPT_STNO_PROD_PERSON.xml")
-        Dim list = IO.Path.Combine(Application.StartupPath, "REPORT_XML", "F_RPT_PROCESSING_LIST.xml")
-        IO.File.Move(person, person & ".away")
-        IO.File.Move(list, list & ".away")
         Dim main = LoginTests.StartMain("admin", "admin")
         Try
-            Dim f = Open(Of P_RPT_PROCESSING_LIST_N_REMAINDER_DELI)(main, main.RPTNO_0021_PRCCD)
+            Dim f = PerformanceReportTests.OpenWithout(Of P_RPT_PROCESSING_LIST_N_REMAINDER_DELI)("F_RPT_STNO_PROD_PERSON", main, Function(m) m.RPTNO_0021_PRCCD)
             Assert.Contains("F_RPT_STNO_PROD_PERSON.xml", Assert.Single(Messages))
             Assert.StartsWith("사업장 : ", Cell(f.vS1, 0, 0))
             Messages.Clear()
-            Dim f2 = Open(Of P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2)(main, main.RPTNO_0023_POTCD)
+            Dim f2 = PerformanceReportTests.OpenWithout(Of P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2)("F_RPT_PROCESSING_LIST", main, Function(m) m.RPTNO_0023_POTCD)
             Assert.Contains("F_RPT_PROCESSING_LIST.xml", Assert.Single(Messages))
             Assert.StartsWith("사업장 : ", Cell(f2.vS1, 0, 0))
         Finally
-            IO.File.Move(person & ".away", person)
-            IO.File.Move(list & ".away", list)
             OnUi(Sub() main.Dispose())
         End Try
     End Sub

@@ -55,15 +55,12 @@ Public Class SalesInvoiceTests
     <Fact>
     Public Sub InvoiceOpensWithoutItsTemplate()
         Dim main = LoginTests.StartMain("admin", "admin")
-        Dim xml = IO.Path.Combine(Application.StartupPath, "REPORT_XML", "F_RPT_SALES_BUYING_INVOICE.xml")
-        IO.File.Move(xml, xml & ".away")
         Try
-            Dim f = PerformanceReportTests.Open(Of P_RPT_SALES_BUYING_INVOICE)(main, Function(m) m.RPTNO_0309_KNIT)
+            Dim f = PerformanceReportTests.OpenWithout(Of P_RPT_SALES_BUYING_INVOICE)("F_RPT_SALES_BUYING_INVOICE", main, Function(m) m.RPTNO_0309_KNIT)
             Assert.Equal(2, Messages.Count)
             Assert.All(Messages, Sub(m) Assert.Contains("F_RPT_SALES_BUYING_INVOICE.xml", m))
             Assert.Equal(Now.Date, OnUi(Function() f.objDATE.EDATE.Date))
         Finally
-            IO.File.Move(xml & ".away", xml)
             OnUi(Sub() main.Dispose())
         End Try
     End Sub

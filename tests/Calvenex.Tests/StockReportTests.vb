@@ -249,19 +249,12 @@ Public Class StockReportTests
         End Try
     End Sub
 
-    ''' <summary>Moves the template REPORT_XML\name.xml away, opens the window of the menu item, checks that only the template's
-    ''' message showed and puts the template back; returns the window.</summary>
+    ''' <summary>Opens the window of the menu item without the template REPORT_XML\name.xml and checks that only the template's
+    ''' message showed; returns the window.</summary>
     Private Shared Function OpenWithout(Of T As Form)(name As String, main As F_MAIN, item As Func(Of F_MAIN, ToolStripMenuItem)) As T
         Messages.Clear()
-        Dim xml = IO.Path.Combine(Application.StartupPath, "REPORT_XML", name & ".xml")
-        IO.File.Move(xml, xml & ".away")
-        Try
-            Dim f = Open(Of T)(main, item)
-            Assert.Contains(name & ".xml", Assert.Single(Messages))   ' the sheet without a template has no sign box
-            Return f
-        Finally
-            IO.File.Move(xml & ".away", xml)
-        End Try
+        OpenWithout = PerformanceReportTests.OpenWithout(Of T)(name, main, item)
+        Assert.Contains(name & ".xml", Assert.Single(Messages))   ' the sheet without a template has no sign box
     End Function
 
     ''' <summary>Without its template each window says so and its load goes on: the designer's sheet has no sign box.</summary>
