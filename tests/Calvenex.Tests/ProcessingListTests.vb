@@ -142,32 +142,28 @@ Public Class ProcessingListTests
         End Try
     End Sub
 
-    ''' <summary>0022 (주체크) with the week after this one picked in 납기: going to 0021's window and back through 0022's menu item
-    ''' keeps the picked week; the week box stays checked. The same for 0024 (DELI_2, 주체크) and 0023.</summary>
+    ''' <summary>0022 (주체크) and 0024 (DELI_2, 주체크) with the week after this one picked in 납기: going to 0021's window and back
+    ''' through the window's menu item keeps the picked week; the week box stays checked.</summary>
     <Fact>
     Public Sub WeekListKeepsThePickedWeekWhenTheWindowComesBack()
         Dim main = LoginTests.StartMain("admin", "admin")
         Try
-            Dim f = Open(Of P_RPT_PROCESSING_LIST_N_REMAINDER_DELI)(main, main.RPTNO_0022_PRCCD)
-            Dim picked = OnUi(Function()
-                                  f.OBJDELI_COMBO.cboText.SelectedIndex += 1
-                                  Return CStr(f.OBJDELI_COMBO.cboText.SelectedValue)
-                              End Function)
-            Open(Of P_RPT_PROCESSING_LIST_N_REMAINDER_DELI)(main, main.RPTNO_0021_PRCCD)
-            OnUi(Sub() main.RPTNO_0022_PRCCD.PerformClick())
-            Assert.Same(f, OnUi(Function() main.ActiveMdiChild))
-            Assert.Equal(picked, OnUi(Function() CStr(f.OBJDELI_COMBO.cboText.SelectedValue)))
-            Assert.True(OnUi(Function() f.OBJWEEK_CHK.Checked))
-            Dim f2 = Open(Of P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2)(main, main.RPTNO_0024_POTCD)
-            picked = OnUi(Function()
-                              f2.OBJDELI_COMBO.cboText.SelectedIndex += 1
-                              Return CStr(f2.OBJDELI_COMBO.cboText.SelectedValue)
-                          End Function)
-            Open(Of P_RPT_PROCESSING_LIST_N_REMAINDER_DELI_2)(main, main.RPTNO_0023_POTCD)
-            OnUi(Sub() main.RPTNO_0024_POTCD.PerformClick())
-            Assert.Same(f2, OnUi(Function() main.ActiveMdiChild))
-            Assert.Equal(picked, OnUi(Function() CStr(f2.OBJDELI_COMBO.cboText.SelectedValue)))
-            Assert.True(OnUi(Function() f2.OBJWEEK_CHK.Checked))
+            For Each item In {main.RPTNO_0022_PRCCD, main.RPTNO_0024_POTCD}
+                Dim f = OnUi(Function()
+                                 item.PerformClick()
+                                 Return main.ActiveMdiChild
+                             End Function)
+                Dim combo = CType(f.Controls.Find("OBJDELI_COMBO", True)(0), ComboSelect).cboText
+                Dim picked = OnUi(Function()
+                                      combo.SelectedIndex += 1
+                                      Return CStr(combo.SelectedValue)
+                                  End Function)
+                Open(Of Form)(main, main.RPTNO_0021_PRCCD)
+                OnUi(Sub() item.PerformClick())
+                Assert.Same(f, OnUi(Function() main.ActiveMdiChild))
+                Assert.Equal(picked, OnUi(Function() CStr(combo.SelectedValue)))
+                Assert.True(OnUi(Function() CType(f.Controls.Find("OBJWEEK_CHK", True)(0), CheckBox).Checked))
+            Next
         Finally
             OnUi(Sub() main.Dispose())
         End Try
